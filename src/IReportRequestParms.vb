@@ -1,0 +1,7 @@
+''' <summary>
+''' Implementers must map ToString with an Implements clause; Object's override alone does not
+''' count.
+''' </summary>
+Public Interface IReportRequestParms
+    Function ToString() As String
+End Interface

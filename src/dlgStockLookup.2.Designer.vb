@@ -1,0 +1,55 @@
+Partial Class dlgStockLookup
+	Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtAUPTo As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents txtAUPFrom As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents grpPOVE As System.Windows.Forms.GroupBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents txtLastVendorNo As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents txtLastPONo As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtDescription As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents chkExtDesc As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents chkShortDesc As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents chkLongDesc As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents grpWHLocatorRange As System.Windows.Forms.GroupBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents txtWHLocatorTo_10 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtWHLocatorFrom_10 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtWHLocatorTo_5 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtWHLocatorFrom_5 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents txtWHLocatorTo_9 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtWHLocatorFrom_9 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtWHLocatorTo_4 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtWHLocatorFrom_4 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtWHLocatorTo_8 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtWHLocatorFrom_8 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtWHLocatorTo_3 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtWHLocatorFrom_3 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtWHLocatorTo_7 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtWHLocatorFrom_7 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtWHLocatorTo_2 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtWHLocatorFrom_2 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents chkSearchAddlWHLocators As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txtWHLocatorTo_6 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtWHLocatorFrom_6 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtWHLocatorTo_1 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtWHLocatorFrom_1 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents grpStockClassRange As System.Windows.Forms.GroupBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txtStockClassTo_5 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtStockClassFrom_5 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+End Class

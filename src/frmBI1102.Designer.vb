@@ -1,0 +1,677 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class frmBI1102
+    Inherits QSSSystem.GUI.Forms.VirtualReportForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmBI1102))
+        Me.lblReportInfo = New System.Windows.Forms.Label()
+        Me.QssPanel1 = New QSSSystem.GUI.Controls.QSSPanel()
+        Me.cmbSortBy = New QSSSystem.GUI.Controls.QSSComboBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.txtFY = New QSSSystem.GUI.Controls.QSSTextBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.txtReportTitle = New QSSSystem.GUI.Controls.QSSTextBox()
+        Me.cmbReportType = New QSSSystem.GUI.Controls.QSSComboBox()
+        Me.txtWarehouse = New QSSSystem.GUI.Controls.QSSTextBox()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.txtOrderNoTo = New QSSSystem.GUI.Controls.QSSTextBox()
+        Me.txtOrderNoFrom = New QSSSystem.GUI.Controls.QSSTextBox()
+        Me.qdtEndDate = New QSSSystem.GUI.Controls.QSSDateTimePicker()
+        Me.qdtStartDate = New QSSSystem.GUI.Controls.QSSDateTimePicker()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.tsMain = New System.Windows.Forms.ToolStrip()
+        Me.tsbSaveReportPreset = New System.Windows.Forms.ToolStripButton()
+        Me.tsbRetrieveReportPreset = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsbUndoChanges = New System.Windows.Forms.ToolStripButton()
+        Me.tsbReset = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsbPrintScreen = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsbSubmitJob = New System.Windows.Forms.ToolStripButton()
+        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
+        Me.tsmFile = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmShowStatus = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmViewJobScript = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmRetainParameters = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmClearOnExit = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmClose = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmOptions = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmSaveReportPreset = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmRetrieveReportPreset = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmUndoChanges = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmReset = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator7 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmPrintScreen = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmSubmitJob = New System.Windows.Forms.ToolStripMenuItem()
+        Me.QssPanel1.SuspendLayout
+        Me.tsMain.SuspendLayout
+        Me.MenuStrip1.SuspendLayout
+        Me.SuspendLayout
+        '
+        'lblReportInfo
+        '
+        Me.lblReportInfo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblReportInfo.Location = New System.Drawing.Point(20, 101)
+        Me.lblReportInfo.Name = "lblReportInfo"
+        Me.lblReportInfo.Size = New System.Drawing.Size(592, 22)
+        Me.lblReportInfo.TabIndex = 53
+        Me.lblReportInfo.Text = "Label1"
+        Me.lblReportInfo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'QssPanel1
+        '
+        Me.QssPanel1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top  _
+            Or System.Windows.Forms.AnchorStyles.Bottom)  _
+            Or System.Windows.Forms.AnchorStyles.Left)  _
+            Or System.Windows.Forms.AnchorStyles.Right),System.Windows.Forms.AnchorStyles)
+        Me.QssPanel1.BackColor = System.Drawing.Color.Silver
+        Me.QssPanel1.BorderColor = System.Drawing.Color.Black
+        Me.QssPanel1.Controls.Add(Me.cmbSortBy)
+        Me.QssPanel1.Controls.Add(Me.Label6)
+        Me.QssPanel1.Controls.Add(Me.txtFY)
+        Me.QssPanel1.Controls.Add(Me.Label4)
+        Me.QssPanel1.Controls.Add(Me.txtReportTitle)
+        Me.QssPanel1.Controls.Add(Me.cmbReportType)
+        Me.QssPanel1.Controls.Add(Me.txtWarehouse)
+        Me.QssPanel1.Controls.Add(Me.Label7)
+        Me.QssPanel1.Controls.Add(Me.Label3)
+        Me.QssPanel1.Controls.Add(Me.txtOrderNoTo)
+        Me.QssPanel1.Controls.Add(Me.txtOrderNoFrom)
+        Me.QssPanel1.Controls.Add(Me.qdtEndDate)
+        Me.QssPanel1.Controls.Add(Me.qdtStartDate)
+        Me.QssPanel1.Controls.Add(Me.Label2)
+        Me.QssPanel1.Controls.Add(Me.Label5)
+        Me.QssPanel1.Controls.Add(Me.Label1)
+        Me.QssPanel1.Curvature = 10
+        Me.QssPanel1.Location = New System.Drawing.Point(23, 126)
+        Me.QssPanel1.Name = "QssPanel1"
+        Me.QssPanel1.Padding = New System.Windows.Forms.Padding(10)
+        Me.QssPanel1.Size = New System.Drawing.Size(589, 254)
+        Me.QssPanel1.TabIndex = 52
+        '
+        'cmbSortBy
+        '
+        Me.cmbSortBy.AssociateLabel = Nothing
+        Me.cmbSortBy.AssociateLabelAutoSize = false
+        Me.cmbSortBy.AssociateLabelHighlightOnFocus = false
+        Me.cmbSortBy.AssociateLabelPadding = 0
+        Me.cmbSortBy.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.None
+        Me.cmbSortBy.AssociateLabelText = Nothing
+        Me.cmbSortBy.BackColor = System.Drawing.Color.White
+        Me.cmbSortBy.BackColorOnUnEditable = System.Drawing.Color.LemonChiffon
+        Me.cmbSortBy.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbSortBy.Editable = true
+        Me.cmbSortBy.FormattingEnabled = true
+        Me.cmbSortBy.GrowOnGotFocus = false
+        Me.cmbSortBy.GrowToFit = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSControlGrowToFitSpecs.None
+        Me.cmbSortBy.HasAssociateLabel = false
+        Me.cmbSortBy.IsMasterFile = false
+        Me.cmbSortBy.Location = New System.Drawing.Point(220, 195)
+        Me.cmbSortBy.Name = "cmbSortBy"
+        Me.cmbSortBy.Size = New System.Drawing.Size(157, 21)
+        Me.cmbSortBy.TabIndex = 48
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = true
+        Me.Label6.Location = New System.Drawing.Point(171, 198)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(43, 13)
+        Me.Label6.TabIndex = 49
+        Me.Label6.Text = "Sort by:"
+        '
+        'txtFY
+        '
+        Me.txtFY.AllowNegativeNumbers = false
+        Me.txtFY.AssociateLabel = Nothing
+        Me.txtFY.AssociateLabelAutoSize = false
+        Me.txtFY.AssociateLabelHighlightOnFocus = false
+        Me.txtFY.AssociateLabelPadding = 0
+        Me.txtFY.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.None
+        Me.txtFY.AssociateLabelText = Nothing
+        Me.txtFY.BackColor = System.Drawing.Color.FromArgb(CType(CType(255,Byte),Integer), CType(CType(255,Byte),Integer), CType(CType(255,Byte),Integer))
+        Me.txtFY.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240,Byte),Integer), CType(CType(248,Byte),Integer), CType(CType(255,Byte),Integer))
+        Me.txtFY.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255,Byte),Integer), CType(CType(250,Byte),Integer), CType(CType(205,Byte),Integer))
+        Me.txtFY.ChangeBackColorOnFocus = true
+        Me.txtFY.ContentSpec = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSTextSpec.Number_Only
+        Me.txtFY.Editable = true
+        Me.txtFY.EnforceLowerCase = false
+        Me.txtFY.EnforceNormalCase = false
+        Me.txtFY.EnforceUpperCase = false
+        Me.txtFY.Font = New System.Drawing.Font("Courier New", 9!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtFY.HasAssociateLabel = false
+        Me.txtFY.Location = New System.Drawing.Point(220, 58)
+        Me.txtFY.MaxLength = 2
+        Me.txtFY.MoneyPrecision = 2
+        Me.txtFY.Name = "txtFY"
+        Me.txtFY.Size = New System.Drawing.Size(22, 21)
+        Me.txtFY.TabIndex = 1
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = true
+        Me.Label4.Location = New System.Drawing.Point(191, 61)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(23, 13)
+        Me.Label4.TabIndex = 23
+        Me.Label4.Text = "FY:"
+        '
+        'txtReportTitle
+        '
+        Me.txtReportTitle.AllowNegativeNumbers = false
+        Me.txtReportTitle.AssociateLabel = Nothing
+        Me.txtReportTitle.AssociateLabelAutoSize = false
+        Me.txtReportTitle.AssociateLabelHighlightOnFocus = false
+        Me.txtReportTitle.AssociateLabelPadding = 0
+        Me.txtReportTitle.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.None
+        Me.txtReportTitle.AssociateLabelText = Nothing
+        Me.txtReportTitle.BackColor = System.Drawing.Color.FromArgb(CType(CType(255,Byte),Integer), CType(CType(255,Byte),Integer), CType(CType(255,Byte),Integer))
+        Me.txtReportTitle.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240,Byte),Integer), CType(CType(248,Byte),Integer), CType(CType(255,Byte),Integer))
+        Me.txtReportTitle.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255,Byte),Integer), CType(CType(250,Byte),Integer), CType(CType(205,Byte),Integer))
+        Me.txtReportTitle.ChangeBackColorOnFocus = true
+        Me.txtReportTitle.ContentSpec = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSTextSpec.Any_Text
+        Me.txtReportTitle.Editable = true
+        Me.txtReportTitle.EnforceLowerCase = false
+        Me.txtReportTitle.EnforceNormalCase = false
+        Me.txtReportTitle.EnforceUpperCase = false
+        Me.txtReportTitle.Font = New System.Drawing.Font("Courier New", 9!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtReportTitle.HasAssociateLabel = false
+        Me.txtReportTitle.Location = New System.Drawing.Point(220, 92)
+        Me.txtReportTitle.MaxLength = 30
+        Me.txtReportTitle.MoneyPrecision = 2
+        Me.txtReportTitle.Name = "txtReportTitle"
+        Me.txtReportTitle.Size = New System.Drawing.Size(222, 21)
+        Me.txtReportTitle.TabIndex = 2
+        '
+        'cmbReportType
+        '
+        Me.cmbReportType.AssociateLabel = Nothing
+        Me.cmbReportType.AssociateLabelAutoSize = false
+        Me.cmbReportType.AssociateLabelHighlightOnFocus = false
+        Me.cmbReportType.AssociateLabelPadding = 0
+        Me.cmbReportType.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.None
+        Me.cmbReportType.AssociateLabelText = Nothing
+        Me.cmbReportType.BackColor = System.Drawing.Color.White
+        Me.cmbReportType.BackColorOnUnEditable = System.Drawing.Color.LemonChiffon
+        Me.cmbReportType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbReportType.Editable = true
+        Me.cmbReportType.FormattingEnabled = true
+        Me.cmbReportType.GrowOnGotFocus = false
+        Me.cmbReportType.GrowToFit = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSControlGrowToFitSpecs.None
+        Me.cmbReportType.HasAssociateLabel = false
+        Me.cmbReportType.IsMasterFile = false
+        Me.cmbReportType.Location = New System.Drawing.Point(220, 128)
+        Me.cmbReportType.Name = "cmbReportType"
+        Me.cmbReportType.Size = New System.Drawing.Size(105, 21)
+        Me.cmbReportType.TabIndex = 3
+        '
+        'txtWarehouse
+        '
+        Me.txtWarehouse.AllowNegativeNumbers = false
+        Me.txtWarehouse.AssociateLabel = Nothing
+        Me.txtWarehouse.AssociateLabelAutoSize = false
+        Me.txtWarehouse.AssociateLabelHighlightOnFocus = false
+        Me.txtWarehouse.AssociateLabelPadding = 0
+        Me.txtWarehouse.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.None
+        Me.txtWarehouse.AssociateLabelText = Nothing
+        Me.txtWarehouse.BackColor = System.Drawing.Color.FromArgb(CType(CType(255,Byte),Integer), CType(CType(255,Byte),Integer), CType(CType(255,Byte),Integer))
+        Me.txtWarehouse.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240,Byte),Integer), CType(CType(248,Byte),Integer), CType(CType(255,Byte),Integer))
+        Me.txtWarehouse.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255,Byte),Integer), CType(CType(250,Byte),Integer), CType(CType(205,Byte),Integer))
+        Me.txtWarehouse.ChangeBackColorOnFocus = true
+        Me.txtWarehouse.ContentSpec = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSTextSpec.Number_Only
+        Me.txtWarehouse.Editable = true
+        Me.txtWarehouse.EnforceLowerCase = false
+        Me.txtWarehouse.EnforceNormalCase = false
+        Me.txtWarehouse.EnforceUpperCase = false
+        Me.txtWarehouse.Font = New System.Drawing.Font("Courier New", 9!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtWarehouse.HasAssociateLabel = false
+        Me.txtWarehouse.Location = New System.Drawing.Point(220, 24)
+        Me.txtWarehouse.MaxLength = 2
+        Me.txtWarehouse.MoneyPrecision = 2
+        Me.txtWarehouse.Name = "txtWarehouse"
+        Me.txtWarehouse.Size = New System.Drawing.Size(22, 21)
+        Me.txtWarehouse.TabIndex = 0
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = true
+        Me.Label7.Location = New System.Drawing.Point(149, 28)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(65, 13)
+        Me.Label7.TabIndex = 19
+        Me.Label7.Text = "Warehouse:"
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = true
+        Me.Label3.Location = New System.Drawing.Point(153, 96)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(61, 13)
+        Me.Label3.TabIndex = 7
+        Me.Label3.Text = "Report title:"
+        '
+        'txtOrderNoTo
+        '
+        Me.txtOrderNoTo.AllowNegativeNumbers = false
+        Me.txtOrderNoTo.AssociateLabel = Nothing
+        Me.txtOrderNoTo.AssociateLabelAutoSize = false
+        Me.txtOrderNoTo.AssociateLabelHighlightOnFocus = false
+        Me.txtOrderNoTo.AssociateLabelPadding = 0
+        Me.txtOrderNoTo.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.None
+        Me.txtOrderNoTo.AssociateLabelText = Nothing
+        Me.txtOrderNoTo.BackColor = System.Drawing.Color.FromArgb(CType(CType(255,Byte),Integer), CType(CType(255,Byte),Integer), CType(CType(255,Byte),Integer))
+        Me.txtOrderNoTo.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240,Byte),Integer), CType(CType(248,Byte),Integer), CType(CType(255,Byte),Integer))
+        Me.txtOrderNoTo.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255,Byte),Integer), CType(CType(250,Byte),Integer), CType(CType(205,Byte),Integer))
+        Me.txtOrderNoTo.ChangeBackColorOnFocus = true
+        Me.txtOrderNoTo.ContentSpec = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSTextSpec.Number_Only
+        Me.txtOrderNoTo.Editable = true
+        Me.txtOrderNoTo.EnforceLowerCase = false
+        Me.txtOrderNoTo.EnforceNormalCase = false
+        Me.txtOrderNoTo.EnforceUpperCase = false
+        Me.txtOrderNoTo.Font = New System.Drawing.Font("Courier New", 9!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtOrderNoTo.HasAssociateLabel = false
+        Me.txtOrderNoTo.Location = New System.Drawing.Point(331, 165)
+        Me.txtOrderNoTo.MaxLength = 6
+        Me.txtOrderNoTo.MoneyPrecision = 2
+        Me.txtOrderNoTo.Name = "txtOrderNoTo"
+        Me.txtOrderNoTo.Size = New System.Drawing.Size(50, 21)
+        Me.txtOrderNoTo.TabIndex = 5
+        '
+        'txtOrderNoFrom
+        '
+        Me.txtOrderNoFrom.AllowNegativeNumbers = false
+        Me.txtOrderNoFrom.AssociateLabel = Nothing
+        Me.txtOrderNoFrom.AssociateLabelAutoSize = false
+        Me.txtOrderNoFrom.AssociateLabelHighlightOnFocus = false
+        Me.txtOrderNoFrom.AssociateLabelPadding = 0
+        Me.txtOrderNoFrom.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.None
+        Me.txtOrderNoFrom.AssociateLabelText = Nothing
+        Me.txtOrderNoFrom.BackColor = System.Drawing.Color.FromArgb(CType(CType(255,Byte),Integer), CType(CType(255,Byte),Integer), CType(CType(255,Byte),Integer))
+        Me.txtOrderNoFrom.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240,Byte),Integer), CType(CType(248,Byte),Integer), CType(CType(255,Byte),Integer))
+        Me.txtOrderNoFrom.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255,Byte),Integer), CType(CType(250,Byte),Integer), CType(CType(205,Byte),Integer))
+        Me.txtOrderNoFrom.ChangeBackColorOnFocus = true
+        Me.txtOrderNoFrom.ContentSpec = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSTextSpec.Number_Only
+        Me.txtOrderNoFrom.Editable = true
+        Me.txtOrderNoFrom.EnforceLowerCase = false
+        Me.txtOrderNoFrom.EnforceNormalCase = false
+        Me.txtOrderNoFrom.EnforceUpperCase = false
+        Me.txtOrderNoFrom.Font = New System.Drawing.Font("Courier New", 9!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtOrderNoFrom.HasAssociateLabel = false
+        Me.txtOrderNoFrom.Location = New System.Drawing.Point(220, 165)
+        Me.txtOrderNoFrom.MaxLength = 6
+        Me.txtOrderNoFrom.MoneyPrecision = 2
+        Me.txtOrderNoFrom.Name = "txtOrderNoFrom"
+        Me.txtOrderNoFrom.Size = New System.Drawing.Size(51, 21)
+        Me.txtOrderNoFrom.TabIndex = 4
+        '
+        'qdtEndDate
+        '
+        Me.qdtEndDate.AssociateLabel = Nothing
+        Me.qdtEndDate.AssociateLabelAutoSize = false
+        Me.qdtEndDate.AssociateLabelHighlightOnFocus = false
+        Me.qdtEndDate.AssociateLabelPadding = 0
+        Me.qdtEndDate.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.None
+        Me.qdtEndDate.AssociateLabelText = Nothing
+        Me.qdtEndDate.BackColorOnUnEditable = System.Drawing.Color.LemonChiffon
+        Me.qdtEndDate.CustomFormat = "MM/dd/yyyy"
+        Me.qdtEndDate.DateOnError = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSDateOnErrorSpecs.CURRENTDATE
+        Me.qdtEndDate.DateTimeFormat = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSDateTimeFormat.MMDDYY_DateTime
+        Me.qdtEndDate.Editable = true
+        Me.qdtEndDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.qdtEndDate.HasAssociateLabel = false
+        Me.qdtEndDate.Location = New System.Drawing.Point(331, 165)
+        Me.qdtEndDate.Name = "qdtEndDate"
+        Me.qdtEndDate.Size = New System.Drawing.Size(83, 20)
+        Me.qdtEndDate.Style = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSDatePickerStyle.MMDDYY_DROPDOWNCALENDAR_PICKER
+        Me.qdtEndDate.TabIndex = 10
+        Me.qdtEndDate.TabStop = false
+        Me.qdtEndDate.Value = New Date(2008, 6, 30, 0, 0, 0, 0)
+        '
+        'qdtStartDate
+        '
+        Me.qdtStartDate.AssociateLabel = Nothing
+        Me.qdtStartDate.AssociateLabelAutoSize = false
+        Me.qdtStartDate.AssociateLabelHighlightOnFocus = false
+        Me.qdtStartDate.AssociateLabelPadding = 0
+        Me.qdtStartDate.AssociateLabelPosition = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSCaptionlabelPosition.None
+        Me.qdtStartDate.AssociateLabelText = Nothing
+        Me.qdtStartDate.BackColorOnUnEditable = System.Drawing.Color.LemonChiffon
+        Me.qdtStartDate.CustomFormat = "MM/dd/yyyy"
+        Me.qdtStartDate.DateOnError = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSDateOnErrorSpecs.CURRENTDATE
+        Me.qdtStartDate.DateTimeFormat = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSDateTimeFormat.MMDDYY_DateTime
+        Me.qdtStartDate.Editable = true
+        Me.qdtStartDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.qdtStartDate.HasAssociateLabel = false
+        Me.qdtStartDate.Location = New System.Drawing.Point(220, 165)
+        Me.qdtStartDate.Name = "qdtStartDate"
+        Me.qdtStartDate.Size = New System.Drawing.Size(83, 20)
+        Me.qdtStartDate.Style = QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSDatePickerStyle.MMDDYY_DROPDOWNCALENDAR_PICKER
+        Me.qdtStartDate.TabIndex = 7
+        Me.qdtStartDate.TabStop = false
+        Me.qdtStartDate.Value = New Date(2008, 6, 30, 0, 0, 0, 0)
+        '
+        'Label2
+        '
+        Me.Label2.Location = New System.Drawing.Point(92, 169)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(116, 13)
+        Me.Label2.TabIndex = 9
+        Me.Label2.Text = "Date from:"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = true
+        Me.Label5.Location = New System.Drawing.Point(147, 131)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(65, 13)
+        Me.Label5.TabIndex = 25
+        Me.Label5.Text = "Report type:"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = true
+        Me.Label1.Location = New System.Drawing.Point(300, 169)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(16, 13)
+        Me.Label1.TabIndex = 11
+        Me.Label1.Text = "to"
+        '
+        'tsMain
+        '
+        Me.tsMain.ImageScalingSize = New System.Drawing.Size(24, 24)
+        Me.tsMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbSaveReportPreset, Me.tsbRetrieveReportPreset, Me.ToolStripSeparator4, Me.tsbUndoChanges, Me.tsbReset, Me.ToolStripSeparator8, Me.tsbPrintScreen, Me.ToolStripSeparator5, Me.tsbSubmitJob})
+        Me.tsMain.Location = New System.Drawing.Point(0, 24)
+        Me.tsMain.Name = "tsMain"
+        Me.tsMain.Size = New System.Drawing.Size(633, 31)
+        Me.tsMain.TabIndex = 51
+        Me.tsMain.Text = "ToolStrip1"
+        '
+        'tsbSaveReportPreset
+        '
+        Me.tsbSaveReportPreset.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbSaveReportPreset.Image = CType(resources.GetObject("tsbSaveReportPreset.Image"),System.Drawing.Image)
+        Me.tsbSaveReportPreset.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbSaveReportPreset.Name = "tsbSaveReportPreset"
+        Me.tsbSaveReportPreset.Size = New System.Drawing.Size(28, 28)
+        Me.tsbSaveReportPreset.Text = "ToolStripButton1"
+        '
+        'tsbRetrieveReportPreset
+        '
+        Me.tsbRetrieveReportPreset.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbRetrieveReportPreset.Image = CType(resources.GetObject("tsbRetrieveReportPreset.Image"),System.Drawing.Image)
+        Me.tsbRetrieveReportPreset.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbRetrieveReportPreset.Name = "tsbRetrieveReportPreset"
+        Me.tsbRetrieveReportPreset.Size = New System.Drawing.Size(28, 28)
+        Me.tsbRetrieveReportPreset.Text = "ToolStripButton2"
+        '
+        'ToolStripSeparator4
+        '
+        Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
+        Me.ToolStripSeparator4.Size = New System.Drawing.Size(6, 31)
+        '
+        'tsbUndoChanges
+        '
+        Me.tsbUndoChanges.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbUndoChanges.Image = CType(resources.GetObject("tsbUndoChanges.Image"),System.Drawing.Image)
+        Me.tsbUndoChanges.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbUndoChanges.Name = "tsbUndoChanges"
+        Me.tsbUndoChanges.Size = New System.Drawing.Size(28, 28)
+        Me.tsbUndoChanges.Text = "ToolStripButton4"
+        '
+        'tsbReset
+        '
+        Me.tsbReset.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbReset.Image = CType(resources.GetObject("tsbReset.Image"),System.Drawing.Image)
+        Me.tsbReset.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbReset.Name = "tsbReset"
+        Me.tsbReset.Size = New System.Drawing.Size(28, 28)
+        Me.tsbReset.Text = "ToolStripButton5"
+        '
+        'ToolStripSeparator8
+        '
+        Me.ToolStripSeparator8.Name = "ToolStripSeparator8"
+        Me.ToolStripSeparator8.Size = New System.Drawing.Size(6, 31)
+        '
+        'tsbPrintScreen
+        '
+        Me.tsbPrintScreen.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbPrintScreen.Image = CType(resources.GetObject("tsbPrintScreen.Image"),System.Drawing.Image)
+        Me.tsbPrintScreen.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbPrintScreen.Name = "tsbPrintScreen"
+        Me.tsbPrintScreen.Size = New System.Drawing.Size(28, 28)
+        Me.tsbPrintScreen.Text = "ToolStripButton3"
+        '
+        'ToolStripSeparator5
+        '
+        Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
+        Me.ToolStripSeparator5.Size = New System.Drawing.Size(6, 31)
+        '
+        'tsbSubmitJob
+        '
+        Me.tsbSubmitJob.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbSubmitJob.Image = CType(resources.GetObject("tsbSubmitJob.Image"),System.Drawing.Image)
+        Me.tsbSubmitJob.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbSubmitJob.Name = "tsbSubmitJob"
+        Me.tsbSubmitJob.Size = New System.Drawing.Size(28, 28)
+        Me.tsbSubmitJob.Text = "ToolStripButton6"
+        '
+        'MenuStrip1
+        '
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmFile, Me.tsmOptions})
+        Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.MenuStrip1.Name = "MenuStrip1"
+        Me.MenuStrip1.Size = New System.Drawing.Size(633, 24)
+        Me.MenuStrip1.TabIndex = 50
+        Me.MenuStrip1.Text = "MenuStrip1"
+        '
+        'tsmFile
+        '
+        Me.tsmFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmShowStatus, Me.tsmViewJobScript, Me.ToolStripSeparator1, Me.tsmRetainParameters, Me.tsmClearOnExit, Me.ToolStripSeparator2, Me.tsmClose})
+        Me.tsmFile.Name = "tsmFile"
+        Me.tsmFile.Size = New System.Drawing.Size(35, 20)
+        Me.tsmFile.Text = "&File"
+        '
+        'tsmShowStatus
+        '
+        Me.tsmShowStatus.Name = "tsmShowStatus"
+        Me.tsmShowStatus.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F12),System.Windows.Forms.Keys)
+        Me.tsmShowStatus.Size = New System.Drawing.Size(194, 22)
+        Me.tsmShowStatus.Text = "Show &status"
+        '
+        'tsmViewJobScript
+        '
+        Me.tsmViewJobScript.Name = "tsmViewJobScript"
+        Me.tsmViewJobScript.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.J),System.Windows.Forms.Keys)
+        Me.tsmViewJobScript.Size = New System.Drawing.Size(194, 22)
+        Me.tsmViewJobScript.Text = "&View job script"
+        '
+        'ToolStripSeparator1
+        '
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripSeparator1.Size = New System.Drawing.Size(191, 6)
+        '
+        'tsmRetainParameters
+        '
+        Me.tsmRetainParameters.Name = "tsmRetainParameters"
+        Me.tsmRetainParameters.Size = New System.Drawing.Size(194, 22)
+        Me.tsmRetainParameters.Text = "Retain &parameters"
+        Me.tsmRetainParameters.Visible = false
+        '
+        'tsmClearOnExit
+        '
+        Me.tsmClearOnExit.Name = "tsmClearOnExit"
+        Me.tsmClearOnExit.Size = New System.Drawing.Size(194, 22)
+        Me.tsmClearOnExit.Text = "Clear on e&xit"
+        Me.tsmClearOnExit.Visible = false
+        '
+        'ToolStripSeparator2
+        '
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Size = New System.Drawing.Size(191, 6)
+        Me.ToolStripSeparator2.Visible = false
+        '
+        'tsmClose
+        '
+        Me.tsmClose.Name = "tsmClose"
+        Me.tsmClose.ShortcutKeys = System.Windows.Forms.Keys.F12
+        Me.tsmClose.Size = New System.Drawing.Size(194, 22)
+        Me.tsmClose.Text = "C&lose"
+        '
+        'tsmOptions
+        '
+        Me.tsmOptions.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmSaveReportPreset, Me.tsmRetrieveReportPreset, Me.ToolStripSeparator3, Me.tsmUndoChanges, Me.tsmReset, Me.ToolStripSeparator7, Me.tsmPrintScreen, Me.ToolStripSeparator6, Me.tsmSubmitJob})
+        Me.tsmOptions.Name = "tsmOptions"
+        Me.tsmOptions.Size = New System.Drawing.Size(56, 20)
+        Me.tsmOptions.Text = "&Options"
+        '
+        'tsmSaveReportPreset
+        '
+        Me.tsmSaveReportPreset.Name = "tsmSaveReportPreset"
+        Me.tsmSaveReportPreset.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A),System.Windows.Forms.Keys)
+        Me.tsmSaveReportPreset.Size = New System.Drawing.Size(232, 22)
+        Me.tsmSaveReportPreset.Text = "Save &report preset"
+        '
+        'tsmRetrieveReportPreset
+        '
+        Me.tsmRetrieveReportPreset.Name = "tsmRetrieveReportPreset"
+        Me.tsmRetrieveReportPreset.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.T),System.Windows.Forms.Keys)
+        Me.tsmRetrieveReportPreset.Size = New System.Drawing.Size(232, 22)
+        Me.tsmRetrieveReportPreset.Text = "Re&trieve report preset"
+        '
+        'ToolStripSeparator3
+        '
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.ToolStripSeparator3.Size = New System.Drawing.Size(229, 6)
+        '
+        'tsmUndoChanges
+        '
+        Me.tsmUndoChanges.Name = "tsmUndoChanges"
+        Me.tsmUndoChanges.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.U),System.Windows.Forms.Keys)
+        Me.tsmUndoChanges.Size = New System.Drawing.Size(232, 22)
+        Me.tsmUndoChanges.Text = "&Undo changes"
+        '
+        'tsmReset
+        '
+        Me.tsmReset.Name = "tsmReset"
+        Me.tsmReset.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.R),System.Windows.Forms.Keys)
+        Me.tsmReset.Size = New System.Drawing.Size(232, 22)
+        Me.tsmReset.Text = "Reset back to &defaults"
+        '
+        'ToolStripSeparator7
+        '
+        Me.ToolStripSeparator7.Name = "ToolStripSeparator7"
+        Me.ToolStripSeparator7.Size = New System.Drawing.Size(229, 6)
+        '
+        'tsmPrintScreen
+        '
+        Me.tsmPrintScreen.Name = "tsmPrintScreen"
+        Me.tsmPrintScreen.ShortcutKeys = System.Windows.Forms.Keys.F11
+        Me.tsmPrintScreen.Size = New System.Drawing.Size(232, 22)
+        Me.tsmPrintScreen.Text = "Print s&creen"
+        '
+        'ToolStripSeparator6
+        '
+        Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
+        Me.ToolStripSeparator6.Size = New System.Drawing.Size(229, 6)
+        '
+        'tsmSubmitJob
+        '
+        Me.tsmSubmitJob.Name = "tsmSubmitJob"
+        Me.tsmSubmitJob.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S),System.Windows.Forms.Keys)
+        Me.tsmSubmitJob.Size = New System.Drawing.Size(232, 22)
+        Me.tsmSubmitJob.Text = "Submit &job"
+        '
+        'frmBI1102
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6!, 13!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(633, 425)
+        Me.Controls.Add(Me.lblReportInfo)
+        Me.Controls.Add(Me.QssPanel1)
+        Me.Controls.Add(Me.tsMain)
+        Me.Controls.Add(Me.MenuStrip1)
+        Me.Name = "frmBI1102"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "frmBI11002"
+        Me.QssPanel1.ResumeLayout(false)
+        Me.QssPanel1.PerformLayout
+        Me.tsMain.ResumeLayout(false)
+        Me.tsMain.PerformLayout
+        Me.MenuStrip1.ResumeLayout(false)
+        Me.MenuStrip1.PerformLayout
+        Me.ResumeLayout(false)
+        Me.PerformLayout
+
+End Sub
+    Friend WithEvents lblReportInfo As System.Windows.Forms.Label
+    Friend WithEvents QssPanel1 As QSSSystem.GUI.Controls.QSSPanel
+    Friend WithEvents cmbSortBy As QSSSystem.GUI.Controls.QSSComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtFY As QSSSystem.GUI.Controls.QSSTextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtReportTitle As QSSSystem.GUI.Controls.QSSTextBox
+    Friend WithEvents cmbReportType As QSSSystem.GUI.Controls.QSSComboBox
+    Friend WithEvents txtWarehouse As QSSSystem.GUI.Controls.QSSTextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtOrderNoTo As QSSSystem.GUI.Controls.QSSTextBox
+    Friend WithEvents txtOrderNoFrom As QSSSystem.GUI.Controls.QSSTextBox
+    Friend WithEvents qdtEndDate As QSSSystem.GUI.Controls.QSSDateTimePicker
+    Friend WithEvents qdtStartDate As QSSSystem.GUI.Controls.QSSDateTimePicker
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents tsMain As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbSaveReportPreset As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbRetrieveReportPreset As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbUndoChanges As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbReset As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbPrintScreen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbSubmitJob As System.Windows.Forms.ToolStripButton
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents tsmFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmShowStatus As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmViewJobScript As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmRetainParameters As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmClearOnExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmClose As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSaveReportPreset As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmRetrieveReportPreset As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmUndoChanges As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmReset As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmPrintScreen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmSubmitJob As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,52 @@
+Partial Class frmBI1200
+    Inherits TalveVo.VirtualReportForm
+
+    Friend WithEvents lblReportInfo As System.Windows.Forms.Label
+    Friend WithEvents TeltanorPanel1 As TELTANORSystem.GUI.Controls.TELTANORPanel
+    Friend WithEvents txtFY As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txtIssueNoTo As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtIssueNoFrom As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents grpSite As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbSiteSelection As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents txtSite_10 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtSite_9 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtSite_8 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtSite_7 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtSite_6 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtSite_5 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtSite_4 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtSite_3 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtSite_2 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtSite_1 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents qdtEndDate As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents qdtStartDate As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker
+    Friend WithEvents txtReportTitle As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents cmbReportOptions As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtWarehouse As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents cmbReportSort As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents tsMain As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbSaveReportPreset As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbRetrieveReportPreset As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbUndoChanges As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbReset As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbPrintScreen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbSubmitJob As System.Windows.Forms.ToolStripButton
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents tsmFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmShowStatus As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmViewJobScript As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmRetainParameters As System.Windows.Forms.ToolStripMenuItem
+End Class

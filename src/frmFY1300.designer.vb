@@ -1,0 +1,640 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmFY1300
+    Inherits TalveVo.VirtualReportForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmFY1300))
+        Me.tsMain = New System.Windows.Forms.ToolStrip()
+        Me.tsbSaveReportPreset = New System.Windows.Forms.ToolStripButton()
+        Me.tsbRetrieveReportPreset = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsbUndoChanges = New System.Windows.Forms.ToolStripButton()
+        Me.tsbReset = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsbPrintScreen = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsbSubmitJob = New System.Windows.Forms.ToolStripButton()
+        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
+        Me.tsmFile = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmShowStatus = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmViewJobScript = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmRetainParameters = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmClearOnExit = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmClose = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmOptions = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmSaveReportPreset = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmRetrieveReportPreset = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmUndoChanges = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmReset = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator7 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmPrintScreen = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmSubmitJob = New System.Windows.Forms.ToolStripMenuItem()
+        Me.lblReportInfo = New System.Windows.Forms.Label()
+        Me.TeltanorPanel1 = New TELTANORSystem.GUI.Controls.TELTANORPanel()
+        Me.chkIncludeZBEnc = New TELTANORSystem.GUI.Controls.TELTANORCheckBox()
+        Me.lblPostingDate = New System.Windows.Forms.Label()
+        Me.dtpPostingDate = New TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.cmbReportMode = New TELTANORSystem.GUI.Controls.TELTANORComboBox()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.txtFY = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.txtWarehouse = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.chkIncludeRBEnc = New TELTANORSystem.GUI.Controls.TELTANORCheckBox()
+        Me.chkIncludeNCEnc = New TELTANORSystem.GUI.Controls.TELTANORCheckBox()
+        Me.cmbReportSort = New TELTANORSystem.GUI.Controls.TELTANORComboBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.txtReportTitle = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.tsMain.SuspendLayout()
+        Me.MenuStrip1.SuspendLayout()
+        Me.TeltanorPanel1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'tsMain
+        '
+        Me.tsMain.ImageScalingSize = New System.Drawing.Size(24, 24)
+        Me.tsMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbSaveReportPreset, Me.tsbRetrieveReportPreset, Me.ToolStripSeparator4, Me.tsbUndoChanges, Me.tsbReset, Me.ToolStripSeparator8, Me.tsbPrintScreen, Me.ToolStripSeparator5, Me.tsbSubmitJob})
+        Me.tsMain.Location = New System.Drawing.Point(0, 24)
+        Me.tsMain.Name = "tsMain"
+        Me.tsMain.Size = New System.Drawing.Size(633, 31)
+        Me.tsMain.TabIndex = 33
+        Me.tsMain.Text = "ToolStrip1"
+        '
+        'tsbSaveReportPreset
+        '
+        Me.tsbSaveReportPreset.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbSaveReportPreset.Image = CType(resources.GetObject("tsbSaveReportPreset.Image"), System.Drawing.Image)
+        Me.tsbSaveReportPreset.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbSaveReportPreset.Name = "tsbSaveReportPreset"
+        Me.tsbSaveReportPreset.Size = New System.Drawing.Size(28, 28)
+        Me.tsbSaveReportPreset.Text = "ToolStripButton1"
+        '
+        'tsbRetrieveReportPreset
+        '
+        Me.tsbRetrieveReportPreset.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbRetrieveReportPreset.Image = CType(resources.GetObject("tsbRetrieveReportPreset.Image"), System.Drawing.Image)
+        Me.tsbRetrieveReportPreset.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbRetrieveReportPreset.Name = "tsbRetrieveReportPreset"
+        Me.tsbRetrieveReportPreset.Size = New System.Drawing.Size(28, 28)
+        Me.tsbRetrieveReportPreset.Text = "ToolStripButton2"
+        '
+        'ToolStripSeparator4
+        '
+        Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
+        Me.ToolStripSeparator4.Size = New System.Drawing.Size(6, 31)
+        '
+        'tsbUndoChanges
+        '
+        Me.tsbUndoChanges.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbUndoChanges.Image = CType(resources.GetObject("tsbUndoChanges.Image"), System.Drawing.Image)
+        Me.tsbUndoChanges.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbUndoChanges.Name = "tsbUndoChanges"
+        Me.tsbUndoChanges.Size = New System.Drawing.Size(28, 28)
+        Me.tsbUndoChanges.Text = "ToolStripButton4"
+        '
+        'tsbReset
+        '
+        Me.tsbReset.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbReset.Image = CType(resources.GetObject("tsbReset.Image"), System.Drawing.Image)
+        Me.tsbReset.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbReset.Name = "tsbReset"
+        Me.tsbReset.Size = New System.Drawing.Size(28, 28)
+        Me.tsbReset.Text = "ToolStripButton5"
+        '
+        'ToolStripSeparator8
+        '
+        Me.ToolStripSeparator8.Name = "ToolStripSeparator8"
+        Me.ToolStripSeparator8.Size = New System.Drawing.Size(6, 31)
+        '
+        'tsbPrintScreen
+        '
+        Me.tsbPrintScreen.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbPrintScreen.Image = CType(resources.GetObject("tsbPrintScreen.Image"), System.Drawing.Image)
+        Me.tsbPrintScreen.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbPrintScreen.Name = "tsbPrintScreen"
+        Me.tsbPrintScreen.Size = New System.Drawing.Size(28, 28)
+        Me.tsbPrintScreen.Text = "ToolStripButton3"
+        '
+        'ToolStripSeparator5
+        '
+        Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
+        Me.ToolStripSeparator5.Size = New System.Drawing.Size(6, 31)
+        '
+        'tsbSubmitJob
+        '
+        Me.tsbSubmitJob.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbSubmitJob.Image = CType(resources.GetObject("tsbSubmitJob.Image"), System.Drawing.Image)
+        Me.tsbSubmitJob.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbSubmitJob.Name = "tsbSubmitJob"
+        Me.tsbSubmitJob.Size = New System.Drawing.Size(28, 28)
+        Me.tsbSubmitJob.Text = "ToolStripButton6"
+        '
+        'MenuStrip1
+        '
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmFile, Me.tsmOptions})
+        Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.MenuStrip1.Name = "MenuStrip1"
+        Me.MenuStrip1.Size = New System.Drawing.Size(633, 24)
+        Me.MenuStrip1.TabIndex = 32
+        Me.MenuStrip1.Text = "MenuStrip1"
+        '
+        'tsmFile
+        '
+        Me.tsmFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmShowStatus, Me.tsmViewJobScript, Me.ToolStripSeparator1, Me.tsmRetainParameters, Me.tsmClearOnExit, Me.ToolStripSeparator2, Me.tsmClose})
+        Me.tsmFile.Name = "tsmFile"
+        Me.tsmFile.Size = New System.Drawing.Size(37, 20)
+        Me.tsmFile.Text = "&File"
+        '
+        'tsmShowStatus
+        '
+        Me.tsmShowStatus.Name = "tsmShowStatus"
+        Me.tsmShowStatus.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F12), System.Windows.Forms.Keys)
+        Me.tsmShowStatus.Size = New System.Drawing.Size(189, 22)
+        Me.tsmShowStatus.Text = "Show &status"
+        '
+        'tsmViewJobScript
+        '
+        Me.tsmViewJobScript.Name = "tsmViewJobScript"
+        Me.tsmViewJobScript.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.J), System.Windows.Forms.Keys)
+        Me.tsmViewJobScript.Size = New System.Drawing.Size(189, 22)
+        Me.tsmViewJobScript.Text = "&View job script"
+        '
+        'ToolStripSeparator1
+        '
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripSeparator1.Size = New System.Drawing.Size(186, 6)
+        '
+        'tsmRetainParameters
+        '
+        Me.tsmRetainParameters.Name = "tsmRetainParameters"
+        Me.tsmRetainParameters.Size = New System.Drawing.Size(189, 22)
+        Me.tsmRetainParameters.Text = "Retain &parameters"
+        Me.tsmRetainParameters.Visible = False
+        '
+        'tsmClearOnExit
+        '
+        Me.tsmClearOnExit.Name = "tsmClearOnExit"
+        Me.tsmClearOnExit.Size = New System.Drawing.Size(189, 22)
+        Me.tsmClearOnExit.Text = "Clear on e&xit"
+        Me.tsmClearOnExit.Visible = False
+        '
+        'ToolStripSeparator2
+        '
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Size = New System.Drawing.Size(186, 6)
+        Me.ToolStripSeparator2.Visible = False
+        '
+        'tsmClose
+        '
+        Me.tsmClose.Name = "tsmClose"
+        Me.tsmClose.ShortcutKeys = System.Windows.Forms.Keys.F12
+        Me.tsmClose.Size = New System.Drawing.Size(189, 22)
+        Me.tsmClose.Text = "C&lose"
+        '
+        'tsmOptions
+        '
+        Me.tsmOptions.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmSaveReportPreset, Me.tsmRetrieveReportPreset, Me.ToolStripSeparator3, Me.tsmUndoChanges, Me.tsmReset, Me.ToolStripSeparator7, Me.tsmPrintScreen, Me.ToolStripSeparator6, Me.tsmSubmitJob})
+        Me.tsmOptions.Name = "tsmOptions"
+        Me.tsmOptions.Size = New System.Drawing.Size(61, 20)
+        Me.tsmOptions.Text = "&Options"
+        '
+        'tsmSaveReportPreset
+        '
+        Me.tsmSaveReportPreset.Name = "tsmSaveReportPreset"
+        Me.tsmSaveReportPreset.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
+        Me.tsmSaveReportPreset.Size = New System.Drawing.Size(230, 22)
+        Me.tsmSaveReportPreset.Text = "Save &report preset"
+        '
+        'tsmRetrieveReportPreset
+        '
+        Me.tsmRetrieveReportPreset.Name = "tsmRetrieveReportPreset"
+        Me.tsmRetrieveReportPreset.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.T), System.Windows.Forms.Keys)
+        Me.tsmRetrieveReportPreset.Size = New System.Drawing.Size(230, 22)
+        Me.tsmRetrieveReportPreset.Text = "Re&trieve report preset"
+        '
+        'ToolStripSeparator3
+        '
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.ToolStripSeparator3.Size = New System.Drawing.Size(227, 6)
+        '
+        'tsmUndoChanges
+        '
+        Me.tsmUndoChanges.Name = "tsmUndoChanges"
+        Me.tsmUndoChanges.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.U), System.Windows.Forms.Keys)
+        Me.tsmUndoChanges.Size = New System.Drawing.Size(230, 22)
+        Me.tsmUndoChanges.Text = "&Undo changes"
+        '
+        'tsmReset
+        '
+        Me.tsmReset.Name = "tsmReset"
+        Me.tsmReset.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.R), System.Windows.Forms.Keys)
+        Me.tsmReset.Size = New System.Drawing.Size(230, 22)
+        Me.tsmReset.Text = "Reset back to &defaults"
+        '
+        'ToolStripSeparator7
+        '
+        Me.ToolStripSeparator7.Name = "ToolStripSeparator7"
+        Me.ToolStripSeparator7.Size = New System.Drawing.Size(227, 6)
+        '
+        'tsmPrintScreen
+        '
+        Me.tsmPrintScreen.Name = "tsmPrintScreen"
+        Me.tsmPrintScreen.ShortcutKeys = System.Windows.Forms.Keys.F11
+        Me.tsmPrintScreen.Size = New System.Drawing.Size(230, 22)
+        Me.tsmPrintScreen.Text = "Print s&creen"
+        '
+        'ToolStripSeparator6
+        '
+        Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
+        Me.ToolStripSeparator6.Size = New System.Drawing.Size(227, 6)
+        '
+        'tsmSubmitJob
+        '
+        Me.tsmSubmitJob.Name = "tsmSubmitJob"
+        Me.tsmSubmitJob.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
+        Me.tsmSubmitJob.Size = New System.Drawing.Size(230, 22)
+        Me.tsmSubmitJob.Text = "Submit &job"
+        '
+        'lblReportInfo
+        '
+        Me.lblReportInfo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblReportInfo.Location = New System.Drawing.Point(18, 101)
+        Me.lblReportInfo.Name = "lblReportInfo"
+        Me.lblReportInfo.Size = New System.Drawing.Size(592, 22)
+        Me.lblReportInfo.TabIndex = 36
+        Me.lblReportInfo.Text = "Label1"
+        Me.lblReportInfo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'TeltanorPanel1
+        '
+        Me.TeltanorPanel1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or (System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right)), System.Windows.Forms.AnchorStyles)
+        Me.TeltanorPanel1.BackColor = System.Drawing.Color.Silver
+        Me.TeltanorPanel1.BorderColor = System.Drawing.Color.Black
+        Me.TeltanorPanel1.Controls.Add(Me.chkIncludeZBEnc)
+        Me.TeltanorPanel1.Controls.Add(Me.lblPostingDate)
+        Me.TeltanorPanel1.Controls.Add(Me.dtpPostingDate)
+        Me.TeltanorPanel1.Controls.Add(Me.Label4)
+        Me.TeltanorPanel1.Controls.Add(Me.cmbReportMode)
+        Me.TeltanorPanel1.Controls.Add(Me.Label5)
+        Me.TeltanorPanel1.Controls.Add(Me.txtFY)
+        Me.TeltanorPanel1.Controls.Add(Me.Label1)
+        Me.TeltanorPanel1.Controls.Add(Me.txtWarehouse)
+        Me.TeltanorPanel1.Controls.Add(Me.Label7)
+        Me.TeltanorPanel1.Controls.Add(Me.chkIncludeRBEnc)
+        Me.TeltanorPanel1.Controls.Add(Me.chkIncludeNCEnc)
+        Me.TeltanorPanel1.Controls.Add(Me.cmbReportSort)
+        Me.TeltanorPanel1.Controls.Add(Me.Label2)
+        Me.TeltanorPanel1.Controls.Add(Me.txtReportTitle)
+        Me.TeltanorPanel1.Controls.Add(Me.Label3)
+        Me.TeltanorPanel1.Curvature = 10
+        Me.TeltanorPanel1.Location = New System.Drawing.Point(21, 126)
+        Me.TeltanorPanel1.Name = "TeltanorPanel1"
+        Me.TeltanorPanel1.Padding = New System.Windows.Forms.Padding(10)
+        Me.TeltanorPanel1.Size = New System.Drawing.Size(589, 303)
+        Me.TeltanorPanel1.TabIndex = 0
+        '
+        'chkIncludeZBEnc
+        '
+        Me.chkIncludeZBEnc.AutoSize = True
+        Me.chkIncludeZBEnc.Editable = True
+        Me.chkIncludeZBEnc.Location = New System.Drawing.Point(220, 235)
+        Me.chkIncludeZBEnc.Name = "chkIncludeZBEnc"
+        Me.chkIncludeZBEnc.Size = New System.Drawing.Size(229, 17)
+        Me.chkIncludeZBEnc.TabIndex = 7
+        Me.chkIncludeZBEnc.Text = "Include 'Zero Balance' Encumbrances (ZB)"
+        Me.chkIncludeZBEnc.UseVisualStyleBackColor = True
+        '
+        'lblPostingDate
+        '
+        Me.lblPostingDate.AutoSize = True
+        Me.lblPostingDate.Location = New System.Drawing.Point(220, 159)
+        Me.lblPostingDate.Name = "lblPostingDate"
+        Me.lblPostingDate.Size = New System.Drawing.Size(69, 13)
+        Me.lblPostingDate.TabIndex = 53
+        Me.lblPostingDate.Text = "Posting date:"
+        '
+        'dtpPostingDate
+        '
+        Me.dtpPostingDate.AssociateLabel = Nothing
+        Me.dtpPostingDate.AssociateLabelAutoSize = False
+        Me.dtpPostingDate.AssociateLabelHighlightOnFocus = False
+        Me.dtpPostingDate.AssociateLabelPadding = 0
+        Me.dtpPostingDate.AssociateLabelPosition = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORCaptionlabelPosition.Left
+        Me.dtpPostingDate.AssociateLabelText = Nothing
+        Me.dtpPostingDate.BackColorOnUnEditable = System.Drawing.Color.LemonChiffon
+        Me.dtpPostingDate.ChangeBackColorOnFocus = True
+        Me.dtpPostingDate.CustomFormat = "MM/dd/yyyy"
+        Me.dtpPostingDate.DateOnError = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORDateOnErrorSpecs.DateOnErrorCurrent
+        Me.dtpPostingDate.DateOnScreen = New Date(2016, 1, 15, 0, 0, 0, 0)
+        Me.dtpPostingDate.DateTimeFormat = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORDateTimeFormat.MM_slash_dd_slash_YYYY
+        Me.dtpPostingDate.Editable = True
+        Me.dtpPostingDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtpPostingDate.HasAssociateLabel = False
+        Me.dtpPostingDate.Location = New System.Drawing.Point(220, 155)
+        Me.dtpPostingDate.Name = "dtpPostingDate"
+        Me.dtpPostingDate.Size = New System.Drawing.Size(120, 20)
+        Me.dtpPostingDate.Style = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORDatePickerStyle.Keyboard_entry
+        Me.dtpPostingDate.TabIndex = 4
+        Me.dtpPostingDate.TabStop = False
+        Me.dtpPostingDate.Value = New Date(2016, 1, 15, 0, 0, 0, 0)
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Location = New System.Drawing.Point(145, 159)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(69, 13)
+        Me.Label4.TabIndex = 50
+        Me.Label4.Text = "Posting date:"
+        '
+        'cmbReportMode
+        '
+        Me.cmbReportMode.AssociateLabel = Nothing
+        Me.cmbReportMode.AssociateLabelAutoSize = False
+        Me.cmbReportMode.AssociateLabelHighlightOnFocus = False
+        Me.cmbReportMode.AssociateLabelPadding = 0
+        Me.cmbReportMode.AssociateLabelPosition = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORCaptionlabelPosition.Left
+        Me.cmbReportMode.AssociateLabelText = Nothing
+        Me.cmbReportMode.BackColor = System.Drawing.Color.White
+        Me.cmbReportMode.BackColorOnUnEditable = System.Drawing.Color.LemonChiffon
+        Me.cmbReportMode.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbReportMode.Editable = True
+        Me.cmbReportMode.FormattingEnabled = True
+        Me.cmbReportMode.GrowOnGotFocus = False
+        Me.cmbReportMode.GrowToFit = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORControlGrowToFitSpecs.No_grow
+        Me.cmbReportMode.HasAssociateLabel = False
+        Me.cmbReportMode.IsMasterFile = False
+        Me.cmbReportMode.Location = New System.Drawing.Point(220, 128)
+        Me.cmbReportMode.Name = "cmbReportMode"
+        Me.cmbReportMode.Size = New System.Drawing.Size(258, 21)
+        Me.cmbReportMode.TabIndex = 3
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Location = New System.Drawing.Point(143, 132)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(71, 13)
+        Me.Label5.TabIndex = 47
+        Me.Label5.Text = "Report mode:"
+        '
+        'txtFY
+        '
+        Me.txtFY.AllowNegativeNumbers = False
+        Me.txtFY.AssociateLabel = Nothing
+        Me.txtFY.AssociateLabelAutoSize = False
+        Me.txtFY.AssociateLabelHighlightOnFocus = False
+        Me.txtFY.AssociateLabelPadding = 0
+        Me.txtFY.AssociateLabelPosition = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORCaptionlabelPosition.Left
+        Me.txtFY.AssociateLabelText = Nothing
+        Me.txtFY.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.txtFY.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(248, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.txtFY.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
+        Me.txtFY.ChangeBackColorOnFocus = True
+        Me.txtFY.ContentSpec = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORTextSpec.Numeric
+        Me.txtFY.Editable = True
+        Me.txtFY.EnforceLowerCase = False
+        Me.txtFY.EnforceNormalCase = False
+        Me.txtFY.EnforceUpperCase = False
+        Me.txtFY.Font = New System.Drawing.Font("Courier New", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtFY.HasAssociateLabel = False
+        Me.txtFY.Location = New System.Drawing.Point(220, 70)
+        Me.txtFY.MaxLength = 2
+        Me.txtFY.MoneyPrecision = 2
+        Me.txtFY.Name = "txtFY"
+        Me.txtFY.Size = New System.Drawing.Size(22, 21)
+        Me.txtFY.StripTabsAndNewlinesFromClipboardText = False
+        Me.txtFY.StripTabsFromClipboardText = True
+        Me.txtFY.TabIndex = 1
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(191, 74)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(23, 13)
+        Me.Label1.TabIndex = 44
+        Me.Label1.Text = "FY:"
+        '
+        'txtWarehouse
+        '
+        Me.txtWarehouse.AllowNegativeNumbers = False
+        Me.txtWarehouse.AssociateLabel = Nothing
+        Me.txtWarehouse.AssociateLabelAutoSize = False
+        Me.txtWarehouse.AssociateLabelHighlightOnFocus = False
+        Me.txtWarehouse.AssociateLabelPadding = 0
+        Me.txtWarehouse.AssociateLabelPosition = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORCaptionlabelPosition.Left
+        Me.txtWarehouse.AssociateLabelText = Nothing
+        Me.txtWarehouse.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.txtWarehouse.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(248, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.txtWarehouse.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
+        Me.txtWarehouse.ChangeBackColorOnFocus = True
+        Me.txtWarehouse.ContentSpec = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORTextSpec.Numeric
+        Me.txtWarehouse.Editable = True
+        Me.txtWarehouse.EnforceLowerCase = False
+        Me.txtWarehouse.EnforceNormalCase = False
+        Me.txtWarehouse.EnforceUpperCase = False
+        Me.txtWarehouse.Font = New System.Drawing.Font("Courier New", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtWarehouse.HasAssociateLabel = False
+        Me.txtWarehouse.Location = New System.Drawing.Point(220, 41)
+        Me.txtWarehouse.MaxLength = 2
+        Me.txtWarehouse.MoneyPrecision = 2
+        Me.txtWarehouse.Name = "txtWarehouse"
+        Me.txtWarehouse.Size = New System.Drawing.Size(22, 21)
+        Me.txtWarehouse.StripTabsAndNewlinesFromClipboardText = False
+        Me.txtWarehouse.StripTabsFromClipboardText = True
+        Me.txtWarehouse.TabIndex = 0
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.Location = New System.Drawing.Point(149, 45)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(65, 13)
+        Me.Label7.TabIndex = 43
+        Me.Label7.Text = "Warehouse:"
+        '
+        'chkIncludeRBEnc
+        '
+        Me.chkIncludeRBEnc.AutoSize = True
+        Me.chkIncludeRBEnc.Editable = True
+        Me.chkIncludeRBEnc.Location = New System.Drawing.Point(220, 210)
+        Me.chkIncludeRBEnc.Name = "chkIncludeRBEnc"
+        Me.chkIncludeRBEnc.Size = New System.Drawing.Size(258, 17)
+        Me.chkIncludeRBEnc.TabIndex = 6
+        Me.chkIncludeRBEnc.Text = "Include 'Remaining Balance' Encumbrances (RB)"
+        Me.chkIncludeRBEnc.UseVisualStyleBackColor = True
+        '
+        'chkIncludeNCEnc
+        '
+        Me.chkIncludeNCEnc.AutoSize = True
+        Me.chkIncludeNCEnc.Editable = True
+        Me.chkIncludeNCEnc.Location = New System.Drawing.Point(220, 185)
+        Me.chkIncludeNCEnc.Name = "chkIncludeNCEnc"
+        Me.chkIncludeNCEnc.Size = New System.Drawing.Size(243, 17)
+        Me.chkIncludeNCEnc.TabIndex = 5
+        Me.chkIncludeNCEnc.Text = "Include 'Need Correction' Encumbrances (NC)"
+        Me.chkIncludeNCEnc.UseVisualStyleBackColor = True
+        '
+        'cmbReportSort
+        '
+        Me.cmbReportSort.AssociateLabel = Nothing
+        Me.cmbReportSort.AssociateLabelAutoSize = False
+        Me.cmbReportSort.AssociateLabelHighlightOnFocus = False
+        Me.cmbReportSort.AssociateLabelPadding = 0
+        Me.cmbReportSort.AssociateLabelPosition = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORCaptionlabelPosition.Left
+        Me.cmbReportSort.AssociateLabelText = Nothing
+        Me.cmbReportSort.BackColor = System.Drawing.Color.White
+        Me.cmbReportSort.BackColorOnUnEditable = System.Drawing.Color.LemonChiffon
+        Me.cmbReportSort.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbReportSort.Editable = True
+        Me.cmbReportSort.FormattingEnabled = True
+        Me.cmbReportSort.GrowOnGotFocus = False
+        Me.cmbReportSort.GrowToFit = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORControlGrowToFitSpecs.No_grow
+        Me.cmbReportSort.HasAssociateLabel = False
+        Me.cmbReportSort.IsMasterFile = False
+        Me.cmbReportSort.Location = New System.Drawing.Point(220, 260)
+        Me.cmbReportSort.Name = "cmbReportSort"
+        Me.cmbReportSort.Size = New System.Drawing.Size(258, 21)
+        Me.cmbReportSort.TabIndex = 8
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(152, 267)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(62, 13)
+        Me.Label2.TabIndex = 35
+        Me.Label2.Text = "Report sort:"
+        '
+        'txtReportTitle
+        '
+        Me.txtReportTitle.AllowNegativeNumbers = False
+        Me.txtReportTitle.AssociateLabel = Nothing
+        Me.txtReportTitle.AssociateLabelAutoSize = False
+        Me.txtReportTitle.AssociateLabelHighlightOnFocus = False
+        Me.txtReportTitle.AssociateLabelPadding = 0
+        Me.txtReportTitle.AssociateLabelPosition = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORCaptionlabelPosition.Left
+        Me.txtReportTitle.AssociateLabelText = Nothing
+        Me.txtReportTitle.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.txtReportTitle.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(248, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.txtReportTitle.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
+        Me.txtReportTitle.ChangeBackColorOnFocus = True
+        Me.txtReportTitle.ContentSpec = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORTextSpec.Normal_mixed_case
+        Me.txtReportTitle.Editable = True
+        Me.txtReportTitle.EnforceLowerCase = False
+        Me.txtReportTitle.EnforceNormalCase = False
+        Me.txtReportTitle.EnforceUpperCase = False
+        Me.txtReportTitle.Font = New System.Drawing.Font("Courier New", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtReportTitle.HasAssociateLabel = False
+        Me.txtReportTitle.Location = New System.Drawing.Point(220, 99)
+        Me.txtReportTitle.MaxLength = 30
+        Me.txtReportTitle.MoneyPrecision = 2
+        Me.txtReportTitle.Name = "txtReportTitle"
+        Me.txtReportTitle.Size = New System.Drawing.Size(258, 21)
+        Me.txtReportTitle.StripTabsAndNewlinesFromClipboardText = False
+        Me.txtReportTitle.StripTabsFromClipboardText = True
+        Me.txtReportTitle.TabIndex = 2
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(153, 103)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(61, 13)
+        Me.Label3.TabIndex = 7
+        Me.Label3.Text = "Report title:"
+        '
+        'frmFY1300
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(633, 468)
+        Me.Controls.Add(Me.lblReportInfo)
+        Me.Controls.Add(Me.TeltanorPanel1)
+        Me.Controls.Add(Me.tsMain)
+        Me.Controls.Add(Me.MenuStrip1)
+        Me.Name = "frmFY1300"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "FY1300"
+        Me.tsMain.ResumeLayout(False)
+        Me.tsMain.PerformLayout()
+        Me.MenuStrip1.ResumeLayout(False)
+        Me.MenuStrip1.PerformLayout()
+        Me.TeltanorPanel1.ResumeLayout(False)
+        Me.TeltanorPanel1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents tsMain As ToolStrip
+    Friend WithEvents tsbSaveReportPreset As ToolStripButton
+    Friend WithEvents tsbRetrieveReportPreset As ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents tsbUndoChanges As ToolStripButton
+    Friend WithEvents tsbReset As ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As ToolStripSeparator
+    Friend WithEvents tsbPrintScreen As ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents tsbSubmitJob As ToolStripButton
+    Friend WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents tsmFile As ToolStripMenuItem
+    Friend WithEvents tsmShowStatus As ToolStripMenuItem
+    Friend WithEvents tsmViewJobScript As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents tsmRetainParameters As ToolStripMenuItem
+    Friend WithEvents tsmClearOnExit As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents tsmClose As ToolStripMenuItem
+    Friend WithEvents tsmOptions As ToolStripMenuItem
+    Friend WithEvents tsmSaveReportPreset As ToolStripMenuItem
+    Friend WithEvents tsmRetrieveReportPreset As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents tsmUndoChanges As ToolStripMenuItem
+    Friend WithEvents tsmReset As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As ToolStripSeparator
+    Friend WithEvents tsmPrintScreen As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents tsmSubmitJob As ToolStripMenuItem
+    Friend WithEvents lblReportInfo As Label
+    Friend WithEvents TeltanorPanel1 As TELTANORSystem.GUI.Controls.TELTANORPanel
+    Friend WithEvents txtFY As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label1 As Label
+    Friend WithEvents txtWarehouse As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label7 As Label
+    Friend WithEvents chkIncludeRBEnc As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents chkIncludeNCEnc As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents cmbReportSort As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents txtReportTitle As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents cmbReportMode As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents chkIncludeZBEnc As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents lblPostingDate As Label
+    Friend WithEvents dtpPostingDate As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2
+    Friend WithEvents Label4 As Label
+End Class

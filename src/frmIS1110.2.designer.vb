@@ -1,0 +1,51 @@
+Partial Class frmIS1110
+    Inherits TalveVo.VirtualReportForm
+
+    Friend WithEvents lblReportInfo As System.Windows.Forms.Label
+    Friend WithEvents TeltanorPanel1 As TELTANORSystem.GUI.Controls.TELTANORPanel
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtFY As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtWarehouse As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtReportTitle As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents tsMain As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbSaveReportPreset As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbRetrieveReportPreset As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbUndoChanges As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbReset As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbPrintScreen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbSubmitJob As System.Windows.Forms.ToolStripButton
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents tsmFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmShowStatus As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmViewJobScript As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmRetainParameters As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmClearOnExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmClose As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSaveReportPreset As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmRetrieveReportPreset As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmUndoChanges As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmReset As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmPrintScreen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmSubmitJob As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents grpPickList As System.Windows.Forms.GroupBox
+    Friend WithEvents txtPickList_28 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtPickList_27 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtPickList_26 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtPickList_25 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtPickList_24 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtPickList_23 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtPickList_22 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtPickList_21 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmIssuesInfo
+    Inherits frmMasterfileMaintenanceFormBase
+
+    Friend WithEvents pnlSearchParms As TELTANORSystem.GUI.Controls.TELTANORPanel
+    Friend WithEvents txtHeaderDesc As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents qdtIssueDt As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker
+    Friend WithEvents lblWHName As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtIssueNo As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtWH As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtFY As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents pnlAudit As TELTANORSystem.GUI.Controls.TELTANORPanel
+    Friend WithEvents lblLastChangedBy As System.Windows.Forms.Label
+    Friend WithEvents lblAddedBy As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents lblOrderDate As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents btnHACLU As System.Windows.Forms.Button
+    Friend WithEvents acctHAC As TELTANORSystem.GUI.Controls.TELTANORAccountClass
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents lblAcctClassHeader_1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblLevel_3 As System.Windows.Forms.Label
+    Friend WithEvents lblLevel_2 As System.Windows.Forms.Label
+    Friend WithEvents lblLevel_1 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents lblUOI As System.Windows.Forms.Label
+    Friend WithEvents txtQtyIssued As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtStockNo As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents lblNetCost As System.Windows.Forms.Label
+    Friend WithEvents lblCUP As System.Windows.Forms.Label
+    Friend WithEvents lblAfterSoH As System.Windows.Forms.Label
+    Friend WithEvents lblBeforeSoH As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtBIDesc As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtQtyBI As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents chkBI As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents tsAddItemPanel As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbAddItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbClearItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lblAcctClassHeader_2 As System.Windows.Forms.Label
+    Friend WithEvents btnIACLU As System.Windows.Forms.Button
+    Friend WithEvents acctIAC As TELTANORSystem.GUI.Controls.TELTANORAccountClass
+    Friend WithEvents grdSearchResults As TELTANORSystem.GUI.Controls.TELTANORGridNET
+End Class

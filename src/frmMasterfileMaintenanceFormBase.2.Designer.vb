@@ -1,0 +1,51 @@
+Partial Public Class frmMasterfileMaintenanceFormBase
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tsMain As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbExit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbPrintScreen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents msMain As System.Windows.Forms.MenuStrip
+    Friend WithEvents tsmFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmShowStatus As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmSaveAndStay As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmDelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmFirst As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmPrevious As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmNext As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmLast As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmInspect As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmAdd As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmChange As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmClearScreen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmPrintScreen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbSaveAndStay As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbFirst As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbPrevious As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbNext As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbLast As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbInspect As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbAdd As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbChange As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbClearScreen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmSaveAndReturn As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbSaveAndReturn As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tslDeactivate As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tss1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmInspectStock As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmTrackStock As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tss2 As System.Windows.Forms.ToolStripSeparator
+End Class

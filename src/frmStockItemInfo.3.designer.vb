@@ -1,0 +1,51 @@
+Partial Class frmStockItemInfo
+    Inherits frmMasterfileMaintenanceFormBase
+
+    Friend WithEvents txtBegInventory As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents txtBegAUP As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents txtBegValue As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents chkAddWHSC As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents chkAddSCSC As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents chkAddSISC As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents txtStockSurchargePct As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents cmbSCAcct As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents cmbCalcCUP As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents cmbDollarPct As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents txtRestockingFee As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents lblCurrValue As System.Windows.Forms.Label
+    Friend WithEvents txtCurrVal As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents txtCUP As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents txtAUP As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents txtLastPO As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents txtLastOrderUP As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents qdtLastOrderDt As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents txtPriorFY_1 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents qdtLastReceiptDt As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker
+    Friend WithEvents txtLastReceiptUP As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents lblVendorName_1 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents txtLastVendor As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents lblPriorFY_1_5 As System.Windows.Forms.Label
+    Friend WithEvents txtPriorFY_5 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+End Class

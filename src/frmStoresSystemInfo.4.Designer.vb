@@ -1,0 +1,4 @@
+Partial Class frmStoresSystemInfo
+    Inherits frmMasterfileMaintenanceFormBase
+
+End Class

@@ -1,0 +1,6 @@
+''' <summary>
+''' Controls and layout come from InitializeComponent in the designer half.
+''' </summary>
+Public Class frmTest
+
+End Class

@@ -1,0 +1,64 @@
+Partial Class ucCreditsSearch
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents pnlSearchResults As TELTANORSystem.GUI.Controls.TELTANORPanel
+    Friend WithEvents grdSearchResults As TELTANORSystem.GUI.Controls.TELTANORGridNET
+    Friend WithEvents pnlSearchParms As TELTANORSystem.GUI.Controls.TELTANORPanel
+    Friend WithEvents acctDummy As TELTANORSystem.GUI.Controls.TELTANORAccountClass
+    Friend WithEvents lblAcctCtrl As System.Windows.Forms.Label
+    Friend WithEvents lblGLMode As System.Windows.Forms.Label
+    Friend WithEvents lblApprovalTime_3 As System.Windows.Forms.Label
+    Friend WithEvents lblApprovalDate_3 As System.Windows.Forms.Label
+    Friend WithEvents lblApprovalStatus_3 As System.Windows.Forms.Label
+    Friend WithEvents lblApprovalTime_2 As System.Windows.Forms.Label
+    Friend WithEvents lblApprovalDate_2 As System.Windows.Forms.Label
+    Friend WithEvents lblApprovalStatus_2 As System.Windows.Forms.Label
+    Friend WithEvents lblApprovalTime_1 As System.Windows.Forms.Label
+    Friend WithEvents lblApprovalDate_1 As System.Windows.Forms.Label
+    Friend WithEvents lblApprovalStatus_1 As System.Windows.Forms.Label
+    Friend WithEvents lblSiteName As System.Windows.Forms.Label
+    Friend WithEvents lblSiteNo As System.Windows.Forms.Label
+    Friend WithEvents pnlAudit As TELTANORSystem.GUI.Controls.TELTANORPanel
+    Friend WithEvents lblLastChangedBy As System.Windows.Forms.Label
+    Friend WithEvents lblAddedBy As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents lblOrderDescription As System.Windows.Forms.Label
+    Friend WithEvents txtFY As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents lblWHName As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtIssueNo As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtWH As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents lblOrderDate As System.Windows.Forms.Label
+    Friend WithEvents cmsContext1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmInspectStock As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmTrackStock As System.Windows.Forms.ToolStripMenuItem
+
+    Friend WithEvents cmbDisplayFilter As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents grpCredit As System.Windows.Forms.GroupBox
+    Friend WithEvents grdCredits As TELTANORSystem.GUI.Controls.TELTANORGridNET
+    Friend WithEvents colWH As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colFY As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colIssueNo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colIssueDate As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colIssueDescription As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colSiteNo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colSiteName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colLine As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colSkNo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colSkDescription As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colIssueUnitPrice As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colQtyIssued As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colTotalCost As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colUOI As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colStatus As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colPLNo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colAcctClass As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colBI As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colBIRecd As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colCancelled As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,55 @@
+Partial Class ucStockItemSearch
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents txtStockNoTo_3 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtStockNoFrom_3 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents txtStockNoTo_5 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtStockNoFrom_5 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtStockNoTo_2 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtStockNoFrom_2 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents grpPOVE As System.Windows.Forms.GroupBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents txtLastPONo As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents txtLastVendorNo As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents txtAUPFrom As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents txtAUPTo As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents txtCUPTo As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents txtCUPFrom As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtFY As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txtWarehouse As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbStatus As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents dtpLastReceiptDateTo As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker
+    Friend WithEvents dtpLastReceiptDateFrom As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents dtpLastOrderDateFrom As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker
+    Friend WithEvents dtpLastOrderDateTo As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtLastUsedBy As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtLastChangedBy As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtAddedBy As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtWHLocatorTo_8 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtWHLocatorFrom_8 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtWHLocatorTo_3 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents txtWHLocatorFrom_3 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtWHLocatorTo_7 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+End Class
