@@ -6,9 +6,6 @@ Partial Public Class MasterfileBroker
 
         Private Const DBNAME As String = "STRSYS"
         Private Const RECNAME As String = "STORES_ORDER"
-        Private _totalTax As Double = 0.0
-        Private _totalAddtlCost As Double = 0.0
-        Private _totalOrderCost As Double = 0.0
 
         Public Sub New(ByVal val As TELTANORSystem.Databases.STRSYS.STORES_ORDER)
             MyBase.New(CType(val, TELTANORSystem.TELTANORNetBase.IMasterfileRetriever))
@@ -365,17 +362,6 @@ Partial Public Class MasterfileBroker
         Private Const DBNAME As String = "STRSYS"
         Private Const RECNAME As String = "STORES_ORDR_ITEM"
         Private _unitOfOrder As String
-
-        ''' <summary>
-        ''' QtyBackOrdered, QtyDamaged and QtyReceived are the amounts sent by ToAddRequestString.
-        ''' </summary>
-        Public Property QtyBackOrdered As Double
-
-        Public Property QtyDamaged As Double
-
-        Public Property QtyReceived As Double
-
-        Public Property StockLongDescription As String
 
         Private _stockLongDescriptionValue As String
         Private _stockShortDescription As String

@@ -1227,18 +1227,6 @@ Partial Public Class MasterfileBroker
 #Region " IWISTR.NET - Information Warehouse Stock Surcharge Subroutine Info "
     Partial Public Class StockSurchargeInfo
 
-        Private _CUP As Double = 0
-        Private _surcharge As Double = 0
-        Private _warehouseSurcharge As Double = 0
-        Private _stockClassSurcharge As Double = 0
-        Private _stockItemSurcharge As Double = 0
-        Private _warehouseSurchargePct As Double = 0
-        Private _stockClassSurchargePct As Double = 0
-        Private _stockItemSurchargePct As Double = 0
-        Private _begInv As Double = 0
-        Private _begAUP As Double = 0
-        Private _begValue As Double = 0
-
     End Class
 #End Region
 

@@ -129,7 +129,6 @@ Partial Public Class dlgStockLookup : Inherits System.Windows.Forms.Form
     ''' </summary>
     Dim lastSiteNo As String = String.Empty
     Dim lastWHNo As String = String.Empty
-    Dim Searching As Boolean = False
     Dim lookupParmsDic As New Dictionary(Of String, StockLookupParms)
 
 #End Region

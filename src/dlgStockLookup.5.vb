@@ -7,15 +7,6 @@ Partial Public Class dlgStockLookup
 
     'To save search parms for the different calling contexts
 
-#Region " Public Properties "
-    Public Property Caller As Object
-    Public Shared Property CallingForm As Form
-    Public Property CallbackDelegate As StockLookupCallback
-    Public Property CurrDist As String
-    Public Property LastExpandCollapseImage As Bitmap
-    Public Property SSManager As TELTANORStatusStripManager
-    Private Property Searching As Boolean
-#End Region
 
     Public Sub PerformStartupChores()
         grdSearchResults.FileSaveLocation = TELTANORGlobal.TELTANORPathDataQCCUser + "\temp\"

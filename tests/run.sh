@@ -1,0 +1,21 @@
+#!/bin/bash
+# Builds the program, the stand-ins and the tests, runs the tests under Mono and Xvfb,
+# and ends with one line "N passed, N failed".
+set -o pipefail
+cd "$(dirname "$0")/.."
+dotnet build tests/TalveVo.Tests/TalveVo.Tests.vbproj -nologo -v q -clp:ErrorsOnly || exit 1
+packages=${NUGET_PACKAGES:-$HOME/.nuget/packages}
+runner=$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
+out=$(mktemp)
+MONO_IOMAP=all xvfb-run -a mono "$runner" tests/TalveVo.Tests/bin/Debug/net48/TalveVo.Tests.dll \
+    -nologo -noshadow -parallel none 2>&1 | tee "$out"
+rc=$?
+line=$(grep -E "Total: [0-9]+" "$out" | tail -1)
+total=$(echo "$line" | sed -E 's/.*Total: ([0-9]+).*/\1/')
+failed=$(echo "$line" | sed -E 's/.*Failed: ([0-9]+).*/\1/')
+errors=$(echo "$line" | sed -E 's/.*Errors: ([0-9]+).*/\1/')
+skipped=$(echo "$line" | sed -E 's/.*Skipped: ([0-9]+).*/\1/')
+rm -f "$out"
+if [ -z "$line" ]; then echo "0 passed, 1 failed"; exit 1; fi
+echo "$((total - failed - skipped)) passed, $((failed + errors)) failed"
+[ "$rc" -eq 0 ] && [ "$failed" -eq 0 ] && [ "$errors" -eq 0 ]
