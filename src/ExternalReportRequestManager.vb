@@ -45,7 +45,7 @@ Public Class ExternalReportRequestManager
         TELTANORGlobal.ShowProgress(TELTANORGlobal.ApplicationFriendlyName, "Launching Report..", 95)
 
         ' Blocks until the report form closes.
-        Application.Run(theReportForm)
+        Application.Run(CType(theReportForm, Form))
         Return True
 
     End Function

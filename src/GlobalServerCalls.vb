@@ -890,7 +890,7 @@ Public NotInheritable Class GlobalServerCalls
 
             ' Each record is a 3-character district and a 4-character FY followed by the
             ' district record, GLDSYSDistrict.SIZE characters in all.
-            Dim splitRecords() As String = SplitRecords(records, GLDSYSDistrict.SIZE)
+            Dim splitRecords() As String = EntryPoint.SplitRecords(records, GLDSYSDistrict.SIZE)
 
             _GetGLDSYSDistrictsDictionaryResult = New Dictionary(Of String, GLDSYSDistrict)
             For ctr As Integer = 0 To splitRecords.Length - 1
@@ -967,7 +967,7 @@ Public NotInheritable Class GlobalServerCalls
 
             ' Split by DLLRECSIZE with no district/FY prefix, unlike the dictionary reply; only
             ' the first record is used.
-            Dim splitRecords() As String = SplitRecords(records, GLDSYSDistrict.DLLRECSIZE)
+            Dim splitRecords() As String = EntryPoint.SplitRecords(records, GLDSYSDistrict.DLLRECSIZE)
 
             With _GetGLDSYSDistrictResult
               .Value = .Value.FromString(splitRecords(0), _MySocketProxy.ServerDataType)
@@ -1293,7 +1293,7 @@ Public NotInheritable Class GlobalServerCalls
               End If
               ' A 12-character body gives three 4-character entries. Blank entries are skipped,
               ' and an entry equal to the default in element 0 is not repeated.
-              Dim fyRecs() As String = SplitRecords(New String() {strInfo}, 4)
+              Dim fyRecs() As String = EntryPoint.SplitRecords(New String() {strInfo}, 4)
               Dim CtrFyrecs As Integer = fyRecs.Length
               ' Starts at 1 so the default FY at index 0 stays ahead of the list.
               Dim currIdx As Integer = 1
@@ -2222,7 +2222,7 @@ Public NotInheritable Class GlobalServerCalls
         If str Is Nothing Then
           Exit Sub
         End If
-        Dim records As String() = SplitRecords(str, BudgetCheckResultInfo.SIZE)
+        Dim records As String() = EntryPoint.SplitRecords(str, BudgetCheckResultInfo.SIZE)
         If records Is Nothing Then
           Exit Sub
         End If

@@ -539,7 +539,7 @@ Partial Public Class MasterfileBroker
         ''' </summary>
         Public Shared Function ParseMultiple(ByVal str() As String) As ReceiptDetailsInfo()
             If str Is Nothing Then Return Nothing
-            Dim strCol() As String = SplitRecords(str, ReceiptDetailsInfo.SIZE)
+            Dim strCol() As String = EntryPoint.SplitRecords(str, ReceiptDetailsInfo.SIZE)
             If strCol Is Nothing Then Return Nothing
             If strCol.Length <= 0 Then Return Nothing
             ' An element is Nothing when its chunk is empty, because Parse returns Nothing for

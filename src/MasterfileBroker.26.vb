@@ -230,7 +230,7 @@ Partial Public Class MasterfileBroker
 
                 ' The record width 233 is passed so each piece matches one
                 ' ReceiptsCalculationsInfo.
-                Dim sRecs() As String = SplitRecords(str, ReceiptsCalculationsInfo.SIZE)
+                Dim sRecs() As String = EntryPoint.SplitRecords(str, ReceiptsCalculationsInfo.SIZE)
                 If (sRecs Is Nothing) Then
                     Return rtn
                 End If

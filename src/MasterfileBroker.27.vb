@@ -172,7 +172,7 @@ Partial Public Class MasterfileBroker
                 ' Nothing comes back when the input is Nothing, when splitting gives Nothing, or
                 ' when any step throws.
                 If str Is Nothing Then : Return cc : End If
-                Dim recordStrings() As String = SplitRecords(str, ReceiptsAddBatchResult.SIZE)
+                Dim recordStrings() As String = EntryPoint.SplitRecords(str, ReceiptsAddBatchResult.SIZE)
                 If recordStrings Is Nothing Then : Return cc : End If
                 ' GetUpperBound gives the last index, so the array has exactly one slot per split
                 ' record. For example, 3 records give bound 2 and length 3.

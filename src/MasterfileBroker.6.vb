@@ -152,7 +152,7 @@ Partial Public Class MasterfileBroker
 
         End Try
     End Sub
-    Public Shared Function AddChangeCreditRecord(ByRef SearchSocket As TELTANORSocketProxy, ByVal Parms As CREDITRecord, ByVal sampleObjectInstance As TELTANORSystem.ConstantsAndStructures.MasterfileRecordBase,
+    Public Shared Function AddChangeCreditRecord(ByRef SearchSocket As TELTANORSocketProxy, ByVal Parms As CREDITRecord, ByVal sampleObjectInstance As MasterfileRecordBase,
                                                  ByVal commitOp As MasterfileCommitOperation) As AddCreditResult
         While _IsProcessing
             Application.DoEvents()
@@ -200,7 +200,7 @@ Partial Public Class MasterfileBroker
         Return _addCreditRecordResult
     End Function
 
-    Public Shared Function AddChangeCreditBatchRecord(ByRef SearchSocket As TELTANORSocketProxy, ByVal Parms() As CREDITRecord, ByVal sampleObjectInstance As TELTANORSystem.ConstantsAndStructures.MasterfileRecordBase,
+    Public Shared Function AddChangeCreditBatchRecord(ByRef SearchSocket As TELTANORSocketProxy, ByVal Parms() As CREDITRecord, ByVal sampleObjectInstance As MasterfileRecordBase,
                                                  ByVal commitOp As MasterfileCommitOperation) As MasterfileAddChangeDeleteResult
         While _IsProcessing
             Application.DoEvents()

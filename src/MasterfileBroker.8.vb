@@ -554,7 +554,7 @@ Partial Public Class MasterfileBroker
                     Dim FSHeaders() As String = _SCB.Records
                     _getReceiptsBatchCalculationInfoResult = New ReceiptsBatchCalculationsInfo(FSHeaders, String.Empty)
                 Case Else
-                    _getReceiptsBatchCalculationInfoResult = New ReceiptsBatchCalculationsInfo(, Trim(strInfo))
+                    _getReceiptsBatchCalculationInfoResult = New ReceiptsBatchCalculationsInfo(Nothing, Trim(strInfo))
             End Select
         Catch ex As Exception
         Finally
@@ -637,7 +637,7 @@ Partial Public Class MasterfileBroker
                     Dim FSHeaders() As String = _SCB.Records
                     _addReceiptsBatchResult = New ReceiptsAddBatchResults(FSHeaders, String.Empty)
                 Case Else
-                    _addReceiptsBatchResult = New ReceiptsAddBatchResults(, Trim(strInfo))
+                    _addReceiptsBatchResult = New ReceiptsAddBatchResults(Nothing, Trim(strInfo))
             End Select
         Catch ex As Exception
         Finally

@@ -154,7 +154,7 @@ Imports TELTANORSystem.TELTANORNetBase.QSSHPNET
     ' it will become the responsibility of the client to re-cast them
     ' into the expected type of object
     If str Is Nothing Then Return Nothing
-    Dim s() As String = SplitRecords(str, Size)
+    Dim s() As String = EntryPoint.SplitRecords(str, Size)
     If s Is Nothing OrElse s.Length <= 0 Then Return Nothing
     Dim sx(s.Length - 1) As MasterfileRecordBase
     Dim scnt As Integer = 0
@@ -220,7 +220,7 @@ Imports TELTANORSystem.TELTANORNetBase.QSSHPNET
     ' at Size + 204, so with a Size of 500 each chunk is 704 characters: the first 500 feed
     ' StringToObject and the last 204 feed StockQuantityInfo.
     Dim SQITotalSize As Integer = 204
-    Dim s() As String = SplitRecords(str, Size + SQITotalSize)
+    Dim s() As String = EntryPoint.SplitRecords(str, Size + SQITotalSize)
     If s Is Nothing OrElse s.Length <= 0 Then Return Nothing
     Dim sx(s.Length - 1) As MasterfileRecordBase
     Dim scnt As Integer = 0
@@ -248,7 +248,7 @@ Imports TELTANORSystem.TELTANORNetBase.QSSHPNET
     ' Each adjustment record is followed by a 40-character stock description. It is stored
     ' untrimmed, so the trailing padding stays in StockDescription.
     Dim STOCKDESCTotalSize As Integer = 40
-    Dim s() As String = SplitRecords(str, Size + STOCKDESCTotalSize)
+    Dim s() As String = EntryPoint.SplitRecords(str, Size + STOCKDESCTotalSize)
     If s Is Nothing OrElse s.Length <= 0 Then Return Nothing
     Dim sx(s.Length - 1) As MasterfileRecordBase
     Dim scnt As Integer = 0
@@ -274,7 +274,7 @@ Imports TELTANORSystem.TELTANORNetBase.QSSHPNET
     ' Uses the same layout as adjustments: the record, then a 40-character stock description taken
     ' from the end of each chunk.
     Dim STOCKDESCTotalSize As Integer = 40
-    Dim s() As String = SplitRecords(str, Size + STOCKDESCTotalSize)
+    Dim s() As String = EntryPoint.SplitRecords(str, Size + STOCKDESCTotalSize)
     If s Is Nothing OrElse s.Length <= 0 Then Return Nothing
     Dim sx(s.Length - 1) As MasterfileRecordBase
     Dim scnt As Integer = 0
@@ -298,7 +298,7 @@ Imports TELTANORSystem.TELTANORNetBase.QSSHPNET
     ' Each order header chunk holds three parts in order: the order record (DLLRECSIZE), the
     ' vendor record (VENDORRECSIZE), and a trailing amounts block (AMOUNTSSIZE) read from the end
     ' of the chunk.
-    Dim s() As String = SplitRecords(str, MasterfileBroker.STORES_ORDERRecord.TOTALSIZE)
+    Dim s() As String = EntryPoint.SplitRecords(str, MasterfileBroker.STORES_ORDERRecord.TOTALSIZE)
     If s Is Nothing OrElse s.Length <= 0 Then Return Nothing
     Dim sx(s.Length - 1) As MasterfileRecordBase
     Dim scnt As Integer = 0
@@ -331,7 +331,7 @@ Imports TELTANORSystem.TELTANORNetBase.QSSHPNET
     ' it will become the responsibility of the client to re-cast them
     ' into the expected type of object
     If str Is Nothing Then Return Nothing
-    Dim s() As String = SplitRecords(str, MasterfileBroker.STORES_ORDR_ITEMRecord.TOTALSIZE)
+    Dim s() As String = EntryPoint.SplitRecords(str, MasterfileBroker.STORES_ORDR_ITEMRecord.TOTALSIZE)
     If s Is Nothing OrElse s.Length <= 0 Then Return Nothing
     Dim sx(s.Length - 1) As MasterfileRecordBase
     Dim scnt As Integer = 0
@@ -385,7 +385,7 @@ Imports TELTANORSystem.TELTANORNetBase.QSSHPNET
     ' it will become the responsibility of the client to re-cast them
     ' into the expected type of object
     If str Is Nothing Then Return Nothing
-    Dim s() As String = SplitRecords(str, MasterfileBroker.STORES_RECEIPTRecord.TOTALSIZE)
+    Dim s() As String = EntryPoint.SplitRecords(str, MasterfileBroker.STORES_RECEIPTRecord.TOTALSIZE)
     If s Is Nothing OrElse s.Length <= 0 Then Return Nothing
     Dim sx(s.Length - 1) As MasterfileRecordBase
     Dim scnt As Integer = 0
@@ -405,7 +405,7 @@ Imports TELTANORSystem.TELTANORNetBase.QSSHPNET
     ' into the expected type of object
     If str Is Nothing Then Return Nothing
     ' Issue headers carry no trailing data, so chunks are split at the plain record size.
-    Dim s() As String = SplitRecords(str, MasterfileBroker.ISSUERecord.DLLRECSIZE)
+    Dim s() As String = EntryPoint.SplitRecords(str, MasterfileBroker.ISSUERecord.DLLRECSIZE)
     If s Is Nothing OrElse s.Length <= 0 Then Return Nothing
     Dim sx(s.Length - 1) As MasterfileRecordBase
     Dim scnt As Integer = 0
@@ -424,7 +424,7 @@ Imports TELTANORSystem.TELTANORNetBase.QSSHPNET
     ' it will become the responsibility of the client to re-cast them
     ' into the expected type of object
     If str Is Nothing Then Return Nothing
-    Dim s() As String = SplitRecords(str, MasterfileBroker.ISSUE_ITEMRecord.TOTALSIZE)
+    Dim s() As String = EntryPoint.SplitRecords(str, MasterfileBroker.ISSUE_ITEMRecord.TOTALSIZE)
     If s Is Nothing OrElse s.Length <= 0 Then Return Nothing
     Dim sx(s.Length - 1) As MasterfileRecordBase
     Dim scnt As Integer = 0
@@ -470,7 +470,7 @@ Imports TELTANORSystem.TELTANORNetBase.QSSHPNET
     ' including its extra data (TOTALSIZE). For example, a 300-character header and a
     ' 500-character item give 800 characters per chunk.
     Dim totalSize As Integer = issueSize + issueItemSize
-    Dim s() As String = SplitRecords(str, totalSize)
+    Dim s() As String = EntryPoint.SplitRecords(str, totalSize)
     If s Is Nothing OrElse s.Length <= 0 Then Return Nothing
     Dim sx(s.Length - 1) As MasterfileRecordBase
     Dim scnt As Integer = 0
@@ -527,7 +527,7 @@ Imports TELTANORSystem.TELTANORNetBase.QSSHPNET
     ' Credit records use a custom fixed layout of CUSTOMSIZE characters rather than the generated
     ' record layout. StringToObject is not used, and every field is cut out by offset below.
     Dim Creditsize As Integer = MasterfileBroker.CREDITRecord.CUSTOMSIZE
-    Dim s() As String = SplitRecords(str, Creditsize)
+    Dim s() As String = EntryPoint.SplitRecords(str, Creditsize)
     If s Is Nothing OrElse s.Length <= 0 Then Return Nothing
     Dim sx(s.Length - 1) As MasterfileRecordBase
     Dim scnt As Integer = 0
@@ -587,7 +587,7 @@ Imports TELTANORSystem.TELTANORNetBase.QSSHPNET
     ' The offset is advanced by each part's size after it is read, so the order of the steps below
     ' must match the order of the parts.
     Dim CombinedSize As Integer = PL_ITEMSIZE + ISSUESIZE + ISSUE_ITEMSIZE + STOCKSIZE
-    Dim s() As String = SplitRecords(str, CombinedSize)
+    Dim s() As String = EntryPoint.SplitRecords(str, CombinedSize)
     If s Is Nothing OrElse s.Length <= 0 Then Return Nothing
     Dim sx(s.Length - 1) As MasterfileRecordBase
     Dim scnt As Integer = 0

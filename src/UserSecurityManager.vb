@@ -2295,6 +2295,7 @@ Public NotInheritable Class UserSecurityManager
 
         Public Enum FY1300PostDate
             Unspecified
+            NoDateRuleSet = Unspecified
             EarliestEncumbranceDate
             LatestEncumbranceDate
             UserSpecifiedDate

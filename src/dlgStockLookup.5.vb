@@ -480,7 +480,7 @@ Partial Public Class dlgStockLookup
         Try
             ' The caller always receives a one-element array, even though the callback takes an
             ' array.
-            Me.CallbackDelegate(Me, New MasterfileBroker.STOCKRecord() {GetSelectedStockItem()}, Windows.Forms.DialogResult.OK)
+            Me.CallbackDelegate.Invoke(Me, New MasterfileBroker.STOCKRecord() {GetSelectedStockItem()}, Windows.Forms.DialogResult.OK)
         Catch ex As Exception
         End Try
     End Sub

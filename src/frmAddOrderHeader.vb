@@ -371,7 +371,7 @@ Public Class frmAddOrderHeader
                     txtPONo.Clear()
                 End If
 
-                txtVendorNo.Text = currOrder.VeNo()
+                txtVendorNo.Text = currOrder.VeNo
 
                 ' A zero date is shown as a cleared picker instead of a real date.
                 If isZeroDate(currOrder.DateStamp) Then

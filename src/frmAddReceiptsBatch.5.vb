@@ -13,7 +13,7 @@ Imports VB = Microsoft.VisualBasic
 Imports TELTANOR.SystemSecurityObjects.SystemSecurityObjectBroker
 
 Partial Public Class frmAddReceiptsBatch
-    Inherits QSSNETBase.frmMasterfileMaintenanceFormBase
+    Inherits frmMasterfileMaintenanceFormBase
 
     Private Sub btnApplyCUP_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnApplyCUP.Click
         Try
@@ -184,6 +184,8 @@ Partial Public Class frmAddReceiptsBatch
                 ' being added to keep exactly one attached.
                 RemoveHandler txtEditCtrl.KeyPress, AddressOf QtyRcvdKeyPress
                 AddHandler txtEditCtrl.KeyPress, AddressOf QtyRcvdKeyPress
+                RemoveHandler txtEditCtrl.KeyDown, AddressOf QtyRcvdKeyDown
+                AddHandler txtEditCtrl.KeyDown, AddressOf QtyRcvdKeyDown
             ElseIf currGridCell.ColumnIndex = 17 Then
                 'AQD
                 Dim dtEditCtrl As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2EditingControl = CType(e.Control, TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2EditingControl)

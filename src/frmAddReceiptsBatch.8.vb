@@ -11,6 +11,7 @@ Partial Public Class frmAddReceiptsBatch
         ''' </summary>
         Public Enum ChangeCounterIndex
             UnSpecified = 0
+            Undefined = UnSpecified
             SkipLine = 11
             AffectGL = 12
             UseCUP = 13

@@ -827,7 +827,7 @@ Public Class frmBI1101
             LoadPresets()
         ElseIf name.Contains("Print") Then
             'Print screen
-            PrintForm(Me, True, True)
+            PrintForm(Me)
         ElseIf name.Contains("Undo") Then
             'Undo
             Me.ClearForm()

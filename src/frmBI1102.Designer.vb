@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class frmBI1102
-    Inherits QSSSystem.GUI.Forms.VirtualReportForm
+    Inherits TalveVo.VirtualReportForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

@@ -4,12 +4,12 @@ Imports TELTANORSystem.GUI
 Imports TELTANORSystem.GUI.Controls
 Imports TELTANORSystem.DatabaseUtility.SQL
 Partial Public Class frmBI1200
-    Inherits TELTANORSystem.TELTANORNetBase.VirtualReportForm
+    Inherits TalveVo.VirtualReportForm
 
 #Region "Local members"
 
-    Private _currStartDate As String = TELTANORDateTimePicker.ZERO_DATE
-    Private _currEndDate As String = TELTANORDateTimePicker.ZERO_DATE
+    Private _currStartDate As Date = TELTANORDateTimePicker.ZERO_DATE
+    Private _currEndDate As Date = TELTANORDateTimePicker.ZERO_DATE
 #End Region
 #Region "Initialisation"
 

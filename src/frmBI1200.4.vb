@@ -11,11 +11,6 @@ Partial Public Class frmBI1200
 	Partial Public Class BI1200RequestParms
 		Implements IReportRequestParms
 
-		''' <summary>
-		''' Sized 0 To 9 to match the ten slots written by ToString.
-		''' </summary>
-		Private _skNos(9) As String
-		Private _siteNos(9) As String
 
 		Sub New(dist As String, logonWH As String, logonFY As String, jobWH As String)
 			Me.Dist = dist

@@ -20,7 +20,7 @@ Public Class frmBO1100
     ''' field must keep its width or all later fields shift.
     ''' </summary>
     Public Class BO1100RequestParms
-        Implements TELTANORSystem.TELTANORNetBase.ConstantsAndStructures.IReportRequestParms
+        Implements IReportRequestParms
 
         Private _dist As String, _FY As String, _siteNumber As String = "0000"
 

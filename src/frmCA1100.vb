@@ -562,7 +562,7 @@ Public Class frmCA1100
 
 
         Public Function ToString() As String Implements IReportRequestParms.ToString
-            Dim buff As New Text.StringBuilder(CA1100RequestParms.SIZE)
+            Dim buff As New System.Text.StringBuilder(CA1100RequestParms.SIZE)
 
             With buff
 
@@ -825,7 +825,7 @@ Public Class frmCA1100
                 LoadPresets()
 
             Case tsmPrintScreen.Name, tsbPrintScreen.Name
-                PrintForm(Me, True, True)
+                PrintForm(Me)
 
             ' Undo and Reset both restore the defaults through ClearForm.
             Case tsmUndoChanges.Name, tsbUndoChanges.Name, tsmReset.Name, tsbReset.Name

@@ -82,7 +82,7 @@ Public Class frmDeleteReceiptsConfirmation
 
             ' Options are 1-based numbers, so "2" maps to row 1 (auto-calculate). Text that does
             ' not parse, and "0", both map to row 0.
-            For Each opt In TELTANORSystem.UserSecurityManager.USERSEC_SRUPDT.CUPDropdownOptions
+            For Each opt In UserSecurityManager.USERSEC_SRUPDT.CUPDropdownOptions
                 Dim idx As Integer = 0
                 Integer.TryParse(opt, idx)
                 If idx > 0 Then idx = idx - 1

@@ -492,7 +492,7 @@ Public Class frmFY1300
             Case itemName.Contains("RetrieveReportPreset")
                 LoadPresets()
             Case itemName.Contains("Print")
-                PrintForm(Me, True, True)
+                PrintForm(Me)
             Case itemName.Contains("Undo")
                 ClearForm()
             Case itemName.Contains("Reset")

@@ -810,7 +810,7 @@ Public Class frmIA1100
                 If (CurrReportRequestResponse IsNot Nothing) Then
                     frmJobScriptViewer.DisplayJobScript(Me, CurrReportRequestResponse.JobNumber, CurrReportRequestResponse.JobScriptInfo)
                 Else
-                    MsgBox("No jobs available to be evaluated", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "No job")
+                    MsgBox("No jobs available to be evaluated", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "No job")
                 End If
                 Return
             End If

@@ -13,8 +13,8 @@ Public Class frmIS1100
     Private _currReportRequestResponse As ReportLauncher.ReportRequestResponse
     Private _currWarehouse As String
     Private _currFY As String
-    Private _currStartDate As DateTime = Controls.QSSDateTimePicker.ZERO_DATE
-    Private _currEndDate As DateTime = Controls.QSSDateTimePicker.ZERO_DATE
+    Private _currStartDate As DateTime = QSSSystem.GUI.Controls.QSSDateTimePicker.ZERO_DATE
+    Private _currEndDate As DateTime = QSSSystem.GUI.Controls.QSSDateTimePicker.ZERO_DATE
     Private _currReqNoFrom As String
     Private _currReqNoTo As String
     Private _currReportTitle As String = Nothing
@@ -791,8 +791,8 @@ Public Class frmIS1100
         Private _streamFile As String = "IS1100ST.!PJSTR.!PACT"
         Private _wareHouse As String
         Private _reportTitle As String = Nothing
-        Private _startDate As DateTime = Controls.QSSDateTimePicker.ZERO_DATE
-        Private _endDate As DateTime = Controls.QSSDateTimePicker.ZERO_DATE
+        Private _startDate As DateTime = QSSSystem.GUI.Controls.QSSDateTimePicker.ZERO_DATE
+        Private _endDate As DateTime = QSSSystem.GUI.Controls.QSSDateTimePicker.ZERO_DATE
         Private _reqNoFrom As String
         Private _reqNoTo As String
         Private _reportType As String

@@ -357,7 +357,7 @@ Public Class frmIssueApprovalInfo
 
     Public Overrides Property IsDirty() As Boolean
         Get
-
+            Return MyBase.IsDirty
         End Get
         Set(ByVal value As Boolean)
             MyBase.IsDirty = value
@@ -1036,7 +1036,7 @@ Public Class frmIssueApprovalInfo
     ' Change in field value sets form to "dirty" state
     ' if in "Add" or "Modify" mode
     '-----------------------------------------------
-    Private Sub txtNo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtNo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkApproval_1.CheckedChanged, chkApproval_2.CheckedChanged, chkApproval_3.CheckedChanged
         ' The form becomes dirty only outside display mode and only once DisplayData has turned on
         ' change tracking.
         IsDirty = (Mode <> TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.DISPLAY_MODE) AndAlso Me.TrackDataChange

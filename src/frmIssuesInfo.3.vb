@@ -44,6 +44,7 @@ Partial Public Class frmIssuesInfo
 
 #End Region
 
+    Private Delegate Sub UpdateAcctClassClipText(ByVal acctClass As TELTANORSystem.GUI.Controls.TELTANORAccountClass, ByVal clipText As String)
     Private Sub UpdateAccountClass(ByVal acctClass As TELTANORSystem.GUI.Controls.TELTANORAccountClass, ByVal clipText As String)
         ' BeginInvoke posts the update behind the current event, and DoEvents pumps the queue so
         ' the posted update runs before this returns.

@@ -10,24 +10,6 @@ Imports System.Windows.Forms
 Partial Public Class frmIssuesInfo
     Inherits frmMasterfileMaintenanceFormBase
 
-#Region " Member Variables and Constants "
-    Private Const STR_AUTO As String = "*AUTO*"
-    Private _glModeDictionary As Dictionary(Of String, String)
-    Private _statusDictionary As Dictionary(Of String, String)
-    Private _acctCtrlDictionary As Dictionary(Of String, String)
-
-    Friend WithEvents txtHeaderDesc As TELTANORSystem.GUI.Controls.TELTANORTextBox
-    Friend WithEvents qdtIssueDt As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker
-    Friend WithEvents txtIssueNo As TELTANORSystem.GUI.Controls.TELTANORTextBox
-    Friend WithEvents txtWH As TELTANORSystem.GUI.Controls.TELTANORTextBox
-    Friend WithEvents txtFY As TELTANORSystem.GUI.Controls.TELTANORTextBox
-    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
-    Friend WithEvents txtStockNo As TELTANORSystem.GUI.Controls.TELTANORTextBox
-    Friend WithEvents acctIAC As TELTANORSystem.GUI.Controls.TELTANORAccountClass
-    Friend WithEvents grdSearchResults As TELTANORSystem.GUI.Controls.TELTANORGridNET
-    Friend WithEvents cmbSite As TELTANORSystem.GUI.Controls.TELTANORComboBox
-    Friend WithEvents btnStockLookup As System.Windows.Forms.Button
-#End Region
 
 #Region " Instaprint Implementation "
 

@@ -288,8 +288,8 @@ Partial Public Class frmIssuesInfo
         End Try
     End Sub
 
-    Protected Overrides Function GetAttachmentLaunchInfo() As TELTANORNetWCFServicesWrapper.AttachmentsManager.AttachmentLaunchInfo
-        GetAttachmentLaunchInfo = New TELTANORNetWCFServicesWrapper.AttachmentsManager.AttachmentLaunchInfo
+    Protected Overrides Function GetAttachmentLaunchInfo() As AttachmentsManager.AttachmentLaunchInfo
+        GetAttachmentLaunchInfo = New AttachmentsManager.AttachmentLaunchInfo
         ' A new object is always returned. Its fields are filled only when a current record
         ' exists, and an error skips just the failing assignment.
         On Error Resume Next

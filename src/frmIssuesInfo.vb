@@ -216,6 +216,7 @@ Partial Public Class frmIssuesInfo
     ''' check.
     ''' </summary>
     Event SiteNumberValidated As SiteNumberValidatedEventHandler
+    Public Delegate Sub SiteNumberValidatedEventHandler(ByVal sender As Object, ByVal e As EventArgs, ByVal newSiteNo As String)
 
 #End Region
 

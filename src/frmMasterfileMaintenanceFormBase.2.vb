@@ -121,7 +121,7 @@ Partial Public Class frmMasterfileMaintenanceFormBase
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call. 
         ' set up SS manager 
-        Me.SSManager = New TELTANORStatusStripManager(Me)
+        Me._SSManager = New TELTANORStatusStripManager(Me)
         Me.SSManager.SetUpStatusStrips(True, True, True, False, True, True, True, True, True, TELTANORStatusStripMode.SEARCH, DATA_FORM_MODE.NA_MODE)
 
         Try

@@ -31,10 +31,10 @@ Partial Public Class frmMasterfileMaintenanceFormBase
     Friend WithEvents tsmAttachments As ToolStripMenuItem
 
 #Region "IDataForm Events"
-    Public Event DataFormClosed As IDataForm.DataFormClosedEventHandler
-    Public Event DataFormClosing As IDataForm.DataFormClosingEventHandler
-    Public Event DataFormShown As IDataForm.DataFormShownEventHandler
-    Public Event DataObjectChanged As IDataForm.DataObjectChangedEventHandler
+    Public Event DataFormClosed As IDataForm.DataFormClosedEventHandler Implements IDataForm.DataFormClosed
+    Public Event DataFormClosing As IDataForm.DataFormClosingEventHandler Implements IDataForm.DataFormClosing
+    Public Event DataFormShown As IDataForm.DataFormShownEventHandler Implements IDataForm.DataFormShown
+    Public Event DataObjectChanged As IDataForm.DataObjectChangedEventHandler Implements IDataForm.DataObjectChanged
 #End Region
 
 #Region "CONSTANTS"

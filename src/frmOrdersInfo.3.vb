@@ -423,7 +423,7 @@ Partial Public Class frmOrdersInfo
                 Dim lastRowIndex As Integer = .RowCount - 1
                 ' AddRow has already run, so RowCount includes the new row and the first line gets
                 ' number 1, formatted to width 4.
-                Dim lastLineNo As String = GetFormattedNumericValue(.RowCount, , 4)
+                Dim lastLineNo As String = GetFormattedNumericValue(.RowCount, 0, 4)
 
                 'Add the actual order item to the collection
                 Dim currReceiptItem As MasterfileBroker.STORES_ORDR_ITEMRecord = frmReceiptsInfo.GenerateNewOrderItem(CurrOrderRecord, CurrStockItem.SkNo)
@@ -630,7 +630,7 @@ Partial Public Class frmOrdersInfo
                 For currRowIndex As Integer = 0 To (.RowCount - 1)
                     currOrderItem = TryCast(.Rows(currRowIndex).Tag, MasterfileBroker.STORES_ORDR_ITEMRecord)
                     If currOrderItem Is Nothing = False AndAlso currOrderItem.ItemOnFile = False Then
-                        Dim newLineNo As String = GetFormattedNumericValue(currRowIndex + 1, , 4)
+                        Dim newLineNo As String = GetFormattedNumericValue(currRowIndex + 1, 0, 4)
                         currOrderItem.LineNo = newLineNo
                         .SetCellValue(7, currRowIndex, newLineNo)
                         .Rows(currRowIndex).Tag = currOrderItem

@@ -1036,4 +1036,6 @@ Partial Class frmOrdersInfo
 
     End Sub
 
+    Friend WithEvents QssPanel1 As QSSSystem.GUI.Controls.QSSPanel
+
 End Class

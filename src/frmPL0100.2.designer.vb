@@ -1,5 +1,5 @@
 Partial Class frmPL0100
-    Inherits TELTANORSystem.GUI.VirtualReportForm
+    Inherits TalveVo.VirtualReportForm
 
     Friend WithEvents TeltanorPanel1 As TELTANORSystem.GUI.Controls.TELTANORPanel
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox

@@ -147,7 +147,7 @@ Partial Public Class frmPL0100
 #Region " Operations "
     Public Overrides Sub ClearForm()
         Try
-            Me.txtWarehouse.Text = GlobalWarehouse.Key
+            Me.txtWarehouse.Text = __GlobalWarehouse.Key
             Me.txtFY.Text = TELTANORClass.UserYear
             ' Re-resolves CurrWH for the default warehouse, so later validation does not use the
             ' warehouse from before the reset.
@@ -364,7 +364,7 @@ Partial Public Class frmPL0100
 
             ' Uses the warehouse and FY from the snapshot rather than the text boxes. A missing FY
             ' control record or a closed FY stops the submission.
-            Dim CurrFYcontrolGetParms As New MasterfileBroker.MasterfileGetParms.FY_CONTROLGetParms(GlobalDistrict.DistNo, .WH, .FY)
+            Dim CurrFYcontrolGetParms As New MasterfileBroker.MasterfileGetParms.FY_CONTROLGetParms(__GlobalDistrict.DistNo, .WH, .FY)
             Dim CurrFYControl As FY_CONTROLRecord = CType(MasterfileBroker.GetMasterfileRecord(EntryPoint._MySocketProxy, CurrFYcontrolGetParms), FY_CONTROLRecord)
             If CurrFYControl Is Nothing Then
                 Me.DisplayStatus("Could not resolve FY control information. Can't continue.")
@@ -384,7 +384,7 @@ Partial Public Class frmPL0100
                     Me.txtPickListNumber.Focus()
                     Return False
                 Else
-                    Dim checkInfo As ReportLauncher.DuplicatePickListCheckInfo = ReportLauncher.GetDuplicatePickListCheckInfo(New ReportLauncher.DuplicatePickListCheckRequest(GlobalDistrict.DistNo, .WH, .FY, Trim(.PLNo)))
+                    Dim checkInfo As ReportLauncher.DuplicatePickListCheckInfo = ReportLauncher.GetDuplicatePickListCheckInfo(New ReportLauncher.DuplicatePickListCheckRequest(__GlobalDistrict.DistNo, .WH, .FY, Trim(.PLNo)))
                     ' A Nothing result from the duplicate lookup is treated as "not on file" and
                     ' does not block submission.
                     If checkInfo IsNot Nothing AndAlso checkInfo.PLExists Then
@@ -491,7 +491,7 @@ Partial Public Class frmPL0100
 
 #End Region
 
-    Private Sub chkPrintStockSummaryPickList_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkPrintStockSummaryPickList_CheckedChanged(sender As Object, e As EventArgs) Handles chkPrintStockSummaryPickList.CheckedChanged, chkPrintIssueItemList.CheckedChanged
         Dim chk As TELTANORCheckBox = CType(sender, TELTANORCheckBox)
         ' This handler is shared by the stock summary and issue item list boxes. Tab stops follow
         ' whichever list is being printed.
@@ -552,7 +552,7 @@ Partial Public Class frmPL0100
                 ' Skips the lookup until pick list number, FY and a resolved warehouse are all
                 ' present, because the server check needs all three.
                 If CurrWH Is Nothing Then Exit Sub
-                Dim checkInfo As ReportLauncher.DuplicatePickListCheckInfo = ReportLauncher.GetDuplicatePickListCheckInfo(New ReportLauncher.DuplicatePickListCheckRequest(GlobalDistrict.DistNo, Me.CurrWH.WhNo, fy, pl))
+                Dim checkInfo As ReportLauncher.DuplicatePickListCheckInfo = ReportLauncher.GetDuplicatePickListCheckInfo(New ReportLauncher.DuplicatePickListCheckRequest(__GlobalDistrict.DistNo, Me.CurrWH.WhNo, fy, pl))
                 If checkInfo IsNot Nothing AndAlso checkInfo.PLExists Then
                     Me.DisplayStatus("This picklist number is already on file")
                 End If

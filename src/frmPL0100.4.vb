@@ -134,7 +134,7 @@ Partial Public Class frmPL0100
             ' DateChanged is wired here rather than with Handles because it listens to the
             ' picker's inner masked text box.
             AddHandler qdtStartDate.MaskedTB.TextChanged, AddressOf DateChanged
-            AddHandler qdtStartDate.MaskedTB.TextChanged, AddressOf DateChanged
+            AddHandler qdtEndDate.MaskedTB.TextChanged, AddressOf DateChanged
             ' Undo is hidden on this form, both in the menu and on the toolbar.
             tsmUndoChanges.Visible = False
             tsbUndoChanges.Visible = False

@@ -5,7 +5,7 @@ Imports TELTANORSystem.TELTANORNetBase
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmPL0100
-    Inherits QSSNETControls.VirtualReportForm
+    Inherits TalveVo.VirtualReportForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

@@ -9,7 +9,7 @@ Imports TalveVo.MasterfileBroker.WorkOrderProcessingHelpers
 Partial Public Class frmReceiptsInfo
     Inherits frmMasterfileMaintenanceFormBase
 
-    Public Overrides Sub SetFormMode(ByVal theMode As DATA_FORM_MODE)
+    Public Overrides Sub SetFormMode(ByVal theMode As TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE)
         MyBase.SetFormMode(theMode)
 
         Try

@@ -841,7 +841,7 @@ Public Class frmSA1100
             Case itemName.Contains("RetrieveReportPreset")
                 LoadPresets()
             Case itemName.Contains("Print")
-                PrintForm(Me, True, True)
+                PrintForm(Me)
             ' Undo and Reset both restore defaults through ClearForm.
             Case itemName.Contains("Undo")
                 ClearForm()

@@ -363,7 +363,7 @@ Partial Public Class frmSK1205
             Dim enableControls As Boolean = cmbo.SelectedIndex <> 0
 
             If cmbo Is cmbStockClassSelection Then
-                ClearComboBoxesInGroupBox(sender, e, Me.grpStockClass, enableControls, cmbStockClassSelection)
+                ClearComboBoxesInGroupBox(sender, e, Me.grpStockClass, enableControls, New TELTANORSystem.GUI.Controls.TELTANORComboBox() {cmbStockClassSelection})
             Else
                 ClearTextBoxesInGroupBox(sender, e, Me.grpStockItems, enableControls)
             End If

@@ -1774,4 +1774,6 @@ Partial Class frmSK1205
 
 	End Sub
 
+	Friend WithEvents QssPanel1 As QSSSystem.GUI.Controls.QSSPanel
+
 End Class

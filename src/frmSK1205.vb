@@ -11,7 +11,7 @@ Imports TELTANORSystem
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class frmSK1205
-    Inherits TELTANORSystem.TELTANORNetBase.VirtualReportForm
+    Inherits TalveVo.VirtualReportForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()>

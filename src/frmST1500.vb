@@ -141,30 +141,30 @@ Public Class frmST1500
     End Sub
 
     Private Sub SetupToolbarAndMenus()
-        tsbSaveReportPreset.Image = QSSNETBase.TELTANORGlobal.GetTELTANORIcon("icoDISJ24").ToBitmap()
+        tsbSaveReportPreset.Image = TELTANORGlobal.GetTELTANORIcon("icoDISJ24").ToBitmap()
         tsbSaveReportPreset.ToolTipText = "Save report preset [Ctrl+A]"
 
-        tsbRetrieveReportPreset.Image = QSSNETBase.TELTANORGlobal.GetTELTANORIcon("icoOPEN24").ToBitmap()
+        tsbRetrieveReportPreset.Image = TELTANORGlobal.GetTELTANORIcon("icoOPEN24").ToBitmap()
         tsbRetrieveReportPreset.ToolTipText = "Retrieve report preset [Ctrl+T]"
 
-        tsbPrintScreen.Image = QSSNETBase.TELTANORGlobal.GetTELTANORIcon("icoPRINTSCREEN24").ToBitmap()
+        tsbPrintScreen.Image = TELTANORGlobal.GetTELTANORIcon("icoPRINTSCREEN24").ToBitmap()
         tsbPrintScreen.ToolTipText = "Print screen [F11]"
 
-        tsbUndoChanges.Image = QSSNETBase.TELTANORGlobal.GetTELTANORIcon("icoUNDO24").ToBitmap()
+        tsbUndoChanges.Image = TELTANORGlobal.GetTELTANORIcon("icoUNDO24").ToBitmap()
         tsbUndoChanges.ToolTipText = "Undo changes [Ctrl+U]"
 
-        tsbReset.Image = QSSNETBase.TELTANORGlobal.GetTELTANORIcon("icoGO2LEFTRETURN_24").ToBitmap()
+        tsbReset.Image = TELTANORGlobal.GetTELTANORIcon("icoGO2LEFTRETURN_24").ToBitmap()
         tsbReset.ToolTipText = "Reset back to defaults [Ctrl+R]"
 
-        tsbSubmitJob.Image = QSSNETBase.TELTANORGlobal.GetTELTANORIcon("icoEXECUTE24").ToBitmap()
+        tsbSubmitJob.Image = TELTANORGlobal.GetTELTANORIcon("icoEXECUTE24").ToBitmap()
         tsbSubmitJob.ToolTipText = "Submit job [Ctrl+S]"
 
-        tsmSaveReportPreset.Image = QSSNETBase.TELTANORGlobal.GetTELTANORIcon("icoDISJ24").ToBitmap()
-        tsmRetrieveReportPreset.Image = QSSNETBase.TELTANORGlobal.GetTELTANORIcon("icoOPEN24").ToBitmap()
-        tsmPrintScreen.Image = QSSNETBase.TELTANORGlobal.GetTELTANORIcon("icoPRINTSCREEN24").ToBitmap()
-        tsmUndoChanges.Image = QSSNETBase.TELTANORGlobal.GetTELTANORIcon("icoUNDO24").ToBitmap()
-        tsmReset.Image = QSSNETBase.TELTANORGlobal.GetTELTANORIcon("icoGO2LEFTRETURN_24").ToBitmap()
-        tsmSubmitJob.Image = QSSNETBase.TELTANORGlobal.GetTELTANORIcon("icoEXECUTE24").ToBitmap()
+        tsmSaveReportPreset.Image = TELTANORGlobal.GetTELTANORIcon("icoDISJ24").ToBitmap()
+        tsmRetrieveReportPreset.Image = TELTANORGlobal.GetTELTANORIcon("icoOPEN24").ToBitmap()
+        tsmPrintScreen.Image = TELTANORGlobal.GetTELTANORIcon("icoPRINTSCREEN24").ToBitmap()
+        tsmUndoChanges.Image = TELTANORGlobal.GetTELTANORIcon("icoUNDO24").ToBitmap()
+        tsmReset.Image = TELTANORGlobal.GetTELTANORIcon("icoGO2LEFTRETURN_24").ToBitmap()
+        tsmSubmitJob.Image = TELTANORGlobal.GetTELTANORIcon("icoEXECUTE24").ToBitmap()
 
     End Sub
 

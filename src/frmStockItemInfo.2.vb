@@ -645,6 +645,7 @@ Partial Public Class frmStockItemInfo
     Private Sub LaunchAccountLookup(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
+    Private Delegate Sub UpdateAcctClassClipText(ByVal acctClass As TELTANORSystem.GUI.Controls.TELTANORAccountClass, ByVal clipText As String)
     Private Sub UpdateAccountClass(ByVal acctClass As TELTANORSystem.GUI.Controls.TELTANORAccountClass, ByVal clipText As String)
         ' BeginInvoke posts UpdateClipText to the UI thread's message queue, and DoEvents pumps
         ' that queue so the formatted text and focus can be applied before this method returns.

@@ -175,7 +175,7 @@ Partial Public Class frmStockItemInfo
                                                                                         bFromWhSurcharge,
                                                                                         bFromScSurcharge,
                                                                                         bFromSkSurcharge,
-                                                                                        CurrStockRecord.SurchgPer)
+                                                                                        CurrStockRecord.SurchgPer, Nothing, 0, 0, 0)
 
                 CurrStockSurchargeInfo = MasterfileBroker.GetStockSurchargeInfo(_MySocketProxy, vStockSurchargeParms)
 
@@ -390,7 +390,7 @@ Partial Public Class frmStockItemInfo
 
             Dim vGetStockQuantityInfoParms As New MasterfileBroker.StockQuantityGetParms(__GlobalDistrict.DistNo,
                                                                 CurrStockRecord.WhNo,
-                                                                CurrStockRecord.SkNo, sStFY, sSccFY)
+                                                                CurrStockRecord.SkNo, sStFY, sSccFY, False)
 
             CurrStockQuantityInfo = MasterfileBroker.GetStockQuantityInfo(_MySocketProxy, vGetStockQuantityInfoParms)
             Dim dSoS As Double = 0.00

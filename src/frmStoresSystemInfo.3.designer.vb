@@ -11,7 +11,7 @@ Imports TELTANORSystem.DomainModel.Stores
 
 Partial Public Class frmStoresSystemInfo
 
-    Inherits TELTANORSystem.GUI.Forms.frmMasterfileMaintenanceFormBase
+    Inherits frmMasterfileMaintenanceFormBase
 
 #Region "   field declarations  "
 

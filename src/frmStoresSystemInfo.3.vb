@@ -259,7 +259,6 @@ Partial Public Class frmStoresSystemInfo
         ' the server lookup. Any exception inside a block is reported as an invalid account class
         ' for that field.
         AcctNo = Nothing
-        intValue = __GlobalDistrict.Value
         valAcctInfo = New GlobalServerCalls.AcctClassValidationInfo()
         Try
             ' === WHAS ITEM ===============================================================================

@@ -24,6 +24,7 @@ Module modGlobal
 
     '[15/09/2011] - [OS-1195] - Add eh new setting to Stores to allow a user to choose which way the quantity is displayed
     Friend __IsQDBI As Boolean = False
+    Friend __IsOBRILOR As Boolean = False
     ''' <summary>
     ''' Shared by every open form. AddAccountToAccountClassCombo keeps it most recent first and free
     ''' of duplicates.

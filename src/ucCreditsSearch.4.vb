@@ -10,13 +10,6 @@ Imports TELTANORReflectionServices = TELTANORSystem.ReflectionServices
 Partial Public Class ucCreditsSearch
     Inherits System.Windows.Forms.UserControl
 
-#Region "Data Navigation Members"
-
-    Public Property CurrIssueRecord() As MasterfileBroker.ISSUERecord
-
-    Public Property CurrRecord() As MasterfileBroker.ISSUE_ITEMRecord
-
-#End Region 'Data Navigation Members
 
 #Region "IssueItem Event Handlers"
 

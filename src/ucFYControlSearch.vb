@@ -412,7 +412,7 @@ Public Class ucFYControlSearch
                             If Not whRec Is Nothing Then
 
                                 'Ok extract the warehouse name from the warehouse record
-                                currWHName = Trim(DirectCast(whRec.Value, Databases.STRSYS.WAREHOUSE).Name)
+                                currWHName = Trim(DirectCast(whRec.Value, TELTANORSystem.Databases.STRSYS.WAREHOUSE).Name)
                             Else
 
                                 'Set the warehouse name 

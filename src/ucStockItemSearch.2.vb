@@ -15,8 +15,6 @@ Partial Public Class ucStockItemSearch
     Private _lowerPanelRegularLocation As New Drawing.Point(14, 490)
     Private _lowerPanelExpandedLocation As New Drawing.Point(14, 18)
 
-    Public Declare Function CreateIconIndirect Lib "user32" (ByRef icon As IconInfo) As IntPtr
-    Public Declare Function GetIconInfo Lib "user32" (ByVal hIcon As IntPtr, ByRef piconinfo As IconInfo) As Boolean
     ''' <summary>
     ''' These images are shared, so they are loaded once for all instances.
     ''' </summary>

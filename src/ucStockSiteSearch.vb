@@ -174,10 +174,10 @@ Public Class ucStockSiteSearch
 
                         Dim stockSiteInfo As QSSDBStrsys.STOCK_SITE = CType(SiteSrchResults.Value, QSSDBStrsys.STOCK_SITE)
 
-                        currWhNo = modGlobal.GetFormattedNumericValue(stockSiteInfo.WhNo, , 2)
-                        currFYNo = modGlobal.GetFormattedNumericValue(stockSiteInfo.YrNo, , 2)
-                        currSiteNo = modGlobal.GetFormattedNumericValue(stockSiteInfo.No.ToString(), , 4)
-                        currStockNo = modGlobal.GetFormattedNumericValue(stockSiteInfo.SkStock, , 6)
+                        currWhNo = modGlobal.GetFormattedNumericValue(stockSiteInfo.WhNo, 0, 2)
+                        currFYNo = modGlobal.GetFormattedNumericValue(stockSiteInfo.YrNo, 0, 2)
+                        currSiteNo = modGlobal.GetFormattedNumericValue(stockSiteInfo.No.ToString(), 0, 4)
+                        currStockNo = modGlobal.GetFormattedNumericValue(stockSiteInfo.SkStock, 0, 6)
 
                         ' A record counts as accessible only if both its site and its warehouse
                         ' are accessible.

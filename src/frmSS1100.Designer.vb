@@ -1,0 +1,425 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmSS1100
+    Inherits TalveVo.VirtualReportForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.TeltanorPanel1 = New TELTANORSystem.GUI.Controls.TELTANORPanel()
+        Me.txtWarehouse = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
+        Me.txtReportTitle = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.tsMain = New System.Windows.Forms.ToolStrip()
+        Me.tsbSaveReportPreset = New System.Windows.Forms.ToolStripButton()
+        Me.tsbRetrieveReportPreset = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsbUndoChanges = New System.Windows.Forms.ToolStripButton()
+        Me.tsbReset = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsbPrintScreen = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsbSubmitJob = New System.Windows.Forms.ToolStripButton()
+        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
+        Me.tsmFile = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmShowStatus = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmViewJobScript = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmRetainParameters = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmClearOnExit = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmClose = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmOptions = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmSaveReportPreset = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmRetrieveReportPreset = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmUndoChanges = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmReset = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator7 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmPrintScreen = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmSubmitJob = New System.Windows.Forms.ToolStripMenuItem()
+        Me.lblReportInfo = New System.Windows.Forms.Label()
+        Me.TeltanorPanel1.SuspendLayout()
+        Me.tsMain.SuspendLayout()
+        Me.MenuStrip1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'TeltanorPanel1
+        '
+        Me.TeltanorPanel1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TeltanorPanel1.BackColor = System.Drawing.Color.Silver
+        Me.TeltanorPanel1.BorderColor = System.Drawing.Color.Black
+        Me.TeltanorPanel1.Controls.Add(Me.txtWarehouse)
+        Me.TeltanorPanel1.Controls.Add(Me.txtReportTitle)
+        Me.TeltanorPanel1.Controls.Add(Me.Label7)
+        Me.TeltanorPanel1.Controls.Add(Me.Label3)
+        Me.TeltanorPanel1.Curvature = 10
+        Me.TeltanorPanel1.Location = New System.Drawing.Point(22, 123)
+        Me.TeltanorPanel1.Name = "TeltanorPanel1"
+        Me.TeltanorPanel1.Padding = New System.Windows.Forms.Padding(10)
+        Me.TeltanorPanel1.Size = New System.Drawing.Size(589, 255)
+        Me.TeltanorPanel1.TabIndex = 0
+        '
+        'txtWarehouse
+        '
+        Me.txtWarehouse.AllowNegativeNumbers = False
+        Me.txtWarehouse.AssociateLabel = Nothing
+        Me.txtWarehouse.AssociateLabelAutoSize = False
+        Me.txtWarehouse.AssociateLabelHighlightOnFocus = False
+        Me.txtWarehouse.AssociateLabelPadding = 0
+        Me.txtWarehouse.AssociateLabelPosition = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORCaptionlabelPosition.None
+        Me.txtWarehouse.AssociateLabelText = Nothing
+        Me.txtWarehouse.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.txtWarehouse.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(248, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.txtWarehouse.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
+        Me.txtWarehouse.ChangeBackColorOnFocus = True
+        Me.txtWarehouse.ContentSpec = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORTextSpec.IntegerNumber
+        Me.txtWarehouse.Editable = True
+        Me.txtWarehouse.EnforceLowerCase = False
+        Me.txtWarehouse.EnforceNormalCase = False
+        Me.txtWarehouse.EnforceUpperCase = False
+        Me.txtWarehouse.Font = New System.Drawing.Font("Courier New", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtWarehouse.HasAssociateLabel = False
+        Me.txtWarehouse.Location = New System.Drawing.Point(218, 77)
+        Me.txtWarehouse.MaxLength = 2
+        Me.txtWarehouse.MoneyPrecision = 2
+        Me.txtWarehouse.Name = "txtWarehouse"
+        Me.txtWarehouse.Size = New System.Drawing.Size(22, 21)
+        Me.txtWarehouse.TabIndex = 0
+        '
+        'txtReportTitle
+        '
+        Me.txtReportTitle.AllowNegativeNumbers = False
+        Me.txtReportTitle.AssociateLabel = Nothing
+        Me.txtReportTitle.AssociateLabelAutoSize = False
+        Me.txtReportTitle.AssociateLabelHighlightOnFocus = False
+        Me.txtReportTitle.AssociateLabelPadding = 0
+        Me.txtReportTitle.AssociateLabelPosition = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORCaptionlabelPosition.None
+        Me.txtReportTitle.AssociateLabelText = Nothing
+        Me.txtReportTitle.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.txtReportTitle.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(248, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.txtReportTitle.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
+        Me.txtReportTitle.ChangeBackColorOnFocus = True
+        Me.txtReportTitle.ContentSpec = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORTextSpec.Any
+        Me.txtReportTitle.Editable = True
+        Me.txtReportTitle.EnforceLowerCase = False
+        Me.txtReportTitle.EnforceNormalCase = False
+        Me.txtReportTitle.EnforceUpperCase = False
+        Me.txtReportTitle.Font = New System.Drawing.Font("Courier New", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtReportTitle.HasAssociateLabel = False
+        Me.txtReportTitle.Location = New System.Drawing.Point(218, 123)
+        Me.txtReportTitle.MaxLength = 30
+        Me.txtReportTitle.MoneyPrecision = 2
+        Me.txtReportTitle.Name = "txtReportTitle"
+        Me.txtReportTitle.Size = New System.Drawing.Size(222, 21)
+        Me.txtReportTitle.TabIndex = 1
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.Location = New System.Drawing.Point(147, 81)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(65, 13)
+        Me.Label7.TabIndex = 19
+        Me.Label7.Text = "Warehouse:"
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(151, 127)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(61, 13)
+        Me.Label3.TabIndex = 7
+        Me.Label3.Text = "Report title:"
+        '
+        'tsMain
+        '
+        Me.tsMain.ImageScalingSize = New System.Drawing.Size(24, 24)
+        Me.tsMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbSaveReportPreset, Me.tsbRetrieveReportPreset, Me.ToolStripSeparator4, Me.tsbUndoChanges, Me.tsbReset, Me.ToolStripSeparator8, Me.tsbPrintScreen, Me.ToolStripSeparator5, Me.tsbSubmitJob})
+        Me.tsMain.Location = New System.Drawing.Point(0, 24)
+        Me.tsMain.Name = "tsMain"
+        Me.tsMain.Size = New System.Drawing.Size(633, 31)
+        Me.tsMain.TabIndex = 19
+        Me.tsMain.Text = "ToolStrip1"
+        '
+        'tsbSaveReportPreset
+        '
+        Me.tsbSaveReportPreset.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbSaveReportPreset.Image = Nothing
+        Me.tsbSaveReportPreset.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbSaveReportPreset.Name = "tsbSaveReportPreset"
+        Me.tsbSaveReportPreset.Size = New System.Drawing.Size(28, 28)
+        Me.tsbSaveReportPreset.Text = "ToolStripButton1"
+        '
+        'tsbRetrieveReportPreset
+        '
+        Me.tsbRetrieveReportPreset.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbRetrieveReportPreset.Image = Nothing
+        Me.tsbRetrieveReportPreset.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbRetrieveReportPreset.Name = "tsbRetrieveReportPreset"
+        Me.tsbRetrieveReportPreset.Size = New System.Drawing.Size(28, 28)
+        Me.tsbRetrieveReportPreset.Text = "ToolStripButton2"
+        '
+        'ToolStripSeparator4
+        '
+        Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
+        Me.ToolStripSeparator4.Size = New System.Drawing.Size(6, 31)
+        '
+        'tsbUndoChanges
+        '
+        Me.tsbUndoChanges.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbUndoChanges.Image = Nothing
+        Me.tsbUndoChanges.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbUndoChanges.Name = "tsbUndoChanges"
+        Me.tsbUndoChanges.Size = New System.Drawing.Size(28, 28)
+        Me.tsbUndoChanges.Text = "ToolStripButton4"
+        '
+        'tsbReset
+        '
+        Me.tsbReset.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbReset.Image = Nothing
+        Me.tsbReset.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbReset.Name = "tsbReset"
+        Me.tsbReset.Size = New System.Drawing.Size(28, 28)
+        Me.tsbReset.Text = "ToolStripButton5"
+        '
+        'ToolStripSeparator8
+        '
+        Me.ToolStripSeparator8.Name = "ToolStripSeparator8"
+        Me.ToolStripSeparator8.Size = New System.Drawing.Size(6, 31)
+        '
+        'tsbPrintScreen
+        '
+        Me.tsbPrintScreen.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbPrintScreen.Image = Nothing
+        Me.tsbPrintScreen.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbPrintScreen.Name = "tsbPrintScreen"
+        Me.tsbPrintScreen.Size = New System.Drawing.Size(28, 28)
+        Me.tsbPrintScreen.Text = "ToolStripButton3"
+        '
+        'ToolStripSeparator5
+        '
+        Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
+        Me.ToolStripSeparator5.Size = New System.Drawing.Size(6, 31)
+        '
+        'tsbSubmitJob
+        '
+        Me.tsbSubmitJob.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbSubmitJob.Image = Nothing
+        Me.tsbSubmitJob.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbSubmitJob.Name = "tsbSubmitJob"
+        Me.tsbSubmitJob.Size = New System.Drawing.Size(28, 28)
+        Me.tsbSubmitJob.Text = "ToolStripButton6"
+        '
+        'MenuStrip1
+        '
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmFile, Me.tsmOptions})
+        Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.MenuStrip1.Name = "MenuStrip1"
+        Me.MenuStrip1.Size = New System.Drawing.Size(633, 24)
+        Me.MenuStrip1.TabIndex = 18
+        Me.MenuStrip1.Text = "MenuStrip1"
+        '
+        'tsmFile
+        '
+        Me.tsmFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmShowStatus, Me.tsmViewJobScript, Me.ToolStripSeparator1, Me.tsmRetainParameters, Me.tsmClearOnExit, Me.ToolStripSeparator2, Me.tsmClose})
+        Me.tsmFile.Name = "tsmFile"
+        Me.tsmFile.Size = New System.Drawing.Size(35, 20)
+        Me.tsmFile.Text = "&File"
+        '
+        'tsmShowStatus
+        '
+        Me.tsmShowStatus.Name = "tsmShowStatus"
+        Me.tsmShowStatus.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F12), System.Windows.Forms.Keys)
+        Me.tsmShowStatus.Size = New System.Drawing.Size(194, 22)
+        Me.tsmShowStatus.Text = "Show &status"
+        '
+        'tsmViewJobScript
+        '
+        Me.tsmViewJobScript.Name = "tsmViewJobScript"
+        Me.tsmViewJobScript.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.J), System.Windows.Forms.Keys)
+        Me.tsmViewJobScript.Size = New System.Drawing.Size(194, 22)
+        Me.tsmViewJobScript.Text = "&View job script"
+        '
+        'ToolStripSeparator1
+        '
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripSeparator1.Size = New System.Drawing.Size(191, 6)
+        '
+        'tsmRetainParameters
+        '
+        Me.tsmRetainParameters.Name = "tsmRetainParameters"
+        Me.tsmRetainParameters.Size = New System.Drawing.Size(194, 22)
+        Me.tsmRetainParameters.Text = "Retain &parameters"
+        Me.tsmRetainParameters.Visible = False
+        '
+        'tsmClearOnExit
+        '
+        Me.tsmClearOnExit.Name = "tsmClearOnExit"
+        Me.tsmClearOnExit.Size = New System.Drawing.Size(194, 22)
+        Me.tsmClearOnExit.Text = "Clear on e&xit"
+        Me.tsmClearOnExit.Visible = False
+        '
+        'ToolStripSeparator2
+        '
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Size = New System.Drawing.Size(191, 6)
+        Me.ToolStripSeparator2.Visible = False
+        '
+        'tsmClose
+        '
+        Me.tsmClose.Name = "tsmClose"
+        Me.tsmClose.ShortcutKeys = System.Windows.Forms.Keys.F12
+        Me.tsmClose.Size = New System.Drawing.Size(194, 22)
+        Me.tsmClose.Text = "C&lose"
+        '
+        'tsmOptions
+        '
+        Me.tsmOptions.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmSaveReportPreset, Me.tsmRetrieveReportPreset, Me.ToolStripSeparator3, Me.tsmUndoChanges, Me.tsmReset, Me.ToolStripSeparator7, Me.tsmPrintScreen, Me.ToolStripSeparator6, Me.tsmSubmitJob})
+        Me.tsmOptions.Name = "tsmOptions"
+        Me.tsmOptions.Size = New System.Drawing.Size(56, 20)
+        Me.tsmOptions.Text = "&Options"
+        '
+        'tsmSaveReportPreset
+        '
+        Me.tsmSaveReportPreset.Name = "tsmSaveReportPreset"
+        Me.tsmSaveReportPreset.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
+        Me.tsmSaveReportPreset.Size = New System.Drawing.Size(232, 22)
+        Me.tsmSaveReportPreset.Text = "Save &report preset"
+        '
+        'tsmRetrieveReportPreset
+        '
+        Me.tsmRetrieveReportPreset.Name = "tsmRetrieveReportPreset"
+        Me.tsmRetrieveReportPreset.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.T), System.Windows.Forms.Keys)
+        Me.tsmRetrieveReportPreset.Size = New System.Drawing.Size(232, 22)
+        Me.tsmRetrieveReportPreset.Text = "Re&trieve report preset"
+        '
+        'ToolStripSeparator3
+        '
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.ToolStripSeparator3.Size = New System.Drawing.Size(229, 6)
+        '
+        'tsmUndoChanges
+        '
+        Me.tsmUndoChanges.Name = "tsmUndoChanges"
+        Me.tsmUndoChanges.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.U), System.Windows.Forms.Keys)
+        Me.tsmUndoChanges.Size = New System.Drawing.Size(232, 22)
+        Me.tsmUndoChanges.Text = "&Undo changes"
+        '
+        'tsmReset
+        '
+        Me.tsmReset.Name = "tsmReset"
+        Me.tsmReset.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.R), System.Windows.Forms.Keys)
+        Me.tsmReset.Size = New System.Drawing.Size(232, 22)
+        Me.tsmReset.Text = "Reset back to &defaults"
+        '
+        'ToolStripSeparator7
+        '
+        Me.ToolStripSeparator7.Name = "ToolStripSeparator7"
+        Me.ToolStripSeparator7.Size = New System.Drawing.Size(229, 6)
+        '
+        'tsmPrintScreen
+        '
+        Me.tsmPrintScreen.Name = "tsmPrintScreen"
+        Me.tsmPrintScreen.ShortcutKeys = System.Windows.Forms.Keys.F11
+        Me.tsmPrintScreen.Size = New System.Drawing.Size(232, 22)
+        Me.tsmPrintScreen.Text = "Print s&creen"
+        '
+        'ToolStripSeparator6
+        '
+        Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
+        Me.ToolStripSeparator6.Size = New System.Drawing.Size(229, 6)
+        '
+        'tsmSubmitJob
+        '
+        Me.tsmSubmitJob.Name = "tsmSubmitJob"
+        Me.tsmSubmitJob.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
+        Me.tsmSubmitJob.Size = New System.Drawing.Size(232, 22)
+        Me.tsmSubmitJob.Text = "Submit &job"
+        '
+        'lblReportInfo
+        '
+        Me.lblReportInfo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblReportInfo.Location = New System.Drawing.Point(28, 91)
+        Me.lblReportInfo.Name = "lblReportInfo"
+        Me.lblReportInfo.Size = New System.Drawing.Size(567, 22)
+        Me.lblReportInfo.TabIndex = 21
+        Me.lblReportInfo.Text = "Label1"
+        Me.lblReportInfo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'frmSS1100
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(633, 425)
+        Me.Controls.Add(Me.lblReportInfo)
+        Me.Controls.Add(Me.TeltanorPanel1)
+        Me.Controls.Add(Me.tsMain)
+        Me.Controls.Add(Me.MenuStrip1)
+        Me.Name = "frmSS1100"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "Report SS1100"
+        Me.TeltanorPanel1.ResumeLayout(False)
+        Me.TeltanorPanel1.PerformLayout()
+        Me.tsMain.ResumeLayout(False)
+        Me.tsMain.PerformLayout()
+        Me.MenuStrip1.ResumeLayout(False)
+        Me.MenuStrip1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+    Friend WithEvents TeltanorPanel1 As TELTANORSystem.GUI.Controls.TELTANORPanel
+    Friend WithEvents txtReportTitle As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label7 As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents tsMain As ToolStrip
+    Friend WithEvents tsbSaveReportPreset As ToolStripButton
+    Friend WithEvents tsbRetrieveReportPreset As ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents tsbUndoChanges As ToolStripButton
+    Friend WithEvents tsbReset As ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As ToolStripSeparator
+    Friend WithEvents tsbPrintScreen As ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents tsbSubmitJob As ToolStripButton
+    Friend WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents tsmFile As ToolStripMenuItem
+    Friend WithEvents tsmShowStatus As ToolStripMenuItem
+    Friend WithEvents tsmViewJobScript As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents tsmRetainParameters As ToolStripMenuItem
+    Friend WithEvents tsmClearOnExit As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents tsmClose As ToolStripMenuItem
+    Friend WithEvents tsmOptions As ToolStripMenuItem
+    Friend WithEvents tsmSaveReportPreset As ToolStripMenuItem
+    Friend WithEvents tsmRetrieveReportPreset As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents tsmUndoChanges As ToolStripMenuItem
+    Friend WithEvents tsmReset As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As ToolStripSeparator
+    Friend WithEvents tsmPrintScreen As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents tsmSubmitJob As ToolStripMenuItem
+    Friend WithEvents txtWarehouse As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents lblReportInfo As Label
+End Class
