@@ -39,11 +39,13 @@ Namespace ReportPresets
         End Sub
 
         ''' <summary>
-        ''' Removes the saved parameters of this report: an empty tag set is saved under the
-        ''' report's key, so the next retrieve finds nothing and the form keeps its defaults.
+        ''' Removes the saved parameters of this report: a new set holding no report parameter
+        ''' (only a blank tag) is started and saved under the report's key, so the next retrieve
+        ''' finds none of the form's tags and the form keeps its defaults.
         ''' </summary>
         Public Sub ClearPreset()
             RetainPresets = False
+            __globalPreset.AddBulkTagValue(String.Empty, String.Empty, True)
             __globalPreset.SaveBulkTags(__globalPresetSystem, ReportCode, TELTANORClass.UserDiNo, "0001")
         End Sub
 

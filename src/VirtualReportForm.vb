@@ -183,6 +183,18 @@ Partial Public Class VirtualReportForm
 
 #Region "Form events"
 
+    ''' <summary>
+    ''' Shows which report this form requests: its code and the description the request carries
+    ''' (the tree node's title, or the command line's desc=).
+    ''' </summary>
+    Private Sub VirtualReportForm_Load(sender As Object, e As EventArgs) Handles Me.Load
+        If _reportReq Is Nothing Then Return
+        Dim info As String = Trim(_reportReq.RepName)
+        Dim desc As String = Trim(_reportReq.RepDescription)
+        If Not String.IsNullOrEmpty(desc) Then info = If(String.IsNullOrEmpty(info), desc, info & " - " & desc)
+        DisplayReportInfo(info)
+    End Sub
+
     Private Sub VirtualReportForm_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         RaiseEvent DataFormShown(Me, e)
     End Sub
@@ -236,27 +248,28 @@ Partial Public Class VirtualReportForm
 
     ''' <summary>
     ''' The repeating code boxes of a group are named like the first box with the ending "_1"
-    ''' replaced by "_2", "_3" ... This returns them in order; a missing box is Nothing.
+    ''' replaced by "_2", "_3" ... This returns them in order; a missing box is Nothing. Any box of
+    ''' the group, or its name, identifies the group.
     ''' </summary>
-    Private Shared Function GetCodeBoxes(container As Control, firstBox As Control, count As Integer) As Control()
+    Private Shared Function GetCodeBoxes(container As Control, firstBox As Object, count As Integer) As Control()
         Dim boxes(count - 1) As Control
         If container Is Nothing OrElse firstBox Is Nothing OrElse count <= 0 Then Return boxes
-        Dim stem As String = firstBox.Name
+        Dim stem As String = If(TypeOf firstBox Is Control, DirectCast(firstBox, Control).Name, CStr(firstBox))
         Dim sep As Integer = stem.LastIndexOf("_"c)
         If sep >= 0 Then stem = stem.Substring(0, sep + 1) Else stem = stem & "_"
         For i As Integer = 1 To count
             Dim found As Control() = container.Controls.Find(stem & i.ToString, True)
             If found IsNot Nothing AndAlso found.Length > 0 Then boxes(i - 1) = found(0)
         Next
-        If boxes(0) Is Nothing Then boxes(0) = firstBox
+        If boxes(0) Is Nothing AndAlso TypeOf firstBox Is Control Then boxes(0) = DirectCast(firstBox, Control)
         Return boxes
     End Function
 
     ''' <summary>
     ''' Moves the filled code boxes of a group to the front, in their order, so no blank box sits
-    ''' between two codes.
+    ''' between two codes. firstBox is a box of the group or its name.
     ''' </summary>
-    Public Shared Sub ShuffleCodes(container As Control, firstBox As Control, count As Integer)
+    Public Shared Sub ShuffleCodes(container As Control, firstBox As Object, count As Integer)
         Dim boxes As Control() = GetCodeBoxes(container, firstBox, count)
         Dim codes As New List(Of String)
         For Each box As Control In boxes
@@ -274,7 +287,7 @@ Partial Public Class VirtualReportForm
     ''' <summary>
     ''' Returns True when the same code is in two boxes of the group. Blank boxes are ignored.
     ''' </summary>
-    Public Shared Function CheckDuplicateCodes(container As Control, firstBox As Control, count As Integer) As Boolean
+    Public Shared Function CheckDuplicateCodes(container As Control, firstBox As Object, count As Integer) As Boolean
         Dim boxes As Control() = GetCodeBoxes(container, firstBox, count)
         Dim seen As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
         For Each box As Control In boxes

@@ -1,6 +1,6 @@
 Imports QSSSystem.QSSNetBase
-Imports QSSSystem.Databases.STRSYS
-Imports QSSSystem.Databases.GLDSYS
+Imports TELTANORSystem.Databases.STRSYS
+Imports TELTANORSystem.Databases.GLDSYS
 Imports QSSSystem.Databases.PRJSYS
 Imports QSSSystem.Databases.Models
 Imports QSSSystem.ConstantsAndStructures

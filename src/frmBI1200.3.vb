@@ -8,7 +8,7 @@ Imports MasterfileBroker
 Imports MasterfileBroker.MasterfileGetParms
 Imports QSSSystem
 Imports QSSSystem.ConstantsAndStructures
-Imports QSSSystem.Databases.STRSYS
+Imports TELTANORSystem.Databases.STRSYS
 Imports QSSSystem.GUI
 Imports QSSSystem.GUI.Controls
 Imports QSSSystem.QSSNetBase

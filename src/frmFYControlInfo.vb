@@ -88,7 +88,7 @@ Public Class frmFYControlInfo
                 Next
             Else
                 txtWH.Text = Trim(a_rec.WhNo)
-                txtFY.Text = Right(Trim(a_rec.YrNo), 2)
+                txtFY.Text = Strings.Right(Trim(a_rec.YrNo), 2)
                 _displayedStatus = StatusCode(a_rec.Status)
                 cmbStatus.SelectItemByTag(_displayedStatus)
                 For i As Integer = 1 To NO_OF_RANGES
@@ -242,6 +242,10 @@ Public Class frmFYControlInfo
                     .YrNo = Trim(txtFY.Text)
                 End If
                 .Status = CStr(GetSelectedListItemTag(cmbStatus))
+                ' The ranges are written into arrays of their own, so the record shown keeps its
+                ' dates until the save succeeds.
+                .TrStartDate = If(.TrStartDate Is Nothing, New Date(NO_OF_RANGES - 1) {}, CType(.TrStartDate.Clone, Date()))
+                .TrEndDate = If(.TrEndDate Is Nothing, New Date(NO_OF_RANGES - 1) {}, CType(.TrEndDate.Clone, Date()))
                 For i As Integer = 1 To NO_OF_RANGES
                     .TrStartDate(i - 1) = StartDateBox(i).DateOnScreen
                     .TrEndDate(i - 1) = EndDateBox(i).DateOnScreen

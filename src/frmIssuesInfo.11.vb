@@ -190,11 +190,12 @@ Partial Public Class frmIssuesInfo
     End Sub
 
     ''' <summary>
-    ''' Enter in the header account moves on to the item entry instead of adding a line.
+    ''' Enter in the header account moves on to the next field instead of adding a line. The move
+    ''' is posted, so the form's KeyDown still sees the account as the active control.
     ''' </summary>
     Private Sub acctHAC_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles acctHAC.PreviewKeyDown
-        If e.KeyCode = Keys.Enter AndAlso txtStockNo.Editable Then
-            txtStockNo.Focus()
+        If e.KeyCode = Keys.Enter Then
+            Me.BeginInvoke(New MethodInvoker(Sub() Me.SelectNextControl(acctHAC, True, True, True, True)))
         End If
     End Sub
 
@@ -277,16 +278,10 @@ Partial Public Class frmIssuesInfo
     End Sub
 
     ''' <summary>
-    ''' The back-issue quantity and description can be entered only while the back-issue box is
-    ''' checked; unchecking it clears them.
+    ''' The back-issue flag is kept on the line only when a back-issue quantity is entered
+    ''' (AddIssueOrOrderItem); ticking it is an edit like any other.
     ''' </summary>
     Private Sub chkBI_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkBI.CheckedChanged
-        txtQtyBI.Editable = chkBI.Checked
-        txtBIDesc.Editable = chkBI.Checked
-        If Not chkBI.Checked Then
-            txtQtyBI.Clear()
-            txtBIDesc.Clear()
-        End If
         IsDirty = Me.Mode <> DATA_FORM_MODE.READ_ONLY_MODE AndAlso TrackDataChange
     End Sub
 

@@ -310,70 +310,70 @@ Partial Class frmMain
         'tsbSearch
         '
         Me.tsbSearch.Name = "tsbSearch"
-        Me.tsbSearch.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
+        Me.tsbSearch.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.tsbSearch.Text = "Search"
         Me.tsbSearch.ToolTipText = "Search [F3]"
         '
         'tsbAdd
         '
         Me.tsbAdd.Name = "tsbAdd"
-        Me.tsbAdd.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
+        Me.tsbAdd.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.tsbAdd.Text = "Add"
         Me.tsbAdd.ToolTipText = "Add"
         '
         'tsbAddBatch
         '
         Me.tsbAddBatch.Name = "tsbAddBatch"
-        Me.tsbAddBatch.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
+        Me.tsbAddBatch.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.tsbAddBatch.Text = "Add batch"
         Me.tsbAddBatch.ToolTipText = "Add batch"
         '
         'tsbCopy
         '
         Me.tsbCopy.Name = "tsbCopy"
-        Me.tsbCopy.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
+        Me.tsbCopy.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.tsbCopy.Text = "Copy"
         Me.tsbCopy.ToolTipText = "Copy an issue"
         '
         'tsbExtend
         '
         Me.tsbExtend.Name = "tsbExtend"
-        Me.tsbExtend.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
+        Me.tsbExtend.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.tsbExtend.Text = "Extend"
         Me.tsbExtend.ToolTipText = "Extend"
         '
         'tsbModifyHeader
         '
         Me.tsbModifyHeader.Name = "tsbModifyHeader"
-        Me.tsbModifyHeader.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
+        Me.tsbModifyHeader.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.tsbModifyHeader.Text = "Modify header"
         Me.tsbModifyHeader.ToolTipText = "Modify order header"
         '
         'tsbInspect
         '
         Me.tsbInspect.Name = "tsbInspect"
-        Me.tsbInspect.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
+        Me.tsbInspect.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.tsbInspect.Text = "Inspect"
         Me.tsbInspect.ToolTipText = "Inspect"
         '
         'tsbChange
         '
         Me.tsbChange.Name = "tsbChange"
-        Me.tsbChange.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
+        Me.tsbChange.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.tsbChange.Text = "Change"
         Me.tsbChange.ToolTipText = "Change"
         '
         'tsbDelete
         '
         Me.tsbDelete.Name = "tsbDelete"
-        Me.tsbDelete.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
+        Me.tsbDelete.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.tsbDelete.Text = "Delete"
         Me.tsbDelete.ToolTipText = "Delete"
         '
         'tsbSave
         '
         Me.tsbSave.Name = "tsbSave"
-        Me.tsbSave.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
+        Me.tsbSave.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.tsbSave.Text = "Save"
         Me.tsbSave.ToolTipText = "Save approvals"
         '
@@ -384,28 +384,28 @@ Partial Class frmMain
         'tsbFirst
         '
         Me.tsbFirst.Name = "tsbFirst"
-        Me.tsbFirst.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
+        Me.tsbFirst.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.tsbFirst.Text = "First"
         Me.tsbFirst.ToolTipText = "First"
         '
         'tsbPrevious
         '
         Me.tsbPrevious.Name = "tsbPrevious"
-        Me.tsbPrevious.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
+        Me.tsbPrevious.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.tsbPrevious.Text = "Previous"
         Me.tsbPrevious.ToolTipText = "Previous"
         '
         'tsbNext
         '
         Me.tsbNext.Name = "tsbNext"
-        Me.tsbNext.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
+        Me.tsbNext.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.tsbNext.Text = "Next"
         Me.tsbNext.ToolTipText = "Next"
         '
         'tsbLast
         '
         Me.tsbLast.Name = "tsbLast"
-        Me.tsbLast.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
+        Me.tsbLast.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.tsbLast.Text = "Last"
         Me.tsbLast.ToolTipText = "Last"
         '
@@ -416,21 +416,21 @@ Partial Class frmMain
         'tsbOutputGrid
         '
         Me.tsbOutputGrid.Name = "tsbOutputGrid"
-        Me.tsbOutputGrid.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
+        Me.tsbOutputGrid.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.tsbOutputGrid.Text = "Output grid"
         Me.tsbOutputGrid.ToolTipText = "Output grid"
         '
         'tsbClear
         '
         Me.tsbClear.Name = "tsbClear"
-        Me.tsbClear.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
+        Me.tsbClear.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.tsbClear.Text = "Clear"
         Me.tsbClear.ToolTipText = "Clear"
         '
         'tsbExpandCollapse
         '
         Me.tsbExpandCollapse.Name = "tsbExpandCollapse"
-        Me.tsbExpandCollapse.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
+        Me.tsbExpandCollapse.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.tsbExpandCollapse.Text = "Expand/collapse"
         Me.tsbExpandCollapse.ToolTipText = "Collapse search panel [Alt + S]"
         '
@@ -441,7 +441,7 @@ Partial Class frmMain
         'tsbTrackStock
         '
         Me.tsbTrackStock.Name = "tsbTrackStock"
-        Me.tsbTrackStock.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
+        Me.tsbTrackStock.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.tsbTrackStock.Text = "Track stock"
         Me.tsbTrackStock.ToolTipText = "Stock activity lookup"
         '

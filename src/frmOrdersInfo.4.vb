@@ -6,8 +6,8 @@ Imports QSSSystem.SystemServerProxies.QSSWCFServiceSoapClientWrapper
 Imports QSSSystem.GUI
 Imports QSSSystem.GUI.Controls
 
-Imports QSSSystem.Databases.STRSYS
-Imports QSSSystem.Databases.GLDSYS
+Imports TELTANORSystem.Databases.STRSYS
+Imports TELTANORSystem.Databases.GLDSYS
 Imports QSSSystem.Databases.SHRSYS
 
 #End Region

@@ -346,7 +346,7 @@ Partial Public Class frmReceiptsInfo
                             Dim postingParms As New AddReceiptToPurchasingParms With {.DiNo = CurrAddReceiptParms.Dist,
                                                                              .FY = CurrAddReceiptParms.FY,
                                                                              .NoOfReceipts = 1}
-                            postingParms.PONo = CType(CurrOrderRecord.Value, QSSSystem.Databases.STRSYS.STORES_ORDER).PoNo
+                            postingParms.PONo = CType(CurrOrderRecord.Value, TELTANORSystem.Databases.STRSYS.STORES_ORDER).PoNo
                             Dim postingRecord As New ReceiptRecordForPurchasing With {
                                 .DatePosted = CurrAddReceiptParms.ReceiptDate,
                                 .ItemNo = CurrAddReceiptParms.LineNo,

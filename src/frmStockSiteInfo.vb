@@ -63,7 +63,7 @@ Public Class frmStockSiteInfo
                 txtSiteNo.Clear()
             Else
                 txtWH.Text = Trim(a_rec.WhNo)
-                txtFY.Text = Right(Trim(a_rec.YrNo), 2)
+                txtFY.Text = Strings.Right(Trim(a_rec.YrNo), 2)
                 txtStockNo.Text = Trim(a_rec.SkStock)
                 txtSiteNo.Text = Trim(a_rec.No)
             End If
@@ -236,9 +236,9 @@ Public Class frmStockSiteInfo
 
     Private Function DefaultFY() As String
         Try
-            Return Right(__GlobalFY.FY, 2)
+            Return Strings.Right(__GlobalFY.FY, 2)
         Catch ex As Exception
-            Return Right(TELTANORClass.UserYear, 2)
+            Return Strings.Right(TELTANORClass.UserYear, 2)
         End Try
     End Function
 

@@ -80,7 +80,7 @@ Public Class frmTransferInfo
         MyBase.ClearForm()
         Try
             txtWH.Text = __GlobalWarehouse.Key
-            txtFY.Text = Right(__GlobalFY.FY, 2)
+            txtFY.Text = Strings.Right(__GlobalFY.FY, 2)
         Catch ex As Exception
         End Try
         txtStockNo.Clear()

@@ -68,7 +68,7 @@ Public Class frmWarehouseSiteInfo
                 txtSiteNo.Clear()
             Else
                 txtWH.Text = Trim(a_rec.WhNo)
-                txtFY.Text = Right(Trim(a_rec.YrNo), 2)
+                txtFY.Text = Strings.Right(Trim(a_rec.YrNo), 2)
                 txtSiteNo.Text = Trim(a_rec.SiNo)
             End If
             For i As Integer = 1 To NO_OF_RANGES
@@ -232,6 +232,10 @@ Public Class frmWarehouseSiteInfo
                     .YrNo = Trim(txtFY.Text)
                     .SiNo = Trim(txtSiteNo.Text)
                 End If
+                ' The ranges are written into arrays of their own, so the record shown keeps its
+                ' ranges until the save succeeds.
+                .FrObject = If(.FrObject Is Nothing, New String(NO_OF_RANGES - 1) {}, CType(.FrObject.Clone, String()))
+                .ToObject = If(.ToObject Is Nothing, New String(NO_OF_RANGES - 1) {}, CType(.ToObject.Clone, String()))
                 For i As Integer = 1 To NO_OF_RANGES
                     .FrObject(i - 1) = Trim(FromObjectBox(i).Text)
                     .ToObject(i - 1) = Trim(ToObjectBox(i).Text)
@@ -271,9 +275,9 @@ Public Class frmWarehouseSiteInfo
 
     Private Function DefaultFY() As String
         Try
-            Return Right(__GlobalFY.FY, 2)
+            Return Strings.Right(__GlobalFY.FY, 2)
         Catch ex As Exception
-            Return Right(TELTANORClass.UserYear, 2)
+            Return Strings.Right(TELTANORClass.UserYear, 2)
         End Try
     End Function
 

@@ -2,8 +2,8 @@ Imports QSSSystem.GUI.Controls
 Imports QSSSystem.QSSNetBase
 Imports QSSSystem.QSSNetBase.QSSGlobalResources
 
-Imports QSSSystem.Databases.STRSYS
-Imports QSSSystem.Databases.GLDSYS
+Imports TELTANORSystem.Databases.STRSYS
+Imports TELTANORSystem.Databases.GLDSYS
 
 Imports QSSSystem.ConstantsAndStructures
 Imports QSSSystem.ConstantsAndStructures.QSSEnumerations

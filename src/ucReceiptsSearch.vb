@@ -441,7 +441,7 @@ Public Class ucReceiptsSearch
     ''' <summary>
     ''' Opens the screen that deletes receipts posted to the order line on the current row.
     ''' </summary>
-    Public Sub LaunchDeleteReceiptsScreen(ByVal sender As Object, ByVal e As EventArgs)
+    Public Sub LaunchDeleteScreen(ByVal sender As Object, ByVal e As EventArgs)
 
         If Not EnsureCurrentOrder("to delete receipts from") Then Exit Sub
 
@@ -514,27 +514,40 @@ Public Class ucReceiptsSearch
     End Property
 
     ''' <summary>
-    ''' Set to have the next PerformSearch read the order again even when it is the one shown
-    ''' (after its receipts changed elsewhere). PerformSearch clears it.
+    ''' Set to have the next PerformSearch treat the order as a new search even when it is the one
+    ''' shown (after its receipts were deleted elsewhere): the grid starts on its first line and the
+    ''' receipts summary is launched as for a new order. PerformSearch clears it.
     ''' </summary>
     Public Property ForceNewSearch As Boolean = False
 
+    ''' <summary>
+    ''' Reads the order typed from the server and shows it. When the same order is read again (a
+    ''' refresh after a save), the current line is kept and an open summary screen is refreshed;
+    ''' a new order launches the receipts summary when the AUTOLAUNCHRECEIPT setting is on.
+    ''' </summary>
     Public Sub PerformSearch()
         If _searching Then Return
         _searching = True
         Try
             ' Clears the status line so messages from a previous search don't linger.
             DisplayStatusInMainForm(Nothing)
-            Dim sameOrder As Boolean = CurrOrderRecord IsNot Nothing AndAlso CurrOrderRecord.OrderNo = txtOrderNo.Text AndAlso _
-                                       CurrOrderRecord.WhNo = txtWH.Text
-            If sameOrder AndAlso Not ForceNewSearch Then
-                ' The order shown is the one asked for: it is shown again as loaded.
-                RefreshDisplay(Me, EventArgs.Empty)
-            ElseIf ValidateSearchParms() Then
-                ' ValidateSearchParms has just read the order and its lines from the server.
-                If __SettingsAutoLaunchReceiptSummaryScreen AndAlso grdSearchResults.RowCount > 0 Then
-                    ShowSelectedRecord(DATA_FORM_MODE.INSPECT_MODE, False)
-                End If
+            Dim previousKey As String = Nothing
+            Dim previousRow As Integer = -1
+            If CurrOrderRecord IsNot Nothing Then
+                previousKey = CurrOrderRecord.WhNo & "|" & CurrOrderRecord.YrNo & "|" & CurrOrderRecord.OrderNo
+                If grdSearchResults.CurrentRow IsNot Nothing Then previousRow = grdSearchResults.CurrentRow.Index
+            End If
+
+            ' ValidateSearchParms reads the order and its lines from the server and shows them.
+            If Not ValidateSearchParms() Then Return
+
+            Dim sameOrder As Boolean = Not ForceNewSearch AndAlso previousKey IsNot Nothing AndAlso _
+                previousKey = CurrOrderRecord.WhNo & "|" & CurrOrderRecord.YrNo & "|" & CurrOrderRecord.OrderNo
+            If sameOrder Then
+                If previousRow >= 0 AndAlso previousRow < grdSearchResults.RowCount Then grdSearchResults.GoToRow(previousRow)
+                ShowSelectedRecord(DATA_FORM_MODE.INSPECT_MODE, True)
+            ElseIf __SettingsAutoLaunchReceiptSummaryScreen AndAlso grdSearchResults.RowCount > 0 Then
+                ShowSelectedRecord(DATA_FORM_MODE.INSPECT_MODE, False)
             End If
         Finally
             ForceNewSearch = False
@@ -728,7 +741,7 @@ Public Class ucReceiptsSearch
     End Sub
 
     Private Sub tsmDeleteReceipts_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmDeleteReceipts.Click
-        LaunchDeleteReceiptsScreen(sender, e)
+        LaunchDeleteScreen(sender, e)
     End Sub
 
     Private Sub tsmBatchReceipts_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmBatchReceipts.Click

@@ -6,7 +6,7 @@ Imports QSS.QSSNetSockServiceWrapper.QSSNetSockServiceWrapper
 
 Imports QSSSystem.ConstantsAndStructures
 Imports QSSSystem.ConversionRoutines
-Imports QSSSystem.Databases.STRSYS
+Imports TELTANORSystem.Databases.STRSYS
 
 Imports QSSSystem.GUI.Controls
 

@@ -1,5 +1,6 @@
 ' Stand-in for the maker's framework: TELTANORSystem.TELTANORNetBase.CoreRoutines (fixed-width text, form
-' captions), QSSHPNET (signed implied-decimal numbers of the server records) and TELTANORDateExtensions.
+' captions), QSSHPNET (signed implied-decimal numbers of the server records) and TELTANORDateExtensions
+' (zero dates, CCYYMMDD texts).
 
 Imports System.Globalization
 Imports System.Runtime.CompilerServices
@@ -104,6 +105,19 @@ Namespace TELTANORSystem.TELTANORNetBase
 
     ''' <summary>Date extensions of the framework.</summary>
     Public Module TELTANORDateExtensions
+
+        ''' <summary>
+        ''' The date of a CCYYMMDD text (its first 8 characters); Date.MinValue (no date) for a text that
+        ''' is missing, shorter, blank, all zeros or not a date.
+        ''' </summary>
+        <Extension()>
+        Public Function getDateFromCCYYMMDDString(ByVal s As String) As Date
+            If s Is Nothing OrElse s.Length < 8 Then Return Date.MinValue
+            Dim t As String = s.Substring(0, 8)
+            Dim d As Date
+            If Date.TryParseExact(t, "yyyyMMdd", CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Return d
+            Return Date.MinValue
+        End Function
 
         ''' <summary>True for the dates that stand for "no date": Date.MinValue (Nothing) and 1/1/1900.</summary>
         <Extension()>

@@ -125,8 +125,8 @@ Namespace QSSSystem.QSSNetBase
             End Get
         End Property
 
-        ''' <summary>The status strip itself.</summary>
-        Public ReadOnly Property StatusStrip() As StatusStrip
+        ''' <summary>The status strip at the foot of the form.</summary>
+        Public ReadOnly Property LowerStatusStrip() As StatusStrip
             Get
                 Return _Strip
             End Get

@@ -74,7 +74,7 @@ Namespace StandIns.Server
                                                      If Not FieldIs(o, "DiNo|Dist|DistNo", dist, "N", 3) Then Return False
                                                      If Not FieldIs(o, "WhNo", wh, "N", 2) Then Return False
                                                      If Not FieldIs(o, "YrNo", fy, "Y", 4) Then Return False
-                                                     If Not FieldIs(o, "SkNo", stock, "N", 6) Then Return False
+                                                     If Not FieldIs(o, "SkStock|SkNo", stock, "N", 6) Then Return False
                                                      If rangeField = "YrNo" Then
                                                          If Not InRange(Year2(Rec.Str(o, rangeField)), Year2(fromVal), Year2(toVal)) Then Return False
                                                      ElseIf Not InRange(Rec.Str(o, rangeField), fromVal, toVal) Then

@@ -72,7 +72,9 @@ Namespace TELTANORSystem.TELTANORNetBase
                 End If
             Next
             _updates.Clear()
-            File.WriteAllLines(SettingsFile, _settings.Select(Function(s) s.Section & "|" & s.Key & "|" & s.Value & "|" & s.Description).ToArray())
+            Dim comments As New List(Of String)
+            If File.Exists(SettingsFile) Then comments.AddRange(File.ReadAllLines(SettingsFile).Where(Function(l) l.StartsWith("#")))
+            File.WriteAllLines(SettingsFile, comments.Concat(_settings.Select(Function(s) s.Section & "|" & s.Key & "|" & s.Value & "|" & s.Description)).ToArray())
         End Sub
 
 #End Region

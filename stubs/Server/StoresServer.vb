@@ -6,8 +6,8 @@ Namespace StandIns.Server
     ''' <summary>
     ''' The stores server stand-in. Handle collects the parts of a multi-part upload (01, 02...) per
     ''' socket and request until its 03 message, then hands the whole request to the handler of its
-    ''' task module (one class per module: FastInit, FastAc, FastCm, FastStk, Proset, Jobs; a part-2
-    ''' module is added as one more file and one more Case in Dispatch).
+    ''' task module (one class per module: FastInit, FastAc, FastCm, FastStk, Proset, Jobs; the
+    ''' part-2 modules through Part2.Handle).
     ''' </summary>
     Public Class StoresServer
 
@@ -67,11 +67,12 @@ Namespace StandIns.Server
 
         ''' <summary>Hands the whole request to its module's handler.</summary>
         Private Shared Function Dispatch(ByVal c As ServerCall) As List(Of ServerReply)
+            Part2.EnsureTables()   ' the part-2 tables (ISSUE, STORES_ORDER ...) are known to every module and job
             If c.Code IsNot Nothing AndAlso c.Code.IsJob Then Return Jobs.Handle(c)
             Select Case c.ModuleName
                 Case "FASTISS", "FASTORD", "FASTRCT", "FASTCR", "FASTPL", "FASTADJ", "PORCV", "WARR"
-                    ' Part 2 of the stand-in.
-                    Return c.Refused(String.Format("{0} {1}/{2} not served yet", c.ModuleName, c.Cmd, c.Opt))
+                    ' Part 2 of the stand-in (Part2.vb and its module files).
+                    Return Part2.Handle(c)
             End Select
             If c.Code Is Nothing Then Return c.Refused(String.Format("Request {0} {1}/{2} not known to the server", c.ModuleName, c.Cmd, c.Opt))
             Select Case c.ModuleName

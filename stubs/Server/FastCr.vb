@@ -1,0 +1,233 @@
+' Stand-in for the stores server's FASTCR module: credits of issue items (get, add, change, batch,
+' description change) and the restocking fee. A credit puts its quantity back on hand. The CREDIT
+' record keeps the quantity and date; its descriptions, restocking fee and audit fields are kept
+' beside it in the data folder's CREDITNOTES.txt (one line a credit, fields separated by "|").
+Imports System.IO
+Imports TELTANORSystem.Databases
+
+Namespace StandIns.Server
+
+    ''' <summary>FASTCR: credits.</summary>
+    Public NotInheritable Class FastCr
+
+        Private Sub New()
+        End Sub
+
+        Public Const CreditSize As Integer = 337
+
+        Public Shared Function Handle(ByVal c As ServerCall) As List(Of ServerReply)
+            Select Case c.Cmd & "/" & c.Opt
+                Case "02/01" : Return GetCredits(c, False)
+                Case "02/02" : Return GetCredits(c, True)
+                Case "03/01" : Return AddChangeCredits(c, New List(Of String) From {c.Message}, True)
+                Case "03/03"
+                    If c.First.Status = "01" Then Return AddChangeCredits(c, New List(Of String) From {c.Message}, False)
+                    Return ChangeDescription(c)
+                Case "04/01" : Return AddChangeCredits(c, c.DataParts.Select(Function(p) If(p.Message, "")).ToList(), True)
+                Case "04/03" : Return AddChangeCredits(c, c.DataParts.Select(Function(p) If(p.Message, "")).ToList(), False)
+                Case "03/02" : Return GetRestockingFee(c)
+            End Select
+            Return c.Refused(String.Format("FASTCR {0}/{1} not known to the server", c.Cmd, c.Opt))
+        End Function
+
+        Public Shared ReadOnly Property Credits As RecordTable
+            Get
+                Part2.EnsureTables()
+                Return Tables.Open("CREDIT")
+            End Get
+        End Property
+
+#Region "Notes beside the CREDIT records"
+
+        Private Shared ReadOnly Property NotesFile As String
+            Get
+                Return StoresServer.DataFile("CREDITNOTES.txt")
+            End Get
+        End Property
+
+        Private Shared Function NoteKey(ByVal cr As STRSYS.CREDIT) As String
+            Return Part2.K(cr.WhNo, 2) & Part2.Yr2(cr.YrNo) & Part2.K(cr.IsNo, 6) & Part2.K(cr.LineNo, 4) & ServerText.D8(cr.DateStamp)
+        End Function
+
+        ''' <summary>The note fields of a credit: desc1, desc2, desc3, surcharge flag, restock flag, fee, audit id, audit date, audit time.</summary>
+        Private Shared Function ReadNote(ByVal cr As STRSYS.CREDIT) As String()
+            Dim key As String = NoteKey(cr)
+            If File.Exists(NotesFile) Then
+                For Each line As String In File.ReadAllLines(NotesFile)
+                    Dim f As String() = line.Split("|"c)
+                    If f.Length >= 10 AndAlso f(0) = key Then Return f.Skip(1).ToArray()
+                Next
+            End If
+            Return New String() {"", "", "", "N", "N", "0", "", "", "0"}
+        End Function
+
+        Private Shared Sub WriteNote(ByVal cr As STRSYS.CREDIT, ByVal fields As String())
+            Dim key As String = NoteKey(cr)
+            Dim lines As New List(Of String)
+            If File.Exists(NotesFile) Then lines.AddRange(File.ReadAllLines(NotesFile).Where(Function(l) Not l.StartsWith(key & "|")))
+            If fields IsNot Nothing Then lines.Add(key & "|" & String.Join("|", fields.Select(Function(s) If(s, "").Replace("|", " "))))
+            File.WriteAllLines(NotesFile, lines.ToArray())
+        End Sub
+
+        ''' <summary>Deletes the credits of an issue item and their notes (the issue item is being deleted).</summary>
+        Public Shared Sub DeleteCreditsOf(ByVal it As STRSYS.ISSUE_ITEM)
+            Dim t As RecordTable = Credits
+            For Each o As Object In t.Where(Function(x) t.Matches(x, New String() {it.WhNo, it.YrNo, it.IsNo, it.LineNo, ""})).ToList()
+                t.Delete(o)
+                WriteNote(CType(o, STRSYS.CREDIT), Nothing)
+            Next
+        End Sub
+
+#End Region
+
+#Region "Get"
+
+        ''' <summary>A credit in the client's 337-character layout.</summary>
+        Private Shared Function CreditText(ByVal dist As String, ByVal cr As STRSYS.CREDIT) As String
+            Dim itObj As Object = FastIss.FindItem(dist, cr.WhNo, cr.YrNo, cr.IsNo, cr.LineNo)
+            Dim it As STRSYS.ISSUE_ITEM = If(itObj Is Nothing, New STRSYS.ISSUE_ITEM(Rec.FileDataType), CType(itObj, STRSYS.ISSUE_ITEM))
+            Dim n As String() = ReadNote(cr)
+            Dim sb As New Text.StringBuilder
+            sb.Append(Part2.K(dist, 3)).Append(Part2.K(cr.WhNo, 2)).Append(ServerText.Year4(Part2.Yr2(cr.YrNo))).Append(Part2.K(cr.IsNo, 6)).Append(Part2.K(cr.LineNo, 4))
+            sb.Append(Part2.K(it.SkNo, 6)).Append(Part2.K(it.SiteNo, 4))
+            sb.Append(Part2.N2(cr.OrderAmt))
+            sb.Append(ServerText.L(n(0), 60)).Append(ServerText.L(n(1), 60)).Append(ServerText.L(n(2), 60))
+            sb.Append(Part2.N4(it.UnitPrice)).Append(ServerText.L(it.Acctclass, 50)).Append(Part2.N4(it.Surcharge))
+            sb.Append(ServerText.L(n(3), 1)).Append(ServerText.L(n(4), 1))
+            sb.Append(Part2.N2(ServerText.ToNum(n(5), 2)))
+            sb.Append(ServerText.D8(cr.DateStamp)).Append(ServerText.L(n(7), 8)).Append(ServerText.L(n(6), 4)).Append(ServerText.R0(n(8), 8))
+            Return sb.ToString()
+        End Function
+
+        ''' <summary>CreditsGetParms (29): dist, wh, YYYY, issue, line, stock, site — the credits of the issue (of the line, when given).</summary>
+        Private Shared Function GetCredits(ByVal c As ServerCall, ByVal ofItem As Boolean) As List(Of ServerReply)
+            Dim m As String = ServerText.L(c.Message, 29)
+            Dim dist As String = Part2.Txt(m, 0, 3), wh As String = Part2.Txt(m, 3, 2), fy As String = Part2.Txt(m, 5, 4)
+            Dim issueNo As String = Part2.Txt(m, 9, 6).Trim(), line As String = Part2.Txt(m, 15, 4).Trim()
+            If ofItem AndAlso ServerText.ToInt(line) = 0 Then Return c.Refused("Issue line missing")
+            Dim t As RecordTable = Credits
+            Dim hits As List(Of Object) = t.Where(Function(o) t.Matches(o, New String() {wh, fy, If(ServerText.ToInt(issueNo) = 0, "", issueNo), If(ServerText.ToInt(line) = 0, "", line), ""}))
+            Return c.DoneRecords(hits.Select(Function(o) CreditText(dist, CType(o, STRSYS.CREDIT))).ToList(), CreditSize, "No credits on file")
+        End Function
+
+#End Region
+
+#Region "Add and change"
+
+        ''' <summary>
+        ''' Each 337-character credit (ToAddRequestString) is added (its quantity must be no more than the
+        ''' item's net issue; it goes back on hand) or changed (the difference goes back on hand). The
+        ''' answer: 02 the item's credits (337 each), 03 the back issues of the stock item pending and resolved.
+        ''' </summary>
+        Private Shared Function AddChangeCredits(ByVal c As ServerCall, ByVal messages As List(Of String), ByVal adding As Boolean) As List(Of ServerReply)
+            Dim t As RecordTable = Credits
+            Dim touched As New List(Of STRSYS.ISSUE_ITEM)
+            Dim dist As String = ""
+            Dim pending As Double = 0
+            For Each msg As String In messages
+                For start As Integer = 0 To Math.Max(0, msg.TrimEnd().Length - 1) Step CreditSize
+                    Dim m As String = ServerText.Cut(msg, start, CreditSize)
+                    If m.Trim().Length = 0 Then Continue For
+                    dist = Part2.Txt(m, 0, 3)
+                    Dim wh As String = Part2.Txt(m, 3, 2), fy As String = Part2.Txt(m, 5, 4)
+                    Dim itObj As Object = FastIss.FindItem(dist, wh, fy, Part2.Txt(m, 9, 6), Part2.Txt(m, 15, 4))
+                    If itObj Is Nothing Then Return c.Refused("Issue item " & Part2.Txt(m, 9, 6).Trim() & "/" & Part2.Txt(m, 15, 4).Trim() & " not on file")
+                    Dim it As STRSYS.ISSUE_ITEM = CType(itObj, STRSYS.ISSUE_ITEM)
+                    Dim qty As Double = Part2.Num(m, 29, 2)
+                    Dim d As Date = Part2.DateOr(Part2.Dt(m, 309))
+                    Dim why As String = Part2.OutsideWindow(dist, wh, fy, 4, d)
+                    If why IsNot Nothing Then Return c.Refused(why)
+                    Dim cr As New STRSYS.CREDIT(Rec.FileDataType)
+                    cr.WhNo = Part2.K(wh, 2) : cr.YrNo = Part2.Yr2(fy) : cr.IsNo = Part2.K(it.IsNo, 6) : cr.LineNo = Part2.K(it.LineNo, 4) : cr.DateStamp = d
+                    Dim oldObj As Object = t.FindParts(New String() {cr.WhNo, cr.YrNo, cr.IsNo, cr.LineNo, ServerText.D8(d)})
+                    Dim oldQty As Double = If(oldObj Is Nothing, 0, CType(oldObj, STRSYS.CREDIT).OrderAmt)
+                    Dim newQty As Double = If(adding, oldQty + qty, qty)
+                    Dim delta As Double = newQty - oldQty
+                    If adding AndAlso qty <= 0 Then Return c.Refused("Credit quantity must be greater than zero")
+                    If Not adding AndAlso oldObj Is Nothing Then Return c.Refused("The credit of " & d.ToString("MM/dd/yyyy") & " is not on file")
+                    If newQty < 0 Then Return c.Refused("Credit quantity cannot be negative")
+                    If delta > FastIss.NetIssued(it) + 0.000001 Then Return c.Refused(String.Format("Credit quantity {0:0.00} is more than the {1:0.00} available for credit", delta, FastIss.NetIssued(it)))
+                    cr.OrderAmt = newQty
+                    If newQty = 0 Then
+                        t.Delete(cr)
+                        WriteNote(cr, Nothing)
+                    Else
+                        t.Put(cr)
+                        Dim note As String() = {Part2.Txt(m, 41, 60).TrimEnd(), Part2.Txt(m, 101, 60).TrimEnd(), Part2.Txt(m, 161, 60).TrimEnd(),
+                                                Part2.Txt(m, 295, 1), Part2.Txt(m, 296, 1), Part2.Num(m, 297, 2).ToString("0.00", Globalization.CultureInfo.InvariantCulture),
+                                                ServerText.L(Part2.User(), 4).TrimEnd(), ServerText.D8(Date.Today), Part2.NowTime().ToString()}
+                        WriteNote(cr, note)
+                    End If
+                    it.CreditAmt += delta
+                    it.OprIdChg = Part2.User() : it.DateChged = Date.Today : it.TimeStamp = Part2.NowTime()
+                    FastIss.Items.Change(it)
+                    Dim skObj As Object = FastIss.StockOf(it)
+                    If skObj IsNot Nothing Then
+                        Dim sk As STRSYS.STOCK = CType(skObj, STRSYS.STOCK)
+                        sk.Credits += delta
+                        Part2.SaveStock(sk)
+                        pending = FastRct.PendingBackIssues(sk)
+                    End If
+                    If Not touched.Any(Function(x) x.IsNo = it.IsNo AndAlso x.LineNo = it.LineNo) Then touched.Add(it)
+                Next
+            Next
+            If touched.Count = 0 Then Return c.Refused("No credit sent")
+            Dim texts As New List(Of String)
+            For Each it As STRSYS.ISSUE_ITEM In touched
+                Dim i As STRSYS.ISSUE_ITEM = it
+                texts.AddRange(t.Where(Function(o) t.Matches(o, New String() {i.WhNo, i.YrNo, i.IsNo, i.LineNo, ""})).Select(Function(o) CreditText(dist, CType(o, STRSYS.CREDIT))))
+            Next
+            Dim r As New List(Of ServerReply)
+            For Each s As String In texts
+                r.Add(c.Reply("02", s, 1, CreditSize))
+            Next
+            r.Add(c.Reply("03", Part2.N2(pending) & Part2.N2(0)))
+            Return r
+        End Function
+
+        ''' <summary>
+        ''' The credit of the 517-character request (the add layout to the credit date, audit date, id,
+        ''' time, then the three new descriptions) gets the new descriptions.
+        ''' </summary>
+        Private Shared Function ChangeDescription(ByVal c As ServerCall) As List(Of ServerReply)
+            Dim m As String = ServerText.L(c.Message, 517)
+            Dim cr As New STRSYS.CREDIT(Rec.FileDataType)
+            cr.WhNo = Part2.K(Part2.Txt(m, 3, 2), 2) : cr.YrNo = Part2.Yr2(Part2.Txt(m, 5, 4)) : cr.IsNo = Part2.K(Part2.Txt(m, 9, 6), 6) : cr.LineNo = Part2.K(Part2.Txt(m, 15, 4), 4)
+            cr.DateStamp = Part2.Dt(m, 309)
+            Dim o As Object = Credits.FindParts(New String() {cr.WhNo, cr.YrNo, cr.IsNo, cr.LineNo, ServerText.D8(cr.DateStamp)})
+            If o Is Nothing Then Return c.Refused("Credit not on file")
+            Dim n As String() = ReadNote(cr)
+            n(0) = Part2.Txt(m, 337, 60).TrimEnd() : n(1) = Part2.Txt(m, 397, 60).TrimEnd() : n(2) = Part2.Txt(m, 457, 60).TrimEnd()
+            n(6) = ServerText.L(Part2.User(), 4).TrimEnd() : n(7) = ServerText.D8(Date.Today) : n(8) = Part2.NowTime().ToString()
+            WriteNote(cr, n)
+            Return c.Done()
+        End Function
+
+#End Region
+
+#Region "Restocking fee"
+
+        ''' <summary>
+        ''' dist, wh, YYYY, issue, line, stock, site, issue qty (41): the key, then the restocking fees
+        ''' of the warehouse parameters, the stock class and the stock item (each where its indicator is
+        ''' Y) and their total (77).
+        ''' </summary>
+        Private Shared Function GetRestockingFee(ByVal c As ServerCall) As List(Of ServerReply)
+            Dim m As String = ServerText.L(c.Message, 41)
+            Dim dist As String = Part2.Txt(m, 0, 3), wh As String = Part2.Txt(m, 3, 2), fy As String = Part2.Txt(m, 5, 4)
+            Dim skObj As Object = Part2.FindStock(dist, wh, fy, Part2.Txt(m, 19, 6))
+            If skObj Is Nothing Then Return c.Refused("Stock item " & Part2.Txt(m, 19, 6).Trim() & " not on file")
+            Dim sk As STRSYS.STOCK = CType(skObj, STRSYS.STOCK)
+            Dim parms As Object = Part2.WhParms(dist, wh, fy)
+            Dim sc As Object = Tables.Open("STOCK_CLASS").FindParts(New String() {dist, wh, sk.ScNo})
+            Dim whFee As Double = If(parms IsNot Nothing AndAlso Rec.Str(parms, "RestockFeeInd") = "Y", Rec.Dbl(parms, "RestockFee"), 0)
+            Dim scFee As Double = If(sc IsNot Nothing AndAlso Rec.Str(sc, "RestockFeeInd") = "Y", Rec.Dbl(sc, "RestockFee"), 0)
+            Dim skFee As Double = If(If(sk.RestockFeeInd, "").Trim() = "Y", sk.RestockFee, 0)
+            Return c.Done(m.Substring(0, 29) & Part2.N2(whFee) & Part2.N2(scFee) & Part2.N2(skFee) & Part2.N2(whFee + scFee + skFee))
+        End Function
+
+#End Region
+
+    End Class
+
+End Namespace
