@@ -111,7 +111,7 @@ Partial Class frmFYControlInfo
         Me.pnlSearchParms.Controls.Add(Me.qdtEnd_9)
         Me.pnlSearchParms.Controls.Add(Me.pnlAudit)
         Me.pnlSearchParms.Curvature = 10
-        Me.pnlSearchParms.Location = New System.Drawing.Point(31, 60)
+        Me.pnlSearchParms.Location = New System.Drawing.Point(31, 96)
         Me.pnlSearchParms.Name = "pnlSearchParms"
         Me.pnlSearchParms.Padding = New System.Windows.Forms.Padding(10)
         Me.pnlSearchParms.Size = New System.Drawing.Size(557, 470)
@@ -734,7 +734,7 @@ Partial Class frmFYControlInfo
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(620, 545)
+        Me.ClientSize = New System.Drawing.Size(620, 585)
         Me.Controls.Add(Me.pnlSearchParms)
         Me.Name = "frmFYControlInfo"
         Me.Text = "FY Control Maintenance"

@@ -249,6 +249,14 @@ Public Class frmMain
         SaveSettings()
     End Sub
 
+    ''' <summary>
+    ''' Mono validates the children of a window when it closes; the hidden search controls are
+    ''' left out, so a field of a task that is not shown cannot keep the window open.
+    ''' </summary>
+    Public Overrides Function ValidateChildren() As Boolean
+        Return MyBase.ValidateChildren(ValidationConstraints.Selectable Or ValidationConstraints.Visible)
+    End Function
+
     Private Shared Sub SetWaitMessage(ByVal msg As String)
         Try
             frmWait.WaitMessage = msg
@@ -364,7 +372,7 @@ Public Class frmMain
     Private Function GetExpandedNodeTags() As String
         Dim tags As New List(Of String)
         CollectExpandedTags(treeAP.Nodes, tags)
-        Return String.Join("|", tags.ToArray())
+        Return String.Join(",", tags.ToArray())
     End Function
 
     Private Shared Sub CollectExpandedTags(ByVal nodes As TreeNodeCollection, ByVal tags As List(Of String))
@@ -380,7 +388,7 @@ Public Class frmMain
     Private Sub RestoreTreeState()
         Try
             If Not String.IsNullOrEmpty(SettingsExpandedNodes) Then
-                For Each tag As String In Split(SettingsExpandedNodes, "|")
+                For Each tag As String In Split(SettingsExpandedNodes, ",")
                     Dim tn As TreeNode = getNodeFromTag(treeAP, tag)
                     If tn IsNot Nothing Then tn.Expand()
                 Next

@@ -82,7 +82,6 @@ Namespace QSSSystem.QSSNetBase
             _MainProgressBarMode = MainProgressBarMode
             _DisplayMode = DisplayMode
             _DataAccessModePanel.Text = ModeText(DisplayMode)
-            _UserPanel.Text = TELTANORSystem.TELTANORNetBase.TELTANORClass.UserName & "  DI " & TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo & "  FY " & TELTANORSystem.TELTANORNetBase.TELTANORClass.UserYear
             _Timer.Interval = 1000
             UpdateClock()
             _Timer.Start()
@@ -105,7 +104,9 @@ Namespace QSSSystem.QSSNetBase
             UpdateClock()
         End Sub
 
+        ''' <summary>Shows the signed-on user and the time (the user is read again, as a form may be set up before sign-on).</summary>
         Private Sub UpdateClock()
+            _UserPanel.Text = TELTANORSystem.TELTANORNetBase.TELTANORClass.UserName & "  DI " & TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo & "  FY " & TELTANORSystem.TELTANORNetBase.TELTANORClass.UserYear
             _ClockPanel.Text = Now.ToString("MM/dd/yyyy hh:mm tt")
         End Sub
 #End Region

@@ -27,6 +27,7 @@ Namespace StandIns.Server
                 Case "GetUpdatedStockQuantityInfo" : Return GetStockQuantityInfo(c, True)
                 Case "GetStockSurchargeInfo" : Return GetStockSurchargeInfo(c)
                 Case "ValidateStockSecurity" : Return ValidateStockSecurity(c)
+                Case "GetStockTrackingInfo", "GetTransactionDetailInfo", "GetTransactionDetailInfoForGridOutput" : Return FastTrk.Handle(c)
             End Select
             Return c.Refused(c.Code.Name & " not served yet")
         End Function

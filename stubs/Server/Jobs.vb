@@ -1,7 +1,7 @@
 ' Stand-in for the stores server's job requests (FASTRPT reports, pick-list generation and
 ' autofill, back-issue posting, global issue delete, FY1200 year end): each is answered with the
-' next job number and kept in the data folder's job log (JOBLOG.txt); the batch host that would
-' run the jobs is not rebuilt.
+' next job number and kept in the data folder's job log (JOBLOG.txt); the pick-list, back-issue,
+' issue-delete and year-end jobs do their work at once, the report host is not rebuilt.
 Imports System.IO
 
 Namespace StandIns.Server
@@ -32,6 +32,13 @@ Namespace StandIns.Server
                     If ServerText.ToInt(pl) = 0 Then pl = ServerText.R0(FastCm.TakeNextNumber(dist, fy, "PL"), 6)
                     prefix = ServerText.R0(pl, 6)
                     script.Add("PICK LIST " & prefix & "  DISTRICT " & dist & "  WH " & ServerText.Cut(m, 3, 2) & "  FY " & fy)
+                    script.Add("LINES ON PICK LIST: " & FastPl.GeneratePickList(m, prefix))
+                Case "AutofillPickList"
+                    script.Add("PICK-LIST LINES FILLED: " & FastPl.AutofillPickList(m))
+                Case "AutoPostBI"
+                    script.Add("BACK-ISSUE LINES POSTED: " & FastIss.AutoPostBackIssues(m))
+                Case "GlobalDeleteIssue"
+                    script.Add("ISSUES DELETED: " & FastIss.GlobalDeleteIssues(m))
                 Case "LaunchFYEndJobFY1200"
                     Dim dist As String = ServerText.Cut(m, 0, 3), wh As String = ServerText.Cut(m, 9, 2)
                     Dim fromFY As String = ServerText.Cut(m, 12, 4), toFY As String = ServerText.Cut(m, 16, 4)

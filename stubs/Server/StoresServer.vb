@@ -39,11 +39,9 @@ Namespace StandIns.Server
                     If _pending.TryGetValue(uploadKey, parts) Then
                         _pending.Remove(uploadKey)
                         parts.Add(req)
-                    ElseIf code IsNot Nothing AndAlso code.Form = "M" Then
-                        ' The end of an upload that was already answered (PerformBudgetCheckConsolidated
-                        ' sends its 03 twice): nothing is pending, so nothing is answered.
-                        Return New List(Of ServerReply)
                     Else
+                        ' A 03 with nothing pending (PerformBudgetCheckConsolidated sends its 03 twice)
+                        ' is a whole request of its own and is answered like one.
                         parts = New List(Of ServerRequest) From {req}
                     End If
                 Case Else

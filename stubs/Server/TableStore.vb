@@ -226,52 +226,28 @@ Namespace StandIns.Server
             RecordType = def.RecordType()
             If RecordType Is Nothing Then Throw New InvalidOperationException("No record structure " & def.FullName)
             _file = Path.Combine(folder, def.FullName & ".dat")
-            Load(folder)
+            Load()
         End Sub
 
-        ''' <summary>
-        ''' Reads the table file. When a table has no file yet, it is written once from its seed file
-        ''' (seed\DB.RECORD.txt, one record a line as Field=Value|Field=Value), so the seed data stays
-        ''' readable whatever the record widths.
-        ''' </summary>
-        Private Sub Load(ByVal folder As String)
+        ''' <summary>The table file's comment lines ("#" first), kept when the table is written back.</summary>
+        Private ReadOnly _comments As New List(Of String)
+
+        ''' <summary>Reads the table file (a table without its file has no records yet).</summary>
+        Private Sub Load()
             Records.Clear()
-            If File.Exists(_file) Then
-                For Each line As String In File.ReadAllLines(_file)
-                    If line.Trim().Length = 0 Then Continue For
+            _comments.Clear()
+            If Not File.Exists(_file) Then Exit Sub
+            For Each line As String In File.ReadAllLines(_file)
+                If line.StartsWith("#") Then
+                    _comments.Add(line)
+                ElseIf line.Trim().Length > 0 Then
                     Records.Add(Rec.FromText(RecordType, line, Rec.FileDataType))
-                Next
-                Exit Sub
-            End If
-            Dim seed As String = Path.Combine(Path.Combine(folder, "seed"), Def.FullName & ".txt")
-            If Not File.Exists(seed) Then Exit Sub
-            For Each line As String In File.ReadAllLines(seed)
-                If line.Trim().Length = 0 OrElse line.TrimStart().StartsWith("#") Then Continue For
-                Records.Add(FromSeedLine(line))
-            Next
-            Sort()
-            Save()
-        End Sub
-
-        Private Function FromSeedLine(ByVal line As String) As Object
-            Dim o As Object = Rec.NewRecord(RecordType)
-            For Each pair As String In line.Split("|"c)
-                Dim eq As Integer = pair.IndexOf("="c)
-                If eq < 1 Then Continue For
-                Dim name As String = pair.Substring(0, eq).Trim()
-                Dim value As String = pair.Substring(eq + 1)
-                Dim paren As Integer = name.IndexOf("("c)
-                If paren > 0 Then
-                    Rec.SetItem(o, name.Substring(0, paren), CInt(name.Substring(paren + 1).TrimEnd(")"c)), value)
-                Else
-                    Rec.SetVal(o, name, value)
                 End If
             Next
-            Return o
-        End Function
+        End Sub
 
         Public Sub Save()
-            Dim lines As New List(Of String)
+            Dim lines As New List(Of String)(_comments)
             For Each o As Object In Records
                 lines.Add(Rec.ToText(o, Rec.FileDataType))
             Next
