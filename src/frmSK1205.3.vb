@@ -7,7 +7,7 @@ Partial Public Class frmSK1205
 
     Private Sub PeformStartupChores()
         SetupToolbarAndMenus()
-        _SSManager = New QSSStatusStripManager(Me)
+        _SSManager = New TELTANORSystem.TELTANORNetBase.TELTANORStatusStripManager(Me)
         modGlobal.ChangeDatePickerStyle(Me, QSSEnumerations.QSSDatePickerStyle.Standard)
         _SSManager.SetUpStatusStrips(True, True, True, False, False, False, True, True, True, QSSEnumerations.QSSStatusStripMode.Standard, QSSEnumerations.DATA_FORM_MODE.VIEW_MODE)
         PopulateFYProcessing()

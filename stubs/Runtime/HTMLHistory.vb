@@ -68,12 +68,6 @@ Namespace TELTANORSystem.TELTANORNetBase
             End SyncLock
         End Function
 
-        Public ReadOnly Property TRXCode() As String
-            Get
-                Return _TRXCode
-            End Get
-        End Property
-
         ''' <summary>Whether pages of this template can be put out as a grid (transaction details can).</summary>
         Public ReadOnly Property GridFlag() As Boolean
             Get

@@ -22,7 +22,6 @@ Namespace TELTANORSystem.TELTANORNetBase
         Private ReadOnly _ClientServerStatusCallBacks As New List(Of TELTANORClientServerStatusCallBack)
         Private ReadOnly _Terminators As New List(Of Form)
         Private ReadOnly _IconCache As New Dictionary(Of String, Icon)(StringComparer.OrdinalIgnoreCase)
-        Private _LastStatus As String = ""
         Private _ProgressForm As TELTANORProgressForm = Nothing
 
         ''' <summary>The hidden control, one per UI thread, whose message queue carries the server answers.</summary>
@@ -265,21 +264,13 @@ Namespace TELTANORSystem.TELTANORNetBase
 #End Region
 
 #Region "Status and progress display"
-        ''' <summary>Shows a message on the main form's status strip (and keeps it as the last status).</summary>
+        ''' <summary>Shows a message on the main form's status strip.</summary>
         Public Sub ShowStatus(ByVal message As String)
-            _LastStatus = If(message, "")
             Dim f As Form = TELTANORClass.MainForm
             If f IsNot Nothing AndAlso Not f.IsDisposed Then
-                TELTANORStatusStripManager.SetStatusMessage(f, _LastStatus)
+                TELTANORStatusStripManager.SetStatusMessage(f, If(message, ""))
             End If
         End Sub
-
-        ''' <summary>The last message given to ShowStatus.</summary>
-        Public ReadOnly Property LastStatus() As String
-            Get
-                Return _LastStatus
-            End Get
-        End Property
 
         ''' <summary>Shows (or updates) the start-up progress display: title, message and percentage.</summary>
         Public Sub ShowProgress(ByVal title As String, ByVal message As String, ByVal percent As Integer)

@@ -1,0 +1,20 @@
+Imports TELTANORSystem.GUI.Controls
+
+''' <summary>The issue jobs (ISUPDT): find, add, extend, delete, copy an issue and cancel an item.</summary>
+Public Class IssueTests
+
+    <Fact>
+    Public Sub Explore()
+        Dim s As String = App.Run(Function()
+                                      App.OpenTask("ISUPDT")
+                                      Dim ctrl As TalveVo.ucIssuesSearch = CType(App.Main.CurrVisibleSearchControl, TalveVo.ucIssuesSearch)
+                                      App.Type(App.Find(Of Control)(ctrl, "txtIssueNo"), "000001")
+                                      App.Click(App.Main, "tsbSearch")
+                                      Dim g As TELTANORGridNET = App.Find(Of TELTANORGridNET)(ctrl, "grdSearchResults")
+                                      Process.Start("import", "-window root /tmp/tc/search.png").WaitForExit()
+                                      Return g.Rows.Count & " " & App.Find(Of Control)(ctrl, "lblOrderDescription").Text & " | " & App.AllMessages()
+                                  End Function)
+        Assert.Equal("", s)
+    End Sub
+
+End Class
