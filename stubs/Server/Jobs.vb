@@ -36,9 +36,11 @@ Namespace StandIns.Server
                 Case "AutofillPickList"
                     script.Add("PICK-LIST LINES FILLED: " & FastPl.AutofillPickList(m))
                 Case "AutoPostBI"
-                    script.Add("BACK-ISSUE LINES POSTED: " & FastIss.AutoPostBackIssues(m))
+                    ' Report flag (149): 1 report only, 2 update and report.
+                    If ServerText.Cut(m, 149, 1) = "2" Then script.Add("BACK-ISSUE LINES POSTED: " & FastIss.AutoPostBackIssues(m)) Else script.Add("REPORT ONLY: NO BACK ISSUES POSTED")
                 Case "GlobalDeleteIssue"
-                    script.Add("ISSUES DELETED: " & FastIss.GlobalDeleteIssues(m))
+                    ' Report flag (91): 1 report only, 2 update and report.
+                    If ServerText.Cut(m, 91, 1) = "2" Then script.Add("ISSUES DELETED: " & FastIss.GlobalDeleteIssues(m)) Else script.Add("REPORT ONLY: NO ISSUES DELETED")
                 Case "LaunchFYEndJobFY1200"
                     Dim dist As String = ServerText.Cut(m, 0, 3), wh As String = ServerText.Cut(m, 9, 2)
                     Dim fromFY As String = ServerText.Cut(m, 12, 4), toFY As String = ServerText.Cut(m, 16, 4)

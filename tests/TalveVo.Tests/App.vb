@@ -212,9 +212,9 @@ Public NotInheritable Class App
     Public Shared Sub Type(ByVal box As Control, ByVal value As String)
         box.Focus()
         box.Text = value
-        Dim m As MethodInfo = GetType(Control).GetMethod("NotifyValidating", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Dim cancel As Boolean = CBool(m.Invoke(box, Nothing))
-        If Not cancel Then GetType(Control).GetMethod("NotifyValidated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, Nothing)
+        Dim e As New System.ComponentModel.CancelEventArgs()
+        GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, New Object() {e})
+        If Not e.Cancel Then GetType(Control).GetMethod("OnValidated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, New Object() {EventArgs.Empty})
     End Sub
 
     ''' <summary>Selects the node of a task (or report) in the application tree, as a click does.</summary>
