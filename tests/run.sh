@@ -7,7 +7,7 @@ dotnet build tests/TalveVo.Tests/TalveVo.Tests.vbproj -nologo -v q -clp:ErrorsOn
 packages=${NUGET_PACKAGES:-$HOME/.nuget/packages}
 runner=$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 out=$(mktemp)
-MONO_IOMAP=all xvfb-run -a mono "$runner" tests/TalveVo.Tests/bin/Debug/net48/TalveVo.Tests.dll \
+MONO_IOMAP=all timeout 2400 xvfb-run -a mono "$runner" tests/TalveVo.Tests/bin/Debug/net48/TalveVo.Tests.dll \
     -nologo -noshadow -parallel none 2>&1 | tee "$out"
 rc=$?
 line=$(grep -E "Total: [0-9]+" "$out" | tail -1)

@@ -112,13 +112,17 @@ Public NotInheritable Class App
     Public Shared Function Run(Of T)(ByVal func As Func(Of T)) As T
         Dim result As T = Nothing
         Dim failure As Exception = Nothing
-        Main.Invoke(New MethodInvoker(Sub()
-                                          Try
-                                              result = func()
-                                          Catch ex As Exception
-                                              failure = ex
-                                          End Try
-                                      End Sub))
+        Dim done As IAsyncResult = Main.BeginInvoke(New MethodInvoker(Sub()
+                                                                          Try
+                                                                              result = func()
+                                                                          Catch ex As Exception
+                                                                              failure = ex
+                                                                          End Try
+                                                                      End Sub))
+        If Not done.AsyncWaitHandle.WaitOne(TimeSpan.FromSeconds(120)) Then
+            Throw New TimeoutException("Step did not finish within 120 s; messages: " & AllMessages())
+        End If
+        Main.EndInvoke(done)
         If failure IsNot Nothing Then Throw New Exception("Step failed: " & failure.Message, failure)
         Return result
     End Function

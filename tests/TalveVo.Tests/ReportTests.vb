@@ -1,6 +1,7 @@
 Imports System.IO
 Imports System.Reflection
-Imports System.Text.RegularExpressions
+Imports TELTANORSystem.Databases
+Imports TELTANORSystem.TELTANORNetBase
 
 ''' <summary>
 ''' The report request forms and the job forms, opened from the application tree: the parameters are
@@ -85,7 +86,104 @@ Public Class ReportTests
 
 #End Region
 
+#Region "Jobs"
+
+    <Fact>
+    Public Sub GeneratePickListPutsTheIssueOnThePickList()
+        Dim issue As String = AddIssue("TF PL0100", 1, 0, "N")
+        GeneratePickList("700001", issue)
+        Assert.Contains(TableLines("PL_ITEM"), Function(l) l.StartsWith("0010127700001" & issue))
+    End Sub
+
+    <Fact>
+    Public Sub AutofillFillsThePickListLines()
+        Dim issue As String = AddIssue("TF PL1200", 2, 0, "N")
+        GeneratePickList("700002", issue)
+        Submit("PL1200", Sub(f) Type(App.Find(Of Control)(f, "txtPL_1"), "700002"))
+        Dim line As String = TableLines("PL_ITEM").First(Function(l) l.StartsWith("0010127700002" & issue))
+        Assert.Equal("00000002000+", line.Substring(85, 12))
+    End Sub
+
+    <Fact>
+    Public Sub PostBackIssuesPostsTheOutstandingQuantity()
+        Dim issue As String = AddIssue("TF BI1200", 1, 2, "N")
+        Submit("BI1200", Sub(f)
+                             Type(App.Find(Of Control)(f, "txtIssueNoFrom"), issue)
+                             Type(App.Find(Of Control)(f, "txtIssueNoTo"), issue)
+                             App.Find(Of ComboBox)(f, "cmbReportOptions").SelectedIndex = 1
+                         End Sub)
+        Dim line As String = TableLines("BACK_ISSUE").First(Function(l) l.StartsWith("0127" & issue))
+        Assert.Equal("C", line.Substring(20, 1))
+    End Sub
+
+    <Fact>
+    Public Sub GlobalDeleteRemovesThePendingIssue()
+        Dim issue As String = AddIssue("TF IA1100", 1, 0, "P")
+        App.DialogHandler = Function(d)
+                                If d.Name <> "frmIA1200Login" Then Return False
+                                For i As Integer = 1 To 3
+                                    App.Find(Of Control)(d, "txtPass_" & i).Text = "SECRET"
+                                Next
+                                App.Find(Of Button)(d, "btnOK").PerformClick()
+                                Return True
+                            End Function
+        Try
+            Submit("IA1100", Sub(f)
+                                 Type(App.Find(Of Control)(f, "txtIssueNoFrom"), issue)
+                                 Type(App.Find(Of Control)(f, "txtIssueNoTo"), issue)
+                                 App.Find(Of CheckBox)(f, "chkPending_1").Checked = True
+                                 App.Find(Of ComboBox)(f, "cmbReportOptions").SelectedIndex = 1
+                             End Sub)
+        Finally
+            App.DialogHandler = Nothing
+        End Try
+        Assert.DoesNotContain(TableLines("ISSUE"), Function(l) l.StartsWith("0010127" & issue))
+    End Sub
+
+#End Region
+
 #Region "Helpers"
+
+    ''' <summary>The lines of a STRSYS table's data file.</summary>
+    Private Shared Function TableLines(ByVal table As String) As String()
+        Return File.ReadAllLines(Path.Combine(App.DataFolder, "STRSYS." & table & ".dat"))
+    End Function
+
+    ''' <summary>Generates pick list pl for one issue through the Generate Pick Lists form.</summary>
+    Private Shared Sub GeneratePickList(ByVal pl As String, ByVal issue As String)
+        Submit("PL0100", Sub(f)
+                             Type(App.Find(Of Control)(f, "txtPickListNumber"), pl)
+                             Type(App.Find(Of Control)(f, "txtIssueNumberFrom"), issue)
+                             Type(App.Find(Of Control)(f, "txtIssueNumberTo"), issue)
+                         End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Adds an issue of stock item 000101 (warehouse 01, FY 2027) through the program's own issue
+    ''' request, with qty issued, backIssued on back issue and level-1 approval flag approval; returns its number.
+    ''' </summary>
+    Private Shared Function AddIssue(ByVal desc As String, ByVal qty As Double, ByVal backIssued As Double, ByVal approval As String) As String
+        WaitForTree()
+        Return App.Run(Function()
+                           Dim proxy As TELTANORSocketProxy = CType(GetType(TalveVo.frmMain).Assembly.GetType("TalveVo.EntryPoint").GetField("_MySocketProxy", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), TELTANORSocketProxy)
+                           Dim iss As New STRSYS.ISSUE(proxy.ServerDataType)
+                           iss.DiNo = "001" : iss.WhNo = "01" : iss.YrNo = "27" : iss.No = "000000" : iss.SiDist = "001" : iss.SiteNo = "0101"
+                           iss.Desc = desc : iss.DateStamp = Date.Today : iss.GlMode = "E" : iss.AcctControl = "N"
+                           iss.ApprFlag = New String() {approval, "N", "N"}
+                           Dim it As New STRSYS.ISSUE_ITEM(proxy.ServerDataType)
+                           it.LineNo = "0001" : it.SkDiNo = "001" : it.SkWhNo = "01" : it.SkYrNo = "27" : it.SkNo = "000101"
+                           it.SiDist = "001" : it.SiteNo = "0101" : it.Acctclass = "100110410000" : it.Status = "O"
+                           it.OrderAmt = qty : it.UnitPrice = 4.462
+                           Dim item As New TalveVo.MasterfileBroker.ISSUE_ITEMRecord(it)
+                           item.QtyBackIssued = backIssued : item.BIFlag = backIssued > 0
+                           Dim rec As New TalveVo.MasterfileBroker.ISSUERecord(iss)
+                           rec.ItemRecords = New TalveVo.MasterfileBroker.ISSUE_ITEMRecord() {item}
+                           Dim r As TalveVo.MasterfileBroker.MasterfileAddChangeDeleteResult = TalveVo.MasterfileBroker.AddChangeIssueRecord(proxy, rec, New TalveVo.MasterfileBroker.ISSUERecord(), TalveVo.MasterfileBroker.MasterfileCommitOperation.Add)
+                           If Not r.IsSuccessful Then Throw New InvalidOperationException(r.ServerMessage)
+                           Return CType(r.UpdatedOrAddedOrDeletedRecord, TalveVo.MasterfileBroker.ISSUERecord).IssueNo
+                       End Function)
+    End Function
+
 
     Private Shared Function LogLines() As String()
         Dim log As String = Path.Combine(App.DataFolder, "JOBLOG.txt")
