@@ -30,7 +30,7 @@ Public Class FavoritesManager
         _mySLO = New SerializedObjectSaver(EntryPoint._MySocketProxy)
         Dim strFavListBuffer As String = _mySLO.RetrieveSerializedObject("FAVMAN", CInt(SettingsFavoritesManagerSavedBytesCount))
         If String.IsNullOrEmpty(strFavListBuffer) = False Then
-            Static FavDir As String = TELTANORPathDataIXSARIXUser & "\Data\"
+            Dim FavDir As String = TELTANORPathDataIXSARIXUser & "\Data\"
             Dim fileName As String = FavDir & "FavoritesManager.fav"
             Dim fs As FileStream
             Try
@@ -38,7 +38,7 @@ Public Class FavoritesManager
             Catch ex As Exception
                 Exit Sub
             End Try
-            Dim byData() As Byte = System.Text.Encoding.Default.GetBytes(strFavListBuffer)
+            Dim byData() As Byte = strFavListBuffer.Select(Function(ch) CByte(Asc(ch))).ToArray()
             Try
                 fs.Write(byData, 0, byData.Length)
             Catch ex As Exception

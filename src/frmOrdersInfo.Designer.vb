@@ -19,7 +19,7 @@ Partial Class frmOrdersInfo
         Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.QssPanel1 = New QSSSystem.GUI.Controls.QSSPanel()
+        Me.QssPanel1 = New TELTANORSystem.GUI.Controls.TELTANORPanel()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.txtTax = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
         Me.Label2 = New System.Windows.Forms.Label()

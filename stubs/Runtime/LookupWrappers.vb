@@ -26,7 +26,7 @@ Namespace TELTANORSystem.TELTANORNetBase
             Return 0
         End Function
 
-        ''' <summary>The account chosen in the lookup ("" until one is chosen).</summary>
+        ''' <summary>The account chosen in the lookup, without its delimiters as the account boxes' FormatAcct takes it ("" until one is chosen).</summary>
         Public Shared ReadOnly Property AccountReturned() As String
             Get
                 Return _AccountReturned
@@ -46,7 +46,7 @@ Namespace TELTANORSystem.TELTANORNetBase
             Next
             _Window = New TELTANORLookupForm("Account Lookup", New String() {"Account", "Status", "Budget", "Balance"}, rows, startAccount)
             AddHandler _Window.ItemChosen, Sub(key As String)
-                                               If Not DontReturnAcct Then _AccountReturned = key
+                                               If Not DontReturnAcct Then _AccountReturned = New String(key.Where(Function(ch) Char.IsLetterOrDigit(ch)).ToArray())
                                            End Sub
             _Window.Show()
         End Sub

@@ -68,8 +68,11 @@ Public NotInheritable Class App
             Dim watchdog As New Thread(AddressOf AnswerDialogs)
             watchdog.IsBackground = True
             watchdog.Start()
-            ' Let the start-up work of the shown window finish.
-            Run(Sub() Application.DoEvents())
+            ' The window is shown while its Load still pumps messages: wait for the application tree.
+            Do Until Run(Function() Find(Of TreeView)(_main, "treeAP").Nodes.Count > 0)
+                If Now > until Then Throw New InvalidOperationException("The application tree did not load")
+                Thread.Sleep(200)
+            Loop
         End SyncLock
     End Sub
 

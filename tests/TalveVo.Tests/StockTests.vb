@@ -4,6 +4,25 @@ Imports TELTANORSystem.GUI.Controls
 Public Class StockTests
 
     <Fact>
+    Public Sub Tree()
+        Dim s As String = App.Run(Function()
+                                      Dim tree As TreeView = App.Find(Of TreeView)(App.Main, "treeAP")
+                                      Dim sb As New Text.StringBuilder
+                                      Dim walk As Action(Of TreeNodeCollection, Integer) = Nothing
+                                      walk = Sub(ns, d)
+                                                 For Each n As TreeNode In ns
+                                                     Dim ln = TryCast(n, TalveVo.LinkNode)
+                                                     sb.AppendLine(New String(" "c, d) & n.Text & " | " & n.GetType().Name & " | " & If(ln Is Nothing, "", "[" & ln.ModuleOrTaskName & "]"))
+                                                     walk(n.Nodes, d + 1)
+                                                 Next
+                                             End Sub
+                                      walk(tree.Nodes, 0)
+                                      Return sb.ToString()
+                                  End Function)
+        Assert.Equal("", s)
+    End Sub
+
+    <Fact>
     Public Sub Explore()
         Dim s As String = App.Run(Function()
                                       App.OpenTask("SKUPDT")
