@@ -120,6 +120,7 @@ Leave:
         Loop
         _IsProcessing = True
         _IsValidating = True
+        _addReceiptRecordForPurchasingResult = New AddReceiptToPurchasingResult
 
         ' First pass validates only. Nothing is committed unless this pass ends with Succeeded
         ' set.

@@ -287,7 +287,7 @@ Partial Public Class MasterfileBroker
     End Function
 
     ''' <summary>
-    ''' Status 03 carries the values; 04 (none on file) leaves recs as they were.
+    ''' Status 03 carries the values (odometers: the year's odometers exist); 04 (none on file) leaves recs as they were.
     ''' </summary>
     Private Shared Sub ProcessGetOdometersOrProgOptions(ByVal sender As Object, ByRef MH As MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As ServerRequestStatus)
         Try
@@ -297,6 +297,7 @@ Partial Public Class MasterfileBroker
             If MH.strStatus = STR_03 AndAlso Not String.IsNullOrEmpty(strInfo) Then
                 If _odometersProgOptionsCmd = STR_02 Then
                     _odometersProgOptionsResult.ParseOdometerValues(strInfo)
+                    _odometersProgOptionsResult.OdometerExists = True
                 Else
                     _odometersProgOptionsResult.ParseProgOptionValues(strInfo)
                 End If

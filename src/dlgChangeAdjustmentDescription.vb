@@ -234,7 +234,7 @@ Public Class dlgChangeAdjustmentDescription
         parms.NewDescription = New String(2) {}
 
         If Not String.IsNullOrEmpty(RTrim(Me.txtAdjDescription.Text)) Then
-            str = SplitMultilineText()
+            str = Me.txtAdjDescription.Lines
             Dim ctr As Integer = 0
             If Not str Is Nothing Then
                 For Each line As String In str

@@ -161,6 +161,8 @@ Public Class dlgChangeCreditDescription
 
     Private Function SplitMultilineText() As String()
         Dim lineCount As Integer = SendMessageINT(Me.txtAdjDescription.Handle, EM_GETLINECOUNT, 0, IntPtr.Zero)
+        ' Where the edit control does not answer its messages (Mono), the box's own lines stand in.
+        If lineCount = 0 Then Return Me.txtAdjDescription.Lines
         Dim lineIndex As Integer = 0
         Dim lineStartPos As Integer = 0
         Dim lineLength As Integer = 0

@@ -446,7 +446,7 @@ Public Class frmAdjustmentInfo
 
         InputString = RTrim(Me.txtAdjDescription.Text)
         If Not String.IsNullOrEmpty(InputString) Then
-            stringArray = SplitMultilineText()
+            stringArray = Me.txtAdjDescription.Lines
             idx = 0
             If stringArray Is Nothing = False Then
                 For Each line As String In stringArray

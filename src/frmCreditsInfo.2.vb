@@ -216,6 +216,8 @@ Partial Public Class frmCreditsInfo
 
         '
         Dim nLines As Integer = SendMessageINT(txtReason.Handle, EM_GETLINECOUNT, 0, IntPtr.Zero)
+        ' Where the edit control does not answer its messages (Mono), the box's own lines stand in.
+        If nLines = 0 Then Return txtReason.Lines
         Dim i As Integer = 0
         Dim ndx As Integer = 0
         Dim nr As Integer = 0

@@ -94,9 +94,9 @@ Partial Public Class frmCreditsInfo
     Private _currLevel2Flag As String
     Private _currLevel3Flag As String
     Private _currRunningTotal As Double
-    Private _glModeDictionary As Generic.Dictionary(Of String, String)
-    Private _statusDictionary As Generic.Dictionary(Of String, String)
-    Private _acctCtrlDictionary As Generic.Dictionary(Of String, String)
+    Private _glModeDictionary As New Generic.Dictionary(Of String, String)
+    Private _statusDictionary As New Generic.Dictionary(Of String, String)
+    Private _acctCtrlDictionary As New Generic.Dictionary(Of String, String)
     Private _forceIssueNoValidation As Boolean
 
 #End Region

@@ -200,14 +200,15 @@ Partial Public Class frmIssuesInfo
     End Sub
 
     ''' <summary>
-    ''' A valid header account is carried to the unsaved lines, and to the item account when the
-    ''' item account only mirrors it.
+    ''' A valid header account shows its balance and is carried to the unsaved lines, and to the
+    ''' item account when the item account only mirrors it.
     ''' </summary>
     Private Sub acctHAC_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles acctHAC.Validated
         Try
             If Not acctHAC.Editable Then Exit Sub
             If String.IsNullOrEmpty(Trim(acctHAC.ClipText)) Then Exit Sub
             If Not ValidateAccountClass(sender, e, acctHAC, True, True, False) Then Exit Sub
+            ValidateAccountBudget(acctHAC, e, acctHAC, True, False, False)
 
             If Not btnIACLU.Enabled AndAlso Me.CurrStockItem IsNot Nothing Then
                 acctIAC.ClipText = acctHAC.ClipText
@@ -217,11 +218,15 @@ Partial Public Class frmIssuesInfo
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A valid item account shows its balance.
+    ''' </summary>
     Private Sub acctIAC_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles acctIAC.Validated
         Try
             If Not acctIAC.Editable Then Exit Sub
             If String.IsNullOrEmpty(Trim(acctIAC.ClipText)) Then Exit Sub
-            ValidateAccountClass(sender, e, acctIAC, True, True, False)
+            IO.File.AppendAllText("/tmp/tc/dbg.txt", "iac " & acctIAC.Editable & " [" & acctIAC.ClipText & "]" & vbLf)
+            If ValidateAccountClass(sender, e, acctIAC, True, True, False) Then IO.File.AppendAllText("/tmp/tc/dbg.txt", "bud " & ValidateAccountBudget(acctIAC, e, acctIAC, True, False, False) & " " & GetStatus() & " " & lblBalanceIAC.Text & vbLf)
         Catch ex As Exception
         End Try
     End Sub

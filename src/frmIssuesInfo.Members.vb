@@ -35,7 +35,7 @@ Partial Public Class frmIssuesInfo
         End If
 
         ' The same warehouse and year are not fetched again.
-        If CurrWH IsNot Nothing AndAlso CurrWH.WhNo = whNo AndAlso CurrFY IsNot Nothing AndAlso CurrFY.FY = fy AndAlso CurrWHParmRecord IsNot Nothing Then Exit Sub
+        If CurrWH IsNot Nothing AndAlso CurrWH.WhNo = whNo AndAlso CurrFY IsNot Nothing AndAlso CurrFY.FY = getFullYear(fy) AndAlso CurrWHParmRecord IsNot Nothing Then Exit Sub
 
         Dim validationResult As MasterfileBroker.ValidateWHParmsResult = MasterfileBroker.GetWHParmsValidationResult(sender, e, whNo)
         If validationResult Is Nothing OrElse Not validationResult.IsAllValid Then
@@ -77,7 +77,8 @@ Partial Public Class frmIssuesInfo
         End If
 
         If Not String.IsNullOrEmpty(fy) Then
-            CurrFY = New MasterfileBroker.FiscalYear(whNo, fy)
+            CurrFY = New MasterfileBroker.FiscalYear(whNo, getFullYear(fy))
+            CurrFY.IsAccessible = GlobalServerCalls.IsFYAccessible(fy)
             CurrFYControlRecord = TryCast(MasterfileBroker.GetMasterfileRecord(EntryPoint._MySocketProxy,
                     New MasterfileBroker.MasterfileGetParms.FY_CONTROLGetParms(__GlobalDistrict.DistNo, whNo, fy)), MasterfileBroker.FY_CONTROLRecord)
             Dim parmRecord As MasterfileRecordBase = MasterfileBroker.GetMasterfileRecord(EntryPoint._MySocketProxy,

@@ -626,8 +626,8 @@ Partial Public Class frmMasterfileMaintenanceFormBase
     End Sub
 
     Public Sub ShowForm(ByVal caller As Object) Implements IDataForm.ShowForm
-        ' With no mode given, the screen opens in inspect mode.
-        ShowForm(caller, DATA_FORM_MODE.DATA_INSPECT)
+        ' With no mode given, the screen opens in the mode it was built with, else in inspect mode.
+        ShowForm(caller, If(Mode = DATA_FORM_MODE.NA_MODE, DATA_FORM_MODE.DATA_INSPECT, Mode))
     End Sub
 
     Public Sub ShowForm(ByVal caller As Object, ByVal mode As DATA_FORM_MODE) Implements IDataForm.ShowForm

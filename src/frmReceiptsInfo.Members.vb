@@ -163,7 +163,8 @@ Partial Public Class frmReceiptsInfo
     End Function
 
     ''' <summary>
-    ''' Shows the order item's line and stock number.
+    ''' Shows the order item's line, stock number, unit price and what was ordered, received and
+    ''' back-ordered on it, then its stock item (DisplayCurrStockRecord).
     ''' </summary>
     Private Sub DisplayCurrOrderItemRecord(ByVal orderItemRec As STORES_ORDR_ITEMRecord)
         If orderItemRec Is Nothing Then
@@ -177,6 +178,13 @@ Partial Public Class frmReceiptsInfo
             End If
         End If
         If txtStockNo.Text <> orderItemRec.SkNo Then txtStockNo.Text = orderItemRec.SkNo
+        txtUnitPrice.Text = FormatNumericString(orderItemRec.UnitPrice, "#0.0000")
+        lblPrevOrdered.Text = GetFormattedNumericValue(orderItemRec.TotalOrdered2, __DecPrec, 9, True)
+        lblPrevReceived.Text = GetFormattedNumericValue(orderItemRec.QtyReceived, __DecPrec, 9, True)
+        lblOnBackOrder.Text = GetFormattedNumericValue(orderItemRec.TotalBackOrdered, __DecPrec, 9, True)
+        lblBackOrdersReceived.Text = GetFormattedNumericValue(orderItemRec.BackOrderedReceived, __DecPrec, 9, True)
+        lblBackOrdersRemaining.Text = GetFormattedNumericValue(orderItemRec.QtyBackOrdered, __DecPrec, 9, True)
+        DisplayCurrStockRecord(orderItemRec.TheStockRecord)
     End Sub
 
     ''' <summary>

@@ -30,6 +30,7 @@ Namespace QSSSystem.GUI.Controls
         Private _wordWrap As Boolean
         Private _interceptTabs As Boolean = True
         Private _columnType As GridColumnType = GridColumnType.Default
+        Private _editable As Boolean = True
 
 #Region "Settings"
         Public Property ColumnType() As GridColumnType
@@ -41,15 +42,39 @@ Namespace QSSSystem.GUI.Controls
             End Set
         End Property
 
-        ''' <summary>False makes every cell read-only.</summary>
+        ''' <summary>
+        ''' False keeps the user from typing into the cells; check boxes stay tickable where their own
+        ''' cell or column is not read-only (the forms mark each column read-only themselves).
+        ''' </summary>
         Public Property Editable() As Boolean
             Get
-                Return Not MyBase.ReadOnly
+                Return _editable
             End Get
             Set(ByVal value As Boolean)
-                MyBase.ReadOnly = Not value
+                _editable = value
             End Set
         End Property
+
+        Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
+            If Not _editable AndAlso e.ColumnIndex >= 0 AndAlso Not TypeOf Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn Then e.Cancel = True
+            MyBase.OnCellBeginEdit(e)
+        End Sub
+
+        Private _inCellValidated As Boolean
+
+        ''' <summary>
+        ''' Mono raises CellValidated again from an EndEdit called inside a CellValidated handler
+        ''' (Windows does not), which would recurse without end: the inner one is not raised.
+        ''' </summary>
+        Protected Overrides Sub OnCellValidated(ByVal e As DataGridViewCellEventArgs)
+            If _inCellValidated Then Exit Sub
+            _inCellValidated = True
+            Try
+                MyBase.OnCellValidated(e)
+            Finally
+                _inCellValidated = False
+            End Try
+        End Sub
 
         ''' <summary>Lets the user add rows (the new-row line at the bottom).</summary>
         Public Property AllowAddNew() As Boolean
@@ -206,7 +231,10 @@ Namespace QSSSystem.GUI.Controls
             While row >= DataRowCount
                 Rows.Add()
             End While
-            Rows(row).Cells(col).Value = value
+            Dim cell As DataGridViewCell = Rows(row).Cells(col)
+            cell.Value = value
+            ' Mono's EndEdit commits the edited value of the cell in edit mode: it takes the new one.
+            If cell Is CurrentCell AndAlso IsCurrentCellInEditMode AndAlso TypeOf cell Is IDataGridViewEditingCell Then CType(cell, IDataGridViewEditingCell).EditingCellFormattedValue = cell.FormattedValue
         End Sub
 
         ''' <summary>The value of the cell at column col, row row.</summary>
@@ -390,7 +418,7 @@ Namespace QSSSystem.GUI.Controls
         Private Function GridAsCsv() As String
             Dim cols As New List(Of DataGridViewColumn)()
             For Each c As DataGridViewColumn In Columns
-                If c.Visible Then cols.Add(c)
+                If c.Visible AndAlso Not TypeOf c Is DataGridViewImageColumn Then cols.Add(c)
             Next
             cols.Sort(Function(x As DataGridViewColumn, y As DataGridViewColumn) x.DisplayIndex.CompareTo(y.DisplayIndex))
             Dim sb As New StringBuilder()

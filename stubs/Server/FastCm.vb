@@ -72,7 +72,9 @@ Namespace StandIns.Server
             Dim rangeField As String = t.Def.RangeField
             Dim hits As List(Of Object) = t.Where(Function(o)
                                                      If Not FieldIs(o, "DiNo|Dist|DistNo", dist, "N", 3) Then Return False
-                                                     If Not FieldIs(o, "WhNo", wh, "N", 2) Then Return False
+                                                     ' Where the range is a warehouse range (FY control, warehouse parameters),
+                                                     ' the warehouse sent is the user's logon warehouse, not a filter.
+                                                     If rangeField <> "WhNo" AndAlso Not FieldIs(o, "WhNo", wh, "N", 2) Then Return False
                                                      If Not FieldIs(o, "YrNo", fy, "Y", 4) Then Return False
                                                      If Not FieldIs(o, "SkStock|SkNo", stock, "N", 6) Then Return False
                                                      If rangeField = "YrNo" Then

@@ -153,7 +153,7 @@ Namespace StandIns.Server
         ''' 01 the ISSUE record, 02 per line the ISSUE_ITEM record + long desc 40, AUP N(7.4), qty
         ''' back-issued N(9.2), BI flag, BI desc 30, qty BI received N(9.2); 03 the end. Every line's
         ''' quantity must be on hand; then the stock is taken off hand and any back issue is written.
-        ''' A change puts back what the old lines issued, as far as they differ.
+        ''' A change (an extend) sends the header and the new lines only: the lines on file stay.
         ''' </summary>
         Private Shared Function AddChangeIssue(ByVal c As ServerCall, ByVal adding As Boolean) As List(Of ServerReply)
             Dim ht As RecordTable = Issues, itT As RecordTable = Items
@@ -197,7 +197,7 @@ Namespace StandIns.Server
                 n += 1
                 Dim it As STRSYS.ISSUE_ITEM = ln.Item
                 If ServerText.ToInt(it.LineNo) = 0 Then it.LineNo = ServerText.R0(n, 4)
-                it.DiNo = dist : it.WhNo = wh : it.YrNo = fy : it.IsNo = iss.No
+                it.DiNo = dist : it.WhNo = wh : it.YrNo = fy : it.IsNo = iss.No : it.IsNo1 = iss.No
                 it.LineNo = Part2.K(it.LineNo, 4)
                 it.SkNo = Part2.K(it.SkNo, 6)
                 ln.Item = it
@@ -213,25 +213,11 @@ Namespace StandIns.Server
                 Dim key As String = it.SkNo
                 need(key) = If(need.ContainsKey(key), need(key), 0) + it.OrderAmt - prevQty
             Next
-            For Each prev As STRSYS.ISSUE_ITEM In oldItems
-                Dim p As STRSYS.ISSUE_ITEM = prev
-                Dim again As Boolean = lines.Any(Function(l) l.Item.LineNo = Part2.K(p.LineNo, 4) AndAlso l.Item.SkNo = Part2.K(p.SkNo, 6))
-                If Not again Then
-                    Dim key As String = Part2.K(p.SkNo, 6)
-                    need(key) = If(need.ContainsKey(key), need(key), 0) - NetIssued(p)
-                End If
-            Next
             For Each kv As KeyValuePair(Of String, Double) In need
                 Dim sk As STRSYS.STOCK = CType(Part2.FindStock(dist, wh, fy, kv.Key), STRSYS.STOCK)
                 If kv.Value > 0 AndAlso kv.Value > Part2.OnHand(sk) + 0.000001 Then
                     Return c.Refused(String.Format("Stock item {0}: quantity issued {1:0.00} is more than the {2:0.00} on hand", kv.Key, kv.Value, Part2.OnHand(sk)))
                 End If
-            Next
-
-            ' Old lines no longer sent: put back what they issued, drop their back issues.
-            For Each prev As STRSYS.ISSUE_ITEM In oldItems
-                Dim p As STRSYS.ISSUE_ITEM = prev
-                If Not lines.Any(Function(l) l.Item.LineNo = Part2.K(p.LineNo, 4) AndAlso l.Item.SkNo = Part2.K(p.SkNo, 6)) Then RemoveItem(p)
             Next
 
             ' The header.
@@ -243,7 +229,7 @@ Namespace StandIns.Server
             Else
                 Dim o As STRSYS.ISSUE = CType(old, STRSYS.ISSUE)
                 iss.OprIdAdd = o.OprIdAdd : iss.DateAdded = o.DateAdded
-                iss.LineNo = ServerText.R0(lines.Count, 4)
+                iss.LineNo = ServerText.R0(oldItems.Select(Function(x) Part2.K(x.LineNo, 4)).Union(lines.Select(Function(l) l.Item.LineNo)).Count(), 4)
                 ht.Change(iss)
             End If
 

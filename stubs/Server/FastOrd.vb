@@ -280,7 +280,8 @@ Namespace StandIns.Server
 
         ''' <summary>
         ''' Add: the STORES_ORDR_ITEM record + qty received, damaged, back-ordered (N(9.2) each; the
-        ''' receipt itself comes with the receipt request); change: the record. The stock item's
+        ''' receipt itself comes with the receipt request; an insta-order line with no order quantity
+        ''' orders their sum); change: the record. The stock item's
         ''' orders and on-order quantity follow the line's quantity.
         ''' </summary>
         Private Shared Function AddChangeItem(ByVal c As ServerCall, ByVal adding As Boolean) As List(Of ServerReply)
@@ -294,6 +295,11 @@ Namespace StandIns.Server
             Dim so As STRSYS.STORES_ORDER = CType(hdr, STRSYS.STORES_ORDER)
             Dim skObj As Object = Part2.FindStock(dist, wh, fy, it.SkNo)
             If skObj Is Nothing Then Return c.Refused("Stock item " & it.SkNo & " not on file for FY " & ServerText.Year4(fy))
+            If adding AndAlso it.OrderAmt = 0 Then
+                ' An insta-order line comes with no order quantity: what is received, damaged and back-ordered on it is ordered.
+                Dim rest As String = ServerText.L(c.Message, c.Size(t) + 36).Substring(c.Size(t))
+                it.OrderAmt = Part2.Num(rest, 0, 2) + Part2.Num(rest, 12, 2) + Part2.Num(rest, 24, 2)
+            End If
             If it.OrderAmt <= 0 Then Return c.Refused("Order quantity must be greater than zero")
             Dim prevQty As Double = 0
             If adding Then

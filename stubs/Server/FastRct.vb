@@ -56,10 +56,19 @@ Namespace StandIns.Server
             sb.Append(Part2.N2(If(k = FastOrd.KindBackOrder, r.ReceiptAmt, 0)))
             sb.Append(Part2.N2(If(k = FastOrd.KindBackOrder, 0, r.ReceiptAmt)))
             sb.Append(Part2.N2(r.Value)).Append(Part2.N2(sk.RatioUoo)).Append(Part2.N2(sk.RatioUoi))
-            sb.Append(ServerText.L(k, 2)).Append(Space(30))
+            sb.Append(ServerText.L(DetailFlag(k), 2)).Append(Space(30))
             sb.Append(ServerText.D8(r.DateStamp)).Append(ServerText.D8(r.DateAdded)).Append(ServerText.D8(r.DateChged))
             sb.Append(ServerText.L(r.OprIdAdd, 8)).Append(ServerText.L(r.OprIdChg, 8)).Append(ServerText.R0(r.TimeStamp, 8))
             Return sb.ToString()
+        End Function
+
+        ''' <summary>The damaged flag a receipt detail carries for a kind: Y damaged, BO a back order, N received.</summary>
+        Private Shared Function DetailFlag(ByVal kind As String) As String
+            Select Case kind
+                Case FastOrd.KindDamaged : Return "Y"
+                Case FastOrd.KindBackOrder : Return "BO"
+            End Select
+            Return "N"
         End Function
 
         ''' <summary>dist, wh, YYYY, order, line (19): the line's receipts as ReceiptDetailsInfo (165 each).</summary>
@@ -307,9 +316,9 @@ Namespace StandIns.Server
         ''' <summary>The record of the line that a detail names (same kind, date and audit time; else same kind, date and quantity).</summary>
         Private Shared Function FindReceipt(ByVal it As STRSYS.STORES_ORDR_ITEM, ByVal d As DeleteDetail) As Object
             Dim list As List(Of STRSYS.STORES_RECEIPT) = FastOrd.ReceiptsOf(it)
-            Dim kind As String = If(d.Kind.Length = 0, FastOrd.KindReceived, d.Kind.Substring(0, 1))
-            If kind = "Y" Then kind = FastOrd.KindDamaged
-            If kind = "N" Then kind = FastOrd.KindReceived
+            Dim kind As String = FastOrd.KindReceived
+            If d.Kind = "Y" Then kind = FastOrd.KindDamaged
+            If d.Kind = "BO" Then kind = FastOrd.KindBackOrder
             For Each r As STRSYS.STORES_RECEIPT In list
                 If FastOrd.Kind(r) = kind AndAlso r.DateStamp = d.ReceiptDate AndAlso r.TimeStamp = d.AuditTime Then Return r
             Next

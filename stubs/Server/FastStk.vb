@@ -54,6 +54,11 @@ Namespace StandIns.Server
             If Rec.Str(o, "No").Length = 0 Then Rec.SetVal(o, "No", Rec.Str(o, "SkNo"))
             If ServerText.ToInt(Rec.Str(o, "SkNo")) = 0 Then Return c.Refused("Stock number missing")
             If adding Then
+                ' A new item's running AUP starts at its beginning AUP (or beginning value over quantity), its CUP at that AUP plus its surcharges.
+                Dim begAup As Double = Rec.Dbl(o, "InitAup")
+                If begAup = 0 AndAlso Rec.Dbl(o, "InitInventory") <> 0 Then begAup = Math.Round(Rec.Dbl(o, "InitValue") / Rec.Dbl(o, "InitInventory"), 4)
+                If Rec.Dbl(o, "AvgUnitPrice") = 0 Then Rec.SetVal(o, "AvgUnitPrice", begAup)
+                If Rec.Dbl(o, "ChgUnitPrice") = 0 Then Rec.SetVal(o, "ChgUnitPrice", Math.Round(Part2.CupOf(CType(o, TELTANORSystem.Databases.STRSYS.STOCK), Rec.Dbl(o, "AvgUnitPrice")), 4))
                 ServerCall.Stamp(o, True)
                 If Not t.Add(o) Then Return c.Refused("Stock item " & Rec.Str(o, "SkNo") & " already on file")
             Else
@@ -132,6 +137,7 @@ Namespace StandIns.Server
             If Not (inDesc OrElse inShort OrElse inExt) Then inDesc = True
             Dim addedBy As String = Cut(402, 4).Trim().ToUpperInvariant(), changedBy As String = Cut(406, 4).Trim().ToUpperInvariant()
             Dim addLocs As Boolean = Cut(414, 1) = "Y"
+            Dim catFlag As String = Cut(421, 1).Trim().ToUpperInvariant()
             Dim descT As RecordTable = Tables.Open("STOCK_DESC")
 
             Dim hits As List(Of Object) = t.Where(Function(o)
@@ -155,7 +161,12 @@ Namespace StandIns.Server
                                                      If Not FastCm.InRange(Rec.Str(o, "LastOrderDate"), ordFrom, ordTo) Then Return False
                                                      If Not FastCm.InRange(Rec.Str(o, "LastRecDate"), rcvFrom, rcvTo) Then Return False
                                                      If po.Length > 0 AndAlso ServerText.ToInt(Rec.Str(o, "LastPoNo")) <> ServerText.ToInt(po) Then Return False
-                                                     If status.Length > 0 AndAlso Rec.Str(o, "Status").ToUpperInvariant() <> status.ToUpperInvariant() Then Return False
+                                                     ' Status 01 active items, 02 deactivated ones, 03 both.
+                                                     Dim deactivated As Boolean = Rec.Str(o, "Status").ToUpperInvariant() = "D"
+                                                     If status = "01" AndAlso deactivated Then Return False
+                                                     If status = "02" AndAlso Not deactivated Then Return False
+                                                     If catFlag = "Y" AndAlso Rec.Str(o, "CatFlag").ToUpperInvariant() <> "Y" Then Return False
+                                                     If catFlag = "N" AndAlso Rec.Str(o, "CatFlag").ToUpperInvariant() = "Y" Then Return False
                                                      If addedBy.Length > 0 AndAlso Not Rec.Str(o, "OprIdAdd").ToUpperInvariant().StartsWith(addedBy) Then Return False
                                                      If changedBy.Length > 0 AndAlso Not Rec.Str(o, "OprIdChg").ToUpperInvariant().StartsWith(changedBy) Then Return False
                                                      If desc.Length > 0 Then
@@ -197,9 +208,11 @@ Namespace StandIns.Server
             Return New List(Of ServerReply) From {c.Reply("03", c.Text(o), 1, c.Size(t))}
         End Function
 
+        ''' <summary>Deletes the item's extension record when it has one.</summary>
         Private Shared Function DeleteStockExt(ByVal c As ServerCall) As List(Of ServerReply)
+            ' The client asks for this whenever the item needs no extension record, whether one is on file or not.
             Dim t As RecordTable = Tables.Open("STOCK_EXT")
-            If Not t.Delete(c.Parse(t, c.Message)) Then Return c.Refused("No extension record on file")
+            t.Delete(c.Parse(t, c.Message))
             Return c.Done("")
         End Function
 
@@ -233,7 +246,8 @@ Namespace StandIns.Server
         Private Shared Function PutStockDesc(ByVal c As ServerCall) As List(Of ServerReply)
             Dim t As RecordTable = Tables.Open("STOCK_DESC")
             Dim lines As List(Of Object) = SentDescLines(c, t)
-            If lines.Count = 0 Then Return c.Refused("No description lines sent")
+            ' An item without a long description is saved with no lines (and so no key): nothing to write.
+            If lines.Count = 0 Then Return c.Done("")
             RemoveDescLines(t, Rec.Str(lines(0), "DiNo"), Rec.Str(lines(0), "WhNo"), Rec.Str(lines(0), "SkNo"))
             For Each o As Object In lines
                 t.Add(o)
@@ -278,6 +292,13 @@ Namespace StandIns.Server
             Dim begAup As Double = ServerText.ToNum(ServerText.Cut(m, 54, 12), 4)
             Dim begValue As Double = ServerText.ToNum(ServerText.Cut(m, 66, 12), 2)
 
+            Select Case begFlag
+                Case "V" : If begInv <> 0 Then begAup = Math.Round(begValue / begInv, 4)
+                Case "A", "I", "Q" : begValue = Math.Round(begInv * begAup, 2)
+            End Select
+            ' A new item has no running AUP yet: its CUP follows the beginning AUP.
+            If ServerText.Cut(m, 0, 1) = "N" AndAlso aup = 0 Then aup = begAup
+
             Dim parms As Object = Tables.Open("STORES_SYSTEM").FindParts(New String() {dist, wh, fy})
             If parms Is Nothing Then Return c.Refused("No warehouse parameters for warehouse " & wh & ", FY " & fy)
             Dim sc As Object = Tables.Open("STOCK_CLASS").FindParts(New String() {dist, wh, cls})
@@ -292,11 +313,6 @@ Namespace StandIns.Server
             Dim scAcct As String = If(scPct <> 0, If(sc Is Nothing, "", Rec.Str(sc, "ScAcctclass")), "")
             If scPct <> 0 AndAlso scAcct.Length = 0 Then scAcct = Rec.Str(parms, "ScScAcctclass")
             Dim skAcct As String = If(skPct <> 0, Rec.Str(parms, "SkScAcctclass"), "")
-
-            Select Case begFlag
-                Case "V" : If begInv <> 0 Then begAup = Math.Round(begValue / begInv, 4)
-                Case "A", "I", "Q" : begValue = Math.Round(begInv * begAup, 2)
-            End Select
 
             Dim sb As New Text.StringBuilder
             sb.Append(ServerText.N12(aup + whAmt + scAmt + skAmt, 4)).Append(ServerText.N12(whAmt + scAmt + skAmt, 4))

@@ -136,7 +136,7 @@ Namespace StandIns.Server
 
         ''' <summary>
         ''' The CUP of a stock item at the AUP: the AUP plus the warehouse, stock-class and stock-item
-        ''' surcharges the item carries (AddWhSurcharge/AddScSurcharge/AddSkSurcharge), as the stock screen has them.
+        ''' surcharges the item does not override (AddWhSurcharge/AddScSurcharge "N" opts out) and its own AddSkSurcharge, as the stock screen has them.
         ''' </summary>
         Public Shared Function Surcharges(ByVal sk As STRSYS.STOCK, ByVal aup As Double, ByRef whAmt As Double, ByRef scAmt As Double, ByRef skAmt As Double,
                                           ByRef whPct As Double, ByRef scPct As Double, ByRef skPct As Double,
@@ -144,10 +144,10 @@ Namespace StandIns.Server
             Dim parms As Object = WhParms(sk.DiNo, sk.WhNo, sk.YrNo)
             Dim sc As Object = Tables.Open("STOCK_CLASS").FindParts(New String() {sk.DiNo, sk.WhNo, sk.ScNo})
             whPct = 0 : scPct = 0 : skPct = 0 : whAcct = "" : scAcct = "" : skAcct = ""
-            If parms IsNot Nothing AndAlso If(sk.AddWhSurcharge, "").Trim() = "Y" AndAlso Rec.Str(parms, "AddSurcharge") = "Y" Then
+            If parms IsNot Nothing AndAlso If(sk.AddWhSurcharge, "").Trim() <> "N" AndAlso Rec.Str(parms, "AddSurcharge") = "Y" Then
                 whPct = Rec.Dbl(parms, "SurchgPer") : whAcct = Rec.Str(parms, "WhScAcctclass")
             End If
-            If sc IsNot Nothing AndAlso If(sk.AddScSurcharge, "").Trim() = "Y" AndAlso Rec.Str(sc, "AddSurcharge") = "Y" Then
+            If sc IsNot Nothing AndAlso If(sk.AddScSurcharge, "").Trim() <> "N" AndAlso Rec.Str(sc, "AddSurcharge") = "Y" Then
                 scPct = Rec.Dbl(sc, "SurchgPer") : scAcct = Rec.Str(sc, "ScAcctclass")
                 If scAcct.Length = 0 AndAlso parms IsNot Nothing Then scAcct = Rec.Str(parms, "ScScAcctclass")
             End If

@@ -374,7 +374,7 @@ Namespace StandIns.Server
             Define(New TableDef("STRSYS", "WHOUSE_SITE", "SiNo", "", New KeyPart("DiNo", 3, "N"), New KeyPart("WhNo", 2, "N"), New KeyPart("YrNo", 4, "Y"), New KeyPart("SiNo", 4, "N")))
             Define(New TableDef("STRSYS", "STOCK_SITE", "No", "", New KeyPart("DiNo", 3, "N"), New KeyPart("WhNo", 2, "N"), New KeyPart("YrNo", 4, "Y"), New KeyPart("SkStock|SkNo", 6, "N"), New KeyPart("No", 4, "N")))
             Define(New TableDef("STRSYS", "STORES_SYSTEM", "WhNo", "", New KeyPart("DiNo", 3, "N"), New KeyPart("WhNo", 2, "N"), New KeyPart("YrNo", 4, "Y")))
-            Define(New TableDef("STRSYS", "FY_CONTROL", "YrNo", "", New KeyPart("DiNo", 3, "N"), New KeyPart("WhNo", 2, "N"), New KeyPart("YrNo", 4, "Y")))
+            Define(New TableDef("STRSYS", "FY_CONTROL", "WhNo", "", New KeyPart("DiNo", 3, "N"), New KeyPart("WhNo", 2, "N"), New KeyPart("YrNo", 4, "Y")))
             Define(New TableDef("STRSYS", "STOCK", "SkNo|No", "Desc|DescShort", New KeyPart("DiNo|DistNo", 3, "N"), New KeyPart("WhNo", 2, "N"), New KeyPart("YrNo", 4, "Y"), New KeyPart("SkNo|No", 6, "N")))
             Define(New TableDef("STRSYS", "STOCK_EXT", "SkNo", "", New KeyPart("DiNo", 3, "N"), New KeyPart("WhNo", 2, "N"), New KeyPart("YrNo", 4, "Y"), New KeyPart("SkNo", 6, "N")))
             Define(New TableDef("STRSYS", "STOCK_DESC", "SeqNo", "Desc", New KeyPart("DiNo", 3, "N"), New KeyPart("WhNo", 2, "N"), New KeyPart("SkNo", 6, "N"), New KeyPart("SeqNo|LineNo", 4, "N")))

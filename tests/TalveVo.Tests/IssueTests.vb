@@ -1,30 +1,236 @@
+Imports System.IO
+Imports System.Text.RegularExpressions
 Imports TELTANORSystem.GUI.Controls
 
-''' <summary>The issue jobs (ISUPDT): find, add, extend, delete, copy an issue and cancel an item.</summary>
+''' <summary>
+''' The issue jobs (ISUPDT): find, add, extend, delete and copy an issue, cancel part of an item, and
+''' the stock on hand they change. Each test works on issues it adds itself (WH 01, FY 27).
+''' </summary>
 Public Class IssueTests
 
+#Region "Steps"
+    ''' <summary>Selects Issues in the tree, once the tree has been loaded.</summary>
+    Private Shared Sub OpenIssues()
+        For i As Integer = 1 To 100
+            If App.Run(Function()
+                           Try
+                               App.OpenTask("ISUPDT")
+                               Return True
+                           Catch ex As ArgumentException
+                               Return False
+                           End Try
+                       End Function) Then Exit Sub
+            Threading.Thread.Sleep(300)
+        Next
+    End Sub
+
+    ''' <summary>Looks an issue up in the search control (UI thread).</summary>
+    Private Shared Function Search(ByVal issueNo As String) As TalveVo.ucIssuesSearch
+        App.OpenTask("ISUPDT")
+        Dim ctrl As TalveVo.ucIssuesSearch = CType(App.Main.CurrVisibleSearchControl, TalveVo.ucIssuesSearch)
+        App.Type(App.Find(Of Control)(ctrl, "txtIssueNo"), issueNo)
+        App.Click(App.Main, "tsbSearch")
+        Return ctrl
+    End Function
+
+    Private Shared Function Grid(ByVal root As Object) As TELTANORGridNET
+        Return App.Find(Of TELTANORGridNET)(root, "grdSearchResults")
+    End Function
+
+    Private Shared Function Cell(ByVal ctrl As Object, ByVal row As Integer, ByVal column As String) As String
+        Return Trim(CStr(Grid(ctrl).Rows(row).Cells(column).Value))
+    End Function
+
+    ''' <summary>Types an item line into the issue screen and adds it to the grid.</summary>
+    Private Shared Sub AddLine(ByVal f As TalveVo.frmIssuesInfo, ByVal stockNo As String, ByVal qty As String)
+        App.Type(App.Find(Of Control)(f, "txtStockNo"), stockNo)
+        App.Type(App.Find(Of Control)(f, "txtQtyIssued"), qty)
+        App.Type(App.Find(Of Control)(f, "acctIAC"), "100-110-4100-00")
+        App.Click(f, "tsbAddItem")
+    End Sub
+
+    ''' <summary>Saves the issue screen; returns the issue number of the "added" message.</summary>
+    Private Shared Function Save(ByVal f As TalveVo.frmIssuesInfo) As String
+        App.ClearMessages()
+        App.Click(f, "tsbSaveAndReturn")
+        CloseUnsaved(f)
+        Return Regex.Match(App.AllMessages(), "Issue No (\d+) was added successfully").Groups(1).Value
+    End Function
+
+    ''' <summary>Adds an issue of one line through the toolbar's Add (UI thread); returns its number.</summary>
+    Private Shared Function AddIssue(ByVal stockNo As String, ByVal qty As String) As String
+        App.OpenTask("ISUPDT")
+        App.Click(App.Main, "tsbAdd")
+        Dim f As TalveVo.frmIssuesInfo = App.OpenForm(Of TalveVo.frmIssuesInfo)()
+        App.Type(App.Find(Of Control)(f, "txtHeaderDesc"), "ISSUE TEST")
+        AddLine(f, stockNo, qty)
+        Return Save(f)
+    End Function
+
+    ''' <summary>The stock on hand the issue screen shows for a stock item (UI thread).</summary>
+    Private Shared Function OnHand(ByVal stockNo As String) As Double
+        App.OpenTask("ISUPDT")
+        App.Click(App.Main, "tsbAdd")
+        Dim f As TalveVo.frmIssuesInfo = App.OpenForm(Of TalveVo.frmIssuesInfo)()
+        App.Type(App.Find(Of Control)(f, "txtStockNo"), stockNo)
+        Dim soh As Double = CDbl(App.Find(Of Control)(f, "lblBeforeSoH").Text)
+        CloseUnsaved(f)
+        Return soh
+    End Function
+
+    ''' <summary>Closes the issue screen without its question about unsaved changes.</summary>
+    Private Shared Sub CloseUnsaved(ByVal f As TalveVo.frmIssuesInfo)
+        If f.IsDisposed Then Exit Sub
+        f.SkipAskingForSavedChanges = True
+        f.Close()
+        Assert.True(f.IsDisposed)
+    End Sub
+
+    Private Shared Function MainStatus() As String
+        Return App.Find(Of TELTANORSystem.TELTANORNetBase.TELTANORStatusStripManager)(App.Main, "SSManager").getStatusMessage
+    End Function
+#End Region
+
     <Fact>
-    Public Sub Explore()
-        Dim s As String = App.Run(Function()
-                                      Dim sb As New System.Text.StringBuilder
-                                      Dim walk As Action(Of TreeNodeCollection) = Nothing
-                                      walk = Sub(ns)
-                                                 For Each n As TreeNode In ns
-                                                     sb.Append(n.GetType().Name & ":" & n.Text & ":" & If(TypeOf n Is TalveVo.LinkNode, CType(n, TalveVo.LinkNode).ModuleOrTaskName, "") & ";")
-                                                     walk(n.Nodes)
-                                                 Next
-                                             End Sub
-                                      walk(App.Find(Of TreeView)(App.Main, "treeAP").Nodes)
-                                      System.IO.File.WriteAllText("/tmp/tc/tree.txt", sb.ToString())
-                                      App.OpenTask("ISUPDT")
-                                      Dim ctrl As TalveVo.ucIssuesSearch = CType(App.Main.CurrVisibleSearchControl, TalveVo.ucIssuesSearch)
-                                      App.Type(App.Find(Of Control)(ctrl, "txtIssueNo"), "000001")
-                                      App.Click(App.Main, "tsbSearch")
-                                      Dim g As TELTANORGridNET = App.Find(Of TELTANORGridNET)(ctrl, "grdSearchResults")
-                                      Process.Start("import", "-window root /tmp/tc/search.png").WaitForExit()
-                                      Return g.Rows.Count & " " & App.Find(Of Control)(ctrl, "lblOrderDescription").Text & " | " & App.AllMessages()
-                                  End Function)
-        Assert.Equal("", s)
+    Public Sub AddedIssueIsFoundAndTakesItsQuantityOffHand()
+        OpenIssues()
+        Dim before As Double = App.Run(Function() OnHand("104"))
+        Dim no As String = App.Run(Function() AddIssue("104", "5"))
+        Assert.NotEqual("", no)
+        Dim shown As String() = App.Run(Function()
+                                            Dim ctrl As TalveVo.ucIssuesSearch = Search(no)
+                                            Return New String() {App.Find(Of Control)(ctrl, "lblOrderDescription").Text, CStr(Grid(ctrl).Rows.Count), Cell(ctrl, 0, "colSkNo"), Cell(ctrl, 0, "colQtyIssued")}
+                                        End Function)
+        Assert.Equal({"ISSUE TEST", "1", "000104", "5.00"}, shown)
+        Assert.Equal(before - 5, App.Run(Function() OnHand("104")))
+    End Sub
+
+    <Fact>
+    Public Sub ExtendAddsALineAndKeepsTheLinesOnFile()
+        OpenIssues()
+        Dim no As String = App.Run(Function() AddIssue("101", "2"))
+        Dim lines As String = App.Run(Function()
+                                          Search(no)
+                                          App.Click(App.Main, "tsbExtend")
+                                          Dim f As TalveVo.frmIssuesInfo = App.OpenForm(Of TalveVo.frmIssuesInfo)()
+                                          AddLine(f, "103", "1")
+                                          Save(f)
+                                          Dim ctrl As TalveVo.ucIssuesSearch = Search(no)
+                                          Return Cell(ctrl, 0, "colSkNo") & " " & Cell(ctrl, 1, "colSkNo") & " " & Grid(ctrl).Rows.Count
+                                      End Function)
+        Assert.Contains("Issue No " & no & " was changed successfully", App.AllMessages())
+        Assert.Equal("000101 000103 2", lines)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteRemovesTheIssueAndPutsItsQuantityBack()
+        OpenIssues()
+        Dim before As Double = App.Run(Function() OnHand("102"))
+        Dim no As String = App.Run(Function() AddIssue("102", "6"))
+        Dim shown As String = App.Run(Function()
+                                          Dim ctrl As TalveVo.ucIssuesSearch = Search(no)
+                                          App.ClearMessages()
+                                          App.Click(App.Main, "tsbDelete")
+                                          Return App.Find(Of Control)(Search(no), "lblOrderDescription").Text
+                                      End Function)
+        Assert.Contains("Issue record deleted successfully", App.AllMessages())
+        Assert.Equal("<ISSUE NOT ON FILE>", shown)
+        Assert.Equal(before, App.Run(Function() OnHand("102")))
+    End Sub
+
+    <Fact>
+    Public Sub CopyStartsANewIssueWithTheLinesOfAnother()
+        OpenIssues()
+        Dim source As String = App.Run(Function() AddIssue("101", "3"))
+        App.DialogHandler = Function(d)
+                                If Not TypeOf d Is TalveVo.frmCopyIssue Then Return False
+                                App.Type(App.Find(Of Control)(d, "txtCopyIssueNum"), source)
+                                App.Click(d, "tsbProcess")
+                                App.Click(d, "tsbSave")
+                                Return True
+                            End Function
+        Try
+            Dim copy As String() = App.Run(Function()
+                                               App.OpenTask("ISUPDT")
+                                               App.Click(App.Main, "tsbCopy")
+                                               Dim no As String = Save(App.OpenForm(Of TalveVo.frmIssuesInfo)())
+                                               Dim ctrl As TalveVo.ucIssuesSearch = Search(no)
+                                               Return New String() {CStr(no <> source AndAlso no <> ""), Cell(ctrl, 0, "colSkNo"), Cell(ctrl, 0, "colQtyIssued")}
+                                           End Function)
+            Assert.Equal({"True", "000101", "3.00"}, copy)
+        Finally
+            App.DialogHandler = Nothing
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CancelPartOfAnItemPutsItBackOnHand()
+        OpenIssues()
+        Dim before As Double = App.Run(Function() OnHand("103"))
+        Dim no As String = App.Run(Function() AddIssue("103", "4"))
+        App.DialogHandler = Function(d)
+                                If Not TypeOf d Is TalveVo.dlgCancelIssueItem Then Return False
+                                App.Type(App.Find(Of Control)(d, "txtQtyCancelled"), "1")
+                                App.Find(Of Button)(d, "OK_Button").PerformClick()
+                                Return True
+                            End Function
+        Try
+            Dim shown As String = App.Run(Function()
+                                              Dim ctrl As TalveVo.ucIssuesSearch = Search(no)
+                                              Grid(ctrl).GoToRow(0)
+                                              App.Click(ctrl, "tsmCancelItem")
+                                              Return MainStatus() & "|" & Cell(ctrl, 0, "colCancelled") & "|" & Cell(ctrl, 0, "colNetQtyIssued")
+                                          End Function)
+            Assert.Equal("The cancel request has been processed successfully|1.00|3.00", shown)
+        Finally
+            App.DialogHandler = Nothing
+        End Try
+        Assert.Equal(before - 3, App.Run(Function() OnHand("103")))
+    End Sub
+
+    <Fact>
+    Public Sub OverIssueAndOverCancelAreRefusedAndNumbersComeFromTheOdometer()
+        OpenIssues()
+        ' An issue of more than is on hand is not taken into the issue.
+        Dim refused As String = App.Run(Function()
+                                            App.OpenTask("ISUPDT")
+                                            App.Click(App.Main, "tsbAdd")
+                                            Dim f As TalveVo.frmIssuesInfo = App.OpenForm(Of TalveVo.frmIssuesInfo)()
+                                            AddLine(f, "104", "99999")
+                                            Dim status As String = f.GetStatus() & "|" & Grid(f).Rows.Count
+                                            CloseUnsaved(f)
+                                            Return status
+                                        End Function)
+        Assert.Equal("The quantity issued exceeds the stock on hand|0", refused)
+
+        ' Consecutive issues take consecutive numbers off the IS odometer, which keeps the next one.
+        Dim first As String = App.Run(Function() AddIssue("104", "1"))
+        Dim second As String = App.Run(Function() AddIssue("104", "1"))
+        Assert.Equal(CInt(first) + 1, CInt(second))
+        Dim odometer As String = File.ReadAllLines(Path.Combine(App.DataFolder, "STRSYS.ODOMETER.dat")).First(Function(l) l.StartsWith("00127IS"))
+        Assert.Equal(CInt(second) + 1, CInt(odometer.Substring(7, 6)))
+
+        ' A cancel of more than the item's net quantity is refused by the dialog.
+        App.DialogHandler = Function(d)
+                                If Not TypeOf d Is TalveVo.dlgCancelIssueItem Then Return False
+                                App.Type(App.Find(Of Control)(d, "txtQtyCancelled"), "2")
+                                App.Find(Of Button)(d, "OK_Button").PerformClick()
+                                d.DialogResult = DialogResult.Cancel
+                                Return True
+                            End Function
+        Try
+            App.ClearMessages()
+            Dim cancelled As String = App.Run(Function()
+                                                  Dim ctrl As TalveVo.ucIssuesSearch = Search(second)
+                                                  Grid(ctrl).GoToRow(0)
+                                                  App.Click(ctrl, "tsmCancelItem")
+                                                  Return Cell(Search(second), 0, "colCancelled")
+                                              End Function)
+            Assert.Contains("Cancel amount exceeds qy available to cancel (1.00) by 1.00", App.AllMessages())
+            Assert.Equal("0.00", cancelled)
+        Finally
+            App.DialogHandler = Nothing
+        End Try
     End Sub
 
 End Class

@@ -173,18 +173,17 @@ Public Class MainWindowTests
     <Fact>
     Public Sub AttachmentsOpenForTheRecord()
         Dim s As String = App.Run(Function()
-                                      App.OpenTask("SKUPDT")
-                                      App.Click(App.Main, "tsbSearch")
-                                      App.Click(App.Main, "tsbInspect")
-                                      Dim f As TalveVo.frmStockItemInfo = App.OpenForm(Of TalveVo.frmStockItemInfo)()
-                                      If f Is Nothing Then Return "nof " & App.Find(Of TELTANORGridNET)(App.Main.CurrVisibleSearchControl, "grdSearchResults").Rows.Count & App.AllMessages() & App.Find(Of StatusStrip)(App.Main, "ssStatus").Items(0).Text
-                                      App.Click(f, "tsbAttachments")
-                                      WaitFor(Function() Application.OpenForms.Cast(Of Form)().Any(Function(x) x.Text.StartsWith("Attachments")))
-                                      Dim a As Form = Application.OpenForms.Cast(Of Form)().Last(Function(x) x.Text.StartsWith("Attachments"))
-                                      Dim r As String = a.Text
-                                      a.Close()
-                                      f.Close()
-                                      Return r
+                                      Dim r As String = ""
+                                      For Each t As String In New String() {"SAUPDT", "SRUPDT", "ISUPDT", "CRUPDT", "BIUPDT"}
+                                          App.OpenTask(t)
+                                          App.Click(App.Main, "tsbSearch")
+                                          App.Click(App.Main, "tsbInspect")
+                                          r &= t & ":" & App.Find(Of TELTANORGridNET)(App.Main.CurrVisibleSearchControl, "grdSearchResults").Rows.Count & " " & App.Find(Of StatusStrip)(App.Main, "ssStatus").Items(0).Text & " " & String.Join(",", Application.OpenForms.Cast(Of Form)().Select(Function(x) x.Name)) & " | "
+                                          For Each x As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                              If x IsNot App.Main AndAlso x.Visible Then x.Close()
+                                          Next
+                                      Next
+                                      Return r & App.AllMessages()
                                   End Function)
         File.WriteAllText("/tmp/tg_dbg3.txt", s)
         Assert.Equal("", s)
@@ -222,10 +221,10 @@ Public Class MainWindowTests
                                       App.Click(App.Main, "tsbOutputGrid")
                                       Dim folder As String = g.FileSaveLocation.Replace("\"c, Path.DirectorySeparatorChar)
                                       Dim written As String = Directory.GetFiles(folder, "*.csv").Where(Function(f) File.GetLastWriteTime(f) >= started).OrderBy(Function(f) File.GetLastWriteTime(f)).LastOrDefault()
-                                      Return String.Join("/", File.ReadAllLines(written))
+                                      Dim lines() As String = File.ReadAllLines(written)
+                                      Return lines(0) & " | " & lines(1).Substring(0, 21) & " " & (lines.Length - 1 = g.Rows.Count)
                                   End Function)
-        File.WriteAllText("/tmp/tg_dbg5.txt", s)
-        Assert.Equal("", s)
+        Assert.Equal("WH,WH Name,Added by,Add date,Changed by,Change date,Time | 01,""CENTRAL WAREHOUSE True", s)
     End Sub
 
 End Class

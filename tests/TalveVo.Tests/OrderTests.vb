@@ -51,7 +51,7 @@ Public Class OrderTests
     End Sub
 
     ''' <summary>Adds an order (vendor 000101) with one line through the order screens; returns its number.</summary>
-    Private Shared Function AddOrder(ByVal desc As String, ByVal stockNo As String, ByVal qty As String, ByVal price As String) As String
+    Private Shared Function AddOrder(ByVal desc As String, ByVal stockNo As String, ByVal qty As String, ByVal price As String, Optional ByVal poNo As String = "") As String
         OpenTask("SOUPDT")
         Return App.Run(Function()
                            App.ClearMessages()
@@ -59,6 +59,7 @@ Public Class OrderTests
                            Dim h As frmAddOrderHeader = App.OpenForm(Of frmAddOrderHeader)()
                            TypeIn(App.Find(Of TextBox)(h, "txtVendorNo"), "101")
                            TypeIn(App.Find(Of TextBox)(h, "txtName"), desc)
+                           TypeIn(App.Find(Of TextBox)(h, "txtPONo"), poNo)
                            App.Click(h, "tsbSaveAndStay")
                            Dim f As frmOrdersInfo = App.OpenForm(Of frmOrdersInfo)()
                            AddLine(f, stockNo, qty, price)
@@ -69,12 +70,12 @@ Public Class OrderTests
                        End Function)
     End Function
 
-    ''' <summary>On hand, on order, on back order (as the server counts them) and the AUP of a stock item of WH 01, FY 2027.</summary>
-    Private Shared Function Stock(ByVal stockNo As String) As String
+    ''' <summary>On shelf, on order, on back order, the AUP and the value of a stock item of WH 01, FY 2027, as the program reads them.</summary>
+    Private Shared Function Stock(ByVal stockNo As String) As Double()
         Return App.Run(Function()
                            Dim q As StockQuantityInfo = GetStockQuantityInfo(Socket(), New StockQuantityGetParms("001", "01", stockNo, "2027", "0000", True))
                            Dim sk As STOCKRecord = GetStockRecord(Socket(), New MasterfileGetParms.STOCKGetParms("001", "01", "27", stockNo))
-                           Return String.Format("onhand {0:0.00} onorder {1:0.00} bo {2:0.00} aup {3:0.0000}", q.StockOnHand, q.OnOrder, q.OnBackOrder, CType(sk.Value, TELTANORSystem.Databases.STRSYS.STOCK).AvgUnitPrice)
+                           Return New Double() {q.StockOnShelf, q.OnOrder, q.OnBackOrder, CType(sk.Value, TELTANORSystem.Databases.STRSYS.STOCK).AvgUnitPrice, q.CurrentValue}
                        End Function)
     End Function
 
@@ -83,14 +84,403 @@ Public Class OrderTests
         Return CType(GetType(frmMain).Assembly.GetType("TalveVo.EntryPoint").GetField("_MySocketProxy", Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(Nothing), TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy)
     End Function
 
+    ''' <summary>Runs a step on the order search control, after searching the order.</summary>
+    Private Shared Function OnOrderSearch(Of T)(ByVal orderNo As String, ByVal f As Func(Of ucOrdersSearch, T)) As T
+        SearchOrder(orderNo)
+        Return App.Run(Function() f(App.Main.CtrlOrdersSearch))
+    End Function
+
+    ''' <summary>Answers the next modal dialog of type T: fills it (fill) and clicks its OK button.</summary>
+    Private Shared Sub AnswerDialog(Of T As Form)(ByVal fill As Action(Of T))
+        App.DialogHandler = Function(d As Form)
+                                If Not TypeOf d Is T Then Return False
+                                fill(CType(d, T))
+                                App.Find(Of Button)(d, "OK_Button").PerformClick()
+                                Return True
+                            End Function
+    End Sub
+
+    ''' <summary>Runs a step on the receipts search control, after searching the order there.</summary>
+    Private Shared Function OnReceiptSearch(Of T)(ByVal orderNo As String, ByVal f As Func(Of ucReceiptsSearch, T)) As T
+        Dim ctrl As Control = OpenTask("SRUPDT")
+        Return App.Run(Function()
+                           TypeIn(App.Find(Of TextBox)(ctrl, "txtOrderNo"), orderNo)
+                           App.Click(App.Main, "tsbSearch")
+                           Return f(CType(ctrl, ucReceiptsSearch))
+                       End Function)
+    End Function
+
+    ''' <summary>Receives qty on the first line of an order through the receipts search and the add-receipt screen; returns the screen's status.</summary>
+    Private Shared Function Receive(ByVal orderNo As String, ByVal qty As String) As String
+        Return OnReceiptSearch(orderNo, Function(ctrl)
+                                            App.Click(App.Main, "tsbAdd")
+                                            Dim r As frmReceiptsInfo = App.OpenForm(Of frmReceiptsInfo)()
+                                            TypeIn(App.Find(Of TextBox)(r, "txtQtyRcvd"), qty)
+                                            App.Click(r, "tsbSaveAndStay")
+                                            Dim s As String = r.GetStatus()
+                                            r.Close()
+                                            Return s
+                                        End Function)
+    End Function
+
 #End Region
+
+    Private Shared Function Dump(ByVal c As Control) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each x As Control In c.Controls
+            If TypeOf x Is TextBox OrElse TypeOf x Is Label Then sb.Append(x.Name & "=" & x.Text.Replace(vbCrLf, " ").Replace(vbLf, " ") & "; ")
+            sb.Append(Dump(x))
+        Next
+        Return sb.ToString()
+    End Function
+
+    <Fact>
+    Public Sub ReceiptRaisesStockOnShelfAndMovesTheAUP()
+        Dim no As String = AddOrder("RECEIPT ADD TEST", "102", "10", "3.00", "700101")
+        Dim before As Double() = Stock("000102")
+        Assert.Contains("added successfully", Receive(no, "4"))
+        Dim after As Double() = Stock("000102")
+        ' 4 cases of 12 boxes at 3.00 a case: 48 boxes worth 12.00 more.
+        Assert.Equal(before(0) + 48, after(0))
+        Assert.Equal(Math.Round((before(4) + 12) / (before(0) + 48), 4), after(3))
+        Assert.Equal(no & " 0001 000102 10.00 0.00 4.00 6.00 0.00", SearchOrder(no))
+        Assert.Contains("|700101|0001|", IO.File.ReadAllText(IO.Path.Combine(App.DataFolder, "PORECEIPTS.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub ReceivingMoreThanIsOnOrderIsRefused()
+        Dim no As String = AddOrder("RECEIPT OVER TEST", "102", "2", "3.00")
+        Dim before As Double() = Stock("000102")
+        Assert.Contains("Quantity received 3.00 is more than the 2.00 on order", Receive(no, "3"))
+        Assert.Equal(before, Stock("000102"))
+        Assert.Equal(no & " 0001 000102 2.00 0.00 0.00 2.00 0.00", SearchOrder(no))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteReceiptsTakesThemOffTheShelfAgain()
+        Dim no As String = AddOrder("RECEIPT DELETE TEST", "101", "5", "40.00")
+        Dim before As Double() = Stock("000101")
+        Receive(no, "2")
+        App.DialogHandler = Function(d As Form)
+                                If Not TypeOf d Is frmDeleteReceiptsConfirmation Then Return False
+                                App.Find(Of Button)(d, "OK_Button").PerformClick()
+                                Return True
+                            End Function
+        Dim msg As String = OnReceiptSearch(no, Function(ctrl)
+                                                    App.ClearMessages()
+                                                    App.Click(App.Main, "tsbDelete")
+                                                    Dim d As frmDeleteReceipts = App.OpenForm(Of frmDeleteReceipts)()
+                                                    App.Find(Of CheckBox)(d, "chkSelectAll").Checked = True
+                                                    App.Click(d, "tsbDelete")
+                                                    Return App.AllMessages()
+                                                End Function)
+        App.DialogHandler = Nothing
+        Assert.Contains("Selected items deleted successfully", msg)
+        Dim after As Double() = Stock("000101")
+        Assert.Equal(before(0), after(0))
+        Assert.Equal(before(3), after(3), 3)
+        Assert.Equal(no & " 0001 000101 5.00 0.00 0.00 5.00 0.00", SearchOrder(no))
+    End Sub
+
+    <Fact>
+    Public Sub InstaOrderAddsAnOrderAndReceivesIt()
+        Dim before As Double() = Stock("000103")
+        Dim msg As String = OnReceiptSearch("", Function(ctrl)
+                                                    App.ClearMessages()
+                                                    App.Find(Of ToolStripItem)(ctrl, "tsmInstaOrder").PerformClick()
+                                                    Dim h As frmAddOrderHeader = App.OpenForm(Of frmAddOrderHeader)()
+                                                    TypeIn(App.Find(Of TextBox)(h, "txtVendorNo"), "101")
+                                                    TypeIn(App.Find(Of TextBox)(h, "txtName"), "INSTA ORDER TEST")
+                                                    App.Click(h, "tsbSaveAndStay")
+                                                    Dim r As frmReceiptsInfo = App.OpenForm(Of frmReceiptsInfo)()
+                                                    TypeIn(App.Find(Of TextBox)(r, "txtStockNo"), "103")
+                                                    TypeIn(App.Find(Of TextBox)(r, "txtQtyRcvd"), "2")
+                                                    TypeIn(App.Find(Of TextBox)(r, "txtUnitPrice"), "24")
+                                                    App.Click(r, "tsbSaveAndStay")
+                                                    Dim s As String = App.AllMessages() & " | " & r.GetStatus()
+                                                    r.Close()
+                                                    Return s
+                                                End Function)
+        Dim m As Text.RegularExpressions.Match = Regex.Match(msg, "Order No (\d+) has been added")
+        Assert.True(m.Success, msg)
+        Assert.Contains("added successfully", msg.Substring(msg.LastIndexOf("|")))
+        Assert.Equal(m.Groups(1).Value & " 0001 000103 2.00 0.00 2.00 0.00 0.00", SearchOrder(m.Groups(1).Value))
+        Assert.Equal(before(0) + 24, Stock("000103")(0))
+    End Sub
+
+    <Fact>
+    Public Sub BatchReceiptsReceiveEveryLineOfAnOrder()
+        Dim no As String = AddOrder("BATCH RECEIPT TEST", "104", "3", "2.00")
+        OnOrderSearch(no, Function(ctrl)
+                              App.Click(App.Main, "tsbExtend")
+                              Dim f As frmOrdersInfo = App.OpenForm(Of frmOrdersInfo)()
+                              AddLine(f, "103", "1", "24.00")
+                              App.Click(f, "tsbSaveAndStay")
+                              f.Close()
+                              Return True
+                          End Function)
+        AnswerDialog(Of dlgBatchReceiptsVerification)(Sub(d)
+                                                      End Sub)
+        Dim msg As String = OnReceiptSearch(no, Function(ctrl)
+                                                    App.ClearMessages()
+                                                    App.Click(App.Main, "tsbAddBatch")
+                                                    Dim b As frmAddReceiptsBatch = App.OpenForm(Of frmAddReceiptsBatch)()
+                                                    App.Click(b, "tsmReceiveAll")
+                                                    App.Click(b, "tsbSaveAndStay")
+                                                    Return App.AllMessages()
+                                                End Function)
+        App.DialogHandler = Nothing
+        Assert.Contains("The Receipt records were added successfully.", msg)
+        Assert.Equal(no & " 0001 000104 3.00 0.00 3.00 0.00 0.00 / " & no & " 0002 000103 1.00 0.00 1.00 0.00 0.00", SearchOrder(no))
+    End Sub
+
+    <Fact>
+    Public Sub ExploreInsta()
+        Console.WriteLine("before " & String.Join(" ", Stock("000103")))
+        OpenTask("SOUPDT")
+        Dim s As String = App.Run(Function()
+                                      Dim sb As New System.Text.StringBuilder
+                                      App.ClearMessages()
+                                      Dim h0 As New frmAddOrderHeader(App.Main, New STORES_ORDERRecord, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.ADD_MODE, True)
+                                      h0.ShowForm(App.Main, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.ADD_MODE)
+                                      Dim h As frmAddOrderHeader = App.OpenForm(Of frmAddOrderHeader)()
+                                      TypeIn(App.Find(Of TextBox)(h, "txtVendorNo"), "101")
+                                      TypeIn(App.Find(Of TextBox)(h, "txtName"), "INSTA TEST")
+                                      App.Click(h, "tsbSaveAndStay")
+                                      sb.AppendLine("MSG " & App.AllMessages() & " ST " & h.GetStatus())
+                                      Dim r As frmReceiptsInfo = App.OpenForm(Of frmReceiptsInfo)()
+                                      sb.AppendLine("RI " & (r IsNot Nothing))
+                                      If r Is Nothing Then Return sb.ToString()
+                                      TypeIn(App.Find(Of TextBox)(r, "txtStockNo"), "103")
+                                      TypeIn(App.Find(Of TextBox)(r, "txtQtyRcvd"), "2")
+                                      TypeIn(App.Find(Of TextBox)(r, "txtUnitPrice"), "24")
+                                      sb.AppendLine("RI " & Dump(r))
+                                      App.Click(r, "tsbSaveAndStay")
+                                      sb.AppendLine("MSG " & App.AllMessages() & " ST " & r.GetStatus())
+                                      r.Close()
+                                      Return sb.ToString()
+                                  End Function)
+        Console.WriteLine(s)
+        Console.WriteLine("after " & String.Join(" ", Stock("000103")))
+    End Sub
+
+    <Fact>
+    Public Sub ExploreBatch()
+        Dim no As String = AddOrder("BATCH TEST", "104", "3", "2.00")
+        Console.WriteLine("before " & String.Join(" ", Stock("000104")))
+        App.DialogHandler = Function(d As Form)
+                                Console.WriteLine("DLG " & d.Name & " " & Dump(d))
+                                Dim b As Button = Nothing
+                                Try
+                                    b = App.Find(Of Button)(d, "OK_Button")
+                                Catch ex As Exception
+                                    b = d.AcceptButton
+                                End Try
+                                Console.WriteLine("btn " & If(b Is Nothing, "none", CType(b, Control).Name))
+                                If b IsNot Nothing Then b.PerformClick()
+                                Return b IsNot Nothing
+                            End Function
+        Dim s As String = OnOrderSearch(no, Function(ctrl)
+                                      Dim sb As New System.Text.StringBuilder
+                                      App.ClearMessages()
+                                      Dim item As STORES_ORDR_ITEMRecord = ctrl.CurrOrderRecord.ItemRecords(0)
+                                      item.TheOrderRecord = ctrl.CurrOrderRecord
+                                      Dim b0 As New frmAddReceiptsBatch(App.Main, item, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.ADD_MODE)
+                                      b0.ShowForm(App.Main, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.ADD_MODE)
+                                      Dim b As frmAddReceiptsBatch = App.OpenForm(Of frmAddReceiptsBatch)()
+                                      Dim g As DataGridView = App.Find(Of DataGridView)(b, "grdOrderItems")
+                                      sb.AppendLine("rows " & g.Rows.Count & " cols " & String.Join(",", g.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.Name)))
+                                      App.Click(b, "tsmReceiveAll")
+                                      For Each r As DataGridViewRow In g.Rows
+                                          sb.AppendLine(String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.FormattedValue))))
+                                      Next
+                                      App.Click(b, "tsbSaveAndStay")
+                                      sb.AppendLine("MSG " & App.AllMessages() & " ST " & b.GetStatus())
+                                      Return sb.ToString()
+                                  End Function)
+        App.DialogHandler = Nothing
+        Console.WriteLine(s)
+        Console.WriteLine("after " & String.Join(" ", Stock("000104")))
+        Console.WriteLine(SearchOrder(no))
+    End Sub
+
+    <Fact>
+    Public Sub ExploreReceipt()
+        Dim no As String = AddOrder("RECEIPT TEST", "102", "10", "3.00")
+        Console.WriteLine("before " & String.Join(" ", Stock("000102")))
+        Dim s As String = OnOrderSearch(no, Function(ctrl)
+                                      Dim sb As New System.Text.StringBuilder
+                                      App.ClearMessages()
+                                      Dim item As STORES_ORDR_ITEMRecord = ctrl.CurrOrderRecord.ItemRecords(0)
+                                      item.TheOrderRecord = ctrl.CurrOrderRecord
+                                      Dim rr As New STORES_RECEIPTRecord
+                                      rr.TheOrderItemRecord = item
+                                      Dim r0 As New frmReceiptsInfo(App.Main, rr)
+                                      r0.ShowForm(App.Main, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.ADD_MODE)
+                                      Dim r As frmReceiptsInfo = App.OpenForm(Of frmReceiptsInfo)()
+                                      TypeIn(App.Find(Of TextBox)(r, "txtQtyRcvd"), "4")
+                                      App.Click(r, "tsbSaveAndStay")
+                                      sb.AppendLine("MSG " & App.AllMessages() & " ST " & r.GetStatus())
+                                      r.Close()
+                                      Return sb.ToString()
+                                  End Function)
+        Console.WriteLine(s)
+        Console.WriteLine("after " & String.Join(" ", Stock("000102")))
+        Console.WriteLine(SearchOrder(no))
+        App.DialogHandler = Function(d As Form)
+                                Console.WriteLine("DLG " & d.Name & " " & Dump(d))
+                                App.Find(Of Button)(d, "OK_Button").PerformClick()
+                                Return True
+                            End Function
+        s = OnOrderSearch(no, Function(ctrl)
+                                      Dim sb As New System.Text.StringBuilder
+                                      App.ClearMessages()
+                                      Dim item As STORES_ORDR_ITEMRecord = ctrl.CurrOrderRecord.ItemRecords(0)
+                                      item.TheOrderRecord = ctrl.CurrOrderRecord
+                                      Dim ri As New ReceiptDetailsInfo
+                                      ri.TheOrderItemRecord = item
+                                      item.ReceiptDetails = GetReceiptDetails(Socket(), New ReceiptDetailsGetParms("001", item.WhNo, item.YrNo, item.OrderNo, item.LineNo))
+                                      ri.Dist = "001" : ri.WhNo = item.WhNo : ri.FY = "2027" : ri.OrderNo = item.OrderNo : ri.LineNo = item.LineNo : ri.StockNo = item.SkNo : ri.SkDescription = item.StockLongDescription
+                                      Dim d0 As New frmDeleteReceipts(App.Main, ri, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.DATA_CHANGE)
+                                      d0.ShowForm(App.Main, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.DATA_CHANGE)
+                                      Dim d As frmDeleteReceipts = App.OpenForm(Of frmDeleteReceipts)()
+                                      sb.AppendLine("DEL " & Dump(d))
+                                      Dim g As DataGridView = App.Find(Of DataGridView)(d, "grdReceipts")
+                                      sb.AppendLine("rows " & g.Rows.Count)
+                                      App.Find(Of CheckBox)(d, "chkSelectAll").Checked = True
+                                      App.Click(d, "tsbDelete")
+                                      sb.AppendLine("MSG " & App.AllMessages() & " ST " & d.GetStatus())
+                                      Return sb.ToString()
+                                  End Function)
+        App.DialogHandler = Nothing
+        Console.WriteLine(s)
+        Console.WriteLine("after del " & String.Join(" ", Stock("000102")))
+        Console.WriteLine(SearchOrder(no))
+    End Sub
 
     <Fact>
     Public Sub AddOrderPutsItsLineOnOrder()
-        Dim before As String = Stock("000103")
+        Dim before As Double = Stock("000103")(1)
         Dim no As String = AddOrder("ORDER ADD TEST", "103", "5", "1.25")
         Assert.Equal(no & " 0001 000103 5.00 0.00 0.00 5.00 0.00", SearchOrder(no))
-        Console.WriteLine(before & " -> " & Stock("000103"))
+        Assert.Equal(before + 5, Stock("000103")(1))
+    End Sub
+
+    <Fact>
+    Public Sub ExtendOrderAddsALine()
+        Dim no As String = AddOrder("ORDER EXTEND TEST", "103", "2", "1.00")
+        Dim msg As String = OnOrderSearch(no, Function(ctrl)
+                                                  App.ClearMessages()
+                                                  App.Click(App.Main, "tsbExtend")
+                                                  Dim f As frmOrdersInfo = App.OpenForm(Of frmOrdersInfo)()
+                                                  AddLine(f, "102", "3", "2.00")
+                                                  App.Click(f, "tsbSaveAndStay")
+                                                  f.Close()
+                                                  Return App.AllMessages()
+                                              End Function)
+        Assert.Contains("1 items(s) have been added successfully", msg)
+        Assert.Equal(no & " 0001 000103 2.00 0.00 0.00 2.00 0.00 / " & no & " 0002 000102 3.00 0.00 0.00 3.00 0.00", SearchOrder(no))
+    End Sub
+
+    <Fact>
+    Public Sub ModifyOrderHeaderChangesItsDescription()
+        Dim no As String = AddOrder("ORDER MODIFY TEST", "103", "1", "1.00")
+        OnOrderSearch(no, Function(ctrl)
+                              App.Click(App.Main, "tsbModifyHeader")
+                              Dim h As frmAddOrderHeader = App.OpenForm(Of frmAddOrderHeader)()
+                              TypeIn(App.Find(Of TextBox)(h, "txtName"), "HEADER CHANGED")
+                              App.Click(h, "tsbSaveAndStay")
+                              h.Close()
+                              Return True
+                          End Function)
+        Assert.Equal("HEADER CHANGED", OnOrderSearch(no, Function(ctrl) App.Find(Of Label)(ctrl, "lblOrderDescription").Text))
+    End Sub
+
+    <Fact>
+    Public Sub ChangeOrderItemChangesItsQuantityAndPrice()
+        Dim before As Double = Stock("000104")(1)
+        Dim no As String = AddOrder("ORDER CHANGE TEST", "104", "3", "1.00")
+        AnswerDialog(Of Dialog3)(Sub(d)
+                                     TypeIn(App.Find(Of TextBox)(d, "txtQtyOrdered"), "7")
+                                     TypeIn(App.Find(Of TextBox)(d, "txtUnitPrice"), "2.5")
+                                 End Sub)
+        Dim msg As String = OnOrderSearch(no, Function(ctrl)
+                                                  App.ClearMessages()
+                                                  App.Find(Of ToolStripItem)(ctrl, "tsmChangeOrderItem").PerformClick()
+                                                  Return App.AllMessages()
+                                              End Function)
+        App.DialogHandler = Nothing
+        Assert.Contains("Order item changed successfully", msg)
+        Assert.Equal(no & " 0001 000104 7.00 0.00 0.00 7.00 0.00", SearchOrder(no))
+        Assert.Equal("17.50", OnOrderSearch(no, Function(ctrl) App.Find(Of DataGridView)(ctrl, "grdSearchResults").Rows(0).Cells(13).FormattedValue))
+        Assert.Equal(before + 7, Stock("000104")(1))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteOrderTakesItOffOrder()
+        Dim before As Double = Stock("000103")(1)
+        Dim no As String = AddOrder("ORDER DELETE TEST", "103", "4", "1.00")
+        Dim msg As String = OnOrderSearch(no, Function(ctrl)
+                                                  App.ClearMessages()
+                                                  App.Click(App.Main, "tsbDelete")
+                                                  App.Click(App.OpenForm(Of frmOrdersInfo)(), "tsbDelete")
+                                                  Return App.AllMessages()
+                                              End Function)
+        Assert.Contains("Order No: " & no & " has been deleted successfully", msg)
+        Assert.Equal("<ORDER NOT ON FILE>", SearchOrder(no))
+        Assert.Equal(before, Stock("000103")(1))
+    End Sub
+
+    <Fact>
+    Public Sub AnOrderWithReceiptsIsNotDeleted()
+        Dim status As String = OnOrderSearch("1", Function(ctrl)
+                                                      App.Click(App.Main, "tsbDelete")
+                                                      Dim f As frmOrdersInfo = App.OpenForm(Of frmOrdersInfo)()
+                                                      App.Click(f, "tsbDelete")
+                                                      Dim s As String = f.GetStatus()
+                                                      f.Close()
+                                                      Return s
+                                                  End Function)
+        Assert.Contains("Order could not be deleted", status)
+        Assert.StartsWith("000001 0001 000101 20.00", SearchOrder("1"))
+    End Sub
+
+    <Fact>
+    Public Sub CancelOrderItemLowersWhatIsOnOrder()
+        Dim before As Double = Stock("000104")(1)
+        Dim no As String = AddOrder("ORDER CANCEL TEST", "104", "6", "1.00")
+        AnswerDialog(Of Dialog2)(Sub(d) TypeIn(App.Find(Of TextBox)(d, "txtQtyCancelled"), "2"))
+        OnOrderSearch(no, Function(ctrl)
+                              App.Find(Of ToolStripItem)(ctrl, "tsmCancelItem").PerformClick()
+                              Return True
+                          End Function)
+        App.DialogHandler = Nothing
+        Assert.Equal(no & " 0001 000104 6.00 2.00 0.00 4.00 0.00", SearchOrder(no))
+        Assert.Equal(before + 4, Stock("000104")(1))
+    End Sub
+
+    <Fact>
+    Public Sub BackOrderAdjustmentPlacesAndRemovesABackOrder()
+        Dim no As String = AddOrder("ORDER BO TEST", "104", "5", "1.00")
+        AnswerDialog(Of Dialog4)(Sub(d)
+                                     App.Find(Of RadioButton)(d, "rbPlaceOnBO").Checked = True
+                                     TypeIn(App.Find(Of TextBox)(d, "txtQtyAdjusted"), "3")
+                                 End Sub)
+        OnOrderSearch(no, Function(ctrl)
+                              App.Find(Of ToolStripItem)(ctrl, "tsmBackorderAdjustment").PerformClick()
+                              Return True
+                          End Function)
+        Assert.Equal(no & " 0001 000104 5.00 0.00 0.00 5.00 3.00", SearchOrder(no))
+        AnswerDialog(Of Dialog4)(Sub(d)
+                                     App.Find(Of RadioButton)(d, "rbRemoveFromBO").Checked = True
+                                     TypeIn(App.Find(Of TextBox)(d, "txtQtyAdjusted"), "1")
+                                 End Sub)
+        OnOrderSearch(no, Function(ctrl)
+                              App.Find(Of ToolStripItem)(ctrl, "tsmBackorderAdjustment").PerformClick()
+                              Return True
+                          End Function)
+        App.DialogHandler = Nothing
+        Assert.Equal(no & " 0001 000104 5.00 0.00 0.00 5.00 2.00", SearchOrder(no))
     End Sub
 
 End Class

@@ -3,47 +3,321 @@ Imports TELTANORSystem.GUI.Controls
 ''' <summary>The stock jobs: stock item maintenance, stock lookup, stock tracking, adjustments and transfers.</summary>
 Public Class StockTests
 
+#Region "Helpers"
+
+    ''' <summary>Waits (once) until the application tree has been loaded.</summary>
+    Public Sub New()
+        For i As Integer = 1 To 100
+            If App.Run(Function()
+                           Try
+                               App.OpenTask("SKUPDT")
+                               Return True
+                           Catch ex As ArgumentException
+                               Return False
+                           End Try
+                       End Function) Then Exit Sub
+            Threading.Thread.Sleep(300)
+        Next
+    End Sub
+
+    ''' <summary>Opens the stock item search (SKUPDT) and searches for one stock number; returns the search control.</summary>
+    Private Shared Function SearchStock(ByVal stockNo As String, Optional ByVal status As Integer = 0) As Control
+        App.OpenTask("SKUPDT")
+        Dim ctrl As Control = CType(App.Main.CurrVisibleSearchControl, Control)
+        App.Find(Of TextBox)(ctrl, "txtStockNoFrom_1").Text = stockNo
+        App.Find(Of TextBox)(ctrl, "txtStockNoTo_1").Text = stockNo
+        App.Find(Of ComboBox)(ctrl, "cmbStatus").SelectedIndex = status
+        App.Click(App.Main, "tsbSearch")
+        Return ctrl
+    End Function
+
+    Private Shared Function Grid(ByVal ctrl As Control) As TELTANORGridNET
+        Return App.Find(Of TELTANORGridNET)(ctrl, "grdSearchResults")
+    End Function
+
+    ''' <summary>Adds a stock item through the stock item screen (class 01, locator A-01-01, UOO/UOI EA 1:1).</summary>
+    Private Shared Function AddStockItem(ByVal stockNo As String, ByVal desc As String, ByVal begInventory As String, ByVal begAup As String) As TalveVo.frmStockItemInfo
+        App.OpenTask("SKUPDT")
+        App.Click(App.Main, "tsbAdd")
+        Dim f As TalveVo.frmStockItemInfo = App.OpenForm(Of TalveVo.frmStockItemInfo)()
+        App.Type(App.Find(Of Control)(f, "txtSCNo"), "01")
+        App.Type(App.Find(Of Control)(f, "txtStockNo"), stockNo)
+        App.Type(App.Find(Of Control)(f, "txtDescription"), desc)
+        App.Type(App.Find(Of Control)(f, "txtPrimaryWHLoc_1"), "A-01-01")
+        App.Type(App.Find(Of Control)(f, "txtUnitOrderDesc"), "EA")
+        App.Type(App.Find(Of Control)(f, "txtRatioUOO"), "1")
+        App.Type(App.Find(Of Control)(f, "txtToUOI"), "1")
+        App.Type(App.Find(Of Control)(f, "txtBegInventory"), begInventory)
+        App.Type(App.Find(Of Control)(f, "txtBegAUP"), begAup)
+        Return f
+    End Function
+
+    ''' <summary>The cells of each grid row, trimmed and joined by commas.</summary>
+    Private Shared Function Rows(ByVal g As DataGridView) As List(Of String)
+        Return g.Rows.Cast(Of DataGridViewRow)().Select(Function(x) String.Join(",", x.Cells.Cast(Of DataGridViewCell)().Select(Function(c) Convert.ToString(c.Value).Trim()))).ToList()
+    End Function
+
+    Private Shared Function Text(ByVal root As Object, ByVal name As String) As String
+        Return App.Find(Of Control)(root, name).Text.Trim()
+    End Function
+
+#End Region
+
+#Region "Stock item maintenance (SKUPDT)"
+
     <Fact>
-    Public Sub Tree()
-        Dim s As String = App.Run(Function()
-                                      Dim tree As TreeView = App.Find(Of TreeView)(App.Main, "treeAP")
-                                      Dim sb As New Text.StringBuilder
-                                      Dim walk As Action(Of TreeNodeCollection, Integer) = Nothing
-                                      walk = Sub(ns, d)
-                                                 For Each n As TreeNode In ns
-                                                     Dim ln = TryCast(n, TalveVo.LinkNode)
-                                                     sb.AppendLine(New String(" "c, d) & n.Text & " | " & n.GetType().Name & " | " & If(ln Is Nothing, "", "[" & ln.ModuleOrTaskName & "]"))
-                                                     walk(n.Nodes, d + 1)
-                                                 Next
-                                             End Sub
-                                      walk(tree.Nodes, 0)
-                                      Return sb.ToString()
-                                  End Function)
-        Assert.Equal("", s)
+    Public Sub StockItemAddedWithLongDescriptionLocatorsAndCatalogFlagIsShownAgain()
+        Dim shown As String = App.Run(Function()
+                                          Dim f As TalveVo.frmStockItemInfo = AddStockItem("000901", "TEST STAPLER", "10", "2.5")
+                                          App.Type(App.Find(Of Control)(f, "txtExpandedDesc"), "HEAVY DUTY" & vbCrLf & "20 SHEETS")
+                                          App.Type(App.Find(Of Control)(f, "txtAWL_1"), "A-01-02")
+                                          App.Find(Of CheckBox)(f, "chkInclude").Checked = True
+                                          App.Click(f, "tsbSaveAndStay")
+                                          f.Close()
+                                          Dim ctrl As Control = SearchStock("000901")
+                                          Dim g As TELTANORGridNET = Grid(ctrl)
+                                          If g.Rows.Count <> 1 Then Return g.Rows.Count & " rows"
+                                          App.Click(App.Main, "tsbInspect")
+                                          f = App.OpenForm(Of TalveVo.frmStockItemInfo)()
+                                          Dim r As String = String.Join("|", Text(f, "txtDescription"), Text(f, "txtExpandedDesc"), Text(f, "txtAWL_1"),
+                                                                        App.Find(Of CheckBox)(f, "chkInclude").Checked, Text(f, "txtAUP"))
+                                          f.Close()
+                                          Return r
+                                      End Function)
+        Assert.Equal("TEST STAPLER|HEAVY DUTY                    20 SHEETS|A-01-02|True|2.5000", shown)
+    End Sub
+
+
+    <Fact>
+    Public Sub StockItemChangeIsSaved()
+        Dim row As String = App.Run(Function()
+                                        App.Click(AddStockItem("000903", "TEST FOLDER", "0", "1"), "tsbSaveAndReturn")
+                                        SearchStock("000903")
+                                        App.Click(App.Main, "tsbChange")
+                                        Dim f As TalveVo.frmStockItemInfo = App.OpenForm(Of TalveVo.frmStockItemInfo)()
+                                        App.Type(App.Find(Of Control)(f, "txtDescription"), "TEST FOLDER RED")
+                                        App.Type(App.Find(Of Control)(f, "txtReorderPoint"), "4")
+                                        App.Click(f, "tsbSaveAndReturn")
+                                        Return Rows(Grid(SearchStock("000903"))).Single()
+                                    End Function)
+        Assert.Contains(",000903,TEST FOLDER RED,", row)
     End Sub
 
     <Fact>
-    Public Sub Explore()
-        Dim s As String = App.Run(Function()
-                                      App.OpenTask("SKUPDT")
-                                      App.Click(App.Main, "tsbSearch")
-                                      Dim ctrl As Control = CType(App.Main.CurrVisibleSearchControl, Control)
-                                      Dim n As Integer = App.Find(Of TELTANORGridNET)(ctrl, "grdSearchResults").Rows.Count
-                                      App.Click(App.Main, "tsbAdd")
-                                      Dim f As TalveVo.frmStockItemInfo = App.OpenForm(Of TalveVo.frmStockItemInfo)()
-                                      App.Type(App.Find(Of Control)(f, "txtSCNo"), "01")
-                                      App.Type(App.Find(Of Control)(f, "txtStockNo"), "000901")
-                                      App.Type(App.Find(Of Control)(f, "txtDescription"), "TEST STAPLER")
-                                      App.Type(App.Find(Of Control)(f, "txtPrimaryWHLoc_1"), "A-01-01")
-                                      App.Type(App.Find(Of Control)(f, "txtUnitOrderDesc"), "EA")
-                                      App.Type(App.Find(Of Control)(f, "txtRatioUOO"), "1")
-                                      App.Type(App.Find(Of Control)(f, "txtToUOI"), "1")
-                                      App.Type(App.Find(Of Control)(f, "txtBegInventory"), "10")
-                                      App.Type(App.Find(Of Control)(f, "txtBegAUP"), "2.5")
-                                      App.Click(f, "tsbSave")
-                                      Return n & " / " & f.GetStatus() & " / " & App.AllMessages()
+    Public Sub StockItemDeactivatesOnlyWithoutStockAndReactivates()
+        Dim r As String = App.Run(Function()
+                                      App.Click(AddStockItem("000904", "TEST GLUE STICK", "5", "1"), "tsbSaveAndReturn")
+                                      App.Click(AddStockItem("000905", "TEST TAPE", "0", "1"), "tsbSaveAndReturn")
+                                      Dim said As New List(Of String)
+                                      For Each stockNo As String In {"000904", "000905"}
+                                          SearchStock(stockNo)
+                                          App.Click(App.Main, "tsbChange")
+                                          Dim f As TalveVo.frmStockItemInfo = App.OpenForm(Of TalveVo.frmStockItemInfo)()
+                                          App.Click(f, "tsbDelete")
+                                          said.Add(f.GetStatus())
+                                          f.Close()
+                                      Next
+                                      said.Add(Grid(SearchStock("000905")).Rows.Count & "/" & Grid(SearchStock("000905", 1)).Rows.Count)
+                                      App.Click(App.Main, "tsbChange")
+                                      Dim g As TalveVo.frmStockItemInfo = App.OpenForm(Of TalveVo.frmStockItemInfo)()
+                                      App.Click(g, "tsbDelete")
+                                      said.Add(g.GetStatus())
+                                      g.Close()
+                                      said.Add(Grid(SearchStock("000905")).Rows.Count.ToString())
+                                      Return String.Join(" | ", said)
                                   End Function)
-        Assert.Equal("", s)
+        Assert.Equal("You can't deactivate this stock because either 'Stock On hand' or 'Stock On Shelf' is not 0. | " &
+                     "This Stock item has been successfully deactivated | 0/1 | This Stock item has been successfully activated | 1", r)
     End Sub
+
+    <Fact>
+    Public Sub StockItemAddRefusesBadRatiosAndATakenNumber()
+        Dim r As String = App.Run(Function()
+                                      Dim f As TalveVo.frmStockItemInfo = AddStockItem("000910", "TEST CLIPS", "0", "1")
+                                      App.Type(App.Find(Of Control)(f, "txtRatioUOO"), "12")
+                                      App.Type(App.Find(Of Control)(f, "txtToUOI"), "2")
+                                      App.Click(f, "tsbSaveAndStay")
+                                      Dim said As String = f.GetStatus()
+                                      App.Type(App.Find(Of Control)(f, "txtToUOI"), "1")
+                                      App.Type(App.Find(Of Control)(f, "txtStockNo"), "000101")
+                                      App.ClearMessages()
+                                      App.Click(f, "tsbSaveAndStay")
+                                      said &= " | " & f.GetStatus() & " | " & App.AllMessages()
+                                      f.SkipAskingForSavedChanges = True
+                                      f.Close()
+                                      Return said & " | " & Grid(SearchStock("000910")).Rows.Count
+                                  End Function)
+        Assert.Equal("Either ratio UOO or UOI should be 1 | Failed to add STOCK record. Stock item 000101 already on file | Affect GL with this transaction? | 0", r)
+    End Sub
+
+#End Region
+
+#Region "Adjustments (SAUPDT)"
+
+    ''' <summary>Opens the add-adjustment screen from the adjustments search and loads the stock item.</summary>
+    Private Shared Function NewAdjustment(ByVal stockNo As String) As TalveVo.frmAdjustmentInfo
+        App.OpenTask("SAUPDT")
+        App.Click(App.Main, "tsbAdd")
+        Dim f As TalveVo.frmAdjustmentInfo = App.OpenForm(Of TalveVo.frmAdjustmentInfo)()
+        App.Type(App.Find(Of Control)(f, "txtStockNo"), stockNo)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub QuantityAdjustmentRaisesOnHandAndIsListed()
+        Dim r As String = App.Run(Function()
+                                      App.Click(AddStockItem("000902", "TEST BINDER", "10", "2"), "tsbSaveAndReturn")
+                                      Dim f As TalveVo.frmAdjustmentInfo = NewAdjustment("000902")
+                                      App.Type(App.Find(Of Control)(f, "txtAdjSoS"), "5")
+                                      App.Type(App.Find(Of Control)(f, "txtAdjDescription"), "FOUND IN BACK ROOM")
+                                      Dim before As String = String.Join("|", Text(f, "lblSkSoS"), Text(f, "lblAfterSoS"), Text(f, "lblAfterValue"), Text(f, "lblAdjValue"))
+                                      App.Click(f, "tsbSaveAndStay")
+                                      Dim status As String = f.GetStatus()
+                                      f.Close()
+                                      Dim ctrl As Control = CType(App.Main.CurrVisibleSearchControl, Control)
+                                      App.Type(App.Find(Of Control)(ctrl, "txtStockNo_1"), "000902")
+                                      App.Click(App.Main, "tsbSearch")
+                                      Dim g As TELTANORGridNET = Grid(ctrl)
+                                      Return before & " " & String.Join(";", Rows(g))
+                                  End Function)
+        Assert.StartsWith("10.00|15.00|30.00|10.00 27,AD,000902,TEST BINDER,5,", r)
+        Assert.Contains(",01,--,10.00,FOUND IN BACK ROOM,", r)
+    End Sub
+
+    ''' <summary>Adds a quantity adjustment through the add-adjustment screen and closes it.</summary>
+    Private Shared Sub Adjust(ByVal stockNo As String, ByVal qty As String, ByVal desc As String)
+        Dim f As TalveVo.frmAdjustmentInfo = NewAdjustment(stockNo)
+        App.Type(App.Find(Of Control)(f, "txtAdjSoS"), qty)
+        App.Type(App.Find(Of Control)(f, "txtAdjDescription"), desc)
+        App.Click(f, "tsbSaveAndStay")
+        f.Close()
+    End Sub
+
+    ''' <summary>Searches the adjustments of one stock item.</summary>
+    Private Shared Function SearchAdjustments(ByVal stockNo As String) As Control
+        App.OpenTask("SAUPDT")
+        Dim ctrl As Control = CType(App.Main.CurrVisibleSearchControl, Control)
+        App.Find(Of TextBox)(ctrl, "txtStockNo_1").Text = stockNo
+        App.Click(App.Main, "tsbSearch")
+        Return ctrl
+    End Function
+
+    <Fact>
+    Public Sub AdjustmentDescriptionChangeIsSaved()
+        Dim r As String = App.Run(Function()
+                                      App.Click(AddStockItem("000906", "TEST RULER", "10", "1"), "tsbSaveAndReturn")
+                                      Adjust("000906", "-2", "BROKEN")
+                                      Dim ctrl As Control = SearchAdjustments("000906")
+                                      App.DialogHandler = Function(d)
+                                                              If Not TypeOf d Is TalveVo.dlgChangeAdjustmentDescription Then Return False
+                                                              App.Find(Of Control)(d, "txtAdjDescription").Text = "BROKEN IN TRANSIT"
+                                                              App.Find(Of Button)(d, "OK_Button").PerformClick()
+                                                              Return True
+                                                          End Function
+                                      Try
+                                          App.Click(ctrl, "tsmChangeDescription")
+                                      Finally
+                                          App.DialogHandler = Nothing
+                                      End Try
+                                      Return Rows(Grid(SearchAdjustments("000906"))).Single()
+                                  End Function)
+        Assert.Contains(",BROKEN IN TRANSIT,", r)
+    End Sub
+
+    <Fact>
+    Public Sub ReplacementWithNewValueSetsOnHandAupAndCup()
+        Dim r As String = App.Run(Function()
+                                      App.Click(AddStockItem("000907", "TEST STAPLES", "10", "2"), "tsbSaveAndReturn")
+                                      Dim f As TalveVo.frmAdjustmentInfo = NewAdjustment("000907")
+                                      App.Find(Of ComboBox)(f, "cmbAdjRep").SelectedIndex = 1
+                                      Dim cup As ComboBox = App.Find(Of ComboBox)(f, "cmbCalcCUP")
+                                      cup.SelectedIndex = cup.Items.Cast(Of Object)().ToList().FindIndex(Function(x) x.ToString().StartsWith("Auto-calculate"))
+                                      App.Type(App.Find(Of Control)(f, "txtAdjSoS"), "20")
+                                      App.Type(App.Find(Of Control)(f, "txtAdjValue"), "60")
+                                      Dim computed As String = String.Join("|", Text(f, "lblAdjQty"), Text(f, "lblAfterAUP"), Text(f, "lblAdjValue"))
+                                      App.Click(f, "tsbSaveAndStay")
+                                      f.Close()
+                                      SearchStock("000907")
+                                      App.Click(App.Main, "tsbInspect")
+                                      Dim sk As TalveVo.frmStockItemInfo = App.OpenForm(Of TalveVo.frmStockItemInfo)()
+                                      Dim onFile As String = String.Join("|", Text(sk, "lblSoH"), Text(sk, "txtAUP"), Text(sk, "txtCurrVal"), Text(sk, "txtCUP"))
+                                      sk.Close()
+                                      Return computed & " " & onFile
+                                  End Function)
+        Assert.Equal("10.00|3.0000|40.00 Stock on Hand : 20.00|3.0000|60.00|3.1500", r)
+    End Sub
+
+    <Fact>
+    Public Sub AdjustmentRowInspectsAndTracksItsStockItem()
+        Dim r As String = App.Run(Function()
+                                      App.Click(AddStockItem("000911", "TEST PUSHPINS", "4", "1"), "tsbSaveAndReturn")
+                                      Adjust("000911", "1", "")
+                                      Dim ctrl As Control = SearchAdjustments("000911")
+                                      App.Click(ctrl, "tsmInspect")
+                                      Dim sk As TalveVo.frmStockItemInfo = App.OpenForm(Of TalveVo.frmStockItemInfo)()
+                                      Dim shown As String = sk.LookUpOnly & "|" & Text(sk, "txtStockNo") & "|" & Text(sk, "txtDescription")
+                                      sk.Close()
+                                      App.Click(ctrl, "tsmTrack")
+                                      Dim t As TalveVo.frmStockTracking = App.OpenForm(Of TalveVo.frmStockTracking)()
+                                      shown &= " " & Text(t.CtrlTrackingSearch, "txtStockNo") & "|" & Text(t.CtrlTrackingSearch, "lblStockDescription")
+                                      t.Close()
+                                      Return shown
+                                  End Function)
+        Assert.Equal("True|000911|TEST PUSHPINS 000911|TEST PUSHPINS", r)
+    End Sub
+
+#End Region
+
+#Region "Stock tracking (SKTRCK)"
+
+    <Fact>
+    Public Sub StockTrackingShowsTheItemsAdjustment()
+        Dim r As String = App.Run(Function()
+                                      App.Click(AddStockItem("000908", "TEST ERASER", "10", "1"), "tsbSaveAndReturn")
+                                      Adjust("000908", "7", "RECOUNT")
+                                      App.OpenTask("SKTRCK", True)
+                                      Dim f As TalveVo.frmStockTracking = App.OpenForm(Of TalveVo.frmStockTracking)()
+                                      App.Type(App.Find(Of Control)(f.CtrlTrackingSearch, "txtStockNo"), "000908")
+                                      App.Click(f, "tsbView")
+                                      Dim b As TalveVo.frmBrowser = App.OpenForm(Of TalveVo.frmBrowser)()
+                                      Dim page As String = b.CurrHTMLPage.Html
+                                      b.Close()
+                                      f.Close()
+                                      Return page
+                                  End Function)
+        Assert.Contains("TEST ERASER", r)
+        Assert.Contains("7.00", r)
+        Assert.Contains("RECOUNT", r)
+    End Sub
+
+#End Region
+
+#Region "Stock lookup (dlgStockLookup)"
+
+    <Fact>
+    Public Sub StockLookupReturnsTheChosenItemToTheIssueScreen()
+        Dim r As String = App.Run(Function()
+                                      App.Click(AddStockItem("000909", "TEST PROTRACTOR", "3", "1"), "tsbSaveAndReturn")
+                                      App.OpenTask("ISUPDT")
+                                      App.Click(App.Main, "tsbAdd")
+                                      Dim f As TalveVo.frmIssuesInfo = App.OpenForm(Of TalveVo.frmIssuesInfo)()
+                                      App.Find(Of Button)(f, "btnStockLookup").PerformClick()
+                                      Dim d As TalveVo.dlgStockLookup = App.OpenForm(Of TalveVo.dlgStockLookup)()
+                                      App.Find(Of TextBox)(d, "txtDescription").Text = "PROTRACTOR"
+                                      App.Click(d, "tsbSearch")
+                                      Dim found As String = String.Join(";", Rows(App.Find(Of DataGridView)(d, "grdSearchResults")))
+                                      App.Click(d, "tsbReturnSelected")
+                                      Dim chosen As String = Text(f, "txtStockNo")
+                                      d.Close()
+                                      f.SkipAskingForSavedChanges = True
+                                      f.Close()
+                                      Return chosen & " " & found
+                                  End Function)
+        Assert.StartsWith("000909 ", r)
+        Assert.Contains(",000909,TEST PROTRACTOR,", r)
+        Assert.DoesNotContain(";", r)
+    End Sub
+
+#End Region
 
 End Class
