@@ -225,8 +225,7 @@ Partial Public Class frmIssuesInfo
         Try
             If Not acctIAC.Editable Then Exit Sub
             If String.IsNullOrEmpty(Trim(acctIAC.ClipText)) Then Exit Sub
-            IO.File.AppendAllText("/tmp/tc/dbg.txt", "iac " & acctIAC.Editable & " [" & acctIAC.ClipText & "]" & vbLf)
-            If ValidateAccountClass(sender, e, acctIAC, True, True, False) Then IO.File.AppendAllText("/tmp/tc/dbg.txt", "bud " & ValidateAccountBudget(acctIAC, e, acctIAC, True, False, False) & " " & GetStatus() & " " & lblBalanceIAC.Text & vbLf)
+            If ValidateAccountClass(sender, e, acctIAC, True, True, False) Then ValidateAccountBudget(acctIAC, e, acctIAC, True, False, False)
         Catch ex As Exception
         End Try
     End Sub

@@ -206,6 +206,13 @@ Partial Public Class frmIssuesInfo
         stockRecord.StockQuantityInfo = MasterfileBroker.GetStockQuantityInfo(EntryPoint._MySocketProxy, quantityParms)
         CurrStockItem = stockRecord
         UpdateStockSiteParmRecord()
+        ' With a stock item loaded, the item account is entered when the warehouse allows several
+        ' accounts per issue; otherwise it mirrors the header account.
+        If CurrWHParmRecord IsNot Nothing Then
+            btnIACLU.Enabled = Not CurrWHParmRecord.OneAccountPerIssue
+            acctIAC.Editable = btnIACLU.Enabled
+            If CurrWHParmRecord.OneAccountPerIssue Then acctIAC.ClipText = acctHAC.ClipText
+        End If
 
         With lblStockDesc
             .ForeColor = okColor

@@ -626,8 +626,8 @@ Partial Public Class frmMasterfileMaintenanceFormBase
     End Sub
 
     Public Sub ShowForm(ByVal caller As Object) Implements IDataForm.ShowForm
-        ' With no mode given, the screen opens in the mode it was built with, else in inspect mode.
-        ShowForm(caller, If(Mode = DATA_FORM_MODE.NA_MODE, DATA_FORM_MODE.DATA_INSPECT, Mode))
+        ' With no mode given, the screen opens in inspect mode.
+        ShowForm(caller, DATA_FORM_MODE.DATA_INSPECT)
     End Sub
 
     Public Sub ShowForm(ByVal caller As Object, ByVal mode As DATA_FORM_MODE) Implements IDataForm.ShowForm
@@ -700,6 +700,15 @@ Partial Public Class frmMasterfileMaintenanceFormBase
         ' DataFormClosed is raised on every close, registered or not.
         RaiseEvent DataFormClosed(Me, e)
     End Sub
+
+    ''' <summary>
+    ''' Mono validates every field of a window when it closes (Windows does not): the fields'
+    ''' Validated handlers would refill the form (a warehouse's default tax, say) and mark it dirty
+    ''' while it closes after a save.
+    ''' </summary>
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
 
     Private Sub frmMasterfileMaintenanceFormBase_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 

@@ -207,7 +207,7 @@ Partial Public Class frmStockItemInfo
                 ' extension slots, boxes 1 to 5 are filled and loc_cntr ends at 5.
                 For loc_no_cntr As Integer = 0 To 9
                     Dim wh_loc As String = CurrStockRecord.AddWlNo(loc_no_cntr)
-                    If Not String.IsNullOrEmpty(wh_loc) Then
+                    If Not String.IsNullOrEmpty(Trim(wh_loc)) Then
                         tlpAWL.Controls("txtAWL_" & (loc_cntr + 1).ToString).Text = wh_loc
                         loc_cntr += 1
                     End If

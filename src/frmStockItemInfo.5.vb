@@ -254,7 +254,7 @@ Partial Public Class frmStockItemInfo
                 Dim iAWLocCnt As Integer = 0
                 For x As Integer = 0 To 9
                     Dim sAWLoc As String = CurrStockRecord.AddWlNo(x)
-                    If Not String.IsNullOrEmpty(sAWLoc) Then
+                    If Not String.IsNullOrEmpty(Trim(sAWLoc)) Then
                         tlpAWL.Controls("txtAWL_" & (iAWLocCnt + 1).ToString).Text = sAWLoc
                         iAWLocCnt += 1
                     End If

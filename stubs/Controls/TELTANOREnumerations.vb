@@ -51,7 +51,8 @@ Namespace TELTANORSystem.ConstantsAndStructures
             DFM_ADD_MODE = 1
             dfmAdd = 1
             dmAdd = 1
-            EDIT_NEW_MODE = 1
+            ' The issue screen updates a new issue (adding it) and adds new lines to one on file (extending it).
+            EDIT_UPDATE_MODE = 1
             EditAddMode = 1
             ENU_ADD_MODE = 1
             enuAddMode = 1
@@ -78,7 +79,7 @@ Namespace TELTANORSystem.ConstantsAndStructures
             Edit = 2
             EDIT_MODE = 2
             EDIT_RECORD_MODE = 2
-            EDIT_UPDATE_MODE = 2
+            EDIT_NEW_MODE = 2
             EditExisting = 2
             ENABLE_MODE = 2
             enuChangeMode = 2

@@ -1,7 +1,7 @@
 ' Stand-in for the stores server's FASTPL module: pick-list items (get, modify, delete) and the
 ' duplicate pick-list check. Generating and autofilling a pick list are jobs (Jobs.vb). Filling a
-' pick-list line records the quantity filled; a cancel on it cancels the issue item (back on hand),
-' a back issue on it moves the quantity from issued to the item's back issue.
+' pick-list line records the quantity filled; a cancel on it cancels the issue item (back on hand)
+' except the part of it back-issued, which moves from issued to the item's back issue.
 Imports TELTANORSystem.Databases
 
 Namespace StandIns.Server
@@ -63,8 +63,9 @@ Namespace StandIns.Server
 
         ''' <summary>
         ''' dist, wh, YYYY, PL, issue, line, stock, fill, cancel, back-issue amounts N(9.2), DS message 30
-        ''' (97): the line's amounts are set; what the cancel and back-issue amounts grew by is cancelled
-        ''' on the issue item or moved to its back issue. The answer is the PL_ITEM record.
+        ''' (97): the line's amounts are set (filled + cancelled = at most the quantity; the back-issued
+        ''' part of the cancelled amount goes to the item's back issue, the rest is cancelled on the
+        ''' issue item, as far as they grew). The answer is the PL_ITEM record.
         ''' </summary>
         Private Shared Function ModifyItem(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = ServerText.L(c.Message, 97)
@@ -73,11 +74,13 @@ Namespace StandIns.Server
             Dim p As STRSYS.PL_ITEM = CType(o, STRSYS.PL_ITEM)
             Dim fill As Double = Part2.Num(m, 31, 2), canc As Double = Part2.Num(m, 43, 2), biss As Double = Part2.Num(m, 55, 2)
             If fill < 0 OrElse canc < 0 OrElse biss < 0 Then Return c.Refused("Amounts cannot be negative")
-            If fill + canc + biss > p.Qty + 0.000001 Then Return c.Refused(String.Format("Filled, cancelled and back-issued {0:0.00} are more than the {1:0.00} on the pick list", fill + canc + biss, p.Qty))
+            If fill + canc > p.Qty + 0.000001 Then Return c.Refused(String.Format("Filled and cancelled {0:0.00} are more than the {1:0.00} on the pick list", fill + canc, p.Qty))
+            If biss > canc + 0.000001 Then Return c.Refused("The back-issue amount is part of the cancelled amount and cannot be more than it")
             Dim itObj As Object = FastIss.FindItem(p.DiNo, p.WhNo, p.YrNo, p.IsNo, p.LineNo)
             If itObj Is Nothing Then Return c.Refused("Issue item not on file")
             Dim it As STRSYS.ISSUE_ITEM = CType(itObj, STRSYS.ISSUE_ITEM)
-            Dim moreCanc As Double = canc - p.CancAmt, moreBiss As Double = biss - p.BissAmt
+            ' What is cancelled and not back-issued is cancelled on the issue item.
+            Dim moreCanc As Double = (canc - biss) - (p.CancAmt - p.BissAmt), moreBiss As Double = biss - p.BissAmt
             If moreCanc < 0 OrElse moreBiss < 0 Then Return c.Refused("Cancelled and back-issued amounts of a pick list cannot be lowered")
             If moreCanc > 0 Then
                 Dim why As String = FastIss.CancelQty(it, moreCanc)
@@ -211,7 +214,7 @@ Namespace StandIns.Server
                 For Each o As Object In t.Where(Function(x) t.Matches(x, New String() {dist, wh, fy, pl, "", ""})).ToList()
                     Dim p As STRSYS.PL_ITEM = CType(o, STRSYS.PL_ITEM)
                     If p.FillAmt > 0 Then Continue For
-                    Dim left As Double = p.Qty - p.CancAmt - p.BissAmt
+                    Dim left As Double = p.Qty - p.CancAmt
                     If left <= 0 Then Continue For
                     Dim itObj As Object = FastIss.FindItem(p.DiNo, p.WhNo, p.YrNo, p.IsNo, p.LineNo)
                     Dim price As Double = If(itObj Is Nothing, 0, CType(itObj, STRSYS.ISSUE_ITEM).UnitPrice)

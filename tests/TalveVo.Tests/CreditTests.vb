@@ -57,6 +57,33 @@ Public Class CreditTests
         Assert.Equal("DAMAGED IN TRANSIT", result)
     End Sub
 
+    <Fact>
+    Public Sub BatchCreditsCreditSeveralLinesAtOnce()
+        Dim result As String = App.Run(Function()
+                                           Dim no As String = AddIssue("0201", "000101", 3, 0, "", "000103")
+                                           SearchCredits(no)
+                                           Dim ucx As ucCreditsSearch = CType(App.Main.CurrVisibleSearchControl, ucCreditsSearch)
+                                           Try
+                                               ucx.LaunchBatchAddScreen(App.Find(Of TELTANORGridNET)(ucx, "grdSearchResults"), EventArgs.Empty, ucx.CurrIssueRecord.ItemRecords(0))
+                                           Catch ex As Exception
+                                               Return ex.ToString()
+                                           End Try
+                                           Dim frm As frmAddCreditBatch = App.OpenForm(Of frmAddCreditBatch)()
+                                           If frm Is Nothing Then Return "NOFORM " & App.AllMessages() & " " & Status() & App.Find(Of ToolStripItem)(App.Main, "tsbAddBatch").Enabled
+                                           Dim lines As DataGridView = App.Find(Of DataGridView)(frm, "grdCreditItems")
+                                           lines.Rows(0).Cells(8).Value = "2"
+                                           lines.Rows(1).Cells(8).Value = "1"
+                                           App.Click(frm, "tsbSaveAndStay")
+                                           Dim shown As String = Status(frm)
+                                           frm.Close()
+                                           Dim uc As ucCreditsSearch = CType(App.Main.CurrVisibleSearchControl, ucCreditsSearch)
+                                           SearchCredits(no)
+                                           Return shown & "|" & String.Join(",", uc.CurrIssueRecord.ItemRecords.Select(Function(i) i.IssueCredits))
+                                       End Function)
+        IO.File.WriteAllText("/tmp/te/dbg.txt", result)
+        Assert.Equal("CREDIT record added successfully|2,1", result)
+    End Sub
+
 #End Region
 
 #Region "Back issues"
@@ -151,57 +178,68 @@ Public Class CreditTests
 
 #End Region
 
+#Region "Pick lists"
+
     <Fact>
-    Public Sub ExplorePL()
+    Public Sub ModifyingAPickListItemFillsCancelsAndBackIssues()
         Dim result As String = App.Run(Function()
                                            Dim no As String = AddIssue("0201", "000101", 3, 0, "")
-                                           Dim spec As New frmPL0100.PL0100RequestParms("001", "01", "27", "CREDIT TESTS")
-                                           spec.BegIssueNo = no : spec.EndIssueNo = no
-                                           Dim resp As ReportLauncher.ReportRequestResponse = ReportLauncher.GeneratePickList(Socket, spec)
-                                           Dim r As String = resp.IsOK & " PL=" & resp.PickListNumber & " " & resp.JobNumber & " " & resp.ErrMsg & " / " & resp.JobScriptInfo.ToString()
-                                           App.OpenTask("PLUPDT")
-                                           Dim ctrl As Control = CType(App.Main.CurrVisibleSearchControl, Control)
-                                           App.Click(App.Main, "tsbClear")
-                                           Type(App.Find(Of Control)(ctrl, "txtIssueNo"), no)
-                                           App.Click(App.Main, "tsbSearch")
-                                           Dim g As TELTANORGridNET = App.Find(Of TELTANORGridNET)(ctrl, "grdSearchResults")
-                                           r &= " rows=" & g.Rows.Count & " " & Status()
+                                           MakePickList(no)
+                                           SearchPickList(no)
                                            App.Click(App.Main, "tsbChange")
-                                           Dim f As frmModifyPL = App.OpenForm(Of frmModifyPL)()
-                                           Process.Start("import", "-window root /tmp/te/pl.png").WaitForExit()
-                                           Type(App.Find(Of Control)(f, "txtQtyFilled"), "2")
-                                           Type(App.Find(Of Control)(f, "txtQtyToBI"), "1")
-                                           App.Click(f, "tsbSaveAndStay")
-                                           r &= " | " & App.AllMessages() & " | " & Status(f)
-                                           Process.Start("import", "-window root /tmp/te/pl2.png").WaitForExit()
-                                           r &= IO.File.ReadAllText(IO.Path.Combine(App.DataFolder, "STRSYS.PL_ITEM.dat"))
-                                           Return r
+                                           Dim frm As frmModifyPL = App.OpenForm(Of frmModifyPL)()
+                                           App.Type(App.Find(Of Control)(frm, "txtQtyFilled"), "2")
+                                           App.Type(App.Find(Of Control)(frm, "txtQtyToBI"), "1")
+                                           App.Click(frm, "tsbSaveAndStay")
+                                           Dim shown As String = Status(frm)
+                                           frm.Close()
+                                           Dim row As DataGridViewRow = SearchPickList(no).Rows(0)
+                                           Return String.Join("|", shown, Trim(row.Cells(9).Value), Trim(row.Cells(10).Value), Trim(row.Cells(11).Value), SearchBackIssues(no).Rows.Count)
                                        End Function)
-        IO.File.WriteAllText("/tmp/te/dbg.txt", result)
-        Assert.Equal("", result)
+        Assert.Equal("The picklist item has been modified successfully|2.00|1.00|1.00|1", result)
     End Sub
+
+    <Fact>
+    Public Sub DeletingAPickListItem()
+        Dim result As String = App.Run(Function()
+                                           Dim no As String = AddIssue("0201", "000101", 1, 0, "")
+                                           MakePickList(no)
+                                           SearchPickList(no)
+                                           App.ClearMessages()
+                                           App.Click(App.Main, "tsbDelete")
+                                           Return App.AllMessages() & "|" & SearchPickList(no).Rows.Count
+                                       End Function)
+        Assert.Matches("^Delete stock item 000101 of issue \d{6} line 0001 from pick list \d{6}\?\|0$", result)
+    End Sub
+
+#End Region
 
 #Region "Helpers"
 
     ''' <summary>
-    ''' A new issue of warehouse 01 for the site: one line of the stock item, qty issued and biQty
-    ''' back-issued, approval flags as given (e.g. "P  "), added through the program's broker as the
+    ''' A new issue of warehouse 01 for the site: a line of the stock item (and of the second one),
+    ''' qty issued and biQty back-issued, approval flags as given (e.g. "P  "), added through the program's broker as the
     ''' issue screen adds it. Returns its number.
     ''' </summary>
-    Private Shared Function AddIssue(ByVal site As String, ByVal stockNo As String, ByVal qty As Double, ByVal biQty As Double, ByVal approvals As String) As String
+    Private Shared Function AddIssue(ByVal site As String, ByVal stockNo As String, ByVal qty As Double, ByVal biQty As Double, ByVal approvals As String,
+                                     Optional ByVal secondStockNo As String = Nothing) As String
         Dim iss As New STRSYS.ISSUE(Socket.ServerDataType)
         iss.DiNo = "001" : iss.WhNo = "01" : iss.YrNo = "27" : iss.No = "" : iss.SiteNo = site : iss.SiDist = "001"
         iss.Desc = "CREDIT TESTS" : iss.DateStamp = Date.Today : iss.GlMode = "X" : iss.AcctControl = "3"
         For i As Integer = 0 To 2
             iss.ApprFlag(i) = If(approvals.Length > i, approvals.Substring(i, 1), " ")
         Next
-        Dim it As New STRSYS.ISSUE_ITEM(Socket.ServerDataType)
-        it.DiNo = "001" : it.WhNo = "01" : it.YrNo = "27" : it.LineNo = "0001" : it.SkNo = stockNo : it.SiteNo = site
-        it.OrderAmt = qty : it.UnitPrice = 1.25 : it.Status = "X" : it.Acctclass = "100120410000"
-        Dim itRec As New MasterfileBroker.ISSUE_ITEMRecord(it)
-        itRec.QtyBackIssued = biQty : itRec.BIFlag = biQty > 0
+        Dim lines As New List(Of MasterfileBroker.ISSUE_ITEMRecord)
+        For Each sk As String In If(secondStockNo Is Nothing, New String() {stockNo}, New String() {stockNo, secondStockNo})
+            Dim it As New STRSYS.ISSUE_ITEM(Socket.ServerDataType)
+            it.DiNo = "001" : it.WhNo = "01" : it.YrNo = "27" : it.LineNo = (lines.Count + 1).ToString("0000") : it.SkNo = sk : it.SiteNo = site
+            it.OrderAmt = qty : it.UnitPrice = 1.25 : it.Status = "X" : it.Acctclass = "100120410000"
+            Dim itRec As New MasterfileBroker.ISSUE_ITEMRecord(it)
+            itRec.QtyBackIssued = biQty : itRec.BIFlag = biQty > 0
+            lines.Add(itRec)
+        Next
         Dim rec As New MasterfileBroker.ISSUERecord(iss)
-        rec.ItemRecords = New MasterfileBroker.ISSUE_ITEMRecord() {itRec}
+        rec.ItemRecords = lines.ToArray()
         Dim res As MasterfileBroker.MasterfileAddChangeDeleteResult = MasterfileBroker.AddChangeIssueRecord(Socket, rec, New MasterfileBroker.ISSUERecord(), MasterfileBroker.MasterfileCommitOperation.Add)
         Assert.True(res.IsSuccessful, res.ServerMessage)
         Return CType(res.UpdatedOrAddedOrDeletedRecord, MasterfileBroker.ISSUERecord).IssueNo
@@ -225,7 +263,7 @@ Public Class CreditTests
         App.OpenTask("CRUPDT")
         Dim ctrl As Control = CType(App.Main.CurrVisibleSearchControl, Control)
         App.Click(App.Main, "tsbClear")
-        Type(App.Find(Of Control)(ctrl, "txtIssueNo"), issueNo)
+        App.Type(App.Find(Of Control)(ctrl, "txtIssueNo"), issueNo)
         App.Click(App.Main, "tsbSearch")
         Return App.Find(Of TELTANORGridNET)(ctrl, "grdCredits")
     End Function
@@ -236,7 +274,7 @@ Public Class CreditTests
         App.Click(App.Main, "tsbAdd")
         Dim frm As frmCreditsInfo = App.OpenForm(Of frmCreditsInfo)()
         Try
-            Type(App.Find(Of Control)(frm, "txtCredit"), qty)
+            App.Type(App.Find(Of Control)(frm, "txtCredit"), qty)
             App.Find(Of Control)(frm, "txtReason").Text = reason
             Dim shown As String = Status(frm) & "|" & App.Find(Of Control)(frm, "lblTotalFee").Text
             App.Click(frm, "tsbSaveAndStay")
@@ -251,7 +289,7 @@ Public Class CreditTests
         App.OpenTask("BIUPDT")
         Dim ctrl As Control = CType(App.Main.CurrVisibleSearchControl, Control)
         App.Click(App.Main, "tsbClear")
-        Type(App.Find(Of Control)(ctrl, "txtIssueNoFrom"), issueNo)
+        App.Type(App.Find(Of Control)(ctrl, "txtIssueNoFrom"), issueNo)
         App.Click(App.Main, "tsbSearch")
         Return App.Find(Of TELTANORGridNET)(ctrl, "grdSearchResults")
     End Function
@@ -263,10 +301,27 @@ Public Class CreditTests
         grid.CurrentCell = grid.Rows(0).Cells(1)
         App.Click(ctrl, menuItem)
         Dim frm As frmBackIssueInfo = App.OpenForm(Of frmBackIssueInfo)()
-        Type(App.Find(Of Control)(frm, "txtIssueBack"), qty)
+        App.Type(App.Find(Of Control)(frm, "txtIssueBack"), qty)
         App.Click(frm, "tsbSaveAndReturn")
         If Not frm.IsDisposed Then frm.Close()
     End Sub
+
+    ''' <summary>Puts the issue's lines on a new pick list, by the request of the pick-list generation job (PL0100).</summary>
+    Private Shared Sub MakePickList(ByVal issueNo As String)
+        Dim spec As New frmPL0100.PL0100RequestParms("001", "01", "27", "CREDIT TESTS")
+        spec.BegIssueNo = issueNo : spec.EndIssueNo = issueNo
+        Assert.True(ReportLauncher.GeneratePickList(Socket, spec).IsOK)
+    End Sub
+
+    ''' <summary>Finds the pick-list lines of an issue on the pick-list search control.</summary>
+    Private Shared Function SearchPickList(ByVal issueNo As String) As TELTANORGridNET
+        App.OpenTask("PLUPDT")
+        Dim ctrl As Control = CType(App.Main.CurrVisibleSearchControl, Control)
+        App.Click(App.Main, "tsbClear")
+        App.Type(App.Find(Of Control)(ctrl, "txtIssueNo"), issueNo)
+        App.Click(App.Main, "tsbSearch")
+        Return App.Find(Of TELTANORGridNET)(ctrl, "grdSearchResults")
+    End Function
 
     ''' <summary>Searches the issue approval worklist of the user's warehouse and year.</summary>
     Private Shared Function SearchApprovals() As TELTANORGridNET
@@ -311,16 +366,6 @@ Public Class CreditTests
         If bar Is Nothing OrElse bar.Items.Count = 0 Then Return ""
         Return bar.Items(0).Text
     End Function
-
-    ''' <summary>Types a value into a box and leaves it, so that its validation runs (the events Mono raises).</summary>
-    Private Shared Sub Type(ByVal box As Control, ByVal value As String)
-        box.Focus()
-        box.Text = value
-        Dim e As New System.ComponentModel.CancelEventArgs()
-        Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-        GetType(Control).GetMethod("OnValidating", flags).Invoke(box, New Object() {e})
-        If Not e.Cancel Then GetType(Control).GetMethod("OnValidated", flags).Invoke(box, New Object() {EventArgs.Empty})
-    End Sub
 
 #End Region
 

@@ -9,25 +9,11 @@ Imports TELTANORSystem.GUI.Controls
 Public Class IssueTests
 
 #Region "Steps"
-    ''' <summary>Selects Issues in the tree, once the tree has been loaded.</summary>
-    Private Shared Sub OpenIssues()
-        For i As Integer = 1 To 100
-            If App.Run(Function()
-                           Try
-                               App.OpenTask("ISUPDT")
-                               Return True
-                           Catch ex As ArgumentException
-                               Return False
-                           End Try
-                       End Function) Then Exit Sub
-            Threading.Thread.Sleep(300)
-        Next
-    End Sub
-
     ''' <summary>Looks an issue up in the search control (UI thread).</summary>
-    Private Shared Function Search(ByVal issueNo As String) As TalveVo.ucIssuesSearch
+    Private Shared Function Search(ByVal issueNo As String, Optional ByVal wh As String = "01") As TalveVo.ucIssuesSearch
         App.OpenTask("ISUPDT")
         Dim ctrl As TalveVo.ucIssuesSearch = CType(App.Main.CurrVisibleSearchControl, TalveVo.ucIssuesSearch)
+        App.Type(App.Find(Of Control)(ctrl, "txtWH"), wh)
         App.Type(App.Find(Of Control)(ctrl, "txtIssueNo"), issueNo)
         App.Click(App.Main, "tsbSearch")
         Return ctrl
@@ -58,22 +44,26 @@ Public Class IssueTests
     End Function
 
     ''' <summary>Adds an issue of one line through the toolbar's Add (UI thread); returns its number.</summary>
-    Private Shared Function AddIssue(ByVal stockNo As String, ByVal qty As String) As String
+    Private Shared Function AddIssue(ByVal stockNo As String, ByVal qty As String, Optional ByVal wh As String = "01") As String
         App.OpenTask("ISUPDT")
         App.Click(App.Main, "tsbAdd")
         Dim f As TalveVo.frmIssuesInfo = App.OpenForm(Of TalveVo.frmIssuesInfo)()
+        If wh <> "01" Then App.Type(App.Find(Of Control)(f, "txtWH"), wh)
         App.Type(App.Find(Of Control)(f, "txtHeaderDesc"), "ISSUE TEST")
         AddLine(f, stockNo, qty)
         Return Save(f)
     End Function
 
     ''' <summary>The stock on hand the issue screen shows for a stock item (UI thread).</summary>
-    Private Shared Function OnHand(ByVal stockNo As String) As Double
+    Private Shared Function OnHand(ByVal stockNo As String, Optional ByVal wh As String = "01") As Double
         App.OpenTask("ISUPDT")
         App.Click(App.Main, "tsbAdd")
         Dim f As TalveVo.frmIssuesInfo = App.OpenForm(Of TalveVo.frmIssuesInfo)()
+        If wh <> "01" Then App.Type(App.Find(Of Control)(f, "txtWH"), wh)
         App.Type(App.Find(Of Control)(f, "txtStockNo"), stockNo)
-        Dim soh As Double = CDbl(App.Find(Of Control)(f, "lblBeforeSoH").Text)
+        Dim shown As String = App.Find(Of Control)(f, "lblBeforeSoH").Text
+        If shown = "" Then Throw New Exception("DBG " & f.GetStatus() & " | " & App.AllMessages() & " | " & App.Find(Of Control)(f, "txtWH").Text & App.Find(Of Control)(f, "lblWHName").Text & " " & App.Find(Of Control)(f, "lblStockDesc").Text & " forms=" & Application.OpenForms.Count)
+        Dim soh As Double = CDbl(shown)
         CloseUnsaved(f)
         Return soh
     End Function
@@ -86,6 +76,30 @@ Public Class IssueTests
         Assert.True(f.IsDisposed)
     End Sub
 
+    Private Shared ReadOnly _dialogs As New List(Of Form)
+
+    ''' <summary>Answers the modal dialogs of type T with steps, once each, until EndDialogs.</summary>
+    Private Shared Sub OnDialog(Of T As Form)(ByVal steps As Action(Of Form))
+        App.DialogHandler = Function(d)
+                                If Not TypeOf d Is T Then Return False
+                                If _dialogs.Contains(d) Then Return True
+                                _dialogs.Add(d)
+                                steps(d)
+                                Return True
+                            End Function
+    End Sub
+
+    ''' <summary>Stops answering dialogs and disposes those answered (a form shown modally stays undisposed).</summary>
+    Private Shared Sub EndDialogs()
+        App.DialogHandler = Nothing
+        App.Run(Sub()
+                    For Each d As Form In _dialogs
+                        d.Dispose()
+                    Next
+                    _dialogs.Clear()
+                End Sub)
+    End Sub
+
     Private Shared Function MainStatus() As String
         Return App.Find(Of TELTANORSystem.TELTANORNetBase.TELTANORStatusStripManager)(App.Main, "SSManager").getStatusMessage
     End Function
@@ -93,21 +107,20 @@ Public Class IssueTests
 
     <Fact>
     Public Sub AddedIssueIsFoundAndTakesItsQuantityOffHand()
-        OpenIssues()
-        Dim before As Double = App.Run(Function() OnHand("104"))
-        Dim no As String = App.Run(Function() AddIssue("104", "5"))
+        ' The issue is added in the second warehouse, chosen on the add screen.
+        Dim before As Double = App.Run(Function() OnHand("202", "02"))
+        Dim no As String = App.Run(Function() AddIssue("202", "5", "02"))
         Assert.NotEqual("", no)
         Dim shown As String() = App.Run(Function()
-                                            Dim ctrl As TalveVo.ucIssuesSearch = Search(no)
+                                            Dim ctrl As TalveVo.ucIssuesSearch = Search(no, "02")
                                             Return New String() {App.Find(Of Control)(ctrl, "lblOrderDescription").Text, CStr(Grid(ctrl).Rows.Count), Cell(ctrl, 0, "colSkNo"), Cell(ctrl, 0, "colQtyIssued")}
                                         End Function)
-        Assert.Equal({"ISSUE TEST", "1", "000104", "5.00"}, shown)
-        Assert.Equal(before - 5, App.Run(Function() OnHand("104")))
+        Assert.Equal({"ISSUE TEST", "1", "000202", "5.00"}, shown)
+        Assert.Equal(before - 5, App.Run(Function() OnHand("202", "02")))
     End Sub
 
     <Fact>
     Public Sub ExtendAddsALineAndKeepsTheLinesOnFile()
-        OpenIssues()
         Dim no As String = App.Run(Function() AddIssue("101", "2"))
         Dim lines As String = App.Run(Function()
                                           Search(no)
@@ -124,7 +137,6 @@ Public Class IssueTests
 
     <Fact>
     Public Sub DeleteRemovesTheIssueAndPutsItsQuantityBack()
-        OpenIssues()
         Dim before As Double = App.Run(Function() OnHand("102"))
         Dim no As String = App.Run(Function() AddIssue("102", "6"))
         Dim shown As String = App.Run(Function()
@@ -140,15 +152,12 @@ Public Class IssueTests
 
     <Fact>
     Public Sub CopyStartsANewIssueWithTheLinesOfAnother()
-        OpenIssues()
         Dim source As String = App.Run(Function() AddIssue("101", "3"))
-        App.DialogHandler = Function(d)
-                                If Not TypeOf d Is TalveVo.frmCopyIssue Then Return False
-                                App.Type(App.Find(Of Control)(d, "txtCopyIssueNum"), source)
-                                App.Click(d, "tsbProcess")
-                                App.Click(d, "tsbSave")
-                                Return True
-                            End Function
+        OnDialog(Of TalveVo.frmCopyIssue)(Sub(d)
+                                              App.Type(App.Find(Of Control)(d, "txtCopyIssueNum"), source)
+                                              App.Click(d, "tsbProcess")
+                                              App.Click(d, "tsbSave")
+                                          End Sub)
         Try
             Dim copy As String() = App.Run(Function()
                                                App.OpenTask("ISUPDT")
@@ -159,21 +168,18 @@ Public Class IssueTests
                                            End Function)
             Assert.Equal({"True", "000101", "3.00"}, copy)
         Finally
-            App.DialogHandler = Nothing
+            EndDialogs()
         End Try
     End Sub
 
     <Fact>
     Public Sub CancelPartOfAnItemPutsItBackOnHand()
-        OpenIssues()
         Dim before As Double = App.Run(Function() OnHand("103"))
         Dim no As String = App.Run(Function() AddIssue("103", "4"))
-        App.DialogHandler = Function(d)
-                                If Not TypeOf d Is TalveVo.dlgCancelIssueItem Then Return False
-                                App.Type(App.Find(Of Control)(d, "txtQtyCancelled"), "1")
-                                App.Find(Of Button)(d, "OK_Button").PerformClick()
-                                Return True
-                            End Function
+        OnDialog(Of TalveVo.dlgCancelIssueItem)(Sub(d)
+                                                    App.Type(App.Find(Of Control)(d, "txtQtyCancelled"), "1")
+                                                    App.Find(Of Button)(d, "OK_Button").PerformClick()
+                                                End Sub)
         Try
             Dim shown As String = App.Run(Function()
                                               Dim ctrl As TalveVo.ucIssuesSearch = Search(no)
@@ -183,14 +189,13 @@ Public Class IssueTests
                                           End Function)
             Assert.Equal("The cancel request has been processed successfully|1.00|3.00", shown)
         Finally
-            App.DialogHandler = Nothing
+            EndDialogs()
         End Try
         Assert.Equal(before - 3, App.Run(Function() OnHand("103")))
     End Sub
 
     <Fact>
     Public Sub OverIssueAndOverCancelAreRefusedAndNumbersComeFromTheOdometer()
-        OpenIssues()
         ' An issue of more than is on hand is not taken into the issue.
         Dim refused As String = App.Run(Function()
                                             App.OpenTask("ISUPDT")
@@ -211,13 +216,11 @@ Public Class IssueTests
         Assert.Equal(CInt(second) + 1, CInt(odometer.Substring(7, 6)))
 
         ' A cancel of more than the item's net quantity is refused by the dialog.
-        App.DialogHandler = Function(d)
-                                If Not TypeOf d Is TalveVo.dlgCancelIssueItem Then Return False
-                                App.Type(App.Find(Of Control)(d, "txtQtyCancelled"), "2")
-                                App.Find(Of Button)(d, "OK_Button").PerformClick()
-                                d.DialogResult = DialogResult.Cancel
-                                Return True
-                            End Function
+        OnDialog(Of TalveVo.dlgCancelIssueItem)(Sub(d)
+                                                    App.Type(App.Find(Of Control)(d, "txtQtyCancelled"), "2")
+                                                    App.Find(Of Button)(d, "OK_Button").PerformClick()
+                                                    d.DialogResult = DialogResult.Cancel
+                                                End Sub)
         Try
             App.ClearMessages()
             Dim cancelled As String = App.Run(Function()
@@ -229,7 +232,7 @@ Public Class IssueTests
             Assert.Contains("Cancel amount exceeds qy available to cancel (1.00) by 1.00", App.AllMessages())
             Assert.Equal("0.00", cancelled)
         Finally
-            App.DialogHandler = Nothing
+            EndDialogs()
         End Try
     End Sub
 

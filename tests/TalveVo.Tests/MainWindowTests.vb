@@ -178,7 +178,7 @@ Public Class MainWindowTests
                                           App.OpenTask(t)
                                           App.Click(App.Main, "tsbSearch")
                                           App.Click(App.Main, "tsbInspect")
-                                          r &= t & ":" & App.Find(Of TELTANORGridNET)(App.Main.CurrVisibleSearchControl, "grdSearchResults").Rows.Count & " " & App.Find(Of StatusStrip)(App.Main, "ssStatus").Items(0).Text & " " & String.Join(",", Application.OpenForms.Cast(Of Form)().Select(Function(x) x.Name)) & " | "
+                                          r &= t & ":" & App.Find(Of StatusStrip)(App.Main, "ssStatus").Items(0).Text & " " & String.Join(",", Application.OpenForms.Cast(Of Form)().Select(Function(x) x.Name)) & " | "
                                           For Each x As Form In Application.OpenForms.Cast(Of Form)().ToArray()
                                               If x IsNot App.Main AndAlso x.Visible Then x.Close()
                                           Next

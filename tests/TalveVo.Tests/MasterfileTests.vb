@@ -1,6 +1,7 @@
 Imports System.IO
 Imports System.Reflection
 Imports TELTANORSystem.GUI.Controls
+Imports TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations
 
 ''' <summary>The masterfile searches and maintenance screens, driven from the main window.</summary>
 Public Class MasterfileTests
@@ -68,12 +69,18 @@ Public Class MasterfileTests
         Return File.ReadAllLines(Path.Combine(App.DataFolder, "STRSYS." & table & ".dat")).Where(Function(l) Not l.StartsWith("#")).ToArray()
     End Function
 
+    ''' <summary>"closed" when a maintenance screen closed, else "open:" and its status line.</summary>
+    Private Shared Function Closed(ByVal f As TalveVo.frmMasterfileMaintenanceFormBase) As String
+        Return If(f.IsDisposed, "closed", "open: " & f.GetStatus())
+    End Function
+
     ''' <summary>
     ''' A maintenance job as a user does it: Add on the main toolbar, the fields typed, Save and return;
     ''' a search; Change, the change fields typed, Save and return; Change again and Delete on the
-    ''' screen's toolbar; a search after each step. Returns what the user saw at each step.
+    ''' screen's toolbar; a search after each step. Returns what the user saw at each step, and after
+    ''' the change the data-file line of table that starts with key, when given.
     ''' </summary>
-    Private Shared Function AddChangeDelete(Of T As TalveVo.frmMasterfileMaintenanceFormBase)(ByVal task As String, ByVal searchFields() As String, ByVal col As Integer, ByVal addFields() As String, ByVal changeFields() As String) As String
+    Private Shared Function AddChangeDelete(Of T As TalveVo.frmMasterfileMaintenanceFormBase)(ByVal task As String, ByVal searchFields() As String, ByVal col As Integer, ByVal addFields() As String, ByVal changeFields() As String, Optional ByVal table As String = Nothing, Optional ByVal key As String = Nothing) As String
         Return App.Run(Function()
                            App.ClearMessages()
                            OpenTask(task)
@@ -81,22 +88,20 @@ Public Class MasterfileTests
                            Dim f As T = App.OpenForm(Of T)()
                            Fill(f, addFields)
                            App.Click(f, "tsbSaveAndReturn")
-                           Dim r As String = "added " & If(f.IsDisposed, "", f.GetStatus())
+                           Dim r As String = "added " & Closed(f)
                            Dim g As TELTANORGridNET = Search(task, searchFields)
                            r &= " found " & String.Join(",", Column(g, col))
-                           App.Click(App.Main, "tsbChange")
-                           f = App.OpenForm(Of T)()
-                           If f Is Nothing Then Return r & " | no form " & App.AllMessages()
-                           r &= " | " & f.Mode.ToString()
+                           f = Change(Of T)()
+                           r &= " | change " & (f.Mode = DATA_FORM_MODE.DATA_CHANGE)
                            Fill(f, changeFields)
                            App.Click(f, "tsbSaveAndReturn")
-                           r &= " changed " & f.IsDisposed & " " & String.Join(",", Column(g, col))
+                           r &= " saved " & Closed(f) & " grid " & String.Join(",", Column(g, col))
+                           If table IsNot Nothing Then r &= " on file " & DataLines(table).FirstOrDefault(Function(l) l.StartsWith(key)).Substring(key.Length, 48).Trim()
                            g = Search(task, searchFields)
                            r &= " found " & String.Join(",", Column(g, col))
-                           App.Click(App.Main, "tsbChange")
-                           f = App.OpenForm(Of T)()
+                           f = Change(Of T)()
                            App.Click(f, "tsbDelete")
-                           r &= " | deleted " & f.IsDisposed & " " & g.Rows.Count
+                           r &= " | deleted " & Closed(f) & " grid " & g.Rows.Count
                            g = Search(task, searchFields)
                            r &= " found " & g.Rows.Count & " | " & App.AllMessages()
                            If Not f.IsDisposed Then f.Close()
@@ -104,49 +109,72 @@ Public Class MasterfileTests
                        End Function)
     End Function
 
+    ''' <summary>Inspect on the main toolbar, then Change on the screen's own toolbar.</summary>
+    Private Shared Function Change(Of T As TalveVo.frmMasterfileMaintenanceFormBase)() As T
+        App.Click(App.Main, "tsbInspect")
+        Dim f As T = App.OpenForm(Of T)()
+        App.Click(f, "tsbChange")
+        Return f
+    End Function
+
+    Private Const Deleted As String = " | Are you sure you want to delete this record? | "
+
     <Fact>
     Public Sub WarehouseAddChangeDelete()
         Dim s As String = AddChangeDelete(Of TalveVo.frmWarehouseInfo)("WHUPDT", {"txtFrom", "09", "txtTo", "09"}, 2, {"txtNo", "9", "txtName", "TEST WAREHOUSE", "txtAbbrev", "TESTWH"}, {"txtName", "RENAMED WAREHOUSE"})
-        File.WriteAllText("/tmp/ta_dbg.txt", s)
-        Assert.Equal("", s)
+        Assert.Equal("added closed found TEST WAREHOUSE | change True saved closed grid RENAMED WAREHOUSE found RENAMED WAREHOUSE | deleted closed grid 0 found 0" & Deleted & "WAREHOUSE record deleted successfully", s)
     End Sub
 
     <Fact>
     Public Sub LocatorAddChangeDelete()
-        Dim s As String = AddChangeDelete(Of TalveVo.frmWarehouseLocatorInfo)("WLUPDT", {"txtFrom", "Z-99"}, 1, {"txtWH", "01", "txtNo", "Z-99", "txtName", "TEST BIN", "txtAbbrev", "TB"}, {"txtName", "RENAMED BIN"})
-        File.WriteAllText("/tmp/ta_dbg2.txt", s)
-        Assert.Equal("", s)
+        Dim s As String = AddChangeDelete(Of TalveVo.frmWarehouseLocatorInfo)("WLUPDT", {"txtWarehouse", "01", "txtFrom", "Z-99"}, 1, {"txtWH", "01", "txtNo", "Z-99", "txtName", "TEST BIN", "txtAbbrev", "TB"}, {"txtName", "RENAMED BIN"})
+        Assert.Equal("added closed found TEST BIN | change True saved closed grid RENAMED BIN found RENAMED BIN | deleted closed grid 0 found 0" & Deleted & "WHOUSE_LOCATOR record deleted successfully", s)
+    End Sub
+
+    <Fact>
+    Public Sub WarehouseSiteAddChangeDelete()
+        Dim s As String = AddChangeDelete(Of TalveVo.frmWarehouseSiteInfo)("WSUPDT", {"txtWarehouse", "02", "txtFY", "27", "txtFrom", "0001", "txtTo", "0001"}, 3, {"txtWH", "02", "txtFY", "27", "txtSiteNo", "1", "txtFrObject_1", "4100", "txtToObject_1", "4199"}, {"txtFrObject_2", "4300", "txtToObject_2", "4399"}, "WHOUSE_SITE", "00102270001")
+        Assert.Equal("added closed found ADMINISTRATION CENTER | change True saved closed grid ADMINISTRATION CENTER on file 4100    4300            4199    4399 found ADMINISTRATION CENTER | deleted closed grid 0 found 0" & Deleted & "WHOUSE_SITE record deleted successfully", s)
     End Sub
 
     <Fact>
     Public Sub SiteAddChangeDelete()
         Dim s As String = AddChangeDelete(Of TalveVo.frmSiteInfo)("SIUPDT", {"txtFrom", "0999", "txtTo", "0999"}, 2, {"txtNo", "999", "txtName", "TEST SCHOOL", "txtAbbrev", "TEST"}, {"txtName", "RENAMED SCHOOL"})
-        File.WriteAllText("/tmp/ta_dbg3.txt", s)
-        Assert.Equal("", s)
+        Assert.Equal("added closed found TEST SCHOOL | change True saved closed grid RENAMED SCHOOL found RENAMED SCHOOL | deleted closed grid 0 found 0" & Deleted & "SITE record deleted successfully", s)
     End Sub
 
     <Fact>
     Public Sub StockClassAddChangeDelete()
-        Dim s As String = AddChangeDelete(Of TalveVo.frmStockClassInfo)("SCUPDT", {"txtWarehouse", "01", "txtFrom", "99", "txtTo", "99"}, 1, {"txtWH", "01", "txtNo", "99", "txtName", "TEST CLASS", "txtAbbrev", "TC", "chkSurcharge", "Y", "txtSurchargePct", "5"}, {"txtName", "RENAMED CLASS"})
-        File.WriteAllText("/tmp/ta_dbg4.txt", s & " | " & String.Join("/", DataLines("STOCK_CLASS")))
-        Assert.Equal("", s)
+        Dim s As String = AddChangeDelete(Of TalveVo.frmStockClassInfo)("SCUPDT", {"txtWarehouse", "01", "txtFrom", "99", "txtTo", "99"}, 1, {"txtWH", "01", "txtNo", "99", "txtName", "TEST CLASS", "txtAbbrev", "TC", "chkSurcharge", "Y", "txtSurchargePct", "5"}, {"txtName", "RENAMED CLASS", "txtSurchargePct", "7.5"}, "STOCK_CLASS", "0010010199")
+        Assert.Equal("added closed found TEST CLASS | change True saved closed grid RENAMED CLASS on file RENAMED CLASS                 TC        Y0075000 found RENAMED CLASS | deleted closed grid 0 found 0" & Deleted & "STOCK_CLASS record deleted successfully", s)
     End Sub
 
+    <Fact>
+    Public Sub StockSiteAddChangeDelete()
+        Dim s As String = AddChangeDelete(Of TalveVo.frmStockSiteInfo)("SSUPDT", {"txtWarehouse", "01", "txtFY", "27", "txtStockNo", "000103", "txtFrom", "0201", "txtTo", "0201"}, 4, {"txtWH", "01", "txtFY", "27", "txtStockNo", "103", "txtSiteNo", "201"}, {})
+        Assert.Equal("added closed found 0201 | change True saved closed grid 0201 found 0201 | deleted closed grid 0 found 0" & Deleted & "STOCK_SITE record deleted successfully", s)
+    End Sub
+
+    ''' <summary>FY control of WH 01 FY 28: added open, closed after the status dialog (the years around it shown), deleted.</summary>
     <Fact>
     Public Sub FYControlAddChangeDelete()
         Dim dlg As String = ""
         App.DialogHandler = Function(d As Form)
                                 If TypeOf d Is TalveVo.dlgFYStatus Then
-                                    dlg &= App.Find(Of Label)(d, "lblStatus_3").Text
+                                    dlg = App.Find(Of Label)(d, "lblFY_2").Text & App.Find(Of Label)(d, "lblStatus_2").Text & ", " & App.Find(Of Label)(d, "lblFY_3").Text & App.Find(Of Label)(d, "lblStatus_3").Text
                                     d.DialogResult = DialogResult.OK
                                     Return True
                                 End If
                                 Return False
                             End Function
-        Dim s As String = AddChangeDelete(Of TalveVo.frmFYControlInfo)("FCUPDT", {"txtFY", "28", "txtFrom", "01", "txtTo", "01"}, 3, {"txtFY", "28"}, {"cmbStatus", "Closed"})
-        App.DialogHandler = Nothing
-        File.WriteAllText("/tmp/ta_dbg5.txt", s & " | " & dlg & String.Join("/", DataLines("FY_CONTROL")))
-        Assert.Equal("", s)
+        Dim s As String
+        Try
+            s = AddChangeDelete(Of TalveVo.frmFYControlInfo)("FCUPDT", {"txtFY", "28", "txtFrom", "01", "txtTo", "01"}, 3, {"txtFY", "28"}, {"cmbStatus", "Closed"})
+        Finally
+            App.DialogHandler = Nothing
+        End Try
+        Assert.Equal("added closed found Open | change True saved closed grid Closed found Closed | deleted closed grid 0 found 0" & Deleted & "FY_CONTROL record deleted successfully", s)
+        Assert.Equal("2027 :Open, 2028 :Open -> Closed (requested)", dlg)
     End Sub
 
     ''' <summary>Warehouse parameters of WH 02 FY 27: changed, refused as a second add, deleted and added again.</summary>
@@ -157,11 +185,10 @@ Public Class MasterfileTests
                                       Dim find() As String = {"txtFY", "27", "txtFrom", "02", "txtTo", "02"}
                                       Dim g As TELTANORGridNET = Search("WPUPDT", find)
                                       Dim r As String = "found " & String.Join(",", Column(g, 1))
-                                      App.Click(App.Main, "tsbChange")
-                                      Dim f As TalveVo.frmStoresSystemInfo = App.OpenForm(Of TalveVo.frmStoresSystemInfo)()
+                                      Dim f As TalveVo.frmStoresSystemInfo = Change(Of TalveVo.frmStoresSystemInfo)()
                                       Fill(f, "txtDefaultPurchaseTax", "7.25")
                                       App.Click(f, "tsbSaveAndReturn")
-                                      r &= " | changed " & If(f.IsDisposed, "", f.GetStatus() & f.ActiveControl.Name & "[" & f.ActiveControl.Text & "] fy " & App.Find(Of Control)(f, "txtFY").Text) & " " & WHParms("02").Substring(74, 8)
+                                      r &= " | changed " & Closed(f) & " " & WHParms("02").Substring(74, 8)
                                       App.Click(App.Main, "tsbAdd")
                                       f = App.OpenForm(Of TalveVo.frmStoresSystemInfo)()
                                       Fill(f, "txtWH", "02", "txtFY", "27")
@@ -169,10 +196,9 @@ Public Class MasterfileTests
                                       r &= " | second add: " & f.GetStatus()
                                       f.ClearDirtyFlag()
                                       f.Close()
-                                      App.Click(App.Main, "tsbChange")
-                                      f = App.OpenForm(Of TalveVo.frmStoresSystemInfo)()
+                                      f = Change(Of TalveVo.frmStoresSystemInfo)()
                                       App.Click(f, "tsbDelete")
-                                      r &= " | deleted " & If(f.IsDisposed, "", f.GetStatus() & f.IsDirty) & " " & Search("WPUPDT", find).Rows.Count & " " & (WHParms("02") Is Nothing)
+                                      r &= " | deleted " & Closed(f) & " " & Search("WPUPDT", find).Rows.Count & " " & (WHParms("02") Is Nothing)
                                       App.Click(App.Main, "tsbAdd")
                                       f = App.OpenForm(Of TalveVo.frmStoresSystemInfo)()
                                       Fill(f, "txtWH", "02", "txtFY", "27", "txtSurchargePct", "3", "txtDefaultPurchaseTax", "6.5", "txtDaysAllowed", "30",
@@ -180,11 +206,10 @@ Public Class MasterfileTests
                                            "acctWHAS", "100-000-1400-00", "acctWHSC", "100-000-4900-00", "acctWHRF", "100-000-4910-00", "acctWHRV", "100-000-4920-00",
                                            "acctSCSC", "100-000-4900-00", "acctSCRF", "100-000-4910-00", "acctSISC", "100-000-4900-00", "acctSIRF", "100-000-4910-00")
                                       App.Click(f, "tsbSaveAndReturn")
-                                      r &= " | added " & f.IsDisposed & " " & Search("WPUPDT", find).Rows.Count & " " & WHParms("02").Substring(74, 8)
+                                      r &= " | added " & Closed(f) & " " & Search("WPUPDT", find).Rows.Count & " " & WHParms("02").Substring(74, 8)
                                       Return r & " | " & App.AllMessages()
                                   End Function)
-        File.WriteAllText("/tmp/ta_dbg6.txt", s & " | " & String.Join("/", DataLines("STORES_SYSTEM")))
-        Assert.Equal("", s)
+        Assert.Equal("found 02 | changed closed 0072500+ | second add: A record already exists for this Warehouse/FY | deleted closed 0 True | added closed 1 0065000+" & Deleted & "STORES_SYSTEM record deleted successfully", s)
     End Sub
 
     ''' <summary>The data-file line of a warehouse's FY 27 parameters, or Nothing.</summary>
@@ -199,28 +224,83 @@ Public Class MasterfileTests
                                       App.ClearMessages()
                                       OpenTask("STPROD", True)
                                       Dim f As TalveVo.frmStprodInfo = App.OpenForm(Of TalveVo.frmStprodInfo)()
-                                      Dim r As String = App.Find(Of Control)(f, "txtFY").Text & " " & App.Find(Of Control)(f, "txtPLUPDT_OD").Text
-                                      App.Click(f, "tsbChange")
                                       Dim was As String = App.Find(Of Control)(f, "txtPLUPDT_OD").Text
+                                      Dim r As String = App.Find(Of Control)(f, "txtFY").Text & " " & DataLines("ODOMETER").Contains("00127PL" & was)
+                                      App.Click(f, "tsbChange")
                                       Fill(f, "txtPLUPDT_OD", "000123")
                                       App.Click(f, "tsbSaveAndStay")
                                       r &= " | changed " & String.Join(",", DataLines("ODOMETER").Where(Function(l) l.StartsWith("00127PL")))
                                       Fill(f, "txtPLUPDT_OD", was)
                                       App.Click(f, "tsbSaveAndReturn")
-                                      r &= " " & f.IsDisposed & " " & String.Join(",", DataLines("ODOMETER").Where(Function(l) l.StartsWith("00127PL")))
+                                      r &= " " & Closed(f) & " " & DataLines("ODOMETER").Contains("00127PL" & was)
                                       OpenTask("STPROD", True)
                                       f = App.OpenForm(Of TalveVo.frmStprodInfo)()
                                       App.Click(f, "tsbAdd")
                                       Fill(f, "txtFY", "27")
-                                      r &= " | add 27: " & f.GetStatus() & "[" & App.Find(Of Control)(f, "txtFY").Text & "]" & f.Mode.ToString()
+                                      r &= " | add 27: " & f.GetStatus()
                                       Fill(f, "txtFY", "28", "txtISUPDT_OD", "000500", "txtPLUPDT_OD", "000600", "txtSOUPDT_OD", "000700")
                                       App.Click(f, "tsbSaveAndReturn")
-                                      r &= " | added " & f.IsDisposed & " " & String.Join(",", DataLines("ODOMETER").Where(Function(l) l.StartsWith("00128")))
+                                      r &= " | added " & Closed(f) & " " & String.Join(",", DataLines("ODOMETER").Where(Function(l) l.StartsWith("00128")))
                                       If Not f.IsDisposed Then f.Close()
                                       Return r & " | " & App.AllMessages()
                                   End Function)
-        File.WriteAllText("/tmp/ta_dbg7.txt", s)
-        Assert.Equal("", s)
+        Assert.Equal("27 True | changed 00127PL000123 closed True | add 27: This FY already has odometer data | added closed 00128IS000500,00128PL000600,00128SO000700 | ", s)
+    End Sub
+
+    ''' <summary>Inspect from the main toolbar, then the screen's own First/Next/Last buttons walk the search results.</summary>
+    <Fact>
+    Public Sub MaintenanceScreenWalksTheSearchResults()
+        Dim s As String = App.Run(Function()
+                                      Search("SIUPDT", "txtFrom", "", "txtTo", "")
+                                      App.Click(App.Main, "tsbInspect")
+                                      Dim f As TalveVo.frmSiteInfo = App.OpenForm(Of TalveVo.frmSiteInfo)()
+                                      Dim name As Control = App.Find(Of Control)(f, "txtName")
+                                      Dim r As String = (f.Mode = DATA_FORM_MODE.DATA_INSPECT) & " " & App.Find(Of ToolStripItem)(f, "tsbSaveAndReturn").Enabled & " " & name.Text
+                                      App.Click(f, "tsbNext")
+                                      r &= ", " & name.Text
+                                      App.Click(f, "tsbLast")
+                                      r &= ", " & name.Text
+                                      App.Click(f, "tsbFirst")
+                                      r &= ", " & name.Text
+                                      f.Close()
+                                      Return r
+                                  End Function)
+        Assert.Equal("True False ADMINISTRATION CENTER, LINCOLN ELEMENTARY SCHOOL, WASHINGTON HIGH SCHOOL, ADMINISTRATION CENTER", s)
+    End Sub
+
+    ''' <summary>Saves refused: a surcharge over 100 %, a warehouse already on file, a status change not confirmed.</summary>
+    <Fact>
+    Public Sub MaintenanceSavesRefused()
+        Dim s As String = App.Run(Function()
+                                      App.ClearMessages()
+                                      OpenTask("SCUPDT")
+                                      App.Click(App.Main, "tsbAdd")
+                                      Dim sc As TalveVo.frmStockClassInfo = App.OpenForm(Of TalveVo.frmStockClassInfo)()
+                                      Fill(sc, "txtWH", "01", "txtNo", "98", "txtName", "TOO DEAR", "txtAbbrev", "TD", "chkSurcharge", "Y", "txtSurchargePct", "150")
+                                      Dim r As String = sc.GetStatus() & " [" & App.Find(Of Control)(sc, "txtSurchargePct").Text & "] "
+                                      App.Click(sc, "tsbSaveAndReturn")
+                                      r &= Closed(sc)
+                                      sc.ClearDirtyFlag()
+                                      sc.Close()
+                                      OpenTask("WHUPDT")
+                                      App.Click(App.Main, "tsbAdd")
+                                      Dim wh As TalveVo.frmWarehouseInfo = App.OpenForm(Of TalveVo.frmWarehouseInfo)()
+                                      Fill(wh, "txtNo", "1", "txtName", "SECOND CENTRAL", "txtAbbrev", "CENTRAL2")
+                                      App.Click(wh, "tsbSaveAndReturn")
+                                      r &= " | " & Closed(wh)
+                                      wh.ClearDirtyFlag()
+                                      wh.Close()
+                                      ' The status dialog is cancelled (the harness cancels dialogs nobody handles).
+                                      Search("FCUPDT", "txtFY", "26", "txtFrom", "01", "txtTo", "01")
+                                      Dim fc As TalveVo.frmFYControlInfo = Change(Of TalveVo.frmFYControlInfo)()
+                                      Fill(fc, "cmbStatus", "Open")
+                                      App.Click(fc, "tsbSaveAndReturn")
+                                      r &= " | " & Closed(fc) & " " & DataLines("FY_CONTROL").First(Function(l) l.StartsWith("0010126")).Substring(7, 1)
+                                      fc.ClearDirtyFlag()
+                                      fc.Close()
+                                      Return r
+                                  End Function)
+        Assert.Equal("Percent value can't be greater than 100 [] open: Please specify the surcharge percentage | open: Failed to add WAREHOUSE record. Record already on file | open: The status change was cancelled C", s)
     End Sub
 
 End Class

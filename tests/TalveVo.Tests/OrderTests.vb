@@ -31,10 +31,17 @@ Public Class OrderTests
         Loop
     End Function
 
+    ''' <summary>FY 27, warehouse 01: the year and warehouse of every order here (other tests may move the user's warehouse).</summary>
+    Private Shared Sub Key(ByVal c As Control)
+        TypeIn(App.Find(Of TextBox)(c, "txtFY"), "27")
+        TypeIn(App.Find(Of TextBox)(c, "txtWH"), "01")
+    End Sub
+
     ''' <summary>The lines of an order as the order search shows them (order, line, stock, ordered, cancelled, received, on order, back-ordered), or the order label when none.</summary>
     Private Shared Function SearchOrder(ByVal orderNo As String) As String
         Dim ctrl As Control = OpenTask("SOUPDT")
         Return App.Run(Function()
+                           Key(ctrl)
                            TypeIn(App.Find(Of TextBox)(ctrl, "txtOrderNo"), orderNo)
                            App.Click(App.Main, "tsbSearch")
                            Dim g As DataGridView = App.Find(Of DataGridView)(ctrl, "grdSearchResults")
@@ -51,15 +58,18 @@ Public Class OrderTests
     End Sub
 
     ''' <summary>Adds an order (vendor 000101) with one line through the order screens; returns its number.</summary>
-    Private Shared Function AddOrder(ByVal desc As String, ByVal stockNo As String, ByVal qty As String, ByVal price As String, Optional ByVal poNo As String = "") As String
+    Private Shared Function AddOrder(ByVal desc As String, ByVal stockNo As String, ByVal qty As String, ByVal price As String, Optional ByVal poNo As String = "", Optional ByVal taxPct As String = "", Optional ByVal handling As String = "") As String
         OpenTask("SOUPDT")
         Return App.Run(Function()
                            App.ClearMessages()
                            App.Click(App.Main, "tsbAdd")
                            Dim h As frmAddOrderHeader = App.OpenForm(Of frmAddOrderHeader)()
+                           Key(h)
                            TypeIn(App.Find(Of TextBox)(h, "txtVendorNo"), "101")
                            TypeIn(App.Find(Of TextBox)(h, "txtName"), desc)
                            TypeIn(App.Find(Of TextBox)(h, "txtPONo"), poNo)
+                           If taxPct <> "" Then TypeIn(App.Find(Of TextBox)(h, "txtOrderTaxPct"), taxPct)
+                           If handling <> "" Then TypeIn(App.Find(Of TextBox)(h, "txtHandlingCharges"), handling)
                            App.Click(h, "tsbSaveAndStay")
                            Dim f As frmOrdersInfo = App.OpenForm(Of frmOrdersInfo)()
                            AddLine(f, stockNo, qty, price)
@@ -87,7 +97,11 @@ Public Class OrderTests
     ''' <summary>Runs a step on the order search control, after searching the order.</summary>
     Private Shared Function OnOrderSearch(Of T)(ByVal orderNo As String, ByVal f As Func(Of ucOrdersSearch, T)) As T
         SearchOrder(orderNo)
-        Return App.Run(Function() f(App.Main.CtrlOrdersSearch))
+        Return App.Run(Function()
+                           Dim result As T = f(App.Main.CtrlOrdersSearch)
+                           CloseForms()
+                           Return result
+                       End Function)
     End Function
 
     ''' <summary>Answers the next modal dialog of type T: fills it (fill) and clicks its OK button.</summary>
@@ -104,11 +118,21 @@ Public Class OrderTests
     Private Shared Function OnReceiptSearch(Of T)(ByVal orderNo As String, ByVal f As Func(Of ucReceiptsSearch, T)) As T
         Dim ctrl As Control = OpenTask("SRUPDT")
         Return App.Run(Function()
+                           Key(ctrl)
                            TypeIn(App.Find(Of TextBox)(ctrl, "txtOrderNo"), orderNo)
                            App.Click(App.Main, "tsbSearch")
-                           Return f(CType(ctrl, ucReceiptsSearch))
+                           Dim result As T = f(CType(ctrl, ucReceiptsSearch))
+                           CloseForms()
+                           Return result
                        End Function)
     End Function
+
+    ''' <summary>Closes the windows a step left open (the receipts summary the search opens, a batch screen opened again after a save).</summary>
+    Private Shared Sub CloseForms()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not TypeOf f Is frmMain Then f.Close()
+        Next
+    End Sub
 
     ''' <summary>Receives qty on the first line of an order through the receipts search and the add-receipt screen; returns the screen's status.</summary>
     Private Shared Function Receive(ByVal orderNo As String, ByVal qty As String) As String
@@ -125,15 +149,6 @@ Public Class OrderTests
 
 #End Region
 
-    Private Shared Function Dump(ByVal c As Control) As String
-        Dim sb As New System.Text.StringBuilder
-        For Each x As Control In c.Controls
-            If TypeOf x Is TextBox OrElse TypeOf x Is Label Then sb.Append(x.Name & "=" & x.Text.Replace(vbCrLf, " ").Replace(vbLf, " ") & "; ")
-            sb.Append(Dump(x))
-        Next
-        Return sb.ToString()
-    End Function
-
     <Fact>
     Public Sub ReceiptRaisesStockOnShelfAndMovesTheAUP()
         Dim no As String = AddOrder("RECEIPT ADD TEST", "102", "10", "3.00", "700101")
@@ -145,6 +160,42 @@ Public Class OrderTests
         Assert.Equal(Math.Round((before(4) + 12) / (before(0) + 48), 4), after(3))
         Assert.Equal(no & " 0001 000102 10.00 0.00 4.00 6.00 0.00", SearchOrder(no))
         Assert.Contains("|700101|0001|", IO.File.ReadAllText(IO.Path.Combine(App.DataFolder, "PORECEIPTS.txt")))
+        ' The receipts summary of the line lists the receipt.
+        Dim summary As String = OnReceiptSearch(no, Function(ctrl)
+                                                        App.Click(App.Main, "tsbInspect")
+                                                        Dim g As DataGridView = App.Find(Of DataGridView)(App.OpenForm(Of frmReceiptsSummary)(), "grdReceipts")
+                                                        Return String.Join(" / ", g.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.FormattedValue)))))
+                                                    End Function)
+        Assert.Contains("|0001|000102|PENCILS #2|10.00|0.00|4.00|0|12.00|", summary)
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptTakesItsShareOfTheOrdersTaxAndHandling()
+        ' 10 cases at 3.00 with 10% tax and 5.00 handling: 4 cases carry 1.20 tax and 2.00 handling.
+        Dim no As String = AddOrder("RECEIPT TAX TEST", "102", "10", "3.00", "", "10", "5.00")
+        Dim before As Double() = Stock("000102")
+        ' Changing the quantity asks whether to recalculate: the tax only.
+        App.DialogHandler = Function(d As Form)
+                                If Not TypeOf d Is dlgChangeHandlingAndTax Then Return False
+                                App.Find(Of CheckBox)(d, "chkRecalculateTax").Checked = True
+                                App.Find(Of Button)(d, "OK_Button").PerformClick()
+                                Return True
+                            End Function
+        Dim shown As String = OnReceiptSearch(no, Function(ctrl)
+                                                      App.Click(App.Main, "tsbAdd")
+                                                      Dim r As frmReceiptsInfo = App.OpenForm(Of frmReceiptsInfo)()
+                                                      Dim amounts As Func(Of String) = Function() App.Find(Of TextBox)(r, "txtTax").Text & " " & App.Find(Of TextBox)(r, "txtHandlingCharge").Text
+                                                      TypeIn(App.Find(Of TextBox)(r, "txtQtyRcvd"), "4")
+                                                      Dim s As String = amounts() & " " & App.Find(Of Label)(r, "lblNetValue").Text
+                                                      TypeIn(App.Find(Of TextBox)(r, "txtQtyRcvd"), "5")
+                                                      s &= " / " & amounts()
+                                                      App.Click(r, "tsbSaveAndStay")
+                                                      Return s
+                                                  End Function)
+        App.DialogHandler = Nothing
+        Assert.Equal("1.20 2.00 15.20 / 1.50 2.00", shown)
+        ' 5 cases of 12 boxes worth 15.00 + 1.50 + 2.00.
+        Assert.Equal(Math.Round((before(4) + 18.5) / (before(0) + 60), 4), Stock("000102")(3))
     End Sub
 
     <Fact>
@@ -189,7 +240,8 @@ Public Class OrderTests
                                                     App.ClearMessages()
                                                     App.Find(Of ToolStripItem)(ctrl, "tsmInstaOrder").PerformClick()
                                                     Dim h As frmAddOrderHeader = App.OpenForm(Of frmAddOrderHeader)()
-                                                    TypeIn(App.Find(Of TextBox)(h, "txtVendorNo"), "101")
+                                                    Key(h)
+                           TypeIn(App.Find(Of TextBox)(h, "txtVendorNo"), "101")
                                                     TypeIn(App.Find(Of TextBox)(h, "txtName"), "INSTA ORDER TEST")
                                                     App.Click(h, "tsbSaveAndStay")
                                                     Dim r As frmReceiptsInfo = App.OpenForm(Of frmReceiptsInfo)()
@@ -232,130 +284,6 @@ Public Class OrderTests
         App.DialogHandler = Nothing
         Assert.Contains("The Receipt records were added successfully.", msg)
         Assert.Equal(no & " 0001 000104 3.00 0.00 3.00 0.00 0.00 / " & no & " 0002 000103 1.00 0.00 1.00 0.00 0.00", SearchOrder(no))
-    End Sub
-
-    <Fact>
-    Public Sub ExploreInsta()
-        Console.WriteLine("before " & String.Join(" ", Stock("000103")))
-        OpenTask("SOUPDT")
-        Dim s As String = App.Run(Function()
-                                      Dim sb As New System.Text.StringBuilder
-                                      App.ClearMessages()
-                                      Dim h0 As New frmAddOrderHeader(App.Main, New STORES_ORDERRecord, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.ADD_MODE, True)
-                                      h0.ShowForm(App.Main, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.ADD_MODE)
-                                      Dim h As frmAddOrderHeader = App.OpenForm(Of frmAddOrderHeader)()
-                                      TypeIn(App.Find(Of TextBox)(h, "txtVendorNo"), "101")
-                                      TypeIn(App.Find(Of TextBox)(h, "txtName"), "INSTA TEST")
-                                      App.Click(h, "tsbSaveAndStay")
-                                      sb.AppendLine("MSG " & App.AllMessages() & " ST " & h.GetStatus())
-                                      Dim r As frmReceiptsInfo = App.OpenForm(Of frmReceiptsInfo)()
-                                      sb.AppendLine("RI " & (r IsNot Nothing))
-                                      If r Is Nothing Then Return sb.ToString()
-                                      TypeIn(App.Find(Of TextBox)(r, "txtStockNo"), "103")
-                                      TypeIn(App.Find(Of TextBox)(r, "txtQtyRcvd"), "2")
-                                      TypeIn(App.Find(Of TextBox)(r, "txtUnitPrice"), "24")
-                                      sb.AppendLine("RI " & Dump(r))
-                                      App.Click(r, "tsbSaveAndStay")
-                                      sb.AppendLine("MSG " & App.AllMessages() & " ST " & r.GetStatus())
-                                      r.Close()
-                                      Return sb.ToString()
-                                  End Function)
-        Console.WriteLine(s)
-        Console.WriteLine("after " & String.Join(" ", Stock("000103")))
-    End Sub
-
-    <Fact>
-    Public Sub ExploreBatch()
-        Dim no As String = AddOrder("BATCH TEST", "104", "3", "2.00")
-        Console.WriteLine("before " & String.Join(" ", Stock("000104")))
-        App.DialogHandler = Function(d As Form)
-                                Console.WriteLine("DLG " & d.Name & " " & Dump(d))
-                                Dim b As Button = Nothing
-                                Try
-                                    b = App.Find(Of Button)(d, "OK_Button")
-                                Catch ex As Exception
-                                    b = d.AcceptButton
-                                End Try
-                                Console.WriteLine("btn " & If(b Is Nothing, "none", CType(b, Control).Name))
-                                If b IsNot Nothing Then b.PerformClick()
-                                Return b IsNot Nothing
-                            End Function
-        Dim s As String = OnOrderSearch(no, Function(ctrl)
-                                      Dim sb As New System.Text.StringBuilder
-                                      App.ClearMessages()
-                                      Dim item As STORES_ORDR_ITEMRecord = ctrl.CurrOrderRecord.ItemRecords(0)
-                                      item.TheOrderRecord = ctrl.CurrOrderRecord
-                                      Dim b0 As New frmAddReceiptsBatch(App.Main, item, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.ADD_MODE)
-                                      b0.ShowForm(App.Main, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.ADD_MODE)
-                                      Dim b As frmAddReceiptsBatch = App.OpenForm(Of frmAddReceiptsBatch)()
-                                      Dim g As DataGridView = App.Find(Of DataGridView)(b, "grdOrderItems")
-                                      sb.AppendLine("rows " & g.Rows.Count & " cols " & String.Join(",", g.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.Name)))
-                                      App.Click(b, "tsmReceiveAll")
-                                      For Each r As DataGridViewRow In g.Rows
-                                          sb.AppendLine(String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.FormattedValue))))
-                                      Next
-                                      App.Click(b, "tsbSaveAndStay")
-                                      sb.AppendLine("MSG " & App.AllMessages() & " ST " & b.GetStatus())
-                                      Return sb.ToString()
-                                  End Function)
-        App.DialogHandler = Nothing
-        Console.WriteLine(s)
-        Console.WriteLine("after " & String.Join(" ", Stock("000104")))
-        Console.WriteLine(SearchOrder(no))
-    End Sub
-
-    <Fact>
-    Public Sub ExploreReceipt()
-        Dim no As String = AddOrder("RECEIPT TEST", "102", "10", "3.00")
-        Console.WriteLine("before " & String.Join(" ", Stock("000102")))
-        Dim s As String = OnOrderSearch(no, Function(ctrl)
-                                      Dim sb As New System.Text.StringBuilder
-                                      App.ClearMessages()
-                                      Dim item As STORES_ORDR_ITEMRecord = ctrl.CurrOrderRecord.ItemRecords(0)
-                                      item.TheOrderRecord = ctrl.CurrOrderRecord
-                                      Dim rr As New STORES_RECEIPTRecord
-                                      rr.TheOrderItemRecord = item
-                                      Dim r0 As New frmReceiptsInfo(App.Main, rr)
-                                      r0.ShowForm(App.Main, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.ADD_MODE)
-                                      Dim r As frmReceiptsInfo = App.OpenForm(Of frmReceiptsInfo)()
-                                      TypeIn(App.Find(Of TextBox)(r, "txtQtyRcvd"), "4")
-                                      App.Click(r, "tsbSaveAndStay")
-                                      sb.AppendLine("MSG " & App.AllMessages() & " ST " & r.GetStatus())
-                                      r.Close()
-                                      Return sb.ToString()
-                                  End Function)
-        Console.WriteLine(s)
-        Console.WriteLine("after " & String.Join(" ", Stock("000102")))
-        Console.WriteLine(SearchOrder(no))
-        App.DialogHandler = Function(d As Form)
-                                Console.WriteLine("DLG " & d.Name & " " & Dump(d))
-                                App.Find(Of Button)(d, "OK_Button").PerformClick()
-                                Return True
-                            End Function
-        s = OnOrderSearch(no, Function(ctrl)
-                                      Dim sb As New System.Text.StringBuilder
-                                      App.ClearMessages()
-                                      Dim item As STORES_ORDR_ITEMRecord = ctrl.CurrOrderRecord.ItemRecords(0)
-                                      item.TheOrderRecord = ctrl.CurrOrderRecord
-                                      Dim ri As New ReceiptDetailsInfo
-                                      ri.TheOrderItemRecord = item
-                                      item.ReceiptDetails = GetReceiptDetails(Socket(), New ReceiptDetailsGetParms("001", item.WhNo, item.YrNo, item.OrderNo, item.LineNo))
-                                      ri.Dist = "001" : ri.WhNo = item.WhNo : ri.FY = "2027" : ri.OrderNo = item.OrderNo : ri.LineNo = item.LineNo : ri.StockNo = item.SkNo : ri.SkDescription = item.StockLongDescription
-                                      Dim d0 As New frmDeleteReceipts(App.Main, ri, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.DATA_CHANGE)
-                                      d0.ShowForm(App.Main, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.DATA_CHANGE)
-                                      Dim d As frmDeleteReceipts = App.OpenForm(Of frmDeleteReceipts)()
-                                      sb.AppendLine("DEL " & Dump(d))
-                                      Dim g As DataGridView = App.Find(Of DataGridView)(d, "grdReceipts")
-                                      sb.AppendLine("rows " & g.Rows.Count)
-                                      App.Find(Of CheckBox)(d, "chkSelectAll").Checked = True
-                                      App.Click(d, "tsbDelete")
-                                      sb.AppendLine("MSG " & App.AllMessages() & " ST " & d.GetStatus())
-                                      Return sb.ToString()
-                                  End Function)
-        App.DialogHandler = Nothing
-        Console.WriteLine(s)
-        Console.WriteLine("after del " & String.Join(" ", Stock("000102")))
-        Console.WriteLine(SearchOrder(no))
     End Sub
 
     <Fact>

@@ -5,21 +5,6 @@ Public Class StockTests
 
 #Region "Helpers"
 
-    ''' <summary>Waits (once) until the application tree has been loaded.</summary>
-    Public Sub New()
-        For i As Integer = 1 To 100
-            If App.Run(Function()
-                           Try
-                               App.OpenTask("SKUPDT")
-                               Return True
-                           Catch ex As ArgumentException
-                               Return False
-                           End Try
-                       End Function) Then Exit Sub
-            Threading.Thread.Sleep(300)
-        Next
-    End Sub
-
     ''' <summary>Opens the stock item search (SKUPDT) and searches for one stock number; returns the search control.</summary>
     Private Shared Function SearchStock(ByVal stockNo As String, Optional ByVal status As Integer = 0) As Control
         App.OpenTask("SKUPDT")
@@ -72,8 +57,7 @@ Public Class StockTests
                                           App.Type(App.Find(Of Control)(f, "txtExpandedDesc"), "HEAVY DUTY" & vbCrLf & "20 SHEETS")
                                           App.Type(App.Find(Of Control)(f, "txtAWL_1"), "A-01-02")
                                           App.Find(Of CheckBox)(f, "chkInclude").Checked = True
-                                          App.Click(f, "tsbSaveAndStay")
-                                          f.Close()
+                                          App.Click(f, "tsbSaveAndReturn")
                                           Dim ctrl As Control = SearchStock("000901")
                                           Dim g As TELTANORGridNET = Grid(ctrl)
                                           If g.Rows.Count <> 1 Then Return g.Rows.Count & " rows"
@@ -148,6 +132,32 @@ Public Class StockTests
                                       Return said & " | " & Grid(SearchStock("000910")).Rows.Count
                                   End Function)
         Assert.Equal("Either ratio UOO or UOI should be 1 | Failed to add STOCK record. Stock item 000101 already on file | Affect GL with this transaction? | 0", r)
+    End Sub
+
+    <Fact>
+    Public Sub StockSearchFindsByLongDescriptionAndCatalogFlag()
+        Dim r As String = App.Run(Function()
+                                      Dim f As TalveVo.frmStockItemInfo = AddStockItem("000913", "TEST MARKER SET", "0", "1")
+                                      App.Type(App.Find(Of Control)(f, "txtExpandedDesc"), "ZEBRA STRIPES")
+                                      App.Find(Of CheckBox)(f, "chkInclude").Checked = True
+                                      App.Click(f, "tsbSaveAndReturn")
+                                      App.OpenTask("SKUPDT")
+                                      Dim ctrl As Control = CType(App.Main.CurrVisibleSearchControl, Control)
+                                      App.Click(App.Main, "tsbClear")
+                                      App.Find(Of TextBox)(ctrl, "txtDescription").Text = "zebra"
+                                      Dim counts As New List(Of Integer)
+                                      For Each inLong As Boolean In {False, True}
+                                          App.Find(Of CheckBox)(ctrl, "chkExtDesc").Checked = inLong
+                                          For Each cat As Integer In {1, 2}
+                                              App.Find(Of ComboBox)(ctrl, "cmbCatFlag").SelectedIndex = cat
+                                              App.Click(App.Main, "tsbSearch")
+                                              counts.Add(Grid(ctrl).Rows.Count)
+                                          Next
+                                      Next
+                                      App.Click(App.Main, "tsbClear")
+                                      Return String.Join(",", counts)
+                                  End Function)
+        Assert.Equal("0,0,1,0", r)
     End Sub
 
 #End Region
@@ -266,6 +276,38 @@ Public Class StockTests
         Assert.Equal("True|000911|TEST PUSHPINS 000911|TEST PUSHPINS", r)
     End Sub
 
+    <Fact>
+    Public Sub NewAupRevaluesTheStockOnHand()
+        Dim r As String = App.Run(Function()
+                                      App.Click(AddStockItem("000915", "TEST CRAYONS", "8", "1.5"), "tsbSaveAndReturn")
+                                      Dim f As TalveVo.frmAdjustmentInfo = NewAdjustment("000915")
+                                      App.Type(App.Find(Of Control)(f, "txtAdjSoS"), "0")
+                                      App.Type(App.Find(Of Control)(f, "txtAdjAUP"), "2")
+                                      Dim computed As String = String.Join("|", Text(f, "lblAfterSoS"), Text(f, "lblAfterValue"), Text(f, "lblAdjValue"))
+                                      App.Click(f, "tsbSaveAndStay")
+                                      f.Close()
+                                      SearchStock("000915")
+                                      App.Click(App.Main, "tsbInspect")
+                                      Dim sk As TalveVo.frmStockItemInfo = App.OpenForm(Of TalveVo.frmStockItemInfo)()
+                                      Dim onFile As String = String.Join("|", Text(sk, "txtAUP"), Text(sk, "txtCurrVal"))
+                                      sk.Close()
+                                      Return computed & " " & onFile
+                                  End Function)
+        Assert.Equal("8.00|16.00|4.00 2.0000|16.00", r)
+    End Sub
+
+    <Fact>
+    Public Sub AdjustmentBelowZeroOnShelfAsksFirst()
+        Dim r As String = App.Run(Function()
+                                      App.Click(AddStockItem("000914", "TEST CHALK", "10", "1"), "tsbSaveAndReturn")
+                                      App.ClearMessages()
+                                      Adjust("000914", "-12", "")
+                                      Return App.AllMessages() & " | " & Rows(Grid(SearchAdjustments("000914"))).Single()
+                                  End Function)
+        Assert.StartsWith("This adjustment will cause the 'After on-shelf quantity' for this stock item to be negative. Continue?", r)
+        Assert.Contains(" | 27,AD,000914,TEST CHALK,-12,", r)
+    End Sub
+
 #End Region
 
 #Region "Stock tracking (SKTRCK)"
@@ -316,6 +358,44 @@ Public Class StockTests
         Assert.StartsWith("000909 ", r)
         Assert.Contains(",000909,TEST PROTRACTOR,", r)
         Assert.DoesNotContain(";", r)
+    End Sub
+
+#End Region
+
+#Region "Transfers (SKTFRS)"
+
+    <Fact>
+    Public Sub TransferMovesOnHandToTheOtherWarehouse()
+        Dim r As String = App.Run(Function()
+                                      App.Click(AddStockItem("000912", "TEST SCISSORS", "10", "2"), "tsbSaveAndReturn")
+                                      App.OpenTask("SKTFRS")
+                                      App.Click(App.Main, "tsbAdd")
+                                      Dim f As TalveVo.frmTransferInfo = App.OpenForm(Of TalveVo.frmTransferInfo)()
+                                      App.Type(App.Find(Of Control)(f, "txtStockNo"), "000912")
+                                      App.Type(App.Find(Of Control)(f, "txtXferWH"), "02")
+                                      App.Type(App.Find(Of Control)(f, "txtQty"), "4")
+                                      App.Type(App.Find(Of Control)(f, "txtAdjDescription_1"), "TO MAINTENANCE")
+                                      App.Click(f, "tsbSaveAndStay")
+                                      Dim said As String = f.GetStatus()
+                                      f.Close()
+                                      Dim ctrl As Control = CType(App.Main.CurrVisibleSearchControl, Control)
+                                      App.Find(Of TextBox)(ctrl, "txtStockNo_1").Text = "000912"
+                                      App.Click(App.Main, "tsbSearch")
+                                      Dim listed As String = String.Join(";", Rows(Grid(ctrl)))
+                                      Dim onHand As New List(Of String)
+                                      For Each wh As String In {"01", "02"}
+                                          Dim s As Control = SearchStock("000912")
+                                          App.Find(Of TextBox)(s, "txtWarehouse").Text = wh
+                                          App.Click(App.Main, "tsbSearch")
+                                          App.Click(App.Main, "tsbInspect")
+                                          Dim sk As TalveVo.frmStockItemInfo = App.OpenForm(Of TalveVo.frmStockItemInfo)()
+                                          onHand.Add(Text(sk, "lblSoH"))
+                                          sk.Close()
+                                      Next
+                                      App.Find(Of TextBox)(SearchStock("000912"), "txtWarehouse").Text = "01"
+                                      Return said & " | " & String.Join(" | ", onHand) & " | " & listed
+                                  End Function)
+        Assert.Equal("", r)
     End Sub
 
 #End Region
