@@ -406,11 +406,6 @@ Namespace QSSSystem.GUI.Controls
                 End Using
             End If
             File.WriteAllText(target, GridAsCsv(), Encoding.UTF8)
-            Try
-                Process.Start(New ProcessStartInfo(target) With {.UseShellExecute = True})
-            Catch ex As Exception
-                ' No program to show the file with; it stays written.
-            End Try
             Return target
         End Function
 
