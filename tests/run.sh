@@ -7,15 +7,21 @@ dotnet build tests/TalveVo.Tests/TalveVo.Tests.vbproj -nologo -v q -clp:ErrorsOn
 packages=${NUGET_PACKAGES:-$HOME/.nuget/packages}
 runner=$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 out=$(mktemp)
-MONO_IOMAP=all timeout 2400 xvfb-run -a mono "$runner" tests/TalveVo.Tests/bin/Debug/net48/TalveVo.Tests.dll \
-    -nologo -noshadow -parallel none 2>&1 | tee "$out"
-rc=$?
+for attempt in 1 2; do
+    MONO_IOMAP=all timeout 2400 xvfb-run -a mono "$runner" tests/TalveVo.Tests/bin/Debug/net48/TalveVo.Tests.dll \
+        -nologo -noshadow -parallel none 2>&1 | tee "$out"
+    rc=$?
+    # libgdiplus can abort the whole process while fonts are finalized (a native double free
+    # in fontconfig); the run is then repeated once.
+    grep -q "Native Crash Reporting" "$out" && ! grep -qE "Total: [0-9]+" "$out" || break
+    echo "The test process crashed in native code; running the tests again."
+done
 line=$(grep -E "Total: [0-9]+" "$out" | tail -1)
+rm -f "$out"
+if [ -z "$line" ]; then echo "0 passed, 1 failed"; exit 1; fi
 total=$(echo "$line" | sed -E 's/.*Total: ([0-9]+).*/\1/')
 failed=$(echo "$line" | sed -E 's/.*Failed: ([0-9]+).*/\1/')
 errors=$(echo "$line" | sed -E 's/.*Errors: ([0-9]+).*/\1/')
 skipped=$(echo "$line" | sed -E 's/.*Skipped: ([0-9]+).*/\1/')
-rm -f "$out"
-if [ -z "$line" ]; then echo "0 passed, 1 failed"; exit 1; fi
 echo "$((total - failed - skipped)) passed, $((failed + errors)) failed"
 [ "$rc" -eq 0 ] && [ "$failed" -eq 0 ] && [ "$errors" -eq 0 ]

@@ -94,7 +94,7 @@ Namespace TELTANORSystem.TELTANORNetBase
                     rows.Add(New String() {CoreRoutines.GetFixedLengthString(Trim(Rec.Str(v, "No")), 6, "0"c, False), Trim(Rec.Str(v, "Name"))})
                 Next
             Catch ex As Exception
-                TELTANORGlobal.ShowStatus("Vendors could not be read: " & ex.Message)
+                TELTANORGlobal.SetStatusLine("Vendors could not be read: " & ex.Message)
             End Try
             _Window = New TELTANORLookupForm("Vendor Lookup", New String() {"Vendor", "Name"}, rows, startVendor)
             AddHandler _Window.ItemChosen, Sub(key As String)

@@ -23,6 +23,8 @@ Namespace TELTANORSystem.TELTANORNetBase
         Private ReadOnly _Terminators As New List(Of Form)
         Private ReadOnly _IconCache As New Dictionary(Of String, Icon)(StringComparer.OrdinalIgnoreCase)
         Private _ProgressForm As TELTANORProgressForm = Nothing
+        Private _StatusForm As TELTANORClientServerStatusForm = Nothing
+        Private ReadOnly _Traffic As New List(Of String)
 
         ''' <summary>The hidden control, one per UI thread, whose message queue carries the server answers.</summary>
         <ThreadStatic()> Private _Poster As Control
@@ -265,11 +267,28 @@ Namespace TELTANORSystem.TELTANORNetBase
 
 #Region "Status and progress display"
         ''' <summary>Shows a message on the main form's status strip.</summary>
-        Public Sub ShowStatus(ByVal message As String)
+        Friend Sub SetStatusLine(ByVal message As String)
             Dim f As Form = TELTANORClass.MainForm
             If f IsNot Nothing AndAlso Not f.IsDisposed Then
                 TELTANORStatusStripManager.SetStatusMessage(f, If(message, ""))
             End If
+        End Sub
+
+        ''' <summary>Shows the client-server status window, titled caption: the requests sent to the servers and their answers.</summary>
+        Public Sub ShowStatus(ByVal caption As String)
+            If _StatusForm Is Nothing OrElse _StatusForm.IsDisposed Then _StatusForm = New TELTANORClientServerStatusForm()
+            _StatusForm.Text = If(caption, "")
+            _StatusForm.FillList(_Traffic)
+            _StatusForm.Show()
+            _StatusForm.BringToFront()
+        End Sub
+
+        ''' <summary>Adds a line to the client-server traffic (the last 500 are kept) and to an open status window.</summary>
+        Friend Sub AddTraffic(ByVal line As String)
+            line = Now.ToString("HH:mm:ss") & "  " & line
+            _Traffic.Add(line)
+            If _Traffic.Count > 500 Then _Traffic.RemoveAt(0)
+            If _StatusForm IsNot Nothing AndAlso Not _StatusForm.IsDisposed Then _StatusForm.FillList(_Traffic)
         End Sub
 
         ''' <summary>Shows (or updates) the start-up progress display: title, message and percentage.</summary>
@@ -324,6 +343,30 @@ Namespace TELTANORSystem.TELTANORNetBase
                 MyBase.Item(key) = value
             End Set
         End Property
+    End Class
+
+    ''' <summary>The client-server status window: one line a request sent (&gt;) or answer message received (&lt;).</summary>
+    Friend Class TELTANORClientServerStatusForm
+        Inherits Form
+
+        Private ReadOnly lstTraffic As New ListBox
+
+        Public Sub New()
+            Me.StartPosition = FormStartPosition.CenterScreen
+            Me.ClientSize = New Size(560, 320)
+            lstTraffic.Name = "lstTraffic"
+            lstTraffic.Dock = DockStyle.Fill
+            lstTraffic.Font = New Font(FontFamily.GenericMonospace, 8.25!)
+            Me.Controls.Add(lstTraffic)
+        End Sub
+
+        Public Sub FillList(ByVal lines As List(Of String))
+            lstTraffic.BeginUpdate()
+            lstTraffic.Items.Clear()
+            lstTraffic.Items.AddRange(lines.ToArray())
+            lstTraffic.EndUpdate()
+            If lstTraffic.Items.Count > 0 Then lstTraffic.TopIndex = lstTraffic.Items.Count - 1
+        End Sub
     End Class
 
     ''' <summary>The small start-up window: title, current step, a progress bar and the list of steps.</summary>

@@ -181,6 +181,7 @@ Namespace TELTANORSystem.TELTANORNetBase
                 .MessParm_4_2 = If(commandInfo.MessParm_4_2, ""),
                 .DataType = _ServerDataType}
 
+            TELTANORGlobal.AddTraffic("> " & req.App & " " & req.ModuleName & " " & req.Cmd & "/" & req.Opt & " " & req.Status & "  " & req.Message.Length & " chars")
             Dim replies As List(Of ServerReply)
             Try
                 replies = StoresServer.Handle(req)
@@ -195,7 +196,7 @@ Namespace TELTANORSystem.TELTANORNetBase
 
             _ServerResponded = False
             Dim cb As TELTANORSocketCallBack = CallBack
-            If cb IsNot Nothing AndAlso Not cb.SuppressStatus Then TELTANORGlobal.ShowStatus("Client server activity")
+            If cb IsNot Nothing AndAlso Not cb.SuppressStatus Then TELTANORGlobal.SetStatusLine("Client server activity")
             ' Each message is posted on its own, so a handler that pumps messages (DoEvents, a message
             ' box) still sees every message of every answer in the order sent.
             If replies.Count = 0 Then
@@ -224,6 +225,7 @@ Namespace TELTANORSystem.TELTANORNetBase
         ''' one (any status but 01/02) NotifyReceiveComplete as well.</summary>
         Private Sub Deliver(ByVal cb As TELTANORSocketCallBack, ByVal reply As ServerReply)
             Dim status As String = If(reply.Status, "")
+            TELTANORGlobal.AddTraffic("< " & reply.Cmd & "/" & reply.Opt & " " & status & "  " & If(status = "04", reply.Info, If(reply.Info, "").Length & " chars"))
             Dim isInterim As Boolean = (status = "01" OrElse status = "02")
             If Not isInterim Then _ServerResponded = True
             If cb Is Nothing Then Exit Sub
@@ -244,7 +246,7 @@ Namespace TELTANORSystem.TELTANORNetBase
             If Not isInterim Then
                 Dim MH2 As New MessageHeaderNET(reply.Cmd, reply.Opt, status, reply.NumRecs, reply.RecSize)
                 cb.OnReceiveComplete(MH2, info, reqStatus)
-                If Not cb.SuppressStatus Then TELTANORGlobal.ShowStatus("")
+                If Not cb.SuppressStatus Then TELTANORGlobal.SetStatusLine("")
             End If
         End Sub
 #End Region

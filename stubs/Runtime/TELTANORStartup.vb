@@ -82,7 +82,7 @@ Namespace TELTANORSystem.TELTANORNetBase
             Try
                 entries = QSSXDSProxy.LoadSettings(userName, appName, moduleName, section)
             Catch ex As Exception
-                TELTANORGlobal.ShowStatus("Settings could not be read: " & ex.Message)
+                TELTANORGlobal.SetStatusLine("Settings could not be read: " & ex.Message)
             End Try
             If entries Is Nothing Then entries = New QSSXDSProxy.SettingsEntryNET() {}
             Dim cb As TELTANORXDSCallBack = TELTANORGlobal.XDSCallBack

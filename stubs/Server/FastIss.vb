@@ -229,6 +229,8 @@ Namespace StandIns.Server
             Else
                 Dim o As STRSYS.ISSUE = CType(old, STRSYS.ISSUE)
                 iss.OprIdAdd = o.OprIdAdd : iss.DateAdded = o.DateAdded
+                ' Approvals are given through the approval requests (13/02), not by an extend.
+                iss.ApprFlag = o.ApprFlag : iss.ApprOprId = o.ApprOprId : iss.ApprDate = o.ApprDate : iss.ApprTime = o.ApprTime
                 iss.LineNo = ServerText.R0(oldItems.Select(Function(x) Part2.K(x.LineNo, 4)).Union(lines.Select(Function(l) l.Item.LineNo)).Count(), 4)
                 ht.Change(iss)
             End If

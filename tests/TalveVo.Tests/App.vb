@@ -14,6 +14,7 @@ Public NotInheritable Class App
     Private Shared _main As TalveVo.frmMain
     Private Shared _dataFolder As String
     Private Shared _error As Exception
+    Private Shared _ui As Thread
 
     ''' <summary>Texts of the message boxes shown since the last ClearMessages.</summary>
     Public Shared ReadOnly Messages As New List(Of String)
@@ -55,6 +56,7 @@ Public NotInheritable Class App
             ui.SetApartmentState(ApartmentState.STA)
             ui.IsBackground = True
             ui.Start()
+            _ui = ui
 
             Dim until As Date = Now.AddSeconds(90)
             Do While _main Is Nothing AndAlso Now < until AndAlso _error Is Nothing
@@ -64,7 +66,6 @@ Public NotInheritable Class App
             Loop
             If _main Is Nothing Then Throw New InvalidOperationException("The main window did not come up", _error)
 
-            AddHandler AppDomain.CurrentDomain.DomainUnload, AddressOf CloseProgram
             Dim watchdog As New Thread(AddressOf AnswerDialogs)
             watchdog.IsBackground = True
             watchdog.Start()
@@ -76,10 +77,24 @@ Public NotInheritable Class App
         End SyncLock
     End Sub
 
-    ''' <summary>Closes the main window at the end of the run, so that the program ends as it does for a user.</summary>
-    Private Shared Sub CloseProgram(ByVal sender As Object, ByVal e As EventArgs)
+    ''' <summary>
+    ''' Ends the program at the end of the run as a user does: the dialogs left over are disposed and
+    ''' the main window is closed, so that Application.Run returns and main ends.
+    ''' </summary>
+    Friend Shared Sub CloseProgram()
+        If _main Is Nothing Then Exit Sub
         Try
-            _main.Invoke(New MethodInvoker(AddressOf _main.Close))
+            Run(Sub()
+                    Dim others As New List(Of Form)
+                    For Each f As Form In Application.OpenForms
+                        If f IsNot _main Then others.Add(f)
+                    Next
+                    For Each f As Form In others
+                        f.Dispose()
+                    Next
+                    _main.Close()
+                End Sub)
+            _ui.Join(TimeSpan.FromSeconds(30))
         Catch ex As Exception
         End Try
     End Sub
@@ -167,11 +182,11 @@ Public NotInheritable Class App
                 Dim buttons() As Button = CType(f.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Button())
                 Dim chosen As Button = Nothing
                 For Each b As Button In buttons
-                    If b IsNot Nothing AndAlso b.DialogResult = Answer Then chosen = b
+                    If b IsNot Nothing AndAlso b.Text.Replace("&", "") = Answer.ToString() Then chosen = b
                 Next
                 If chosen Is Nothing Then
                     For Each b As Button In buttons
-                        If b IsNot Nothing AndAlso (b.DialogResult = DialogResult.OK OrElse b.DialogResult = DialogResult.Yes) Then chosen = b
+                        If b IsNot Nothing AndAlso (b.Text.Replace("&", "") = "OK" OrElse b.Text.Replace("&", "") = "Yes") Then chosen = b
                     Next
                 End If
                 If chosen Is Nothing Then chosen = buttons(0)
@@ -257,4 +272,18 @@ Public NotInheritable Class App
 
 #End Region
 
+End Class
+
+''' <summary>Every test class belongs to this collection, so that the program is ended once, after all of them.</summary>
+<CollectionDefinition("Program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of ProgramFixture)
+End Class
+
+Public Class ProgramFixture
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        App.CloseProgram()
+    End Sub
 End Class

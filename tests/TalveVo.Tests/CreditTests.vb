@@ -6,6 +6,7 @@ Imports TalveVo
 ''' Credits (CRUPDT), back issues (BIUPDT), issue approvals (IAUPDT) and pick lists (PLUPDT), each on
 ''' issues of its own made for the test.
 ''' </summary>
+<Collection("Program")>
 Public Class CreditTests
 
 #Region "Credits"

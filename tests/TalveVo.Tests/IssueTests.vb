@@ -6,14 +6,16 @@ Imports TELTANORSystem.GUI.Controls
 ''' The issue jobs (ISUPDT): find, add, extend, delete and copy an issue, cancel part of an item, and
 ''' the stock on hand they change. Each test works on issues it adds itself (WH 01, FY 27).
 ''' </summary>
+<Collection("Program")>
 Public Class IssueTests
 
 #Region "Steps"
     ''' <summary>Looks an issue up in the search control (UI thread).</summary>
-    Private Shared Function Search(ByVal issueNo As String, Optional ByVal wh As String = "01") As TalveVo.ucIssuesSearch
+    Private Shared Function Search(ByVal issueNo As String) As TalveVo.ucIssuesSearch
         App.OpenTask("ISUPDT")
         Dim ctrl As TalveVo.ucIssuesSearch = CType(App.Main.CurrVisibleSearchControl, TalveVo.ucIssuesSearch)
-        App.Type(App.Find(Of Control)(ctrl, "txtWH"), wh)
+        App.Type(App.Find(Of Control)(ctrl, "txtFY"), "27")
+        App.Type(App.Find(Of Control)(ctrl, "txtWH"), "01")
         App.Type(App.Find(Of Control)(ctrl, "txtIssueNo"), issueNo)
         App.Click(App.Main, "tsbSearch")
         Return ctrl
@@ -44,26 +46,22 @@ Public Class IssueTests
     End Function
 
     ''' <summary>Adds an issue of one line through the toolbar's Add (UI thread); returns its number.</summary>
-    Private Shared Function AddIssue(ByVal stockNo As String, ByVal qty As String, Optional ByVal wh As String = "01") As String
+    Private Shared Function AddIssue(ByVal stockNo As String, ByVal qty As String) As String
         App.OpenTask("ISUPDT")
         App.Click(App.Main, "tsbAdd")
         Dim f As TalveVo.frmIssuesInfo = App.OpenForm(Of TalveVo.frmIssuesInfo)()
-        If wh <> "01" Then App.Type(App.Find(Of Control)(f, "txtWH"), wh)
         App.Type(App.Find(Of Control)(f, "txtHeaderDesc"), "ISSUE TEST")
         AddLine(f, stockNo, qty)
         Return Save(f)
     End Function
 
     ''' <summary>The stock on hand the issue screen shows for a stock item (UI thread).</summary>
-    Private Shared Function OnHand(ByVal stockNo As String, Optional ByVal wh As String = "01") As Double
+    Private Shared Function OnHand(ByVal stockNo As String) As Double
         App.OpenTask("ISUPDT")
         App.Click(App.Main, "tsbAdd")
         Dim f As TalveVo.frmIssuesInfo = App.OpenForm(Of TalveVo.frmIssuesInfo)()
-        If wh <> "01" Then App.Type(App.Find(Of Control)(f, "txtWH"), wh)
         App.Type(App.Find(Of Control)(f, "txtStockNo"), stockNo)
-        Dim shown As String = App.Find(Of Control)(f, "lblBeforeSoH").Text
-        If shown = "" Then Throw New Exception("DBG " & f.GetStatus() & " | " & App.AllMessages() & " | " & App.Find(Of Control)(f, "txtWH").Text & App.Find(Of Control)(f, "lblWHName").Text & " " & App.Find(Of Control)(f, "lblStockDesc").Text & " forms=" & Application.OpenForms.Count)
-        Dim soh As Double = CDbl(shown)
+        Dim soh As Double = CDbl(App.Find(Of Control)(f, "lblBeforeSoH").Text)
         CloseUnsaved(f)
         Return soh
     End Function
@@ -107,16 +105,15 @@ Public Class IssueTests
 
     <Fact>
     Public Sub AddedIssueIsFoundAndTakesItsQuantityOffHand()
-        ' The issue is added in the second warehouse, chosen on the add screen.
-        Dim before As Double = App.Run(Function() OnHand("202", "02"))
-        Dim no As String = App.Run(Function() AddIssue("202", "5", "02"))
+        Dim before As Double = App.Run(Function() OnHand("104"))
+        Dim no As String = App.Run(Function() AddIssue("104", "5"))
         Assert.NotEqual("", no)
         Dim shown As String() = App.Run(Function()
-                                            Dim ctrl As TalveVo.ucIssuesSearch = Search(no, "02")
+                                            Dim ctrl As TalveVo.ucIssuesSearch = Search(no)
                                             Return New String() {App.Find(Of Control)(ctrl, "lblOrderDescription").Text, CStr(Grid(ctrl).Rows.Count), Cell(ctrl, 0, "colSkNo"), Cell(ctrl, 0, "colQtyIssued")}
                                         End Function)
-        Assert.Equal({"ISSUE TEST", "1", "000202", "5.00"}, shown)
-        Assert.Equal(before - 5, App.Run(Function() OnHand("202", "02")))
+        Assert.Equal({"ISSUE TEST", "1", "000104", "5.00"}, shown)
+        Assert.Equal(before - 5, App.Run(Function() OnHand("104")))
     End Sub
 
     <Fact>

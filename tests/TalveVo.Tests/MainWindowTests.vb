@@ -3,6 +3,7 @@ Imports System.Reflection
 Imports TELTANORSystem.GUI.Controls
 
 ''' <summary>The main window: start-up, the application tree, the search workspace, favourites and the common dialogs.</summary>
+<Collection("Program")>
 Public Class MainWindowTests
 
     Private Shared Function StatusText(ByVal f As Form, ByVal panel As String) As String
@@ -25,6 +26,18 @@ Public Class MainWindowTests
         lv.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = key).Selected = True
         lookup.Controls.OfType(Of Button)().First(Function(b) b.Text = "&Select").PerformClick()
         Return lv.Items.Count
+    End Function
+
+    ''' <summary>Opens the stock activity lookup from the main toolbar and views the tracking of each stock item of warehouse 01; returns the browser.</summary>
+    Private Shared Function TrackStock(ParamArray stockNos() As String) As TalveVo.frmBrowser
+        App.Click(App.Main, "tsbTrackStock")
+        Dim t As TalveVo.frmStockTracking = App.OpenForm(Of TalveVo.frmStockTracking)()
+        For Each stock As String In stockNos
+            App.Type(App.Find(Of Control)(t, "txtWH"), "01")
+            App.Type(App.Find(Of Control)(t, "txtStockNo"), stock)
+            App.Click(t, "tsbView")
+        Next
+        Return App.OpenForm(Of TalveVo.frmBrowser)()
     End Function
 
     <Fact>
@@ -59,7 +72,6 @@ Public Class MainWindowTests
         Finally
             File.WriteAllText(secFile, original)
             App.Run(reload)
-            File.WriteAllText("/tmp/tg_dbg2.txt", App.Run(Function() App.Find(Of TreeView)(App.Main, "treeAP").Nodes.Count & " " & String.Join(",", App.Find(Of TreeView)(App.Main, "treeAP").Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text & n.Nodes.Count))))
         End Try
         Assert.Equal("ucWarehouseSearch You do not have access to Warehouse Locators | ucSiteSearch False True", s)
     End Sub
@@ -97,13 +109,15 @@ Public Class MainWindowTests
                                       App.Click(App.Main, "tsmRemoveFromFavorites")
                                       Dim menu As ToolStripMenuItem = App.Find(Of ToolStripMenuItem)(App.Main, "tsmFavorites")
                                       Dim r As String = String.Join(",", menu.DropDownItems.Cast(Of ToolStripItem)().Skip(menu.DropDownItems.Count - 2).Select(Function(i) i.Text)) & " | "
+                                      menu.DropDownItems(menu.DropDownItems.Count - 2).PerformClick()
+                                      r &= App.Main.CurrVisibleSearchControl.GetType().Name & " | "
                                       fm.SaveFavorites()
                                       fm.ClearAll()
                                       fm.LoadFavorites()
                                       Return r & String.Join(",", TalveVo.FavoritesManager.GlobalFavoritesManager.FavoritesLinkList.Select(Function(n) Trim(n.ModuleOrTaskName))) & " " &
                                              File.ReadAllLines(Path.Combine(App.DataFolder, "SETTINGS.txt")).Any(Function(l) l.StartsWith("GENERAL|FAVMANLENGTH|"))
                                   End Function)
-        Assert.Equal("Stock Classes,Warehouses | SCUPDT,WHUPDT True", s)
+        Assert.Equal("Stock Classes,Warehouses | ucStockClassSearch | SCUPDT,WHUPDT True", s)
     End Sub
 
     <Fact>
@@ -166,46 +180,37 @@ Public Class MainWindowTests
                                       h.Close()
                                       Return r
                                   End Function)
-        File.WriteAllText("/tmp/tg_dbg.txt", s)
         Assert.Equal("8 100-000-4910-00 | 3 000102 NORTHSIDE PAPER COMPANY", s)
     End Sub
 
     <Fact>
     Public Sub AttachmentsOpenForTheRecord()
         Dim s As String = App.Run(Function()
-                                      Dim r As String = ""
-                                      For Each t As String In New String() {"SAUPDT", "SRUPDT", "ISUPDT", "CRUPDT", "BIUPDT"}
-                                          App.OpenTask(t)
-                                          App.Click(App.Main, "tsbSearch")
-                                          App.Click(App.Main, "tsbInspect")
-                                          r &= t & ":" & App.Find(Of StatusStrip)(App.Main, "ssStatus").Items(0).Text & " " & String.Join(",", Application.OpenForms.Cast(Of Form)().Select(Function(x) x.Name)) & " | "
-                                          For Each x As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                              If x IsNot App.Main AndAlso x.Visible Then x.Close()
-                                          Next
-                                      Next
-                                      Return r & App.AllMessages()
+                                      Dim b As TalveVo.frmBrowser = TrackStock("000103")
+                                      App.Click(b, "tsbInspectStock")
+                                      Dim f As TalveVo.frmStockItemInfo = App.OpenForm(Of TalveVo.frmStockItemInfo)()
+                                      App.Click(f, "tsbAttachments")
+                                      WaitFor(Function() Application.OpenForms.Cast(Of Form)().Any(Function(x) x.Text.StartsWith("Attachments")))
+                                      Dim a As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Text.StartsWith("Attachments"))
+                                      Dim r As String = If(a Is Nothing, "no attachments window", a.Text)
+                                      If a IsNot Nothing Then a.Close()
+                                      f.Close()
+                                      b.Close()
+                                      App.OpenForm(Of TalveVo.frmStockTracking)().Close()
+                                      Return r
                                   End Function)
-        File.WriteAllText("/tmp/tg_dbg3.txt", s)
-        Assert.Equal("", s)
+        Assert.Equal("Attachments - STKIT 000103", s)
     End Sub
 
     <Fact>
     Public Sub TrackingBrowserKeepsItsHistory()
         Dim s As String = App.Run(Function()
-                                      App.Click(App.Main, "tsbTrackStock")
-                                      Dim t As TalveVo.frmStockTracking = App.OpenForm(Of TalveVo.frmStockTracking)()
-                                      Dim r As String = ""
-                                      For Each stock As String In New String() {"000101", "000102"}
-                                          App.Type(App.Find(Of Control)(t, "txtWH"), "01")
-                                          App.Type(App.Find(Of Control)(t, "txtStockNo"), stock)
-                                          App.Click(t, "tsbView")
-                                      Next
-                                      Dim b As TalveVo.frmBrowser = App.OpenForm(Of TalveVo.frmBrowser)()
-                                      r &= b.MyHistory.PageCount & " " & Trim(b.CurrStockItem.DisplayDesc) & " "
+                                      Dim b As TalveVo.frmBrowser = TrackStock("000101", "000102")
+                                      Dim r As String = b.MyHistory.PageCount & " " & Trim(b.CurrStockItem.DisplayDesc) & " "
                                       App.Click(b, "tsbViewPrevious")
                                       r &= Trim(b.CurrStockItem.DisplayDesc) & " " & b.CurrHistoryMenuItemsDictionary.Count
                                       b.Close()
-                                      t.Close()
+                                      App.OpenForm(Of TalveVo.frmStockTracking)().Close()
                                       Return r
                                   End Function)
         Assert.Equal("2 000102 - PENCIL NO 2 YELLOW 000101 - COPY PAPER 8.5X11 WHITE 20LB 2", s)
@@ -225,6 +230,45 @@ Public Class MainWindowTests
                                       Return lines(0) & " | " & lines(1).Substring(0, 21) & " " & (lines.Length - 1 = g.Rows.Count)
                                   End Function)
         Assert.Equal("WH,WH Name,Added by,Add date,Changed by,Change date,Time | 01,""CENTRAL WAREHOUSE True", s)
+    End Sub
+
+    <Fact>
+    Public Sub WarehouseWithoutParametersIsRefused()
+        Dim s As String = App.Run(Function()
+                                      App.ClearMessages()
+                                      App.OpenTask("SAUPDT")
+                                      App.Click(App.Main, "tsbAdd")
+                                      Dim f As TalveVo.frmAdjustmentInfo = App.OpenForm(Of TalveVo.frmAdjustmentInfo)()
+                                      Dim wh As Control = App.Find(Of Control)(f, "txtWH")
+                                      App.Type(wh, "05")
+                                      Dim lines() As String = App.AllMessages().Split(New Char() {ChrW(13), ChrW(10)}, StringSplitOptions.RemoveEmptyEntries)
+                                      Dim r As String = lines(0) & " " & lines(1) & " | " & wh.Text
+                                      f.IsDirty = False
+                                      f.Close()
+                                      Return r
+                                  End Function)
+        Assert.Equal("The following account object(s) failed validation: 1) Warehouse Parameters Record | 01", s)
+    End Sub
+
+    <Fact>
+    Public Sub StatusWindowListsTheServerTraffic()
+        Dim s As String = App.Run(Function()
+                                      App.OpenTask("WHUPDT")
+                                      App.Type(App.Find(Of Control)(App.Main.CurrVisibleSearchControl, "txtFrom"), "02")
+                                      App.Type(App.Find(Of Control)(App.Main.CurrVisibleSearchControl, "txtTo"), "02")
+                                      App.Click(App.Main, "tsbSearch")
+                                      App.OpenTask("WH1100", True)
+                                      Dim rf As TalveVo.frmWH1100 = App.OpenForm(Of TalveVo.frmWH1100)()
+                                      App.Click(rf, "tsmShowStatus")
+                                      Dim w As Form = Application.OpenForms.Cast(Of Form)().Last(Function(f) f.Text = "Client server activity")
+                                      Dim lst As ListBox = App.Find(Of ListBox)(w, "lstTraffic")
+                                      ' The last request is the search: the line sent and its answer, after the time.
+                                      Dim r As String = String.Join(" / ", lst.Items.Cast(Of String)().Skip(lst.Items.Count - 2).Select(Function(l) l.Substring(10)))
+                                      w.Close()
+                                      rf.Close()
+                                      Return r
+                                  End Function)
+        Assert.Equal("> FAS FASTCM 01/02 00  69 chars / < 01/02 03  88 chars", s)
     End Sub
 
 End Class

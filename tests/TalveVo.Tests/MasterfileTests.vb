@@ -4,6 +4,7 @@ Imports TELTANORSystem.GUI.Controls
 Imports TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations
 
 ''' <summary>The masterfile searches and maintenance screens, driven from the main window.</summary>
+<Collection("Program")>
 Public Class MasterfileTests
 
     ''' <summary>Opens the task's search control and searches with the given fields typed in; returns the grid.</summary>

@@ -3,6 +3,7 @@ Imports TalveVo
 Imports TalveVo.MasterfileBroker
 
 ''' <summary>Stores orders and receipts (and the stock quantities they move), driven from the main window.</summary>
+<Collection("Program")>
 Public Class OrderTests
 
 #Region "Helpers"

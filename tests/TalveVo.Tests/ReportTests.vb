@@ -8,6 +8,7 @@ Imports TELTANORSystem.TELTANORNetBase
 ''' typed, Submit job is clicked and the request is read back from the server's job log (JOBLOG.txt),
 ''' or the job's effect from the data files.
 ''' </summary>
+<Collection("Program")>
 Public Class ReportTests
 
 #Region "Report requests"

@@ -1,6 +1,7 @@
 Imports TELTANORSystem.GUI.Controls
 
 ''' <summary>The stock jobs: stock item maintenance, stock lookup, stock tracking, adjustments and transfers.</summary>
+<Collection("Program")>
 Public Class StockTests
 
 #Region "Helpers"
