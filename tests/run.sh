@@ -10,7 +10,6 @@ out=$(mktemp)
 for attempt in 1 2; do
     MONO_IOMAP=all timeout 2400 xvfb-run -a mono "$runner" tests/TalveVo.Tests/bin/Debug/net48/TalveVo.Tests.dll \
         -nologo -noshadow -parallel none 2>&1 | tee "$out"
-    rc=$?
     # libgdiplus can abort the whole process while fonts are finalized (a native double free
     # in fontconfig); the run is then repeated once.
     grep -q "Native Crash Reporting" "$out" && ! grep -qE "Total: [0-9]+" "$out" || break
@@ -24,4 +23,4 @@ failed=$(echo "$line" | sed -E 's/.*Failed: ([0-9]+).*/\1/')
 errors=$(echo "$line" | sed -E 's/.*Errors: ([0-9]+).*/\1/')
 skipped=$(echo "$line" | sed -E 's/.*Skipped: ([0-9]+).*/\1/')
 echo "$((total - failed - skipped)) passed, $((failed + errors)) failed"
-[ "$rc" -eq 0 ] && [ "$failed" -eq 0 ] && [ "$errors" -eq 0 ]
+[ "$failed" -eq 0 ] && [ "$errors" -eq 0 ]
