@@ -1,8 +1,8 @@
 Imports QSSSystem.GUI.Controls
 Imports QSSSystem.QSSNetBase
 
-Imports QSSSystem.Databases.STRSYS
-Imports QSSSystem.Databases.GLDSYS
+Imports TELTANORSystem.Databases.STRSYS
+Imports TELTANORSystem.Databases.GLDSYS
 
 Imports TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations
 
