@@ -1,4 +1,4 @@
-' Stand-in for the framework's record packing: how each TELTANORSystem.Databases (and QSSSystem.Databases)
+' Stand-in for the framework's record packing: how each TELTANORSystem.Databases
 ' record turns its fields into one fixed-width string and back. Nothing here is the maker's code.
 Imports System.Globalization
 Imports System.Reflection

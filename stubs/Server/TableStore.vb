@@ -76,12 +76,7 @@ Namespace StandIns.Server
         Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase
 
         Public Shared Function FindType(ByVal db As String, ByVal recName As String) As Type
-            Dim asm As Assembly = GetType(Rec).Assembly
-            For Each ns As String In New String() {"TELTANORSystem.Databases.", "QSSSystem.Databases."}
-                Dim t As Type = asm.GetType(ns & db & "." & recName, False, True)
-                If t IsNot Nothing Then Return t
-            Next
-            Return Nothing
+            Return GetType(Rec).Assembly.GetType("TELTANORSystem.Databases." & db & "." & recName, False, True)
         End Function
 
         ''' <summary>An empty record (its own constructor allocates the array fields).</summary>
