@@ -90,6 +90,8 @@ Public Class frmAddCreditBatch
 
     Public Overrides Sub ClearForm()
         MyBase.ClearForm()
+        ' The base constructor sets the mode (and so clears the form) before the controls exist.
+        If chkCreditSC Is Nothing Then Return
         Try
             qdtCreditDate.Value = DateTime.Today
         Catch ex As Exception
@@ -142,7 +144,7 @@ Public Class frmAddCreditBatch
         Dim numPrecision As Integer = IIf(__IsQDBI, 2, 0)
         If CurrIssueRecord.ItemRecords IsNot Nothing Then
             For Each issueItem As MasterfileBroker.ISSUE_ITEMRecord In CurrIssueRecord.ItemRecords
-                If issueItem Is Nothing OrElse Not issueItem.CreditsAllowed OrElse issueItem.AmountAvailableToCredit <= 0 Then Continue For
+                If issueItem Is Nothing OrElse Not issueItem.CreditsAllowed OrElse issueItem.QtyAvailableForCredit <= 0 Then Continue For
                 Dim idx As Integer = grdCreditItems.Rows.Add()
                 With grdCreditItems.Rows(idx)
                     .Cells(0).Value = issueItem.LineNo
@@ -152,7 +154,7 @@ Public Class frmAddCreditBatch
                     .Cells(4).Value = FormatNumericString(issueItem.UnitPrice, "#0.0000")
                     .Cells(5).Value = GetFormattedNumericValue(issueItem.NetQtyIssued, numPrecision, 9, True)
                     .Cells(6).Value = GetFormattedNumericValue(issueItem.CreditAmt, numPrecision, 9, True)
-                    .Cells(COL_AVAILABLE).Value = GetFormattedNumericValue(issueItem.AmountAvailableToCredit, numPrecision, 9, True)
+                    .Cells(COL_AVAILABLE).Value = GetFormattedNumericValue(issueItem.QtyAvailableForCredit, numPrecision, 9, True)
                     ' The line's issue item travels with the row.
                     .Tag = issueItem
                 End With
@@ -230,7 +232,7 @@ Public Class frmAddCreditBatch
                 grdCreditItems.CurrentCell = row.Cells(COL_QTY_TO_CREDIT)
                 Return False
             End If
-            If issueItem IsNot Nothing AndAlso qty > issueItem.AmountAvailableToCredit Then
+            If issueItem IsNot Nothing AndAlso qty > issueItem.QtyAvailableForCredit Then
                 DisplayStatus("Line " & CStr(row.Cells(0).Value) & ": the quantity to credit exceeds the quantity available (" & CStr(row.Cells(COL_AVAILABLE).Value).Trim & ")")
                 grdCreditItems.CurrentCell = row.Cells(COL_QTY_TO_CREDIT)
                 Return False
@@ -258,6 +260,9 @@ Public Class frmAddCreditBatch
             MasterfileBroker.AddChangeCreditBatchRecord(EntryPoint._MySocketProxy, credits, _
                 New MasterfileBroker.CREDITRecord(New CREDIT), MasterfileBroker.MasterfileCommitOperation.Add)
 
+        ' As on the single credit screen, the saved record gives way to a fresh credit of the same
+        ' line, so the screen stays on the issue for more credits.
+        If result IsNot Nothing AndAlso result.IsSuccessful Then result.UpdatedOrAddedOrDeletedRecord = frmCreditsInfo.GenerateNewCreditItem(CurrMFRecord.TheIssueItemRecord)
         Dim saved As Boolean = TakePostAddChangeDeleteAction(Me, MasterfileBroker.MasterfileCommitOperation.Add, result)
         If result IsNot Nothing AndAlso result.IsSuccessful Then
             ClearDirtyFlag()

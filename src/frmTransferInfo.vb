@@ -78,6 +78,8 @@ Public Class frmTransferInfo
 #Region "Form framework Code"
     Public Overrides Sub ClearForm()
         MyBase.ClearForm()
+        ' The base constructor sets the mode, and so clears the form, before InitializeComponent has built the controls.
+        If txtStockNo Is Nothing Then Exit Sub
         Try
             txtWH.Text = __GlobalWarehouse.Key
             txtFY.Text = Strings.Right(__GlobalFY.FY, 2)

@@ -459,8 +459,19 @@ Public Class ucReceiptsSearch
             Exit Sub
         End If
 
+        ' The delete screen lists the receipts of the line (GetReceiptDetails) and shows its key.
+        CurrRecord.ReceiptDetails = GetReceiptDetails(EntryPoint._MySocketProxy, New ReceiptDetailsGetParms(__GlobalDistrict.DistNo, CurrRecord.WhNo, CurrRecord.YrNo, CurrRecord.OrderNo, CurrRecord.LineNo))
         Dim receiptInfo As New MasterfileBroker.ReceiptDetailsInfo
-        receiptInfo.TheOrderItemRecord = CurrRecord
+        With receiptInfo
+            .TheOrderItemRecord = CurrRecord
+            .Dist = __GlobalDistrict.DistNo
+            .WhNo = CurrRecord.WhNo
+            .FY = getFullYear(CurrRecord.YrNo)
+            .OrderNo = CurrRecord.OrderNo
+            .LineNo = CurrRecord.LineNo
+            .StockNo = CurrRecord.SkNo
+            .SkDescription = CurrRecord.StockLongDescription
+        End With
 
         Dim frm As frmMasterfileMaintenanceFormBase = frmMasterfileMaintenanceFormBase.GetMaintenanceScreenLoadedForMasterfile(receiptInfo, DATA_FORM_MODE.DATA_CHANGE)
         If frm IsNot Nothing Then

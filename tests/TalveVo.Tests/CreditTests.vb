@@ -63,26 +63,19 @@ Public Class CreditTests
         Dim result As String = App.Run(Function()
                                            Dim no As String = AddIssue("0201", "000101", 3, 0, "", "000103")
                                            SearchCredits(no)
-                                           Dim ucx As ucCreditsSearch = CType(App.Main.CurrVisibleSearchControl, ucCreditsSearch)
-                                           Try
-                                               ucx.LaunchBatchAddScreen(App.Find(Of TELTANORGridNET)(ucx, "grdSearchResults"), EventArgs.Empty, ucx.CurrIssueRecord.ItemRecords(0))
-                                           Catch ex As Exception
-                                               Return ex.ToString()
-                                           End Try
+                                           App.Click(App.Main, "tsbAddBatch")
                                            Dim frm As frmAddCreditBatch = App.OpenForm(Of frmAddCreditBatch)()
-                                           If frm Is Nothing Then Return "NOFORM " & App.AllMessages() & " " & Status() & App.Find(Of ToolStripItem)(App.Main, "tsbAddBatch").Enabled
                                            Dim lines As DataGridView = App.Find(Of DataGridView)(frm, "grdCreditItems")
                                            lines.Rows(0).Cells(8).Value = "2"
                                            lines.Rows(1).Cells(8).Value = "1"
                                            App.Click(frm, "tsbSaveAndStay")
-                                           Dim shown As String = Status(frm)
+                                           Dim shown As String = String.Join(",", lines.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Trim(r.Cells(6).Value)))
                                            frm.Close()
                                            Dim uc As ucCreditsSearch = CType(App.Main.CurrVisibleSearchControl, ucCreditsSearch)
                                            SearchCredits(no)
                                            Return shown & "|" & String.Join(",", uc.CurrIssueRecord.ItemRecords.Select(Function(i) i.IssueCredits))
                                        End Function)
-        IO.File.WriteAllText("/tmp/te/dbg.txt", result)
-        Assert.Equal("CREDIT record added successfully|2,1", result)
+        Assert.Equal("2.00,1.00|2,1", result)
     End Sub
 
 #End Region
@@ -216,6 +209,19 @@ Public Class CreditTests
 #End Region
 
 #Region "Helpers"
+
+    <Fact>
+    Public Sub DeletingAnIssueFromTheWorklist()
+        Dim result As String = App.Run(Function()
+                                           Dim no As String = AddIssue("0001", "000102", 1, 0, "P  ")
+                                           Dim grid As TELTANORGridNET = SearchApprovals()
+                                           grid.CurrentCell = grid.Rows(RowOf(grid, no)).Cells(3)
+                                           App.ClearMessages()
+                                           App.Click(App.Main, "tsbDelete")
+                                           Return App.AllMessages() & "|" & RowOf(SearchApprovals(), no)
+                                       End Function)
+        Assert.Matches("^Are you sure you want to delete Issue # \d{6}\? \| Issue record deleted successfully\|-1$", result)
+    End Sub
 
     ''' <summary>
     ''' A new issue of warehouse 01 for the site: a line of the stock item (and of the second one),

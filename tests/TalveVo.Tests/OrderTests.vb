@@ -8,34 +8,18 @@ Public Class OrderTests
 
 #Region "Helpers"
 
-    ''' <summary>Types a value into a box and leaves it: its Validating and Validated handlers run (the members App.Type calls are not in Mono's Control).</summary>
-    Private Shared Sub TypeIn(ByVal box As Control, ByVal value As String)
-        box.Focus()
-        box.Text = value
-        Dim e As New System.ComponentModel.CancelEventArgs
-        GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, New Object() {e})
-        If Not e.Cancel Then GetType(Control).GetMethod("OnValidated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, New Object() {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>Selects a task in the tree once the main window has loaded it (the harness may start before the tree is in).</summary>
+    ''' <summary>Selects a task in the tree; returns its search control.</summary>
     Private Shared Function OpenTask(ByVal task As String) As Control
-        Dim until As Date = Now.AddSeconds(60)
-        Do
-            Try
-                Return App.Run(Function()
-                                   App.OpenTask(task)
-                                   Return CType(App.Main.CurrVisibleSearchControl, Control)
-                               End Function)
-            Catch ex As Exception When Now < until
-                Threading.Thread.Sleep(300)
-            End Try
-        Loop
+        Return App.Run(Function()
+                           App.OpenTask(task)
+                           Return CType(App.Main.CurrVisibleSearchControl, Control)
+                       End Function)
     End Function
 
     ''' <summary>FY 27, warehouse 01: the year and warehouse of every order here (other tests may move the user's warehouse).</summary>
     Private Shared Sub Key(ByVal c As Control)
-        TypeIn(App.Find(Of TextBox)(c, "txtFY"), "27")
-        TypeIn(App.Find(Of TextBox)(c, "txtWH"), "01")
+        App.Type(App.Find(Of TextBox)(c, "txtFY"), "27")
+        App.Type(App.Find(Of TextBox)(c, "txtWH"), "01")
     End Sub
 
     ''' <summary>The lines of an order as the order search shows them (order, line, stock, ordered, cancelled, received, on order, back-ordered), or the order label when none.</summary>
@@ -43,7 +27,7 @@ Public Class OrderTests
         Dim ctrl As Control = OpenTask("SOUPDT")
         Return App.Run(Function()
                            Key(ctrl)
-                           TypeIn(App.Find(Of TextBox)(ctrl, "txtOrderNo"), orderNo)
+                           App.Type(App.Find(Of TextBox)(ctrl, "txtOrderNo"), orderNo)
                            App.Click(App.Main, "tsbSearch")
                            Dim g As DataGridView = App.Find(Of DataGridView)(ctrl, "grdSearchResults")
                            If g.Rows.Count = 0 Then Return App.Find(Of Label)(ctrl, "lblOrderDescription").Text
@@ -52,9 +36,9 @@ Public Class OrderTests
     End Function
 
     Private Shared Sub AddLine(ByVal f As Form, ByVal stockNo As String, ByVal qty As String, ByVal price As String)
-        TypeIn(App.Find(Of TextBox)(f, "txtStockNo"), stockNo)
-        TypeIn(App.Find(Of TextBox)(f, "txtQtyOrdered"), qty)
-        TypeIn(App.Find(Of TextBox)(f, "txtUnitPrice"), price)
+        App.Type(App.Find(Of TextBox)(f, "txtStockNo"), stockNo)
+        App.Type(App.Find(Of TextBox)(f, "txtQtyOrdered"), qty)
+        App.Type(App.Find(Of TextBox)(f, "txtUnitPrice"), price)
         App.Click(f, "tsbAddItem")
     End Sub
 
@@ -66,11 +50,11 @@ Public Class OrderTests
                            App.Click(App.Main, "tsbAdd")
                            Dim h As frmAddOrderHeader = App.OpenForm(Of frmAddOrderHeader)()
                            Key(h)
-                           TypeIn(App.Find(Of TextBox)(h, "txtVendorNo"), "101")
-                           TypeIn(App.Find(Of TextBox)(h, "txtName"), desc)
-                           TypeIn(App.Find(Of TextBox)(h, "txtPONo"), poNo)
-                           If taxPct <> "" Then TypeIn(App.Find(Of TextBox)(h, "txtOrderTaxPct"), taxPct)
-                           If handling <> "" Then TypeIn(App.Find(Of TextBox)(h, "txtHandlingCharges"), handling)
+                           App.Type(App.Find(Of TextBox)(h, "txtVendorNo"), "101")
+                           App.Type(App.Find(Of TextBox)(h, "txtName"), desc)
+                           App.Type(App.Find(Of TextBox)(h, "txtPONo"), poNo)
+                           If taxPct <> "" Then App.Type(App.Find(Of TextBox)(h, "txtOrderTaxPct"), taxPct)
+                           If handling <> "" Then App.Type(App.Find(Of TextBox)(h, "txtHandlingCharges"), handling)
                            App.Click(h, "tsbSaveAndStay")
                            Dim f As frmOrdersInfo = App.OpenForm(Of frmOrdersInfo)()
                            AddLine(f, stockNo, qty, price)
@@ -120,7 +104,7 @@ Public Class OrderTests
         Dim ctrl As Control = OpenTask("SRUPDT")
         Return App.Run(Function()
                            Key(ctrl)
-                           TypeIn(App.Find(Of TextBox)(ctrl, "txtOrderNo"), orderNo)
+                           App.Type(App.Find(Of TextBox)(ctrl, "txtOrderNo"), orderNo)
                            App.Click(App.Main, "tsbSearch")
                            Dim result As T = f(CType(ctrl, ucReceiptsSearch))
                            CloseForms()
@@ -140,7 +124,7 @@ Public Class OrderTests
         Return OnReceiptSearch(orderNo, Function(ctrl)
                                             App.Click(App.Main, "tsbAdd")
                                             Dim r As frmReceiptsInfo = App.OpenForm(Of frmReceiptsInfo)()
-                                            TypeIn(App.Find(Of TextBox)(r, "txtQtyRcvd"), qty)
+                                            App.Type(App.Find(Of TextBox)(r, "txtQtyRcvd"), qty)
                                             App.Click(r, "tsbSaveAndStay")
                                             Dim s As String = r.GetStatus()
                                             r.Close()
@@ -186,9 +170,9 @@ Public Class OrderTests
                                                       App.Click(App.Main, "tsbAdd")
                                                       Dim r As frmReceiptsInfo = App.OpenForm(Of frmReceiptsInfo)()
                                                       Dim amounts As Func(Of String) = Function() App.Find(Of TextBox)(r, "txtTax").Text & " " & App.Find(Of TextBox)(r, "txtHandlingCharge").Text
-                                                      TypeIn(App.Find(Of TextBox)(r, "txtQtyRcvd"), "4")
+                                                      App.Type(App.Find(Of TextBox)(r, "txtQtyRcvd"), "4")
                                                       Dim s As String = amounts() & " " & App.Find(Of Label)(r, "lblNetValue").Text
-                                                      TypeIn(App.Find(Of TextBox)(r, "txtQtyRcvd"), "5")
+                                                      App.Type(App.Find(Of TextBox)(r, "txtQtyRcvd"), "5")
                                                       s &= " / " & amounts()
                                                       App.Click(r, "tsbSaveAndStay")
                                                       Return s
@@ -197,6 +181,23 @@ Public Class OrderTests
         Assert.Equal("1.20 2.00 15.20 / 1.50 2.00", shown)
         ' 5 cases of 12 boxes worth 15.00 + 1.50 + 2.00.
         Assert.Equal(Math.Round((before(4) + 18.5) / (before(0) + 60), 4), Stock("000102")(3))
+    End Sub
+
+    <Fact>
+    Public Sub AReceiptCanPutTheRestOnBackOrder()
+        Dim no As String = AddOrder("RECEIPT BO TEST", "104", "10", "2.00")
+        Dim before As Double() = Stock("000104")
+        Dim status As String = OnReceiptSearch(no, Function(ctrl)
+                                                       App.Click(App.Main, "tsbAdd")
+                                                       Dim r As frmReceiptsInfo = App.OpenForm(Of frmReceiptsInfo)()
+                                                       App.Type(App.Find(Of TextBox)(r, "txtQtyRcvd"), "4")
+                                                       App.Type(App.Find(Of TextBox)(r, "txtQtyBOrdered"), "6")
+                                                       App.Click(r, "tsbSaveAndStay")
+                                                       Return r.GetStatus()
+                                                   End Function)
+        Assert.Contains("added successfully", status)
+        Assert.Equal(no & " 0001 000104 10.00 0.00 4.00 6.00 6.00", SearchOrder(no))
+        Assert.Equal(before(2) + 6, Stock("000104")(2))
     End Sub
 
     <Fact>
@@ -242,13 +243,13 @@ Public Class OrderTests
                                                     App.Find(Of ToolStripItem)(ctrl, "tsmInstaOrder").PerformClick()
                                                     Dim h As frmAddOrderHeader = App.OpenForm(Of frmAddOrderHeader)()
                                                     Key(h)
-                           TypeIn(App.Find(Of TextBox)(h, "txtVendorNo"), "101")
-                                                    TypeIn(App.Find(Of TextBox)(h, "txtName"), "INSTA ORDER TEST")
+                           App.Type(App.Find(Of TextBox)(h, "txtVendorNo"), "101")
+                                                    App.Type(App.Find(Of TextBox)(h, "txtName"), "INSTA ORDER TEST")
                                                     App.Click(h, "tsbSaveAndStay")
                                                     Dim r As frmReceiptsInfo = App.OpenForm(Of frmReceiptsInfo)()
-                                                    TypeIn(App.Find(Of TextBox)(r, "txtStockNo"), "103")
-                                                    TypeIn(App.Find(Of TextBox)(r, "txtQtyRcvd"), "2")
-                                                    TypeIn(App.Find(Of TextBox)(r, "txtUnitPrice"), "24")
+                                                    App.Type(App.Find(Of TextBox)(r, "txtStockNo"), "103")
+                                                    App.Type(App.Find(Of TextBox)(r, "txtQtyRcvd"), "2")
+                                                    App.Type(App.Find(Of TextBox)(r, "txtUnitPrice"), "24")
                                                     App.Click(r, "tsbSaveAndStay")
                                                     Dim s As String = App.AllMessages() & " | " & r.GetStatus()
                                                     r.Close()
@@ -317,7 +318,7 @@ Public Class OrderTests
         OnOrderSearch(no, Function(ctrl)
                               App.Click(App.Main, "tsbModifyHeader")
                               Dim h As frmAddOrderHeader = App.OpenForm(Of frmAddOrderHeader)()
-                              TypeIn(App.Find(Of TextBox)(h, "txtName"), "HEADER CHANGED")
+                              App.Type(App.Find(Of TextBox)(h, "txtName"), "HEADER CHANGED")
                               App.Click(h, "tsbSaveAndStay")
                               h.Close()
                               Return True
@@ -330,8 +331,8 @@ Public Class OrderTests
         Dim before As Double = Stock("000104")(1)
         Dim no As String = AddOrder("ORDER CHANGE TEST", "104", "3", "1.00")
         AnswerDialog(Of Dialog3)(Sub(d)
-                                     TypeIn(App.Find(Of TextBox)(d, "txtQtyOrdered"), "7")
-                                     TypeIn(App.Find(Of TextBox)(d, "txtUnitPrice"), "2.5")
+                                     App.Type(App.Find(Of TextBox)(d, "txtQtyOrdered"), "7")
+                                     App.Type(App.Find(Of TextBox)(d, "txtUnitPrice"), "2.5")
                                  End Sub)
         Dim msg As String = OnOrderSearch(no, Function(ctrl)
                                                   App.ClearMessages()
@@ -378,7 +379,7 @@ Public Class OrderTests
     Public Sub CancelOrderItemLowersWhatIsOnOrder()
         Dim before As Double = Stock("000104")(1)
         Dim no As String = AddOrder("ORDER CANCEL TEST", "104", "6", "1.00")
-        AnswerDialog(Of Dialog2)(Sub(d) TypeIn(App.Find(Of TextBox)(d, "txtQtyCancelled"), "2"))
+        AnswerDialog(Of Dialog2)(Sub(d) App.Type(App.Find(Of TextBox)(d, "txtQtyCancelled"), "2"))
         OnOrderSearch(no, Function(ctrl)
                               App.Find(Of ToolStripItem)(ctrl, "tsmCancelItem").PerformClick()
                               Return True
@@ -393,7 +394,7 @@ Public Class OrderTests
         Dim no As String = AddOrder("ORDER BO TEST", "104", "5", "1.00")
         AnswerDialog(Of Dialog4)(Sub(d)
                                      App.Find(Of RadioButton)(d, "rbPlaceOnBO").Checked = True
-                                     TypeIn(App.Find(Of TextBox)(d, "txtQtyAdjusted"), "3")
+                                     App.Type(App.Find(Of TextBox)(d, "txtQtyAdjusted"), "3")
                                  End Sub)
         OnOrderSearch(no, Function(ctrl)
                               App.Find(Of ToolStripItem)(ctrl, "tsmBackorderAdjustment").PerformClick()
@@ -402,7 +403,7 @@ Public Class OrderTests
         Assert.Equal(no & " 0001 000104 5.00 0.00 0.00 5.00 3.00", SearchOrder(no))
         AnswerDialog(Of Dialog4)(Sub(d)
                                      App.Find(Of RadioButton)(d, "rbRemoveFromBO").Checked = True
-                                     TypeIn(App.Find(Of TextBox)(d, "txtQtyAdjusted"), "1")
+                                     App.Type(App.Find(Of TextBox)(d, "txtQtyAdjusted"), "1")
                                  End Sub)
         OnOrderSearch(no, Function(ctrl)
                               App.Find(Of ToolStripItem)(ctrl, "tsmBackorderAdjustment").PerformClick()

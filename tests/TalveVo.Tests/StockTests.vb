@@ -72,7 +72,6 @@ Public Class StockTests
         Assert.Equal("TEST STAPLER|HEAVY DUTY                    20 SHEETS|A-01-02|True|2.5000", shown)
     End Sub
 
-
     <Fact>
     Public Sub StockItemChangeIsSaved()
         Dim row As String = App.Run(Function()
@@ -81,7 +80,6 @@ Public Class StockTests
                                         App.Click(App.Main, "tsbChange")
                                         Dim f As TalveVo.frmStockItemInfo = App.OpenForm(Of TalveVo.frmStockItemInfo)()
                                         App.Type(App.Find(Of Control)(f, "txtDescription"), "TEST FOLDER RED")
-                                        App.Type(App.Find(Of Control)(f, "txtReorderPoint"), "4")
                                         App.Click(f, "tsbSaveAndReturn")
                                         Return Rows(Grid(SearchStock("000903"))).Single()
                                     End Function)
@@ -174,27 +172,6 @@ Public Class StockTests
         Return f
     End Function
 
-    <Fact>
-    Public Sub QuantityAdjustmentRaisesOnHandAndIsListed()
-        Dim r As String = App.Run(Function()
-                                      App.Click(AddStockItem("000902", "TEST BINDER", "10", "2"), "tsbSaveAndReturn")
-                                      Dim f As TalveVo.frmAdjustmentInfo = NewAdjustment("000902")
-                                      App.Type(App.Find(Of Control)(f, "txtAdjSoS"), "5")
-                                      App.Type(App.Find(Of Control)(f, "txtAdjDescription"), "FOUND IN BACK ROOM")
-                                      Dim before As String = String.Join("|", Text(f, "lblSkSoS"), Text(f, "lblAfterSoS"), Text(f, "lblAfterValue"), Text(f, "lblAdjValue"))
-                                      App.Click(f, "tsbSaveAndStay")
-                                      Dim status As String = f.GetStatus()
-                                      f.Close()
-                                      Dim ctrl As Control = CType(App.Main.CurrVisibleSearchControl, Control)
-                                      App.Type(App.Find(Of Control)(ctrl, "txtStockNo_1"), "000902")
-                                      App.Click(App.Main, "tsbSearch")
-                                      Dim g As TELTANORGridNET = Grid(ctrl)
-                                      Return before & " " & String.Join(";", Rows(g))
-                                  End Function)
-        Assert.StartsWith("10.00|15.00|30.00|10.00 27,AD,000902,TEST BINDER,5,", r)
-        Assert.Contains(",01,--,10.00,FOUND IN BACK ROOM,", r)
-    End Sub
-
     ''' <summary>Adds a quantity adjustment through the add-adjustment screen and closes it.</summary>
     Private Shared Sub Adjust(ByVal stockNo As String, ByVal qty As String, ByVal desc As String)
         Dim f As TalveVo.frmAdjustmentInfo = NewAdjustment(stockNo)
@@ -204,14 +181,30 @@ Public Class StockTests
         f.Close()
     End Sub
 
-    ''' <summary>Searches the adjustments of one stock item.</summary>
-    Private Shared Function SearchAdjustments(ByVal stockNo As String) As Control
-        App.OpenTask("SAUPDT")
+    ''' <summary>Searches the adjustments (or, with task SKTFRS, the transfers) of one stock item.</summary>
+    Private Shared Function SearchAdjustments(ByVal stockNo As String, Optional ByVal task As String = "SAUPDT") As Control
+        App.OpenTask(task)
         Dim ctrl As Control = CType(App.Main.CurrVisibleSearchControl, Control)
         App.Find(Of TextBox)(ctrl, "txtStockNo_1").Text = stockNo
         App.Click(App.Main, "tsbSearch")
         Return ctrl
     End Function
+
+    <Fact>
+    Public Sub QuantityAdjustmentIsComputedSavedAndListed()
+        Dim r As String = App.Run(Function()
+                                      App.Click(AddStockItem("000902", "TEST BINDER", "10", "2"), "tsbSaveAndReturn")
+                                      Dim f As TalveVo.frmAdjustmentInfo = NewAdjustment("000902")
+                                      App.Type(App.Find(Of Control)(f, "txtAdjSoS"), "5")
+                                      App.Type(App.Find(Of Control)(f, "txtAdjDescription"), "FOUND IN BACK ROOM")
+                                      Dim before As String = String.Join("|", Text(f, "lblSkSoS"), Text(f, "lblAfterSoS"), Text(f, "lblAfterValue"), Text(f, "lblAdjValue"))
+                                      App.Click(f, "tsbSaveAndStay")
+                                      f.Close()
+                                      Return before & " " & Rows(Grid(SearchAdjustments("000902"))).Single()
+                                  End Function)
+        Assert.StartsWith("10.00|15.00|30.00|10.00 27,AD,000902,TEST BINDER,5,", r)
+        Assert.Contains(",01,--,10.00,FOUND IN BACK ROOM,", r)
+    End Sub
 
     <Fact>
     Public Sub AdjustmentDescriptionChangeIsSaved()
@@ -379,24 +372,44 @@ Public Class StockTests
                                       App.Click(f, "tsbSaveAndStay")
                                       Dim said As String = f.GetStatus()
                                       f.Close()
-                                      Dim ctrl As Control = CType(App.Main.CurrVisibleSearchControl, Control)
-                                      App.Find(Of TextBox)(ctrl, "txtStockNo_1").Text = "000912"
-                                      App.Click(App.Main, "tsbSearch")
-                                      Dim listed As String = String.Join(";", Rows(Grid(ctrl)))
+                                      Dim listed As String = Rows(Grid(SearchAdjustments("000912", "SKTFRS"))).Single()
                                       Dim onHand As New List(Of String)
-                                      For Each wh As String In {"01", "02"}
-                                          Dim s As Control = SearchStock("000912")
-                                          App.Find(Of TextBox)(s, "txtWarehouse").Text = wh
+                                      For Each wh As String In {"02", "01"}
+                                          Dim sc As Control = SearchStock("000912")
+                                          App.Find(Of TextBox)(sc, "txtWarehouse").Text = wh
                                           App.Click(App.Main, "tsbSearch")
                                           App.Click(App.Main, "tsbInspect")
                                           Dim sk As TalveVo.frmStockItemInfo = App.OpenForm(Of TalveVo.frmStockItemInfo)()
                                           onHand.Add(Text(sk, "lblSoH"))
                                           sk.Close()
                                       Next
-                                      App.Find(Of TextBox)(SearchStock("000912"), "txtWarehouse").Text = "01"
                                       Return said & " | " & String.Join(" | ", onHand) & " | " & listed
                                   End Function)
-        Assert.Equal("", r)
+        Assert.StartsWith("ADJUSTMENT record added successfully | Stock on Hand : 4.00 | Stock on Hand : 6.00 | 27,TF*,000912,TEST SCISSORS,-4,", r)
+        Assert.Contains(",01,02,-8.00,TO MAINTENANCE,", r)
+    End Sub
+
+    <Fact>
+    Public Sub TransferRefusesMoreThanOnShelfAndItsOwnWarehouse()
+        Dim r As String = App.Run(Function()
+                                      App.Click(AddStockItem("000916", "TEST STENCILS", "3", "1"), "tsbSaveAndReturn")
+                                      App.OpenTask("SKTFRS")
+                                      App.Click(App.Main, "tsbAdd")
+                                      Dim f As TalveVo.frmTransferInfo = App.OpenForm(Of TalveVo.frmTransferInfo)()
+                                      App.Type(App.Find(Of Control)(f, "txtStockNo"), "000916")
+                                      Dim said As New List(Of String)
+                                      For Each attempt As String() In {New String() {"02", "5"}, New String() {"01", "1"}}
+                                          App.Type(App.Find(Of Control)(f, "txtXferWH"), attempt(0))
+                                          App.Type(App.Find(Of Control)(f, "txtQty"), attempt(1))
+                                          App.Click(f, "tsbSaveAndStay")
+                                          said.Add(f.GetStatus())
+                                      Next
+                                      f.SkipAskingForSavedChanges = True
+                                      f.Close()
+                                      said.Add(Grid(SearchAdjustments("000916", "SKTFRS")).Rows.Count.ToString())
+                                      Return String.Join(" | ", said)
+                                  End Function)
+        Assert.Equal("The quantity to transfer exceeds the stock on shelf (3.00) | Stock can't be transferred to the warehouse it is in | 0", r)
     End Sub
 
 #End Region
