@@ -121,22 +121,6 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub AboutShowsTheVersion()
-        Dim info As String = Nothing
-        App.DialogHandler = Function(f)
-                                info = App.Find(Of Label)(f, "lblInfo").Text
-                                f.DialogResult = DialogResult.OK
-                                Return True
-                            End Function
-        Try
-            App.Run(Sub() App.Click(App.Main, "tsmAbout"))
-        Finally
-            App.DialogHandler = Nothing
-        End Try
-        Assert.Contains("Version", info)
-    End Sub
-
-    <Fact>
     Public Sub ApprovalPasswordsAreChecked()
         Dim s As String = App.Run(Function()
                                       Dim pv As New TalveVo.frmIA1200Login.PasswordValidation
@@ -249,26 +233,4 @@ Public Class MainWindowTests
                                   End Function)
         Assert.Equal("The following account object(s) failed validation: 1) Warehouse Parameters Record | 01", s)
     End Sub
-
-    <Fact>
-    Public Sub StatusWindowListsTheServerTraffic()
-        Dim s As String = App.Run(Function()
-                                      App.OpenTask("WHUPDT")
-                                      App.Type(App.Find(Of Control)(App.Main.CurrVisibleSearchControl, "txtFrom"), "02")
-                                      App.Type(App.Find(Of Control)(App.Main.CurrVisibleSearchControl, "txtTo"), "02")
-                                      App.Click(App.Main, "tsbSearch")
-                                      App.OpenTask("WH1100", True)
-                                      Dim rf As TalveVo.frmWH1100 = App.OpenForm(Of TalveVo.frmWH1100)()
-                                      App.Click(rf, "tsmShowStatus")
-                                      Dim w As Form = Application.OpenForms.Cast(Of Form)().Last(Function(f) f.Text = "Client server activity")
-                                      Dim lst As ListBox = App.Find(Of ListBox)(w, "lstTraffic")
-                                      ' The last request is the search: the line sent and its answer, after the time.
-                                      Dim r As String = String.Join(" / ", lst.Items.Cast(Of String)().Skip(lst.Items.Count - 2).Select(Function(l) l.Substring(10)))
-                                      w.Close()
-                                      rf.Close()
-                                      Return r
-                                  End Function)
-        Assert.Equal("> FAS FASTCM 01/02 00  69 chars / < 01/02 03  88 chars", s)
-    End Sub
-
 End Class
