@@ -30,10 +30,10 @@ Public Class IssueTests
     End Function
 
     ''' <summary>Types an item line into the issue screen and adds it to the grid.</summary>
-    Private Shared Sub AddLine(ByVal f As TalveVo.frmIssuesInfo, ByVal stockNo As String, ByVal qty As String)
+    Private Shared Sub AddLine(ByVal f As TalveVo.frmIssuesInfo, ByVal stockNo As String, ByVal qty As String, Optional ByVal acct As String = "100-110-4100-00")
         App.Type(App.Find(Of Control)(f, "txtStockNo"), stockNo)
         App.Type(App.Find(Of Control)(f, "txtQtyIssued"), qty)
-        App.Type(App.Find(Of Control)(f, "acctIAC"), "100-110-4100-00")
+        App.Type(App.Find(Of Control)(f, "acctIAC"), acct)
         App.Click(f, "tsbAddItem")
     End Sub
 
@@ -189,6 +189,29 @@ Public Class IssueTests
             EndDialogs()
         End Try
         Assert.Equal(before - 3, App.Run(Function() OnHand("103")))
+    End Sub
+
+    ''' <summary>Account 100-120-4100-00 has 150.00 of its budget left (GLACCOUNT.txt); no other test issues against it.</summary>
+    <Fact>
+    Public Sub IssuePastItsAccountBudgetIsRefusedOnSave()
+        Dim before As Double = App.Run(Function() OnHand("101"))
+        Dim shown As String = App.Run(Function()
+                                          App.OpenTask("ISUPDT")
+                                          App.Click(App.Main, "tsbAdd")
+                                          Dim f As TalveVo.frmIssuesInfo = App.OpenForm(Of TalveVo.frmIssuesInfo)()
+                                          App.Type(App.Find(Of Control)(f, "txtHeaderDesc"), "OVER BUDGET")
+                                          AddLine(f, "101", "100", "100-120-4100-00")
+                                          App.ClearMessages()
+                                          App.Click(f, "tsbSaveAndReturn")
+                                          Dim r As String = Grid(f).Rows.Count & "|" & f.IsDisposed & "|" & f.GetStatus()
+                                          CloseUnsaved(f)
+                                          Return r
+                                      End Function)
+        Assert.Equal("1|False|Account-class/Budget check errors ocurred", shown)
+        ' The amount overdrawn follows the item's unit price, which the receipt tests move.
+        Assert.Matches("100120410000 - Error: insufficient funds on BB summary record\. You are overdrawn by \$ [\d,]+\.\d\d\. - Line No\(s\): 1", App.AllMessages())
+        Assert.DoesNotContain("was added successfully", App.AllMessages())
+        Assert.Equal(before, App.Run(Function() OnHand("101")))
     End Sub
 
     <Fact>

@@ -248,6 +248,14 @@ Public Class MasterfileTests
         Assert.Equal("27 True | changed 00127PL000123 closed True | add 27: This FY already has odometer data | added closed 00128IS000500,00128PL000600,00128SO000700 | ", s)
     End Sub
 
+    ''' <summary>A From/To search returns just the records in the key range, in key order.</summary>
+    <Fact>
+    Public Sub SearchReturnsTheKeyRangeInKeyOrder()
+        Dim s As String = App.Run(Function() String.Join(",", Column(Search("SIUPDT", "txtFrom", "1", "txtTo", "101"), 1)) & " | " &
+                                             String.Join(",", Column(Search("SIUPDT", "txtFrom", "101", "txtTo", "201"), 1)))
+        Assert.Equal("0001,0101 | 0101,0201", s)
+    End Sub
+
     ''' <summary>Inspect from the main toolbar, then the screen's own First/Next/Last buttons walk the search results.</summary>
     <Fact>
     Public Sub MaintenanceScreenWalksTheSearchResults()
