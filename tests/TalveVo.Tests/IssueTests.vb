@@ -191,7 +191,7 @@ Public Class IssueTests
         Assert.Equal(before - 3, App.Run(Function() OnHand("103")))
     End Sub
 
-    ''' <summary>Account 100-120-4100-00 has 150.00 of its budget left (GLACCOUNT.txt); no other test issues against it.</summary>
+    ''' <summary>Account 100-120-4100-00 has 150.00 of its budget left (GLACCOUNT.txt); an issue of 100 units of stock 101 goes well past it.</summary>
     <Fact>
     Public Sub IssuePastItsAccountBudgetIsRefusedOnSave()
         Dim before As Double = App.Run(Function() OnHand("101"))
