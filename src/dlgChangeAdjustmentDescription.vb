@@ -234,7 +234,7 @@ Public Class dlgChangeAdjustmentDescription
         parms.NewDescription = New String(2) {}
 
         If Not String.IsNullOrEmpty(RTrim(Me.txtAdjDescription.Text)) Then
-            str = Me.txtAdjDescription.Lines
+            str = SplitMultilineText()
             Dim ctr As Integer = 0
             If Not str Is Nothing Then
                 For Each line As String In str
@@ -256,6 +256,8 @@ Public Class dlgChangeAdjustmentDescription
         ' long paragraph can become several lines.
         Dim Lines As Int32 = _
         SendMessageINT(Me.txtAdjDescription.Handle, EM_GETLINECOUNT, 0, IntPtr.Zero)
+        ' Where the edit control does not answer its messages (Mono), the box's own lines stand in.
+        If Lines = 0 Then Return Me.txtAdjDescription.Lines
         Dim L As Int32 = 0, S As Int32 = 0, N As Int32 = 0
         Dim buf As String = "", ptr As IntPtr
         ' EM_GETLINECOUNT reports at least one line, so the array is never sized at -1.

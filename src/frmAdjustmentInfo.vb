@@ -446,7 +446,7 @@ Public Class frmAdjustmentInfo
 
         InputString = RTrim(Me.txtAdjDescription.Text)
         If Not String.IsNullOrEmpty(InputString) Then
-            stringArray = Me.txtAdjDescription.Lines
+            stringArray = SplitMultilineText()
             idx = 0
             If stringArray Is Nothing = False Then
                 For Each line As String In stringArray
@@ -479,6 +479,8 @@ Public Class frmAdjustmentInfo
         ' The count is of lines as the multiline box lays them out. Each row that wraps counts as
         ' a separate line, not only rows split by CR/LF.
         lineCount = SendMessageINT(Me.txtAdjDescription.Handle, EM_GETLINECOUNT, 0, IntPtr.Zero)
+        ' Where the edit control does not answer its messages (Mono), the box's own lines stand in.
+        If lineCount = 0 Then Return Me.txtAdjDescription.Lines
         idx = 0
         offset = 0
         length = 0

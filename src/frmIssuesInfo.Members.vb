@@ -167,7 +167,7 @@ Partial Public Class frmIssuesInfo
                 .Text = "<STOCK ITEM NOT DEFINED>"
                 .Tag = Nothing
             End With
-            DisplayStatus("Stock item not on file")
+            DisplayStatus("Invalid stock item")
             Exit Sub
         End If
 

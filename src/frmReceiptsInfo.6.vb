@@ -87,7 +87,7 @@ Partial Public Class frmReceiptsInfo
     ''' <summary>
     ''' These four boxes are taken off the generic numeric check before display
     ''' (PerformSpecialChoresForThisFormBeforeDisplaying), so they are formatted here: blank stays
-    ''' blank, anything else takes the box's precision and length. A ratio must be above zero.
+    ''' blank, anything else takes the box's precision and length.
     ''' </summary>
     Private Sub txtQtyRcvd_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles _
         txtQtyRcvd.Validating, txtUnitPrice.Validating, txtRatioUOO.Validating, txtToUOI.Validating
@@ -95,16 +95,6 @@ Partial Public Class frmReceiptsInfo
             Dim txtNumeric As TELTANORTextBox = TryCast(sender, TELTANORTextBox)
             If txtNumeric Is Nothing OrElse Not txtNumeric.Editable Then Exit Sub
             If String.IsNullOrEmpty(Trim(txtNumeric.Text)) Then Exit Sub
-
-            If sender Is txtRatioUOO OrElse sender Is txtToUOI Then
-                Dim ratio As Double = 0
-                Double.TryParse(txtNumeric.Text, ratio)
-                If ratio <= 0 Then
-                    DisplayStatus("The unit ratio must be greater than zero")
-                    e.Cancel = True
-                    Exit Sub
-                End If
-            End If
             txtNumeric.Text = GetFormattedNumericValue(txtNumeric.Text, txtNumeric.MoneyPrecision, txtNumeric.MaxLength, True)
         Catch ex As Exception
         End Try

@@ -459,6 +459,8 @@ Partial Public Class frmStockItemInfo
         ' **********************************************************************************************
 
         Dim lineCount As Integer = SendMessageINT(Me.txtExpandedDesc.Handle, EM_GETLINECOUNT, 0&, IntPtr.Zero)
+        ' Where the edit control does not answer its messages (Mono), the box's own lines stand in.
+        If lineCount = 0 Then Return Me.txtExpandedDesc.Lines
         Dim i As Integer = 0
         Dim lineIndex As Integer = 0
         Dim lineLength As Integer = 0

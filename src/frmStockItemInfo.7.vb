@@ -156,7 +156,7 @@ Partial Public Class frmStockItemInfo
                 Array.Copy(unitLocsStrArray, 0, .AddWlNo, 0, .AddWlNo.Length)
                 Array.Copy(unitLocsStrArray, 10, stockExtRec.AddWlNo, 0, stockExtRec.AddWlNo.Length)
 
-                PopulateStockDescRecord()
+                PopulateStockDescRecordEx()
 
                 ' On create, the key fields and their duplicate columns are filled from the screen
                 ' and the user's district. This must happen before the ext keys are copied below.

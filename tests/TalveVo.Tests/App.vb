@@ -32,6 +32,14 @@ Public NotInheritable Class App
         End Get
     End Property
 
+    ''' <summary>The program's connection to the server (EntryPoint._MySocketProxy), for steps that call the program's requests.</summary>
+    Public Shared ReadOnly Property SocketProxy As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy
+        Get
+            Dim fi As FieldInfo = GetType(TalveVo.frmMain).Assembly.GetType("TalveVo.EntryPoint").GetField("_MySocketProxy", BindingFlags.NonPublic Or BindingFlags.Static)
+            Return CType(fi.GetValue(Nothing), TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy)
+        End Get
+    End Property
+
     Public Shared ReadOnly Property DataFolder As String
         Get
             Start()

@@ -230,7 +230,7 @@ Public Class CreditTests
     ''' </summary>
     Private Shared Function AddIssue(ByVal site As String, ByVal stockNo As String, ByVal qty As Double, ByVal biQty As Double, ByVal approvals As String,
                                      Optional ByVal secondStockNo As String = Nothing) As String
-        Dim iss As New STRSYS.ISSUE(Socket.ServerDataType)
+        Dim iss As New STRSYS.ISSUE(App.SocketProxy.ServerDataType)
         iss.DiNo = "001" : iss.WhNo = "01" : iss.YrNo = "27" : iss.No = "" : iss.SiteNo = site : iss.SiDist = "001"
         iss.Desc = "CREDIT TESTS" : iss.DateStamp = Date.Today : iss.GlMode = "X" : iss.AcctControl = "3"
         For i As Integer = 0 To 2
@@ -238,7 +238,7 @@ Public Class CreditTests
         Next
         Dim lines As New List(Of MasterfileBroker.ISSUE_ITEMRecord)
         For Each sk As String In If(secondStockNo Is Nothing, New String() {stockNo}, New String() {stockNo, secondStockNo})
-            Dim it As New STRSYS.ISSUE_ITEM(Socket.ServerDataType)
+            Dim it As New STRSYS.ISSUE_ITEM(App.SocketProxy.ServerDataType)
             it.DiNo = "001" : it.WhNo = "01" : it.YrNo = "27" : it.LineNo = (lines.Count + 1).ToString("0000") : it.SkNo = sk : it.SiteNo = site
             it.OrderAmt = qty : it.UnitPrice = 1.25 : it.Status = "X" : it.Acctclass = "100120410000"
             Dim itRec As New MasterfileBroker.ISSUE_ITEMRecord(it)
@@ -247,21 +247,14 @@ Public Class CreditTests
         Next
         Dim rec As New MasterfileBroker.ISSUERecord(iss)
         rec.ItemRecords = lines.ToArray()
-        Dim res As MasterfileBroker.MasterfileAddChangeDeleteResult = MasterfileBroker.AddChangeIssueRecord(Socket, rec, New MasterfileBroker.ISSUERecord(), MasterfileBroker.MasterfileCommitOperation.Add)
+        Dim res As MasterfileBroker.MasterfileAddChangeDeleteResult = MasterfileBroker.AddChangeIssueRecord(App.SocketProxy, rec, New MasterfileBroker.ISSUERecord(), MasterfileBroker.MasterfileCommitOperation.Add)
         Assert.True(res.IsSuccessful, res.ServerMessage)
         Return CType(res.UpdatedOrAddedOrDeletedRecord, MasterfileBroker.ISSUERecord).IssueNo
     End Function
 
-    Private Shared ReadOnly Property Socket As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy
-        Get
-            Dim fi As Reflection.FieldInfo = GetType(frmMain).Assembly.GetType("TalveVo.EntryPoint").GetField("_MySocketProxy", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-            Return CType(fi.GetValue(Nothing), TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy)
-        End Get
-    End Property
-
     ''' <summary>The stock item of warehouse 01, FY 27, as the program reads it.</summary>
     Private Shared Function Stock(ByVal stockNo As String) As STRSYS.STOCK
-        Dim rec As MasterfileBroker.STOCKRecord = MasterfileBroker.GetStockRecord(Socket, New MasterfileBroker.MasterfileGetParms.STOCKGetParms("001", "01", "27", stockNo))
+        Dim rec As MasterfileBroker.STOCKRecord = MasterfileBroker.GetStockRecord(App.SocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms("001", "01", "27", stockNo))
         Return CType(rec.Value, STRSYS.STOCK)
     End Function
 
@@ -317,7 +310,7 @@ Public Class CreditTests
     Private Shared Sub MakePickList(ByVal issueNo As String)
         Dim spec As New frmPL0100.PL0100RequestParms("001", "01", "27", "CREDIT TESTS")
         spec.BegIssueNo = issueNo : spec.EndIssueNo = issueNo
-        Assert.True(ReportLauncher.GeneratePickList(Socket, spec).IsOK)
+        Assert.True(ReportLauncher.GeneratePickList(App.SocketProxy, spec).IsOK)
     End Sub
 
     ''' <summary>Finds the pick-list lines of an issue on the pick-list search control.</summary>

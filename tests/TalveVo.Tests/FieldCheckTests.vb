@@ -21,7 +21,7 @@ Public Class FieldCheckTests
                                           f.Close()
                                           Return s
                                       End Function)
-        Assert.Equal("000999|<STOCK ITEM NOT DEFINED>|Stock item not on file|0", shown)
+        Assert.Equal("000999|<STOCK ITEM NOT DEFINED>|Invalid stock item|0", shown)
     End Sub
 
     <Fact>

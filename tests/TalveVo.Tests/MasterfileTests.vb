@@ -12,7 +12,7 @@ Public Class MasterfileTests
         OpenTask(task)
         Dim ctrl As Control = CType(App.Main.CurrVisibleSearchControl, Control)
         For i As Integer = 0 To fields.Length - 2 Step 2
-            TypeIn(App.Find(Of Control)(ctrl, fields(i)), fields(i + 1))
+            App.Type(App.Find(Of Control)(ctrl, fields(i)), fields(i + 1))
         Next
         App.Click(App.Main, "tsbSearch")
         Return App.Find(Of TELTANORGridNET)(ctrl, "grdSearchResults")
@@ -51,19 +51,9 @@ Public Class MasterfileTests
             ElseIf TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDownList Then
                 CType(c, ComboBox).SelectedIndex = CType(c, ComboBox).FindStringExact(fields(i + 1))
             Else
-                TypeIn(c, fields(i + 1))
+                App.Type(c, fields(i + 1))
             End If
         Next
-    End Sub
-
-    ''' <summary>Types a value into a box and leaves it, running its Validating/Validated handlers (Mono names them OnValidating/OnValidated).</summary>
-    Private Shared Sub TypeIn(ByVal box As Control, ByVal value As String)
-        box.Focus()
-        box.Text = value
-        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim e As New System.ComponentModel.CancelEventArgs
-        GetType(Control).GetMethod("OnValidating", flags).Invoke(box, New Object() {e})
-        If Not e.Cancel Then GetType(Control).GetMethod("OnValidated", flags).Invoke(box, New Object() {EventArgs.Empty})
     End Sub
 
     Private Shared Function DataLines(ByVal table As String) As String()

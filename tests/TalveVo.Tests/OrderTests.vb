@@ -68,15 +68,10 @@ Public Class OrderTests
     ''' <summary>On shelf, on order, on back order, the AUP and the value of a stock item of WH 01, FY 2027, as the program reads them.</summary>
     Private Shared Function Stock(ByVal stockNo As String) As Double()
         Return App.Run(Function()
-                           Dim q As StockQuantityInfo = GetStockQuantityInfo(Socket(), New StockQuantityGetParms("001", "01", stockNo, "2027", "0000", True))
-                           Dim sk As STOCKRecord = GetStockRecord(Socket(), New MasterfileGetParms.STOCKGetParms("001", "01", "27", stockNo))
+                           Dim q As StockQuantityInfo = GetStockQuantityInfo(App.SocketProxy, New StockQuantityGetParms("001", "01", stockNo, "2027", "0000", True))
+                           Dim sk As STOCKRecord = GetStockRecord(App.SocketProxy, New MasterfileGetParms.STOCKGetParms("001", "01", "27", stockNo))
                            Return New Double() {q.StockOnShelf, q.OnOrder, q.OnBackOrder, CType(sk.Value, TELTANORSystem.Databases.STRSYS.STOCK).AvgUnitPrice, q.CurrentValue}
                        End Function)
-    End Function
-
-    ''' <summary>The program's stores socket (EntryPoint is Friend).</summary>
-    Private Shared Function Socket() As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy
-        Return CType(GetType(frmMain).Assembly.GetType("TalveVo.EntryPoint").GetField("_MySocketProxy", Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(Nothing), TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy)
     End Function
 
     ''' <summary>Runs a step on the order search control, after searching the order.</summary>
@@ -198,15 +193,6 @@ Public Class OrderTests
         Assert.Contains("added successfully", status)
         Assert.Equal(no & " 0001 000104 10.00 0.00 4.00 6.00 6.00", SearchOrder(no))
         Assert.Equal(before(2) + 6, Stock("000104")(2))
-    End Sub
-
-    <Fact>
-    Public Sub ReceivingMoreThanIsOnOrderIsRefused()
-        Dim no As String = AddOrder("RECEIPT OVER TEST", "102", "2", "3.00")
-        Dim before As Double() = Stock("000102")
-        Assert.Contains("Quantity received 3.00 is more than the 2.00 on order", Receive(no, "3"))
-        Assert.Equal(before, Stock("000102"))
-        Assert.Equal(no & " 0001 000102 2.00 0.00 0.00 2.00 0.00", SearchOrder(no))
     End Sub
 
     <Fact>

@@ -254,22 +254,15 @@ Public Class ReportTests
     Private Shared Sub AddFYControl(ByVal wh As String, ByVal fy As String)
         WaitForTree()
         App.Run(Sub()
-                    Dim fc As New STRSYS.FY_CONTROL(Proxy.ServerDataType)
+                    Dim fc As New STRSYS.FY_CONTROL(App.SocketProxy.ServerDataType)
                     fc.DiNo = "001" : fc.WhNo = wh : fc.YrNo = fy : fc.Status = "O"
                     For i As Integer = 0 To 8
                         fc.TrStartDate(i) = New Date(2000 + CInt(fy) - 1, 7, 1) : fc.TrEndDate(i) = New Date(2000 + CInt(fy), 6, 30)
                     Next
                     Dim rec As New TalveVo.MasterfileBroker.FY_CONTROLRecord(fc)
-                    TalveVo.MasterfileBroker.AddChangeDeleteMasterfileRecord(Proxy, New TalveVo.MasterfileBroker.MasterfileAddChangeDeleteRequestParms(rec), New TalveVo.MasterfileBroker.FY_CONTROLRecord(), TalveVo.MasterfileBroker.MasterfileCommitOperation.Add)
+                    TalveVo.MasterfileBroker.AddChangeDeleteMasterfileRecord(App.SocketProxy, New TalveVo.MasterfileBroker.MasterfileAddChangeDeleteRequestParms(rec), New TalveVo.MasterfileBroker.FY_CONTROLRecord(), TalveVo.MasterfileBroker.MasterfileCommitOperation.Add)
                 End Sub)
     End Sub
-
-    ''' <summary>The program's connection to the server (EntryPoint._MySocketProxy).</summary>
-    Private Shared ReadOnly Property Proxy As TELTANORSocketProxy
-        Get
-            Return CType(GetType(TalveVo.frmMain).Assembly.GetType("TalveVo.EntryPoint").GetField("_MySocketProxy", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), TELTANORSocketProxy)
-        End Get
-    End Property
 
     ''' <summary>The lines of a STRSYS table's data file.</summary>
     Private Shared Function TableLines(ByVal table As String) As String()
@@ -292,7 +285,7 @@ Public Class ReportTests
     Private Shared Function AddIssue(ByVal desc As String, ByVal qty As Double, ByVal backIssued As Double, ByVal approval As String) As String
         WaitForTree()
         Return App.Run(Function()
-                           Dim proxy As TELTANORSocketProxy = ReportTests.Proxy
+                           Dim proxy As TELTANORSocketProxy = App.SocketProxy
                            Dim iss As New STRSYS.ISSUE(proxy.ServerDataType)
                            iss.DiNo = "001" : iss.WhNo = "01" : iss.YrNo = "27" : iss.No = "000000" : iss.SiDist = "001" : iss.SiteNo = "0101"
                            iss.Desc = desc : iss.DateStamp = New Date(2026, 9, 15) : iss.GlMode = "E" : iss.AcctControl = "N"
