@@ -4,7 +4,7 @@
 set -o pipefail
 cd "$(dirname "$0")/.."
 dotnet build tests/TalveVo.Tests/TalveVo.Tests.vbproj -nologo -v q -clp:ErrorsOnly || exit 1
-packages=${NUGET_PACKAGES:-$HOME/.nuget/packages}
+packages=$(dotnet nuget locals global-packages -l | sed -E 's/^global-packages: *//; s#/*$##')
 runner=$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 out=$(mktemp)
 for attempt in 1 2; do
