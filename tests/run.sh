@@ -7,13 +7,24 @@ dotnet build tests/TalveVo.Tests/TalveVo.Tests.vbproj -nologo -v q -clp:ErrorsOn
 packages=$(dotnet nuget locals global-packages -l | sed -E 's/^global-packages: *//; s#/*$##')
 runner=$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 out=$(mktemp)
-for attempt in 1 2; do
-    MONO_IOMAP=all timeout 2400 xvfb-run -a mono "$runner" tests/TalveVo.Tests/bin/Debug/net48/TalveVo.Tests.dll \
-        -nologo -noshadow -parallel none 2>&1 | tee "$out"
-    # libgdiplus can abort the whole process while fonts are finalized (a native double free
-    # in fontconfig); the run is then repeated once.
-    grep -q "Native Crash Reporting" "$out" && ! grep -qE "Total: [0-9]+" "$out" || break
-    echo "The test process crashed in native code; running the tests again."
+# libgdiplus can abort the whole process while fonts are finalized (a native double free in
+# fontconfig), and Mono's crash reporter may then hang: such a run is stopped at once and the
+# tests are run again, at most three times in all.
+for attempt in 1 2 3; do
+    MONO_IOMAP=all MONO_CRASH_NOFILE=1 xvfb-run -a timeout -s KILL 900 mono "$runner" tests/TalveVo.Tests/bin/Debug/net48/TalveVo.Tests.dll \
+        -nologo -noshadow -parallel none >"$out" 2>&1 &
+    run=$!
+    while kill -0 $run 2>/dev/null; do
+        if grep -q "Native Crash Reporting" "$out"; then
+            sleep 5
+            pkill -KILL -f "^mono .*xunit.console.exe tests/TalveVo.Tests/"
+        fi
+        sleep 1
+    done
+    wait $run
+    cat "$out"
+    grep -qE "Total: [0-9]+" "$out" && break
+    echo "The test process ended without its summary; running the tests again."
 done
 line=$(grep -E "Total: [0-9]+" "$out" | tail -1)
 rm -f "$out"
