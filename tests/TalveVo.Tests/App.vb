@@ -77,9 +77,10 @@ Public NotInheritable Class App
             Dim watchdog As New Thread(AddressOf AnswerDialogs)
             watchdog.IsBackground = True
             watchdog.Start()
-            ' The window is shown while its Load still pumps messages: wait for the application tree.
-            Do Until Run(Function() Find(Of TreeView)(_main, "treeAP").Nodes.Count > 0)
-                If Now > until Then Throw New InvalidOperationException("The application tree did not load")
+            ' The window is shown while its Load still pumps messages (tree, favourites): wait for its end.
+            Dim loaded As FieldInfo = GetType(TalveVo.frmMain).GetField("_loaded", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Do Until Run(Function() CBool(loaded.GetValue(_main)))
+                If Now > until Then Throw New InvalidOperationException("The main window did not finish loading")
                 Thread.Sleep(200)
             Loop
         End SyncLock

@@ -154,6 +154,8 @@ Public Class CreditTests
                                                                    End If
                                                                    If Not TypeOf f Is frmIssueApprovalInfo Then Return False
                                                                    If state > 0 Then Return state < 3
+                                                                   ' The screen fills itself once shown: tick only after that.
+                                                                   If Not CType(f, frmIssueApprovalInfo).TrackDataChange Then Return True
                                                                    state = 1
                                                                    App.Find(Of CheckBox)(f, "chkApproval_2").Checked = True
                                                                    App.Click(f, "tsbSaveAndReturn")
