@@ -6,18 +6,18 @@ cd "$(dirname "$0")/.."
 dotnet build tests/TalveVo.Tests/TalveVo.Tests.vbproj -nologo -v q -clp:ErrorsOnly || exit 1
 packages=$(dotnet nuget locals global-packages -l | sed -E 's/^global-packages: *//; s#/*$##')
 runner=$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
+tests=tests/TalveVo.Tests/bin/Debug/net48/TalveVo.Tests.dll
 out=$(mktemp)
 # libgdiplus can abort the whole process while fonts are finalized (a native double free in
 # fontconfig), and Mono's crash reporter may then hang: such a run is stopped at once and the
 # tests are run again, at most three times in all.
 for attempt in 1 2 3; do
-    MONO_IOMAP=all MONO_CRASH_NOFILE=1 xvfb-run -a timeout -s KILL 900 mono "$runner" tests/TalveVo.Tests/bin/Debug/net48/TalveVo.Tests.dll \
-        -nologo -noshadow -parallel none >"$out" 2>&1 &
+    MONO_IOMAP=all MONO_CRASH_NOFILE=1 xvfb-run -a timeout -s KILL 900 mono "$runner" "$tests" -nologo -noshadow -parallel none >"$out" 2>&1 &
     run=$!
     while kill -0 $run 2>/dev/null; do
         if grep -q "Native Crash Reporting" "$out"; then
             sleep 5
-            pkill -KILL -f "^mono .*xunit.console.exe tests/TalveVo.Tests/"
+            pkill -KILL -f "^mono .*xunit.console.exe $tests"
         fi
         sleep 1
     done
