@@ -606,26 +606,35 @@ Public Class frmMain
 
     ''' <summary>
     ''' Enables each toolbar button and menu item only when the visible control offers its action,
-    ''' and the changing ones only when the task is writable.
+    ''' and the changing ones only when the task is writable. Inspect and Change stay off where the
+    ''' control's ShowSelectedRecord opens nothing (orders, issues, back issues, adjustments,
+    ''' transfers), First ... Last where its ShowFirst ... ShowLast are empty (orders, issues,
+    ''' credits). Add and Change on stock items follow the stock-item rights, as on their screen.
     ''' </summary>
     Private Sub UpdateToolbar()
         Dim ctrl As Object = _currVisibleSearchControl
         Dim writable As Boolean = (_currNode IsNot Nothing AndAlso _currNode.Writable)
+        Dim opensRecord As Boolean = HasMethod(ctrl, "ShowSelectedRecord") AndAlso Not (TypeOf ctrl Is ucOrdersSearch OrElse TypeOf ctrl Is ucIssuesSearch OrElse
+            TypeOf ctrl Is ucBackIssueSearch OrElse TypeOf ctrl Is ucAdjustmentsSearch OrElse TypeOf ctrl Is ucTransfersSearch)
+        Dim browses As Boolean = Not (TypeOf ctrl Is ucOrdersSearch OrElse TypeOf ctrl Is ucIssuesSearch OrElse TypeOf ctrl Is ucCreditsSearch)
+        Dim stockItems As Boolean = TypeOf ctrl Is ucStockItemSearch
 
         SetAction(tsbSearch, tsmSearch, HasMethod(ctrl, "PerformSearch"))
-        SetAction(tsbAdd, tsmAdd, writable AndAlso HasMethod(ctrl, "LaunchAddScreen") AndAlso Not TypeOf ctrl Is ucIssueApprovalSearch AndAlso Not TypeOf ctrl Is ucBackIssueSearch)
+        SetAction(tsbAdd, tsmAdd, writable AndAlso HasMethod(ctrl, "LaunchAddScreen") AndAlso Not TypeOf ctrl Is ucIssueApprovalSearch AndAlso Not TypeOf ctrl Is ucBackIssueSearch AndAlso
+            (Not stockItems OrElse UserSecurityManager.USERSEC_SKUPDT.AllowAdd))
         SetAction(tsbAddBatch, tsmAddBatch, writable AndAlso HasMethod(ctrl, "LaunchBatchAddScreen"))
         SetAction(tsbCopy, tsmCopy, writable AndAlso HasMethod(ctrl, "LaunchCopyScreen"))
         SetAction(tsbExtend, tsmExtend, writable AndAlso HasMethod(ctrl, "LaunchExtendScreen"))
         SetAction(tsbModifyHeader, tsmModifyHeader, writable AndAlso HasMethod(ctrl, "LaunchModifyOrderHeaderScreen"))
-        SetAction(tsbInspect, tsmInspect, HasMethod(ctrl, "ShowSelectedRecord"))
-        SetAction(tsbChange, tsmChange, writable AndAlso HasMethod(ctrl, "ShowSelectedRecord") AndAlso Not TypeOf ctrl Is ucIssueApprovalSearch)
+        SetAction(tsbInspect, tsmInspect, opensRecord)
+        SetAction(tsbChange, tsmChange, writable AndAlso opensRecord AndAlso Not TypeOf ctrl Is ucIssueApprovalSearch AndAlso
+            (Not stockItems OrElse UserSecurityManager.USERSEC_SKUPDT.AllowChangeOrDelete))
         SetAction(tsbDelete, tsmDelete, writable AndAlso (HasMethod(ctrl, "DeleteCurrentIssueRecord") OrElse HasMethod(ctrl, "LaunchDeleteScreen")))
         SetAction(tsbSave, tsmSave, writable AndAlso HasMethod(ctrl, "SaveData"))
-        SetAction(tsbFirst, tsmFirst, HasMethod(ctrl, "ShowFirst"))
-        SetAction(tsbPrevious, tsmPrevious, HasMethod(ctrl, "ShowPrevious"))
-        SetAction(tsbNext, tsmNext, HasMethod(ctrl, "ShowNext"))
-        SetAction(tsbLast, tsmLast, HasMethod(ctrl, "ShowLast"))
+        SetAction(tsbFirst, tsmFirst, browses AndAlso HasMethod(ctrl, "ShowFirst"))
+        SetAction(tsbPrevious, tsmPrevious, browses AndAlso HasMethod(ctrl, "ShowPrevious"))
+        SetAction(tsbNext, tsmNext, browses AndAlso HasMethod(ctrl, "ShowNext"))
+        SetAction(tsbLast, tsmLast, browses AndAlso HasMethod(ctrl, "ShowLast"))
         SetAction(tsbOutputGrid, tsmOutputGrid, HasMethod(ctrl, "OutputGrid"))
         SetAction(tsbClear, tsmClear, HasMethod(ctrl, "ClearAll"))
         SetAction(tsbExpandCollapse, tsmExpandCollapse, HasMethod(ctrl, "ExpandCollapseSearchPanel"))

@@ -76,6 +76,30 @@ Public Class MainWindowTests
         Assert.Equal("ucWarehouseSearch You do not have access to Warehouse Locators | ucSiteSearch False True", s)
     End Sub
 
+    ''' <summary>Without the stock-item add right (USERSEC SKUPDT byte 2 "1") the main toolbar neither adds nor changes a stock item.</summary>
+    <Fact>
+    Public Sub StockItemToolbarFollowsTheStockItemRights()
+        Dim parse As MethodInfo = GetType(TalveVo.UserSecurityManager.USERSEC_SKUPDT).GetMethod("Parse", BindingFlags.NonPublic Or BindingFlags.Static)
+        Dim original As String = App.Run(Function() TalveVo.UserSecurityManager.USERSEC_SKUPDT.Buffer)
+        Dim s As String
+        Try
+            s = App.Run(Function()
+                            parse.Invoke(Nothing, New Object() {"Y1" & original.Substring(2)})
+                            App.OpenTask("WHUPDT")
+                            App.OpenTask("SKUPDT")
+                            Dim before As Form = App.OpenForm(Of TalveVo.frmStockItemInfo)()
+                            App.Click(App.Main, "tsbAdd")
+                            Return App.Find(Of ToolStripItem)(App.Main, "tsbAdd").Enabled & " " & App.Find(Of ToolStripItem)(App.Main, "tsbChange").Enabled & " " & (App.OpenForm(Of TalveVo.frmStockItemInfo)() Is before)
+                        End Function)
+        Finally
+            App.Run(Sub()
+                        parse.Invoke(Nothing, New Object() {original})
+                        App.OpenTask("WHUPDT")
+                    End Sub)
+        End Try
+        Assert.Equal("False False True", s)
+    End Sub
+
     <Fact>
     Public Sub ExpandCollapseFollowsTheVisibleControl()
         Dim s As String = App.Run(Function()
