@@ -22,6 +22,11 @@ Public Class ExternalReportRequestManager
         If CurrReport Is Nothing = True Then Return False
         If String.IsNullOrEmpty(Trim(CurrReport.RepName)) Then Return False
 
+        ' The session that frmMain loads at start, which the report forms read; a failing step has
+        ' told the user and the application ends.
+        If Not GlobalServerCalls.InitializeGlobalParameters(GetType(ExternalReportRequestManager), EventArgs.Empty) Then Return True
+        SystemSecurityManager.InitSystemSecurity()
+
         theReportForm = ReportLauncher.GetReportForm(GetType(ExternalReportRequestManager), Nothing, CurrReport)
 
         If theReportForm Is Nothing Then

@@ -50,6 +50,48 @@ Public Class MainWindowTests
         Assert.Equal("ROOT  DI 001  FY 27|Warehouses,Warehouse Locators,Warehouse Sites", s)
     End Sub
 
+    ''' <summary>
+    ''' The program started afresh, in an application domain of its own, with a report request on
+    ''' the command line as the README shows: the report form alone, with the session's lists, submits.
+    ''' </summary>
+    <Fact>
+    Public Sub CommandLineReportHasTheSession()
+        Dim domain As AppDomain = AppDomain.CreateDomain("command line", Nothing, AppDomain.CurrentDomain.SetupInformation)
+        Try
+            Dim start As CommandLineStart = CType(domain.CreateInstanceAndUnwrap(GetType(CommandLineStart).Assembly.FullName, GetType(CommandLineStart).FullName), CommandLineStart)
+            Assert.Matches("^01 [1-9]\d* \d{6}\|.*\|RequestReport\|.{11}SK1200ST", start.SubmitReport(App.DataFolder, "SK1200"))
+        Finally
+            AppDomain.Unload(domain)
+        End Try
+    End Sub
+
+    ''' <summary>Runs the program's entry point on a UI thread of its domain; SubmitReport answers with the report form's warehouse, its count of stock classes and the job-log line of Submit job.</summary>
+    Public Class CommandLineStart
+        Inherits MarshalByRefObject
+
+        Public Function SubmitReport(ByVal dataFolder As String, ByVal code As String) As String
+            Dim ui As New Threading.Thread(Sub() GetType(TalveVo.frmMain).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {"modid=QSTORES " & code & ",", "DATA=" & dataFolder}}))
+            ui.SetApartmentState(Threading.ApartmentState.STA)
+            ui.IsBackground = True
+            ui.Start()
+            Dim f As Form = Nothing
+            Dim until As Date = Now.AddSeconds(60)
+            Do While (f Is Nothing OrElse Not f.Visible) AndAlso Now < until
+                Threading.Thread.Sleep(200)
+                f = Application.OpenForms.OfType(Of TalveVo.VirtualReportForm)().FirstOrDefault()
+            Loop
+            Return CStr(f.Invoke(Function()
+                                     Try
+                                         Dim r As String = App.Find(Of Control)(f, "txtWarehouse").Text & " " & App.Find(Of ComboBox)(f, "cmbStockClassFrom").Items.Count & " "
+                                         App.Click(f, "tsbSubmitJob")
+                                         Return r & File.ReadAllLines(Path.Combine(dataFolder, "JOBLOG.txt")).Last()
+                                     Finally
+                                         f.Close()
+                                     End Try
+                                 End Function))
+        End Function
+    End Class
+
     <Fact>
     Public Sub SecurityRefusesOrLimitsATask()
         Dim secFile As String = Path.Combine(App.DataFolder, "SECURITY.txt")
