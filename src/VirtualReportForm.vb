@@ -184,8 +184,8 @@ Partial Public Class VirtualReportForm
 #Region "Form events"
 
     ''' <summary>
-    ''' Shows which report this form requests: its code and the description the request carries
-    ''' (the tree node's title, or the command line's desc=).
+    ''' Shows which report this form requests, in the info label and the window's caption: its code
+    ''' and the description the request carries (the tree node's title, or the command line's desc=).
     ''' </summary>
     Private Sub VirtualReportForm_Load(sender As Object, e As EventArgs) Handles Me.Load
         If _reportReq Is Nothing Then Return
@@ -193,6 +193,7 @@ Partial Public Class VirtualReportForm
         Dim desc As String = Trim(_reportReq.RepDescription)
         If Not String.IsNullOrEmpty(desc) Then info = If(String.IsNullOrEmpty(info), desc, info & " - " & desc)
         DisplayReportInfo(info)
+        Me.Text = info
     End Sub
 
     Private Sub VirtualReportForm_Shown(sender As Object, e As EventArgs) Handles Me.Shown
