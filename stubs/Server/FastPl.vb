@@ -145,8 +145,8 @@ Namespace StandIns.Server
         ''' YYYY, PL, template, start/end date, issue from/to, 10 routes, class flag, 10 classes, 10
         ''' stocks, site flag, 10 sites, 9 flags, title, fill now Y/N, fill sort): every issue item of
         ''' the warehouse and year not yet on a pick list, with a quantity issued, within the dates,
-        ''' issues, stock classes, stocks and sites asked, becomes a line of pick list pl (filled at
-        ''' once with fill now). Returns the lines made.
+        ''' issues, stock classes, stocks and sites asked (flag E: all but the classes or sites listed),
+        ''' becomes a line of pick list pl (filled at once with fill now). Returns the lines made.
         ''' </summary>
         Public Shared Function GeneratePickList(ByVal m As String, ByVal pl As String) As Integer
             Part2.EnsureTables()
@@ -155,16 +155,17 @@ Namespace StandIns.Server
             pl = Part2.K(pl, 6)
             Dim fromD As Date = Part2.Dt(m, 17), toD As Date = Part2.Dt(m, 25)
             Dim isFrom As String = Part2.Txt(m, 33, 6).Trim(), isTo As String = Part2.Txt(m, 39, 6).Trim()
+            Dim classFlag As String = Part2.Txt(m, 85, 1), siteFlag As String = Part2.Txt(m, 166, 1)
             Dim classes As New List(Of String), stocks As New List(Of String), sites As New List(Of String)
             For i As Integer = 0 To 9
                 Dim sc As String = Part2.Txt(m, 86 + i * 2, 2).Trim()
                 If sc.Length > 0 Then classes.Add(Part2.K(sc, 2))
                 Dim sk As String = Part2.Txt(m, 106 + i * 6, 6).Trim()
                 If sk.Length > 0 AndAlso ServerText.ToInt(sk) <> 0 Then stocks.Add(Part2.K(sk, 6))
-                Dim si As String = Part2.Txt(m, 166 + i * 4, 4).Trim()
+                Dim si As String = Part2.Txt(m, 167 + i * 4, 4).Trim()
                 If si.Length > 0 AndAlso ServerText.ToInt(si) <> 0 Then sites.Add(Part2.K(si, 4))
             Next
-            Dim fillNow As Boolean = Part2.Txt(m, 245, 1) = "Y"
+            Dim fillNow As Boolean = Part2.Txt(m, 246, 1) = "Y"
             Dim it As RecordTable = FastIss.Items
             Dim made As Integer = 0
             For Each o As Object In it.Where(Function(x) it.Matches(x, New String() {dist, wh, fy, "", ""})).ToList()
@@ -172,14 +173,14 @@ Namespace StandIns.Server
                 If ServerText.ToInt(item.PlNo) <> 0 OrElse FastIss.NetIssued(item) <= 0 Then Continue For
                 If Not FastCm.InRange(Part2.K(item.IsNo, 6), If(isFrom.Length > 0, Part2.K(isFrom, 6), ""), If(isTo.Length > 0, Part2.K(isTo, 6), "")) Then Continue For
                 If stocks.Count > 0 AndAlso Not stocks.Contains(Part2.K(item.SkNo, 6)) Then Continue For
-                If sites.Count > 0 AndAlso Not sites.Contains(Part2.K(item.SiteNo, 4)) Then Continue For
+                If sites.Count > 0 AndAlso sites.Contains(Part2.K(item.SiteNo, 4)) = (siteFlag = "E") Then Continue For
                 Dim issObj As Object = FastIss.FindIssue(dist, wh, fy, item.IsNo)
                 Dim skObj As Object = FastIss.StockOf(item)
                 If issObj Is Nothing OrElse skObj Is Nothing Then Continue For
                 Dim iss As STRSYS.ISSUE = CType(issObj, STRSYS.ISSUE)
                 If fromD.Year > 1900 AndAlso iss.DateStamp < fromD Then Continue For
                 If toD.Year > 1900 AndAlso iss.DateStamp > toD Then Continue For
-                If classes.Count > 0 AndAlso Not classes.Contains(Part2.K(CType(skObj, STRSYS.STOCK).ScNo, 2)) Then Continue For
+                If classes.Count > 0 AndAlso classes.Contains(Part2.K(CType(skObj, STRSYS.STOCK).ScNo, 2)) = (classFlag = "E") Then Continue For
                 Dim p As New STRSYS.PL_ITEM(Rec.FileDataType)
                 p.DiNo = Part2.K(dist, 3) : p.WhNo = Part2.K(wh, 2) : p.YrNo = Part2.Yr2(fy) : p.No = pl
                 p.IsNo = Part2.K(item.IsNo, 6) : p.LineNo = Part2.K(item.LineNo, 4) : p.SkNo = Part2.K(item.SkNo, 6)

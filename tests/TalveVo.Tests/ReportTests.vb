@@ -92,8 +92,18 @@ Public Class ReportTests
     <Fact>
     Public Sub GeneratePickListPutsTheIssueOnThePickList()
         Dim issue As String = AddIssue("TF PL0100", 1, 0, "N")
-        GeneratePickList("700001", issue)
-        Assert.Contains(TableLines("PL_ITEM"), Function(l) l.StartsWith("0010127700001" & issue))
+        Submit("PL0100", Sub(f)
+                             App.Type(App.Find(Of Control)(f, "txtPickListNumber"), "700001")
+                             App.Type(App.Find(Of Control)(f, "txtIssueNumberFrom"), issue)
+                             App.Type(App.Find(Of Control)(f, "txtIssueNumberTo"), issue)
+                             App.Find(Of ComboBox)(f, "cmbSCSelection").SelectedIndex = 1
+                             App.Type(App.Find(Of Control)(f, "txtSC_1"), "02")
+                             App.Find(Of ComboBox)(f, "cmbSiteSelection").SelectedIndex = 1
+                             App.Type(App.Find(Of Control)(f, "txtSite_1"), "0201")
+                             App.Find(Of CheckBox)(f, "chkFillImmediately").Checked = True
+                         End Sub)
+        Dim line As String = TableLines("PL_ITEM").First(Function(l) l.StartsWith("0010127700001" & issue))
+        Assert.Equal("00000000100+", line.Substring(85, 12))
     End Sub
 
     <Fact>
