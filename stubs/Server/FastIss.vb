@@ -372,8 +372,8 @@ Namespace StandIns.Server
 
         ''' <summary>
         ''' The outstanding back issues chosen by a BackIssuesGetParms text (181: the job warehouse and
-        ''' the FY to process, back-issue dates, issue range, line, stock numbers and sites), each with
-        ''' its issue item and issue header.
+        ''' the FY to process, back-issue dates, issue range, line, stock numbers, site flag and sites),
+        ''' each with its issue item and issue header.
         ''' </summary>
         Private Shared Function BackIssueHits(ByVal m As String) As List(Of Tuple(Of STRSYS.BACK_ISSUE, STRSYS.ISSUE_ITEM, Object))
             m = ServerText.L(m, 181)
@@ -389,6 +389,7 @@ Namespace StandIns.Server
                 Dim s As String = Part2.Txt(m, 47 + i * 6, 6).Trim()
                 If s.Length > 0 Then stocks.Add(Part2.K(s, 6))
             Next
+            Dim siteFlag As String = Part2.Txt(m, 107, 1)
             Dim sites As New List(Of String)
             For i As Integer = 0 To 9
                 Dim s As String = Part2.Txt(m, 108 + i * 4, 4).Trim()
@@ -408,7 +409,7 @@ Namespace StandIns.Server
                 If itObj Is Nothing OrElse issObj Is Nothing Then Continue For
                 Dim it As STRSYS.ISSUE_ITEM = CType(itObj, STRSYS.ISSUE_ITEM)
                 If stocks.Count > 0 AndAlso Not stocks.Contains(Part2.K(it.SkNo, 6)) Then Continue For
-                If sites.Count > 0 AndAlso Not sites.Contains(Part2.K(it.SiteNo, 4)) Then Continue For
+                If sites.Count > 0 AndAlso sites.Contains(Part2.K(it.SiteNo, 4)) = (siteFlag = "E") Then Continue For
                 hits.Add(Tuple.Create(b, it, issObj))
             Next
             Return hits

@@ -121,6 +121,8 @@ Public Class ReportTests
         Submit("BI1200", Sub(f)
                              App.Type(App.Find(Of Control)(f, "txtIssueNoFrom"), issue)
                              App.Type(App.Find(Of Control)(f, "txtIssueNoTo"), issue)
+                             App.Find(Of ComboBox)(f, "cmbSiteSelection").SelectedIndex = 1
+                             App.Type(App.Find(Of Control)(f, "txtSite_1"), "0201")
                              App.Find(Of ComboBox)(f, "cmbReportOptions").SelectedIndex = 1
                          End Sub)
         Dim line As String = TableLines("BACK_ISSUE").First(Function(l) l.StartsWith("0127" & issue))
