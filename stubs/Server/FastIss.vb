@@ -521,15 +521,16 @@ Namespace StandIns.Server
         End Function
 
         ''' <summary>
-        ''' True when the issue falls in the dates, issue range and sites asked and its approval flags
-        ''' (A approved, P pending) are at one of the levels asked (none asked: any issue that needs approval).
+        ''' True when the issue falls in the dates, issue range and sites asked (E: outside those sites)
+        ''' and its approval flags (A approved, P pending) are at one of the levels asked (none asked: any
+        ''' issue that needs approval).
         ''' </summary>
         Private Shared Function ApprovalMatch(ByVal iss As STRSYS.ISSUE, ByVal fromD As Date, ByVal toD As Date, ByVal isFrom As String, ByVal isTo As String,
                                               ByVal pend As Boolean(), ByVal appr As Boolean(), ByVal siteFlag As String, ByVal sites As List(Of String)) As Boolean
             If fromD.Year > 1900 AndAlso iss.DateStamp < fromD Then Return False
             If toD.Year > 1900 AndAlso iss.DateStamp > toD Then Return False
             If Not FastCm.InRange(Part2.K(iss.No, 6), If(isFrom.Length > 0, Part2.K(isFrom, 6), ""), If(isTo.Length > 0, Part2.K(isTo, 6), "")) Then Return False
-            If sites.Count > 0 AndAlso siteFlag <> "A" AndAlso Not sites.Contains(Part2.K(iss.SiteNo, 4)) Then Return False
+            If sites.Count > 0 AndAlso siteFlag <> "A" AndAlso sites.Contains(Part2.K(iss.SiteNo, 4)) = (siteFlag = "E") Then Return False
             Dim flags As String() = If(iss.ApprFlag, New String() {})
             Dim f As Func(Of Integer, String) = Function(i) If(i < flags.Length AndAlso flags(i) IsNot Nothing, flags(i).Trim(), "")
             If Not (pend.Any(Function(x) x) OrElse appr.Any(Function(x) x)) Then Return f(0) = "P" OrElse f(1) = "P" OrElse f(2) = "P" OrElse f(0) = "A" OrElse f(1) = "A" OrElse f(2) = "A"
@@ -543,7 +544,8 @@ Namespace StandIns.Server
         ''' <summary>
         ''' The work of the global issue delete job (GlobalDeleteIssue, IA1100RequestParms: dist, logon
         ''' wh, FY, job wh, from/to date, FY to process, issue from/to, 3 pending and 3 approved levels,
-        ''' site flag, 10 sites ...): the issues chosen are deleted, what they issued goes back on hand.
+        ''' site flag, 10 sites, ..., 3 access flags): the issues chosen at the levels the user may
+        ''' reach are deleted, what they issued goes back on hand.
         ''' Returns the issues deleted.
         ''' </summary>
         Public Shared Function GlobalDeleteIssues(ByVal m As String) As Integer
@@ -559,6 +561,13 @@ Namespace StandIns.Server
                 pend(i) = Part2.Txt(m, 43 + i, 1) = "Y"
                 appr(i) = Part2.Txt(m, 46 + i, 1) = "Y"
             Next
+            ' The levels asked (none: every level) count only where the access flag (123) is Y.
+            Dim all As Boolean = Not (pend.Contains(True) OrElse appr.Contains(True))
+            For i As Integer = 0 To 2
+                Dim access As Boolean = Part2.Txt(m, 123 + i, 1) = "Y"
+                pend(i) = (pend(i) OrElse all) AndAlso access : appr(i) = (appr(i) OrElse all) AndAlso access
+            Next
+            If Not (pend.Contains(True) OrElse appr.Contains(True)) Then Return 0
             Dim sites As New List(Of String)
             For i As Integer = 0 To 9
                 Dim s As String = Part2.Txt(m, 50 + i * 4, 4).Trim()

@@ -132,25 +132,31 @@ Public Class ReportTests
     <Fact>
     Public Sub GlobalDeleteRemovesThePendingIssue()
         Dim issue As String = AddIssue("TF IA1100", 1, 0, "P")
+        Dim rightPasswords As Boolean, keptOnWrongPasswords As Boolean
         App.DialogHandler = Function(d)
                                 If d.Name <> "frmIA1200Login" Then Return False
                                 For i As Integer = 1 To 3
-                                    App.Find(Of Control)(d, "txtPass_" & i).Text = "SECRET"
+                                    App.Find(Of Control)(d, "txtPass_" & i).Text = If(rightPasswords, "LEVEL" & i, "WRONG")
                                 Next
                                 App.Find(Of Button)(d, "btnOK").PerformClick()
                                 Return True
                             End Function
         Try
-            Submit("IA1100", Sub(f)
-                                 App.Type(App.Find(Of Control)(f, "txtIssueNoFrom"), issue)
-                                 App.Type(App.Find(Of Control)(f, "txtIssueNoTo"), issue)
-                                 App.Find(Of CheckBox)(f, "chkPending_1").Checked = True
-                                 App.Find(Of ComboBox)(f, "cmbReportOptions").SelectedIndex = 1
-                             End Sub)
+            For Each rightPasswords In New Boolean() {False, True}
+                Submit("IA1100", Sub(f)
+                                     App.Type(App.Find(Of Control)(f, "txtIssueNoFrom"), issue)
+                                     App.Type(App.Find(Of Control)(f, "txtIssueNoTo"), issue)
+                                     App.Find(Of CheckBox)(f, "chkPending_1").Checked = True
+                                     App.Find(Of ComboBox)(f, "cmbSiteSelection").SelectedIndex = 1
+                                     App.Type(App.Find(Of Control)(f, "txtSite_1"), "0201")
+                                     App.Find(Of ComboBox)(f, "cmbReportOptions").SelectedIndex = 1
+                                 End Sub)
+                If Not rightPasswords Then keptOnWrongPasswords = TableLines("ISSUE").Any(Function(l) l.StartsWith("0010127" & issue))
+            Next
         Finally
             App.DialogHandler = Nothing
         End Try
-        Assert.DoesNotContain(TableLines("ISSUE"), Function(l) l.StartsWith("0010127" & issue))
+        Assert.Equal("True False", keptOnWrongPasswords & " " & TableLines("ISSUE").Any(Function(l) l.StartsWith("0010127" & issue)))
     End Sub
 
     <Fact>
