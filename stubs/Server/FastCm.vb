@@ -266,10 +266,11 @@ Namespace StandIns.Server
         ''' <summary>
         ''' The FY1200 year end of a warehouse: copies the from-year's warehouse parameters,
         ''' warehouse-site, stock-site and stock records into the to-year (stock starting with the
-        ''' from-year's quantity and value on hand), opens the to-year's FY control and, when asked,
-        ''' closes the from-year's. Returns the number of records written.
+        ''' from-year's quantity and value on hand, or with zero when zeroBalances; its last order and
+        ''' receipt vendor information cleared when initVendor), opens the to-year's FY control and,
+        ''' when asked, closes the from-year's. Returns the number of records written.
         ''' </summary>
-        Public Shared Function YearEnd(ByVal dist As String, ByVal wh As String, ByVal fromFY As String, ByVal toFY As String, ByVal closeFrom As Boolean) As Integer
+        Public Shared Function YearEnd(ByVal dist As String, ByVal wh As String, ByVal fromFY As String, ByVal toFY As String, ByVal closeFrom As Boolean, ByVal zeroBalances As Boolean, ByVal initVendor As Boolean) As Integer
             Dim written As Integer = 0
             Dim toYr As String = ServerText.Year4(toFY)
             For Each name As String In New String() {"STORES_SYSTEM", "WHOUSE_SITE", "STOCK_SITE", "STOCK", "FY_CONTROL"}
@@ -281,7 +282,7 @@ Namespace StandIns.Server
                     Rec.SetVal(n, "YrNo", If(yr.Length = 2, toYr.Substring(2), toYr))
                     If Rec.Str(o, "Year").Length > 0 Then Rec.SetVal(n, "Year", toYr.Substring(2))
                     If name = "STOCK" Then
-                        Dim qty As Double = OnHand(o)
+                        Dim qty As Double = If(zeroBalances, 0, OnHand(o))
                         Rec.SetVal(n, "InitInventory", qty)
                         Rec.SetVal(n, "InitAup", Rec.Dbl(o, "AvgUnitPrice"))
                         Rec.SetVal(n, "InitValue", Math.Round(qty * Rec.Dbl(o, "AvgUnitPrice"), 2))
@@ -289,6 +290,11 @@ Namespace StandIns.Server
                             Rec.SetVal(n, f, 0)
                         Next
                         Rec.SetItem(n, "PriorFyNetIssues", 0, Rec.Dbl(o, "Issued") - Rec.Dbl(o, "Credits"))
+                        If initVendor Then
+                            For Each f As String In New String() {"LastPoNo", "LastVendor", "LastOrderDate", "LastOrderPrice", "LastRecDate", "LastRecPrice"}
+                                Rec.SetVal(n, f, Nothing)
+                            Next
+                        End If
                     End If
                     If name = "FY_CONTROL" Then
                         Rec.SetVal(n, "Status", "O")

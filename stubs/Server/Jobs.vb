@@ -46,7 +46,8 @@ Namespace StandIns.Server
                     Dim fromFY As String = ServerText.Cut(m, 12, 4), toFY As String = ServerText.Cut(m, 16, 4)
                     script.Add("FY1200 YEAR END  DISTRICT " & dist & "  WH " & wh & "  FROM FY " & fromFY & "  TO FY " & toFY)
                     If ServerText.Cut(m, 11, 1) = "Y" Then
-                        Dim n As Integer = FastCm.YearEnd(dist, wh, fromFY, toFY, False)
+                        ' Processing option (20): 1 stock balances start at zero; initialize last vendor (21).
+                        Dim n As Integer = FastCm.YearEnd(dist, wh, fromFY, toFY, False, ServerText.Cut(m, 20, 1) = "1", ServerText.Cut(m, 21, 1) = "Y")
                         script.Add("RECORDS GENERATED FOR FY " & toFY & ": " & n)
                     End If
                 Case Else

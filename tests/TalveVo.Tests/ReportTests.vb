@@ -173,11 +173,15 @@ Public Class ReportTests
                                  App.Type(App.Find(Of Control)(f, "txtFY1"), "27")
                                  App.Type(App.Find(Of Control)(f, "txtFY2"), "28")
                                  App.Find(Of CheckBox)(f, "chkGenerateNewFYRecord").Checked = True
+                                 App.Find(Of ComboBox)(f, "cmbProcessStockBalances").SelectedIndex = 0
+                                 App.Find(Of CheckBox)(f, "chkInitVendorInfo").Checked = True
                              End Sub)
         Finally
             App.DialogHandler = Nothing
         End Try
-        Assert.Contains(TableLines("STOCK"), Function(l) l.StartsWith("0010228000201"))
+        ' Option 1 starts 2028 with nothing on hand; the last vendor is cleared.
+        Dim line As String = TableLines("STOCK").First(Function(l) l.StartsWith("0010228000201"))
+        Assert.Equal("00000000000+|      ", line.Substring(281, 12) & "|" & line.Substring(599, 6))
     End Sub
 
 #End Region
