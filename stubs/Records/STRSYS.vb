@@ -391,7 +391,7 @@ Namespace TELTANORSystem.Databases.STRSYS
         Public IsNo As String
         Public LineNo As String
         Public SkNo As String
-        Public SiteNo As Integer
+        Public SiteNo As String
         Public Acctclass As String
         Public Qty As Double
         Public FillAmt As Double
@@ -407,7 +407,7 @@ Namespace TELTANORSystem.Databases.STRSYS
         Public TimeStamp As Integer
 
         Private Shared ReadOnly _layout As New TELTANORSystem.Databases.RecordLayout(GetType(PL_ITEM), _
-            "DiNo:N3 WhNo:N2 YrNo:N2 No:N6 IsNo:N6 LineNo:N4 SkNo:N6 SiteNo:I4 Acctclass:S40 Qty:D9.2 FillAmt:D9.2 CancAmt:D9.2 BissAmt:D9.2 Cost:D9.2 DateFilled:T8 TimeFilled:I8 DatePrnPl:T8 DatePrnDs:T8 DsMsg:S60 DateAdded:T8 TimeStamp:I8")
+            "DiNo:N3 WhNo:N2 YrNo:N2 No:N6 IsNo:N6 LineNo:N4 SkNo:N6 SiteNo:N4 Acctclass:S40 Qty:D9.2 FillAmt:D9.2 CancAmt:D9.2 BissAmt:D9.2 Cost:D9.2 DateFilled:T8 TimeFilled:I8 DatePrnPl:T8 DatePrnDs:T8 DsMsg:S60 DateAdded:T8 TimeStamp:I8")
 
         ''' <summary>An empty record, its array fields at full length.</summary>
         Public Sub New(ByVal serverDataType As String)

@@ -184,7 +184,7 @@ Namespace StandIns.Server
                 Dim p As New STRSYS.PL_ITEM(Rec.FileDataType)
                 p.DiNo = Part2.K(dist, 3) : p.WhNo = Part2.K(wh, 2) : p.YrNo = Part2.Yr2(fy) : p.No = pl
                 p.IsNo = Part2.K(item.IsNo, 6) : p.LineNo = Part2.K(item.LineNo, 4) : p.SkNo = Part2.K(item.SkNo, 6)
-                p.SiteNo = ServerText.ToInt(item.SiteNo) : p.Acctclass = item.Acctclass
+                p.SiteNo = Part2.K(item.SiteNo, 4) : p.Acctclass = item.Acctclass
                 p.Qty = FastIss.NetIssued(item)
                 If fillNow Then
                     p.FillAmt = p.Qty : p.Cost = Math.Round(p.Qty * item.UnitPrice, 2) : p.DateFilled = Date.Today : p.TimeFilled = Part2.NowTime()

@@ -190,9 +190,9 @@ Public Class CreditTests
                                            Dim shown As String = Status(frm)
                                            frm.Close()
                                            Dim row As DataGridViewRow = SearchPickList(no).Rows(0)
-                                           Return String.Join("|", shown, Trim(row.Cells(9).Value), Trim(row.Cells(10).Value), Trim(row.Cells(11).Value), SearchBackIssues(no).Rows.Count)
+                                           Return String.Join("|", shown, Trim(row.Cells(7).Value), Trim(row.Cells(9).Value), Trim(row.Cells(10).Value), Trim(row.Cells(11).Value), SearchBackIssues(no).Rows.Count)
                                        End Function)
-        Assert.Equal("The picklist item has been modified successfully|2.00|1.00|1.00|1", result)
+        Assert.Equal("The picklist item has been modified successfully|0201|2.00|1.00|1.00|1", result)
     End Sub
 
     <Fact>
