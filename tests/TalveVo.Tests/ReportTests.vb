@@ -92,8 +92,18 @@ Public Class ReportTests
     <Fact>
     Public Sub GeneratePickListPutsTheIssueOnThePickList()
         Dim issue As String = AddIssue("TF PL0100", 1, 0, "N")
-        GeneratePickList("700001", issue)
-        Assert.Contains(TableLines("PL_ITEM"), Function(l) l.StartsWith("0010127700001" & issue))
+        Submit("PL0100", Sub(f)
+                             App.Type(App.Find(Of Control)(f, "txtPickListNumber"), "700001")
+                             App.Type(App.Find(Of Control)(f, "txtIssueNumberFrom"), issue)
+                             App.Type(App.Find(Of Control)(f, "txtIssueNumberTo"), issue)
+                             App.Find(Of ComboBox)(f, "cmbSCSelection").SelectedIndex = 1
+                             App.Type(App.Find(Of Control)(f, "txtSC_1"), "02")
+                             App.Find(Of ComboBox)(f, "cmbSiteSelection").SelectedIndex = 1
+                             App.Type(App.Find(Of Control)(f, "txtSite_1"), "0201")
+                             App.Find(Of CheckBox)(f, "chkFillImmediately").Checked = True
+                         End Sub)
+        Dim line As String = TableLines("PL_ITEM").First(Function(l) l.StartsWith("0010127700001" & issue))
+        Assert.Equal("00000000100+", line.Substring(85, 12))
     End Sub
 
     <Fact>
@@ -111,6 +121,8 @@ Public Class ReportTests
         Submit("BI1200", Sub(f)
                              App.Type(App.Find(Of Control)(f, "txtIssueNoFrom"), issue)
                              App.Type(App.Find(Of Control)(f, "txtIssueNoTo"), issue)
+                             App.Find(Of ComboBox)(f, "cmbSiteSelection").SelectedIndex = 1
+                             App.Type(App.Find(Of Control)(f, "txtSite_1"), "0201")
                              App.Find(Of ComboBox)(f, "cmbReportOptions").SelectedIndex = 1
                          End Sub)
         Dim line As String = TableLines("BACK_ISSUE").First(Function(l) l.StartsWith("0127" & issue))
@@ -120,25 +132,31 @@ Public Class ReportTests
     <Fact>
     Public Sub GlobalDeleteRemovesThePendingIssue()
         Dim issue As String = AddIssue("TF IA1100", 1, 0, "P")
+        Dim rightPasswords As Boolean, keptOnWrongPasswords As Boolean
         App.DialogHandler = Function(d)
                                 If d.Name <> "frmIA1200Login" Then Return False
                                 For i As Integer = 1 To 3
-                                    App.Find(Of Control)(d, "txtPass_" & i).Text = "SECRET"
+                                    App.Find(Of Control)(d, "txtPass_" & i).Text = If(rightPasswords, "LEVEL" & i, "WRONG")
                                 Next
                                 App.Find(Of Button)(d, "btnOK").PerformClick()
                                 Return True
                             End Function
         Try
-            Submit("IA1100", Sub(f)
-                                 App.Type(App.Find(Of Control)(f, "txtIssueNoFrom"), issue)
-                                 App.Type(App.Find(Of Control)(f, "txtIssueNoTo"), issue)
-                                 App.Find(Of CheckBox)(f, "chkPending_1").Checked = True
-                                 App.Find(Of ComboBox)(f, "cmbReportOptions").SelectedIndex = 1
-                             End Sub)
+            For Each rightPasswords In New Boolean() {False, True}
+                Submit("IA1100", Sub(f)
+                                     App.Type(App.Find(Of Control)(f, "txtIssueNoFrom"), issue)
+                                     App.Type(App.Find(Of Control)(f, "txtIssueNoTo"), issue)
+                                     App.Find(Of CheckBox)(f, "chkPending_1").Checked = True
+                                     App.Find(Of ComboBox)(f, "cmbSiteSelection").SelectedIndex = 1
+                                     App.Type(App.Find(Of Control)(f, "txtSite_1"), "0201")
+                                     App.Find(Of ComboBox)(f, "cmbReportOptions").SelectedIndex = 1
+                                 End Sub)
+                If Not rightPasswords Then keptOnWrongPasswords = TableLines("ISSUE").Any(Function(l) l.StartsWith("0010127" & issue))
+            Next
         Finally
             App.DialogHandler = Nothing
         End Try
-        Assert.DoesNotContain(TableLines("ISSUE"), Function(l) l.StartsWith("0010127" & issue))
+        Assert.Equal("True False", keptOnWrongPasswords & " " & TableLines("ISSUE").Any(Function(l) l.StartsWith("0010127" & issue)))
     End Sub
 
     <Fact>
@@ -155,11 +173,15 @@ Public Class ReportTests
                                  App.Type(App.Find(Of Control)(f, "txtFY1"), "27")
                                  App.Type(App.Find(Of Control)(f, "txtFY2"), "28")
                                  App.Find(Of CheckBox)(f, "chkGenerateNewFYRecord").Checked = True
+                                 App.Find(Of ComboBox)(f, "cmbProcessStockBalances").SelectedIndex = 0
+                                 App.Find(Of CheckBox)(f, "chkInitVendorInfo").Checked = True
                              End Sub)
         Finally
             App.DialogHandler = Nothing
         End Try
-        Assert.Contains(TableLines("STOCK"), Function(l) l.StartsWith("0010228000201"))
+        ' Option 1 starts 2028 with nothing on hand; the last vendor is cleared.
+        Dim line As String = TableLines("STOCK").First(Function(l) l.StartsWith("0010228000201"))
+        Assert.Equal("00000000000+|      ", line.Substring(281, 12) & "|" & line.Substring(599, 6))
     End Sub
 
 #End Region
