@@ -270,6 +270,14 @@ Namespace TELTANORSystem.GUI.Controls
             _pseudoMode = Not _pseudoMode
             Text = String.Empty
         End Sub
+
+        ''' <summary>F7 switches a box that allows pseudo codes between account and pseudo-code entry.</summary>
+        Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+            MyBase.OnKeyDown(e)
+            If e.Handled OrElse e.KeyData <> Keys.F7 OrElse Not AllowPseudo Then Return
+            ToggleAccountMode()
+            e.Handled = True
+        End Sub
 #End Region
 
 #Region "Entry"
