@@ -8,15 +8,46 @@ Namespace TELTANORSystem.TELTANORNetBase
     ''' <summary>Shows the lines of an instant printout in a window from which they can be printed.</summary>
     Public Class InstaprintViewer
 
-        ''' <summary>Shows the lines (fixed-pitch) in a print preview window.</summary>
+        ''' <summary>
+        ''' Shows the lines (fixed-pitch) in a window the user reads; where a printer is installed, its
+        ''' Print button prints them.
+        ''' </summary>
         Public Shared Sub DisplayInstaprint(ByVal lines As String())
             If lines Is Nothing Then Exit Sub
-            Dim doc As New InstaprintDocument(lines)
-            Using dlg As New PrintPreviewDialog()
-                dlg.Document = doc
+            Using dlg As New Form()
                 dlg.Text = "Instaprint"
                 dlg.Width = 900
                 dlg.Height = 700
+                Dim txtLines As New TextBox()
+                txtLines.Multiline = True
+                txtLines.ReadOnly = True
+                txtLines.WordWrap = False
+                txtLines.ScrollBars = ScrollBars.Both
+                txtLines.Font = New Font(FontFamily.GenericMonospace, 9)
+                txtLines.Dock = DockStyle.Fill
+                txtLines.Text = String.Join(Environment.NewLine, lines)
+                Dim pnlButtons As New FlowLayoutPanel()
+                pnlButtons.FlowDirection = FlowDirection.RightToLeft
+                pnlButtons.Dock = DockStyle.Bottom
+                pnlButtons.AutoSize = True
+                Dim btnClose As New Button()
+                btnClose.Text = "Close"
+                btnClose.DialogResult = DialogResult.Cancel
+                Dim btnPrint As New Button()
+                btnPrint.Text = "Print"
+                btnPrint.Visible = PrinterSettings.InstalledPrinters.Count > 0
+                AddHandler btnPrint.Click, Sub(sender As Object, e As EventArgs)
+                                               Using doc As New InstaprintDocument(lines), pd As New PrintDialog()
+                                                   pd.Document = doc
+                                                   If pd.ShowDialog(dlg) = DialogResult.OK Then doc.Print()
+                                               End Using
+                                           End Sub
+                pnlButtons.Controls.Add(btnClose)
+                pnlButtons.Controls.Add(btnPrint)
+                dlg.Controls.Add(txtLines)
+                dlg.Controls.Add(pnlButtons)
+                dlg.CancelButton = btnClose
+                dlg.ActiveControl = btnClose
                 dlg.ShowDialog()
             End Using
         End Sub
