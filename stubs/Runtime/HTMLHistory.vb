@@ -126,7 +126,10 @@ Namespace TELTANORSystem.TELTANORNetBase
             _Cache = If(cache, New HTMLPageCache)
         End Sub
 
-        ''' <summary>When True, the next AddToStack keeps the displayed index (the flag then drops).</summary>
+        ''' <summary>
+        ''' Set by the browser on a move that adds no page (first/previous/next/last, close): the move has
+        ''' set the displayed index itself. The next page added is displayed all the same (the flag drops).
+        ''' </summary>
         Public Property DontResetDisplayIndex As Boolean = False
 
         Public ReadOnly Property PageCount() As Integer
@@ -158,11 +161,8 @@ Namespace TELTANORSystem.TELTANORNetBase
                 _Order.Add(page.ID)
                 idx = _Order.Count - 1
             End If
-            If DontResetDisplayIndex Then
-                DontResetDisplayIndex = False
-            Else
-                _DisplayIndex = idx
-            End If
+            DontResetDisplayIndex = False
+            _DisplayIndex = idx
             RaiseEvent PageAddedToHistory(Me, page)
             RaiseEvent HistoryChanged(Me, EventArgs.Empty)
             Return page
