@@ -59,7 +59,6 @@ Partial Public Class frmIssuesInfo
                 If __CopyItemsSelected(ix) Then
 
                     iQty = ii.NetQtyIssued
-                    e = ii.TotalCost
                     biQty = ii.QtyBackIssued
 
                     With grdSearchResults
@@ -73,12 +72,12 @@ Partial Public Class frmIssuesInfo
                         item.SkNo = ii.SkNo
                         ' The stock record is fetched again for every copied line, and it replaces
                         ' the source record's TheStockRecord. Unit price, description and AUP
-                        ' therefore come from current stock, while TotalCost is carried over from
-                        ' the earlier issue.
+                        ' therefore come from current stock, and TotalCost is the copied quantity
+                        ' at that unit price.
                         ii.TheStockRecord = MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, ii.WhNo, ii.YrNo, ii.SkNo))
                         item.TheStockRecord = ii.TheStockRecord
                         item.UnitPrice = ii.TheStockRecord.CUP
-                        item.TotalCost = e
+                        item.TotalCost = Math.Round(iQty * ii.TheStockRecord.CUP, 2)
                         item.StockLongDescription = ii.TheStockRecord.Description
                         item.StockAUP = ii.TheStockRecord.AUP
                         item.QtyBackIssued = biQty

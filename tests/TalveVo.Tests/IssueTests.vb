@@ -152,18 +152,23 @@ Public Class IssueTests
         Dim source As String = App.Run(Function() AddIssue("101", "3"))
         OnDialog(Of TalveVo.frmCopyIssue)(Sub(d)
                                               App.Type(App.Find(Of Control)(d, "txtCopyIssueNum"), source)
+                                              App.Find(Of ComboBox)(d, "cboItems").SelectedValue = "S"
                                               App.Click(d, "tsbProcess")
+                                              App.Find(Of TELTANORGridNET)(d, "grdMain").Item(5, 0).Value = "2"
                                               App.Click(d, "tsbSave")
                                           End Sub)
         Try
             Dim copy As String() = App.Run(Function()
                                                App.OpenTask("ISUPDT")
                                                App.Click(App.Main, "tsbCopy")
-                                               Dim no As String = Save(App.OpenForm(Of TalveVo.frmIssuesInfo)())
+                                               Dim f As TalveVo.frmIssuesInfo = App.OpenForm(Of TalveVo.frmIssuesInfo)()
+                                               ' The copied line costs the changed quantity at the unit price.
+                                               Dim cost As String() = {Cell(f, 0, "colTotalCost"), Format(Math.Round(2 * CDbl(Cell(f, 0, "colIssueUnitPrice")), 2), "#,##0.00")}
+                                               Dim no As String = Save(f)
                                                Dim ctrl As TalveVo.ucIssuesSearch = Search(no)
-                                               Return New String() {CStr(no <> source AndAlso no <> ""), Cell(ctrl, 0, "colSkNo"), Cell(ctrl, 0, "colQtyIssued")}
+                                               Return New String() {CStr(no <> source AndAlso no <> ""), Cell(ctrl, 0, "colSkNo"), Cell(ctrl, 0, "colQtyIssued"), cost(0), cost(1)}
                                            End Function)
-            Assert.Equal({"True", "000101", "3.00"}, copy)
+            Assert.Equal({"True", "000101", "2.00", copy(4)}, copy.Take(4))
         Finally
             EndDialogs()
         End Try
