@@ -878,13 +878,16 @@ Public Class ucIssueApprovalSearch
                                     .SetCellValue(Ctr + 10, CurrentRowNo, approveString)
                                 End If
                                 ' Replacing the cell drops its ReadOnly setting, so the next line
-                                ' sets it again.
+                                ' sets it again. Mono inserts the new cell instead of replacing
+                                ' it, so there the old cell, pushed one to the right, is removed.
                                 .Rows(CurrentRowNo).Cells(Ctr + 4) = New DataGridViewTextBoxCell
+                                If .Rows(CurrentRowNo).Cells.Count > .ColumnCount Then .Rows(CurrentRowNo).Cells.RemoveAt(Ctr + 5)
                                 .Rows(CurrentRowNo).Cells(Ctr + 4).ReadOnly = True
                                 .Rows(CurrentRowNo).Cells(Ctr + 4).Value = "Approved"
                                 .Rows(CurrentRowNo).Cells(Ctr + 4).ToolTipText = "Approved by: " & approveString
                             Else
                                 .Rows(CurrentRowNo).Cells(Ctr + 4) = New DataGridViewTextBoxCell
+                                If .Rows(CurrentRowNo).Cells.Count > .ColumnCount Then .Rows(CurrentRowNo).Cells.RemoveAt(Ctr + 5)
                                 .Rows(CurrentRowNo).Cells(Ctr + 4).ReadOnly = True
                                 .Rows(CurrentRowNo).Cells(Ctr + 4).Value = "NR"
                                 .Rows(CurrentRowNo).Cells(Ctr + 4).ToolTipText = "Approval not required"

@@ -120,9 +120,9 @@ Public Class CreditTests
                                            grid.Rows(RowOf(grid, no)).Cells(4).Value = True
                                            SaveApprovals("LEVEL1")
                                            Dim row As DataGridViewRow = SearchApprovals().Rows(RowOf(grid, no))
-                                           Return String.Join("|", row.Cells(4).Value, row.Cells(5).Value, row.Cells(6).Value)
+                                           Return String.Join("|", row.Cells(4).Value, row.Cells(5).Value, row.Cells(6).Value, Trim(CStr(row.Cells(7).Value)))
                                        End Function)
-        Assert.Equal("Approved|False|NR", result)
+        Assert.Equal("Approved|False|NR|CREDIT TESTS", result)
     End Sub
 
     <Fact>
