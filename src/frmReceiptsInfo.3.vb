@@ -374,10 +374,11 @@ Partial Public Class frmReceiptsInfo
                 orderHeader.ItemRecords = GetOrderItemRecords(_MySocketProxy, parms)
                 Dim orderItemRecord As STORES_ORDR_ITEMRecord = Nothing
                 If orderHeader IsNot Nothing Then
-                    ' A new item record for the same line, wrapped in an empty receipt record,
-                    ' becomes the result passed to the post-save action.
+                    ' A new item record for the same line (in InstaOrder mode, for the next
+                    ' line), wrapped in an empty receipt record, becomes the result passed to the
+                    ' post-save action.
                     orderItemRecord = GenerateNewOrderItem(orderHeader, Nothing, InstaOrderMode)
-                    orderItemRecord.LineNo = CurrOrderItemRecord.LineNo
+                    If Not InstaOrderMode Then orderItemRecord.LineNo = CurrOrderItemRecord.LineNo
                     newReceiptRecord.TheOrderItemRecord = orderItemRecord
                 End If
                 queryResult.UpdatedOrAddedOrDeletedRecord = newReceiptRecord

@@ -237,6 +237,11 @@ Public Class OrderTests
                                                     App.Type(App.Find(Of TextBox)(r, "txtQtyRcvd"), "2")
                                                     App.Type(App.Find(Of TextBox)(r, "txtUnitPrice"), "24")
                                                     App.Click(r, "tsbSaveAndStay")
+                                                    ' A second line goes on the same order as its next line.
+                                                    App.Type(App.Find(Of TextBox)(r, "txtStockNo"), "104")
+                                                    App.Type(App.Find(Of TextBox)(r, "txtQtyRcvd"), "1")
+                                                    App.Type(App.Find(Of TextBox)(r, "txtUnitPrice"), "2")
+                                                    App.Click(r, "tsbSaveAndStay")
                                                     Dim s As String = App.AllMessages() & " | " & r.GetStatus()
                                                     r.Close()
                                                     Return s
@@ -244,7 +249,7 @@ Public Class OrderTests
         Dim m As Text.RegularExpressions.Match = Regex.Match(msg, "Order No (\d+) has been added")
         Assert.True(m.Success, msg)
         Assert.Contains("added successfully", msg.Substring(msg.LastIndexOf("|")))
-        Assert.Equal(m.Groups(1).Value & " 0001 000103 2.00 0.00 2.00 0.00 0.00", SearchOrder(m.Groups(1).Value))
+        Assert.Equal(m.Groups(1).Value & " 0001 000103 2.00 0.00 2.00 0.00 0.00 / " & m.Groups(1).Value & " 0002 000104 1.00 0.00 1.00 0.00 0.00", SearchOrder(m.Groups(1).Value))
         Assert.Equal(before(0) + 24, Stock("000103")(0))
     End Sub
 
