@@ -76,13 +76,14 @@ Partial Public Class frmAddReceiptsBatch
                         .DiNo = CurrOrderRecord.DiNo
                         .FY = CurrOrderRecord.YrNo
                         ' The count comes from the submitted parameters, not from the broker
-                        ' results.
-                        .NoOfReceipts = AddParms.Count
+                        ' results; the empty slots that skipped lines leave are not counted.
+                        .NoOfReceipts = AddParms.Items.Count(Function(it) it IsNot Nothing)
                         .PONo = CType(CurrOrderRecord.Value, STRSYS.STORES_ORDER).PoNo
 
                         Dim rcptRcd As MasterfileBroker.ReceiptRecordForPurchasing
 
                         For Each currResultItem As MasterfileBroker.ReceiptBatchAddParms In AddParms.Items
+                            If currResultItem Is Nothing Then Continue For
                             rcptRcd = New MasterfileBroker.ReceiptRecordForPurchasing
 
                             With rcptRcd

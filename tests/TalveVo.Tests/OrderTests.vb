@@ -254,12 +254,13 @@ Public Class OrderTests
     End Sub
 
     <Fact>
-    Public Sub BatchReceiptsReceiveEveryLineOfAnOrder()
+    Public Sub BatchReceiptsReceiveEveryLineOfAnOrderButASkippedOne()
         Dim no As String = AddOrder("BATCH RECEIPT TEST", "104", "3", "2.00")
         OnOrderSearch(no, Function(ctrl)
                               App.Click(App.Main, "tsbExtend")
                               Dim f As frmOrdersInfo = App.OpenForm(Of frmOrdersInfo)()
                               AddLine(f, "103", "1", "24.00")
+                              AddLine(f, "102", "2", "3.00")
                               App.Click(f, "tsbSaveAndStay")
                               f.Close()
                               Return True
@@ -271,12 +272,14 @@ Public Class OrderTests
                                                     App.Click(App.Main, "tsbAddBatch")
                                                     Dim b As frmAddReceiptsBatch = App.OpenForm(Of frmAddReceiptsBatch)()
                                                     App.Click(b, "tsmReceiveAll")
+                                                    ' Line 3 is skipped.
+                                                    App.Find(Of DataGridView)(b, "grdOrderItems").Item(11, 2).Value = True
                                                     App.Click(b, "tsbSaveAndStay")
                                                     Return App.AllMessages()
                                                 End Function)
         App.DialogHandler = Nothing
         Assert.Contains("The Receipt records were added successfully.", msg)
-        Assert.Equal(no & " 0001 000104 3.00 0.00 3.00 0.00 0.00 / " & no & " 0002 000103 1.00 0.00 1.00 0.00 0.00", SearchOrder(no))
+        Assert.Equal(no & " 0001 000104 3.00 0.00 3.00 0.00 0.00 / " & no & " 0002 000103 1.00 0.00 1.00 0.00 0.00 / " & no & " 0003 000102 2.00 0.00 0.00 2.00 0.00", SearchOrder(no))
     End Sub
 
     <Fact>
