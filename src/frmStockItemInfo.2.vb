@@ -242,6 +242,9 @@ Partial Public Class frmStockItemInfo
         End If
 
         PeformStartupChores()
+        ' Filling the combo boxes fires their change handlers (frmStockItemInfo.8.vb); start-up
+        ' leaves the screen unchanged.
+        ClearDirtyFlag()
 
     End Sub
 

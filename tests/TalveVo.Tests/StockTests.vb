@@ -77,12 +77,15 @@ Public Class StockTests
         Dim row As String = App.Run(Function()
                                         App.Click(AddStockItem("000903", "TEST FOLDER", "0", "1"), "tsbSaveAndReturn")
                                         SearchStock("000903")
+                                        App.ClearMessages()
                                         App.Click(App.Main, "tsbChange")
                                         Dim f As TalveVo.frmStockItemInfo = App.OpenForm(Of TalveVo.frmStockItemInfo)()
+                                        App.Click(f, "tsbChange")
                                         App.Type(App.Find(Of Control)(f, "txtDescription"), "TEST FOLDER RED")
                                         App.Click(f, "tsbSaveAndReturn")
-                                        Return Rows(Grid(SearchStock("000903"))).Single()
+                                        Return App.AllMessages() & "|" & Rows(Grid(SearchStock("000903"))).Single()
                                     End Function)
+        Assert.StartsWith("|", row)
         Assert.Contains(",000903,TEST FOLDER RED,", row)
     End Sub
 
