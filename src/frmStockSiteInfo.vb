@@ -192,7 +192,10 @@ Public Class frmStockSiteInfo
         commitOperation = IIf(Mode = DATA_FORM_MODE.DATA_ADD, MasterfileBroker.MasterfileCommitOperation.Add, MasterfileBroker.MasterfileCommitOperation.Change)
         Dim addChangeDeleteParms As New MasterfileBroker.MasterfileAddChangeDeleteRequestParms(Me.CurrClonedMasterfileRecord)
         Dim addChangeDeleteRetVal As MasterfileBroker.MasterfileAddChangeDeleteResult = MasterfileBroker.AddChangeDeleteMasterfileRecord(EntryPoint._MySocketProxy, addChangeDeleteParms, New MasterfileBroker.STOCK_SITERecord, commitOperation)
-        Return TakePostAddChangeDeleteAction(Me, commitOperation, addChangeDeleteRetVal)
+        If Not TakePostAddChangeDeleteAction(Me, commitOperation, addChangeDeleteRetVal) Then Return False
+        ' An added record is announced, so an open stock lookup refreshes.
+        If commitOperation = MasterfileBroker.MasterfileCommitOperation.Add Then EntryPoint._mainForm.OnAddDeleteStockSiteRecord(Me, EventArgs.Empty, CurrMFRecord)
+        Return True
     End Function
 
     Public Overrides Function DeleteData() As Boolean
@@ -203,7 +206,9 @@ Public Class frmStockSiteInfo
         Dim commitOperation As MasterfileBroker.MasterfileCommitOperation = MasterfileBroker.MasterfileCommitOperation.Delete
         Dim addChangeDeleteParms As New MasterfileBroker.MasterfileAddChangeDeleteRequestParms(Me.CurrClonedMasterfileRecord)
         Dim addChangeDeleteRetVal As MasterfileBroker.MasterfileAddChangeDeleteResult = MasterfileBroker.AddChangeDeleteMasterfileRecord(EntryPoint._MySocketProxy, addChangeDeleteParms, New MasterfileBroker.STOCK_SITERecord, commitOperation)
-        Return TakePostAddChangeDeleteAction(Me, commitOperation, addChangeDeleteRetVal)
+        If Not TakePostAddChangeDeleteAction(Me, commitOperation, addChangeDeleteRetVal) Then Return False
+        EntryPoint._mainForm.OnAddDeleteStockSiteRecord(Me, EventArgs.Empty, CurrMFRecord)
+        Return True
     End Function
 
     Public Overrides Sub GetData()
