@@ -49,7 +49,7 @@ Partial Public Class dlgStockLookup
                 'Common form loading chores
                 Try
                     Dim sForm As Form = Me
-                    SaveCustomSettings.LoadFormSettings(sForm, 759, 929, "")
+                    SaveCustomSettings.LoadFormSettings(sForm, 1160, 929, "")
                     tsbClearScreen.Enabled = True
                     tsbGridOutput.Enabled = True
                     tspExpandCollapse.Visible = True
