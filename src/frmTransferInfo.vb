@@ -42,6 +42,15 @@ Public Class frmTransferInfo
             Me.tsmTrackStock.Visible = True
             Me.tsbInspectStock.Visible = True
             Me.tsbTrackStock.Visible = True
+            ' The quantity takes two decimals when __IsQDBI is set, whole numbers otherwise, as
+            ' the issue screen's quantities do.
+            If __IsQDBI Then
+                txtQty.ContentSpec = TELTANORTextSpec.TDouble
+                txtQty.MoneyPrecision = 2
+            Else
+                txtQty.ContentSpec = TELTANORTextSpec.TNumeric
+                txtQty.MoneyPrecision = 0
+            End If
         Catch ex As Exception
         End Try
     End Sub

@@ -370,7 +370,7 @@ Public Class StockTests
                                       Dim f As TalveVo.frmTransferInfo = App.OpenForm(Of TalveVo.frmTransferInfo)()
                                       App.Type(App.Find(Of Control)(f, "txtStockNo"), "000912")
                                       App.Type(App.Find(Of Control)(f, "txtXferWH"), "02")
-                                      App.Type(App.Find(Of Control)(f, "txtQty"), "4")
+                                      App.Type(App.Find(Of Control)(f, "txtQty"), "2.5")
                                       App.Type(App.Find(Of Control)(f, "txtAdjDescription_1"), "TO MAINTENANCE")
                                       App.Click(f, "tsbSaveAndStay")
                                       Dim said As String = f.GetStatus()
@@ -388,8 +388,8 @@ Public Class StockTests
                                       Next
                                       Return said & " | " & String.Join(" | ", onHand) & " | " & listed
                                   End Function)
-        Assert.StartsWith("ADJUSTMENT record added successfully | Stock on Hand : 4.00 | Stock on Hand : 6.00 | 27,TF*,000912,TEST SCISSORS,-4,", r)
-        Assert.Contains(",01,02,-8.00,TO MAINTENANCE,", r)
+        Assert.StartsWith("ADJUSTMENT record added successfully | Stock on Hand : 2.50 | Stock on Hand : 7.50 | 27,TF*,000912,TEST SCISSORS,-2.5,", r)
+        Assert.Contains(",01,02,-5.00,TO MAINTENANCE,", r)
     End Sub
 
     <Fact>
