@@ -42,6 +42,12 @@ Partial Class frmWarehouseSiteInfo
         Me.lblRange_3 = New System.Windows.Forms.Label()
         Me.txtFrObject_3 = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
         Me.txtToObject_3 = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.cmbGLMode = New TELTANORSystem.GUI.Controls.TELTANORComboBox()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.chkLevel_1 = New TELTANORSystem.GUI.Controls.TELTANORCheckBox()
+        Me.chkLevel_2 = New TELTANORSystem.GUI.Controls.TELTANORCheckBox()
+        Me.chkLevel_3 = New TELTANORSystem.GUI.Controls.TELTANORCheckBox()
         Me.pnlAudit = New TELTANORSystem.GUI.Controls.TELTANORPanel()
         Me.lblLastChangedBy = New System.Windows.Forms.Label()
         Me.lblAddedBy = New System.Windows.Forms.Label()
@@ -75,12 +81,18 @@ Partial Class frmWarehouseSiteInfo
         Me.pnlSearchParms.Controls.Add(Me.lblRange_3)
         Me.pnlSearchParms.Controls.Add(Me.txtFrObject_3)
         Me.pnlSearchParms.Controls.Add(Me.txtToObject_3)
+        Me.pnlSearchParms.Controls.Add(Me.Label7)
+        Me.pnlSearchParms.Controls.Add(Me.cmbGLMode)
+        Me.pnlSearchParms.Controls.Add(Me.Label8)
+        Me.pnlSearchParms.Controls.Add(Me.chkLevel_1)
+        Me.pnlSearchParms.Controls.Add(Me.chkLevel_2)
+        Me.pnlSearchParms.Controls.Add(Me.chkLevel_3)
         Me.pnlSearchParms.Controls.Add(Me.pnlAudit)
         Me.pnlSearchParms.Curvature = 10
         Me.pnlSearchParms.Location = New System.Drawing.Point(31, 96)
         Me.pnlSearchParms.Name = "pnlSearchParms"
         Me.pnlSearchParms.Padding = New System.Windows.Forms.Padding(10)
-        Me.pnlSearchParms.Size = New System.Drawing.Size(557, 330)
+        Me.pnlSearchParms.Size = New System.Drawing.Size(557, 380)
         Me.pnlSearchParms.TabIndex = 1
         '
         'Label1
@@ -425,6 +437,79 @@ Partial Class frmWarehouseSiteInfo
         Me.txtToObject_3.Size = New System.Drawing.Size(75, 21)
         Me.txtToObject_3.TabIndex = 8
         '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.Location = New System.Drawing.Point(80, 240)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(63, 13)
+        Me.Label7.TabIndex = 32
+        Me.Label7.Text = "Post Mode :"
+        '
+        'cmbGLMode
+        '
+        Me.cmbGLMode.AssociateLabel = Nothing
+        Me.cmbGLMode.AssociateLabelAutoSize = False
+        Me.cmbGLMode.AssociateLabelHighlightOnFocus = False
+        Me.cmbGLMode.AssociateLabelPadding = 0
+        Me.cmbGLMode.AssociateLabelPosition = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORCaptionlabelPosition.TopLeft
+        Me.cmbGLMode.AssociateLabelText = Nothing
+        Me.cmbGLMode.BackColor = System.Drawing.Color.White
+        Me.cmbGLMode.BackColorOnUnEditable = System.Drawing.Color.LemonChiffon
+        Me.cmbGLMode.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbGLMode.Editable = True
+        Me.cmbGLMode.FormattingEnabled = True
+        Me.cmbGLMode.GrowOnGotFocus = False
+        Me.cmbGLMode.GrowToFit = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORControlGrowToFitSpecs.None
+        Me.cmbGLMode.HasAssociateLabel = False
+        Me.cmbGLMode.IsMasterFile = False
+        Me.cmbGLMode.Location = New System.Drawing.Point(147, 236)
+        Me.cmbGLMode.Name = "cmbGLMode"
+        Me.cmbGLMode.Size = New System.Drawing.Size(165, 21)
+        Me.cmbGLMode.TabIndex = 9
+        '
+        'Label8
+        '
+        Me.Label8.AutoSize = True
+        Me.Label8.Location = New System.Drawing.Point(20, 268)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(123, 13)
+        Me.Label8.TabIndex = 33
+        Me.Label8.Text = "Issue approval required :"
+        '
+        'chkLevel_1
+        '
+        Me.chkLevel_1.AutoSize = True
+        Me.chkLevel_1.Editable = True
+        Me.chkLevel_1.Location = New System.Drawing.Point(147, 266)
+        Me.chkLevel_1.Name = "chkLevel_1"
+        Me.chkLevel_1.Size = New System.Drawing.Size(61, 17)
+        Me.chkLevel_1.TabIndex = 10
+        Me.chkLevel_1.Text = "Level 1"
+        Me.chkLevel_1.UseVisualStyleBackColor = True
+        '
+        'chkLevel_2
+        '
+        Me.chkLevel_2.AutoSize = True
+        Me.chkLevel_2.Editable = True
+        Me.chkLevel_2.Location = New System.Drawing.Point(218, 266)
+        Me.chkLevel_2.Name = "chkLevel_2"
+        Me.chkLevel_2.Size = New System.Drawing.Size(61, 17)
+        Me.chkLevel_2.TabIndex = 11
+        Me.chkLevel_2.Text = "Level 2"
+        Me.chkLevel_2.UseVisualStyleBackColor = True
+        '
+        'chkLevel_3
+        '
+        Me.chkLevel_3.AutoSize = True
+        Me.chkLevel_3.Editable = True
+        Me.chkLevel_3.Location = New System.Drawing.Point(289, 266)
+        Me.chkLevel_3.Name = "chkLevel_3"
+        Me.chkLevel_3.Size = New System.Drawing.Size(61, 17)
+        Me.chkLevel_3.TabIndex = 12
+        Me.chkLevel_3.Text = "Level 3"
+        Me.chkLevel_3.UseVisualStyleBackColor = True
+        '
         'pnlAudit
         '
         Me.pnlAudit.BackColor = System.Drawing.Color.Silver
@@ -432,7 +517,7 @@ Partial Class frmWarehouseSiteInfo
         Me.pnlAudit.Controls.Add(Me.lblLastChangedBy)
         Me.pnlAudit.Controls.Add(Me.lblAddedBy)
         Me.pnlAudit.Curvature = 10
-        Me.pnlAudit.Location = New System.Drawing.Point(32, 250)
+        Me.pnlAudit.Location = New System.Drawing.Point(32, 300)
         Me.pnlAudit.Name = "pnlAudit"
         Me.pnlAudit.Padding = New System.Windows.Forms.Padding(10)
         Me.pnlAudit.Size = New System.Drawing.Size(494, 61)
@@ -462,7 +547,7 @@ Partial Class frmWarehouseSiteInfo
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(620, 440)
+        Me.ClientSize = New System.Drawing.Size(620, 490)
         Me.Controls.Add(Me.pnlSearchParms)
         Me.Name = "frmWarehouseSiteInfo"
         Me.Text = "Warehouse Site Maintenance"
@@ -496,6 +581,12 @@ Partial Class frmWarehouseSiteInfo
     Friend WithEvents lblRange_3 As System.Windows.Forms.Label
     Friend WithEvents txtFrObject_3 As TELTANORSystem.GUI.Controls.TELTANORTextBox
     Friend WithEvents txtToObject_3 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents cmbGLMode As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents chkLevel_1 As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents chkLevel_2 As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents chkLevel_3 As TELTANORSystem.GUI.Controls.TELTANORCheckBox
     Friend WithEvents pnlAudit As TELTANORSystem.GUI.Controls.TELTANORPanel
     Friend WithEvents lblLastChangedBy As System.Windows.Forms.Label
     Friend WithEvents lblAddedBy As System.Windows.Forms.Label

@@ -39,6 +39,12 @@ Public Class frmWarehouseSiteInfo
     End Sub
     Protected Overrides Sub PeformStartupChores()
         MyBase.PeformStartupChores()
+        ' The choice is made when a record is shown (DisplayData), so filling marks nothing changed.
+        With Me.cmbGLMode
+            .Clear()
+            .AddItem("E - Encumber issues first", "E")
+            .AddItem("X - Expend immediately", "X")
+        End With
     End Sub
 
 #End Region
@@ -84,6 +90,11 @@ Public Class frmWarehouseSiteInfo
                 FromObjectBox(i).Text = frText
                 ToObjectBox(i).Text = toText
             Next
+            ' A blank GL mode shows the first choice.
+            SelectItemByTag(cmbGLMode, Trim(a_rec.GlMode))
+            chkLevel_1.Checked = HPYesNoToBoolean(a_rec.Level1Flag, False)
+            chkLevel_2.Checked = HPYesNoToBoolean(a_rec.Level2Flag, False)
+            chkLevel_3.Checked = HPYesNoToBoolean(a_rec.Level3Flag, False)
 
             ShowWarehouseName()
             ShowSiteName()
@@ -240,6 +251,10 @@ Public Class frmWarehouseSiteInfo
                     .FrObject(i - 1) = Trim(FromObjectBox(i).Text)
                     .ToObject(i - 1) = Trim(ToObjectBox(i).Text)
                 Next
+                .GlMode = CStr(GetSelectedListItemTag(cmbGLMode))
+                .Level1Flag = CStr(IIf(chkLevel_1.Checked, "Y", "N"))
+                .Level2Flag = CStr(IIf(chkLevel_2.Checked, "Y", "N"))
+                .Level3Flag = CStr(IIf(chkLevel_3.Checked, "Y", "N"))
             End With
             ' The edited copy is assigned back so the change reaches the cloned record.
             CurrClonedMasterfileRecord.Value = RdStateRec
@@ -369,7 +384,8 @@ Public Class frmWarehouseSiteInfo
 
     Private Sub AnyField_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtWH.TextChanged, txtFY.TextChanged, txtSiteNo.TextChanged, _
         txtFrObject_1.TextChanged, txtFrObject_2.TextChanged, txtFrObject_3.TextChanged, _
-        txtToObject_1.TextChanged, txtToObject_2.TextChanged, txtToObject_3.TextChanged
+        txtToObject_1.TextChanged, txtToObject_2.TextChanged, txtToObject_3.TextChanged, _
+        cmbGLMode.SelectedIndexChanged, chkLevel_1.CheckedChanged, chkLevel_2.CheckedChanged, chkLevel_3.CheckedChanged
         IsDirty = If(Mode = DATA_FORM_MODE.DATA_INSPECT, False, TrackDataChange)
     End Sub
 

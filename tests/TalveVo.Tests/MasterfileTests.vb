@@ -124,8 +124,8 @@ Public Class MasterfileTests
 
     <Fact>
     Public Sub WarehouseSiteAddChangeDelete()
-        Dim s As String = AddChangeDelete(Of TalveVo.frmWarehouseSiteInfo)("WSUPDT", {"txtWarehouse", "02", "txtFY", "27", "txtFrom", "0001", "txtTo", "0001"}, 3, {"txtWH", "02", "txtFY", "27", "txtSiteNo", "1", "txtFrObject_1", "4100", "txtToObject_1", "4199"}, {"txtFrObject_2", "4300", "txtToObject_2", "4399"}, "WHOUSE_SITE", "00102270001")
-        Assert.Equal("added closed found ADMINISTRATION CENTER | change True saved closed grid ADMINISTRATION CENTER on file 4100    4300            4199    4399 found ADMINISTRATION CENTER | deleted closed grid 0 found 0" & Deleted & "WHOUSE_SITE record deleted successfully", s)
+        Dim s As String = AddChangeDelete(Of TalveVo.frmWarehouseSiteInfo)("WSUPDT", {"txtWarehouse", "02", "txtFY", "27", "txtFrom", "0001", "txtTo", "0001"}, 3, {"txtWH", "02", "txtFY", "27", "txtSiteNo", "1", "txtFrObject_1", "4100", "txtToObject_1", "4199"}, {"txtFrObject_2", "4300", "txtToObject_2", "4399", "cmbGLMode", "X - Expend immediately", "chkLevel_1", "Y"}, "WHOUSE_SITE", "00102270001")
+        Assert.Equal("added closed found ADMINISTRATION CENTER | change True saved closed grid ADMINISTRATION CENTER on file XYNN4100    4300            4199    4399 found ADMINISTRATION CENTER | deleted closed grid 0 found 0" & Deleted & "WHOUSE_SITE record deleted successfully", s)
     End Sub
 
     <Fact>
