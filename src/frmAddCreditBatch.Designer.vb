@@ -31,6 +31,7 @@ Partial Class frmAddCreditBatch
         Me.Label1 = New System.Windows.Forms.Label()
         Me.qdtCreditDate = New TELTANORSystem.GUI.Controls.TELTANORDateTimePicker()
         Me.chkCreditSC = New TELTANORSystem.GUI.Controls.TELTANORCheckBox()
+        Me.chkChargeRestocking = New TELTANORSystem.GUI.Controls.TELTANORCheckBox()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.txtCreditDescription_1 = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
         Me.txtCreditDescription_2 = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
@@ -64,6 +65,7 @@ Partial Class frmAddCreditBatch
         Me.pnlSearchParms.Controls.Add(Me.Label1)
         Me.pnlSearchParms.Controls.Add(Me.qdtCreditDate)
         Me.pnlSearchParms.Controls.Add(Me.chkCreditSC)
+        Me.pnlSearchParms.Controls.Add(Me.chkChargeRestocking)
         Me.pnlSearchParms.Controls.Add(Me.Label2)
         Me.pnlSearchParms.Controls.Add(Me.txtCreditDescription_1)
         Me.pnlSearchParms.Controls.Add(Me.txtCreditDescription_2)
@@ -168,6 +170,17 @@ Partial Class frmAddCreditBatch
         Me.chkCreditSC.TabIndex = 1
         Me.chkCreditSC.Text = "Credit surcharge"
         Me.chkCreditSC.UseVisualStyleBackColor = True
+        '
+        'chkChargeRestocking
+        '
+        Me.chkChargeRestocking.AutoSize = True
+        Me.chkChargeRestocking.Editable = True
+        Me.chkChargeRestocking.Location = New System.Drawing.Point(370, 70)
+        Me.chkChargeRestocking.Name = "chkChargeRestocking"
+        Me.chkChargeRestocking.Size = New System.Drawing.Size(135, 17)
+        Me.chkChargeRestocking.TabIndex = 1
+        Me.chkChargeRestocking.Text = "Charge restocking fees"
+        Me.chkChargeRestocking.UseVisualStyleBackColor = True
         '
         'Label2
         '
@@ -376,6 +389,7 @@ Partial Class frmAddCreditBatch
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents qdtCreditDate As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker
     Friend WithEvents chkCreditSC As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents chkChargeRestocking As TELTANORSystem.GUI.Controls.TELTANORCheckBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents txtCreditDescription_1 As TELTANORSystem.GUI.Controls.TELTANORTextBox
     Friend WithEvents txtCreditDescription_2 As TELTANORSystem.GUI.Controls.TELTANORTextBox

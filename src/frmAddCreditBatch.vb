@@ -111,6 +111,8 @@ Public Class frmAddCreditBatch
     ''' </summary>
     Public Overrides Sub DisplayData()
         MyBase.DisplayData()
+        ' As on the single credit screen, restocking is charged unless the user unticks it.
+        chkChargeRestocking.Checked = UserSecurityManager.USERSEC_CRUPDT.RestockingFee
 
         grdCreditItems.Rows.Clear()
         CurrIssueRecord = Nothing
@@ -266,7 +268,10 @@ Public Class frmAddCreditBatch
         Dim saved As Boolean = TakePostAddChangeDeleteAction(Me, MasterfileBroker.MasterfileCommitOperation.Add, result)
         If result IsNot Nothing AndAlso result.IsSuccessful Then
             ClearDirtyFlag()
+            ' DisplayData clears the status line, so the confirmation is shown again after it.
+            Dim said As String = GetStatus()
             If Not IsDisposed Then DisplayData()
+            DisplayStatus(said)
         End If
         Return saved
     End Function
@@ -290,7 +295,8 @@ Public Class frmAddCreditBatch
 
     ''' <summary>
     ''' One new credit (frmCreditsInfo.GenerateNewCreditItem) per line with a quantity to credit,
-    ''' all with the date, surcharge choice and description of the screen.
+    ''' all with the date, surcharge and restocking choices and description of the screen; a
+    ''' charged line carries its restocking fee as the single credit screen gets it.
     ''' </summary>
     Private Function BuildCreditRecords() As MasterfileBroker.CREDITRecord()
         Dim credits As New List(Of MasterfileBroker.CREDITRecord)
@@ -308,13 +314,25 @@ Public Class frmAddCreditBatch
                 .QtyOrdered = qty
                 .CreditDate = qdtCreditDate.DateOnScreen
                 .SurchargeFlag = chkCreditSC.Checked
-                .RestockingFlag = False
-                .RestockingFee = 0
+                .RestockingFlag = chkChargeRestocking.Checked
+                .RestockingFee = If(chkChargeRestocking.Checked, RestockingFeeOf(issueItem, qty), 0)
                 .Description = CType(desc.Clone, String())
             End With
             credits.Add(credit)
         Next
         Return credits.ToArray
+    End Function
+
+    ''' <summary>
+    ''' The server's total restocking fee for crediting qty of an issue line (0 when it has none).
+    ''' </summary>
+    Private Shared Function RestockingFeeOf(ByVal issueItem As MasterfileBroker.ISSUE_ITEMRecord, ByVal qty As Double) As Double
+        With issueItem
+            Dim getParms As New MasterfileBroker.CreditRestockingFeeGetParms(.DiNo, .WhNo, .YrNo, .IssueNo, .LineNo, .SkNo, .SiteNo, qty)
+            Dim feeInfo As MasterfileBroker.CreditRestockingFeeInfo = MasterfileBroker.GetCreditRestockingFeeInfo(EntryPoint._MySocketProxy, getParms)
+            If feeInfo Is Nothing Then Return 0
+            Return feeInfo.TotalRestockingFee
+        End With
     End Function
 
 #End Region

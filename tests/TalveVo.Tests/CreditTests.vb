@@ -61,7 +61,8 @@ Public Class CreditTests
     <Fact>
     Public Sub BatchCreditsCreditSeveralLinesAtOnce()
         Dim result As String = App.Run(Function()
-                                           Dim no As String = AddIssue("0201", "000101", 3, 0, "", "000103")
+                                           ' Stock 000104 is of stock class 03, which charges a restocking fee of 5.00.
+                                           Dim no As String = AddIssue("0201", "000104", 3, 0, "", "000103")
                                            SearchCredits(no)
                                            App.Click(App.Main, "tsbAddBatch")
                                            Dim frm As frmAddCreditBatch = App.OpenForm(Of frmAddCreditBatch)()
@@ -69,13 +70,13 @@ Public Class CreditTests
                                            lines.Rows(0).Cells(8).Value = "2"
                                            lines.Rows(1).Cells(8).Value = "1"
                                            App.Click(frm, "tsbSaveAndStay")
-                                           Dim shown As String = String.Join(",", lines.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Trim(r.Cells(6).Value)))
+                                           Dim shown As String = Status(frm) & "|" & String.Join(",", lines.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Trim(r.Cells(6).Value)))
                                            frm.Close()
                                            Dim uc As ucCreditsSearch = CType(App.Main.CurrVisibleSearchControl, ucCreditsSearch)
-                                           SearchCredits(no)
-                                           Return shown & "|" & String.Join(",", uc.CurrIssueRecord.ItemRecords.Select(Function(i) i.IssueCredits))
+                                           Dim credits As TELTANORGridNET = SearchCredits(no)
+                                           Return shown & "|" & String.Join(",", uc.CurrIssueRecord.ItemRecords.Select(Function(i) i.IssueCredits)) & "|" & credits.Rows(0).Cells(16).Value
                                        End Function)
-        Assert.Equal("2.00,1.00|2,1", result)
+        Assert.Equal("CREDIT record added successfully|2.00,1.00|2,1|5.00", result)
     End Sub
 
 #End Region
