@@ -104,7 +104,7 @@ Namespace StandIns.Server
             Return c.Done(ServerText.R0(0, 9) & Space(9) & d.ToString())
         End Function
 
-        ''' <summary>The account a pseudocode stands for (GLPSEUDO.txt: DIST|CODE|ACCOUNT); 04 when not defined.</summary>
+        ''' <summary>The account a pseudocode stands for (GLPSEUDO.txt: DIST|CODE|ACCOUNT), bare as the account boxes take it; 04 when not defined.</summary>
         Private Shared Function ValidateAccountClassPseudoCode(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = c.Message
             Dim f As String = StoresServer.DataFile("GLPSEUDO.txt")
@@ -117,7 +117,7 @@ Namespace StandIns.Server
                     If p.Length < 3 OrElse ServerText.R0(p(0), 3) <> dist Then Continue For
                     Dim pc As String = GLAccount.Bare(p(1))
                     If pc = code OrElse pc = code2 Then
-                        Return c.Done(ServerText.L(m, If(c.DataType = "QDBI", 27, 24)) & p(2).Trim())
+                        Return c.Done(ServerText.L(m, If(c.DataType = "QDBI", 27, 24)) & GLAccount.Bare(p(2)))
                     End If
                 Next
             End If
