@@ -211,7 +211,7 @@ Namespace StandIns.Server
 
 #Region "GL objects and warehouse parameters"
 
-        ''' <summary>True when the object (and sub-object, 0 = any) is on GLOBJECT.txt (DIST|FY|OBJECT|SUBOBJECT|DESCRIPTION).</summary>
+        ''' <summary>True when the object (and sub-object, 0 = any) is on GLOBJECT.txt (DIST|FY|OBJECT|SUBOBJECT|DESCRIPTION), compared as numbers ("00001400" is 1400).</summary>
         Public Shared Function ObjectOnFile(ByVal dist As String, ByVal fy As String, ByVal obj As String, ByVal subObj As String) As Boolean
             Dim f As String = StoresServer.DataFile("GLOBJECT.txt")
             If Not File.Exists(f) Then Return False
@@ -221,7 +221,7 @@ Namespace StandIns.Server
                 Dim p As String() = line.Split("|"c)
                 If p.Length < 4 OrElse ServerText.R0(p(0), 3) <> ServerText.R0(dist, 3) Then Continue For
                 If ServerText.Year4(p(1).Trim()) <> y Then Continue For
-                If p(2).Trim() <> o Then Continue For
+                If ServerText.ToInt(p(2)) <> ServerText.ToInt(o) Then Continue For
                 If ServerText.ToInt(subObj) = 0 OrElse ServerText.ToInt(p(3)) = ServerText.ToInt(subObj) Then Return True
             Next
             Return False
