@@ -209,8 +209,8 @@ Namespace StandIns.Server
 
         ''' <summary>
         ''' dist, wh, YYYY, issue, line, stock, site, issue qty (41): the key, then the restocking fees
-        ''' of the warehouse parameters, the stock class and the stock item (each where its indicator is
-        ''' Y) and their total (77).
+        ''' of the warehouse parameters, the stock class and the stock item (each by its indicator: D
+        ''' an amount, P a percentage of the value credited at the item's unit price) and their total (77).
         ''' </summary>
         Private Shared Function GetRestockingFee(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = ServerText.L(c.Message, 41)
@@ -220,10 +220,21 @@ Namespace StandIns.Server
             Dim sk As STRSYS.STOCK = CType(skObj, STRSYS.STOCK)
             Dim parms As Object = Part2.WhParms(dist, wh, fy)
             Dim sc As Object = Tables.Open("STOCK_CLASS").FindParts(New String() {dist, wh, sk.ScNo})
-            Dim whFee As Double = If(parms IsNot Nothing AndAlso Rec.Str(parms, "RestockFeeInd") = "Y", Rec.Dbl(parms, "RestockFee"), 0)
-            Dim scFee As Double = If(sc IsNot Nothing AndAlso Rec.Str(sc, "RestockFeeInd") = "Y", Rec.Dbl(sc, "RestockFee"), 0)
-            Dim skFee As Double = If(If(sk.RestockFeeInd, "").Trim() = "Y", sk.RestockFee, 0)
+            Dim itObj As Object = FastIss.FindItem(dist, wh, fy, Part2.Txt(m, 9, 6), Part2.Txt(m, 15, 4))
+            Dim value As Double = Part2.Num(m, 29, 2) * If(itObj Is Nothing, 0, CType(itObj, STRSYS.ISSUE_ITEM).UnitPrice)
+            Dim whFee As Double = If(parms Is Nothing, 0, Fee(Rec.Str(parms, "RestockFeeInd"), Rec.Dbl(parms, "RestockFee"), value))
+            Dim scFee As Double = If(sc Is Nothing, 0, Fee(Rec.Str(sc, "RestockFeeInd"), Rec.Dbl(sc, "RestockFee"), value))
+            Dim skFee As Double = Fee(sk.RestockFeeInd, sk.RestockFee, value)
             Return c.Done(m.Substring(0, 29) & Part2.N2(whFee) & Part2.N2(scFee) & Part2.N2(skFee) & Part2.N2(whFee + scFee + skFee))
+        End Function
+
+        ''' <summary>A restocking fee by its indicator: D the amount, P the percentage of the value, else none.</summary>
+        Private Shared Function Fee(ByVal ind As String, ByVal amount As Double, ByVal value As Double) As Double
+            Select Case If(ind, "").Trim()
+                Case "D" : Return amount
+                Case "P" : Return Math.Round(value * amount / 100, 2)
+            End Select
+            Return 0
         End Function
 
 #End Region
