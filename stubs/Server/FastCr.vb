@@ -1,7 +1,8 @@
 ' Stand-in for the stores server's FASTCR module: credits of issue items (get, add, change, batch,
 ' description change) and the restocking fee. A credit puts its quantity back on hand. The CREDIT
-' record keeps the quantity and date; its descriptions, restocking fee and audit fields are kept
-' beside it in the data folder's CREDITNOTES.txt (one line a credit, fields separated by "|").
+' record keeps the quantity of a day; each credit of that day keeps its quantity, descriptions,
+' restocking fee and audit fields beside it in the data folder's CREDITNOTES.txt (one line a
+' credit, fields separated by "|").
 Imports System.IO
 Imports TELTANORSystem.Databases
 
@@ -49,23 +50,26 @@ Namespace StandIns.Server
             Return Part2.K(cr.WhNo, 2) & Part2.Yr2(cr.YrNo) & Part2.K(cr.IsNo, 6) & Part2.K(cr.LineNo, 4) & ServerText.D8(cr.DateStamp)
         End Function
 
-        ''' <summary>The note fields of a credit: desc1, desc2, desc3, surcharge flag, restock flag, fee, audit id, audit date, audit time.</summary>
-        Private Shared Function ReadNote(ByVal cr As STRSYS.CREDIT) As String()
+        ''' <summary>The notes of a CREDIT record, one a credit of its day: desc1, desc2, desc3, surcharge flag, restock flag, fee, audit id, audit date, audit time, quantity.</summary>
+        Private Shared Function ReadNotes(ByVal cr As STRSYS.CREDIT) As List(Of String())
             Dim key As String = NoteKey(cr)
+            Dim notes As New List(Of String())
             If File.Exists(NotesFile) Then
                 For Each line As String In File.ReadAllLines(NotesFile)
                     Dim f As String() = line.Split("|"c)
-                    If f.Length >= 10 AndAlso f(0) = key Then Return f.Skip(1).ToArray()
+                    If f.Length >= 11 AndAlso f(0) = key Then notes.Add(f.Skip(1).ToArray())
                 Next
             End If
-            Return New String() {"", "", "", "N", "N", "0", "", "", "0"}
+            If notes.Count = 0 Then notes.Add(New String() {"", "", "", "N", "N", "0", "", "", "0", cr.OrderAmt.ToString("0.00", Globalization.CultureInfo.InvariantCulture)})
+            Return notes
         End Function
 
-        Private Shared Sub WriteNote(ByVal cr As STRSYS.CREDIT, ByVal fields As String())
+        ''' <summary>Writes the notes of a CREDIT record in place of those it had (none: they go).</summary>
+        Private Shared Sub WriteNotes(ByVal cr As STRSYS.CREDIT, ByVal notes As List(Of String()))
             Dim key As String = NoteKey(cr)
             Dim lines As New List(Of String)
             If File.Exists(NotesFile) Then lines.AddRange(File.ReadAllLines(NotesFile).Where(Function(l) Not l.StartsWith(key & "|")))
-            If fields IsNot Nothing Then lines.Add(key & "|" & String.Join("|", fields.Select(Function(s) If(s, "").Replace("|", " "))))
+            If notes IsNot Nothing Then lines.AddRange(notes.Select(Function(fields) key & "|" & String.Join("|", fields.Select(Function(s) If(s, "").Replace("|", " ")))))
             File.WriteAllLines(NotesFile, lines.ToArray())
         End Sub
 
@@ -74,7 +78,7 @@ Namespace StandIns.Server
             Dim t As RecordTable = Credits
             For Each o As Object In t.Where(Function(x) t.Matches(x, New String() {it.WhNo, it.YrNo, it.IsNo, it.LineNo, ""})).ToList()
                 t.Delete(o)
-                WriteNote(CType(o, STRSYS.CREDIT), Nothing)
+                WriteNotes(CType(o, STRSYS.CREDIT), Nothing)
             Next
         End Sub
 
@@ -82,15 +86,14 @@ Namespace StandIns.Server
 
 #Region "Get"
 
-        ''' <summary>A credit in the client's 337-character layout.</summary>
-        Private Shared Function CreditText(ByVal dist As String, ByVal cr As STRSYS.CREDIT) As String
+        ''' <summary>A credit (a note of the CREDIT record) in the client's 337-character layout.</summary>
+        Private Shared Function CreditText(ByVal dist As String, ByVal cr As STRSYS.CREDIT, ByVal n As String()) As String
             Dim itObj As Object = FastIss.FindItem(dist, cr.WhNo, cr.YrNo, cr.IsNo, cr.LineNo)
             Dim it As STRSYS.ISSUE_ITEM = If(itObj Is Nothing, New STRSYS.ISSUE_ITEM(Rec.FileDataType), CType(itObj, STRSYS.ISSUE_ITEM))
-            Dim n As String() = ReadNote(cr)
             Dim sb As New Text.StringBuilder
             sb.Append(Part2.K(dist, 3)).Append(Part2.K(cr.WhNo, 2)).Append(ServerText.Year4(Part2.Yr2(cr.YrNo))).Append(Part2.K(cr.IsNo, 6)).Append(Part2.K(cr.LineNo, 4))
             sb.Append(Part2.K(it.SkNo, 6)).Append(Part2.K(it.SiteNo, 4))
-            sb.Append(Part2.N2(cr.OrderAmt))
+            sb.Append(Part2.N2(ServerText.ToNum(n(9), 2)))
             sb.Append(ServerText.L(n(0), 60)).Append(ServerText.L(n(1), 60)).Append(ServerText.L(n(2), 60))
             sb.Append(Part2.N4(it.UnitPrice)).Append(ServerText.L(it.Acctclass, 50)).Append(Part2.N4(it.Surcharge))
             sb.Append(ServerText.L(n(3), 1)).Append(ServerText.L(n(4), 1))
@@ -107,7 +110,7 @@ Namespace StandIns.Server
             If ofItem AndAlso ServerText.ToInt(line) = 0 Then Return c.Refused("Issue line missing")
             Dim t As RecordTable = Credits
             Dim hits As List(Of Object) = t.Where(Function(o) t.Matches(o, New String() {wh, fy, If(ServerText.ToInt(issueNo) = 0, "", issueNo), If(ServerText.ToInt(line) = 0, "", line), ""}))
-            Return c.DoneRecords(hits.Select(Function(o) CreditText(dist, CType(o, STRSYS.CREDIT))).ToList(), CreditSize, "No credits on file")
+            Return c.DoneRecords(hits.SelectMany(Function(o) ReadNotes(CType(o, STRSYS.CREDIT)).Select(Function(n) CreditText(dist, CType(o, STRSYS.CREDIT), n))).ToList(), CreditSize, "No credits on file")
         End Function
 
 #End Region
@@ -150,13 +153,16 @@ Namespace StandIns.Server
                     cr.OrderAmt = newQty
                     If newQty = 0 Then
                         t.Delete(cr)
-                        WriteNote(cr, Nothing)
+                        WriteNotes(cr, Nothing)
                     Else
+                        ' An added credit joins those of its day; a change stands for them all.
+                        Dim notes As List(Of String()) = If(adding AndAlso oldObj IsNot Nothing, ReadNotes(CType(oldObj, STRSYS.CREDIT)), New List(Of String()))
                         t.Put(cr)
                         Dim note As String() = {Part2.Txt(m, 41, 60).TrimEnd(), Part2.Txt(m, 101, 60).TrimEnd(), Part2.Txt(m, 161, 60).TrimEnd(),
                                                 Part2.Txt(m, 295, 1), Part2.Txt(m, 296, 1), Part2.Num(m, 297, 2).ToString("0.00", Globalization.CultureInfo.InvariantCulture),
-                                                ServerText.L(Part2.User(), 4).TrimEnd(), ServerText.D8(Date.Today), Part2.NowTime().ToString()}
-                        WriteNote(cr, note)
+                                                ServerText.L(Part2.User(), 4).TrimEnd(), ServerText.D8(Date.Today), Part2.NowTime().ToString(), qty.ToString("0.00", Globalization.CultureInfo.InvariantCulture)}
+                        notes.Add(note)
+                        WriteNotes(cr, notes)
                     End If
                     it.CreditAmt += delta
                     it.OprIdChg = Part2.User() : it.DateChged = Date.Today : it.TimeStamp = Part2.NowTime()
@@ -175,7 +181,7 @@ Namespace StandIns.Server
             Dim texts As New List(Of String)
             For Each it As STRSYS.ISSUE_ITEM In touched
                 Dim i As STRSYS.ISSUE_ITEM = it
-                texts.AddRange(t.Where(Function(o) t.Matches(o, New String() {i.WhNo, i.YrNo, i.IsNo, i.LineNo, ""})).Select(Function(o) CreditText(dist, CType(o, STRSYS.CREDIT))))
+                texts.AddRange(t.Where(Function(o) t.Matches(o, New String() {i.WhNo, i.YrNo, i.IsNo, i.LineNo, ""})).SelectMany(Function(o) ReadNotes(CType(o, STRSYS.CREDIT)).Select(Function(n) CreditText(dist, CType(o, STRSYS.CREDIT), n))))
             Next
             Dim r As New List(Of ServerReply)
             For Each s As String In texts
@@ -187,7 +193,7 @@ Namespace StandIns.Server
 
         ''' <summary>
         ''' The credit of the 517-character request (the add layout to the credit date, audit date, id,
-        ''' time, then the three new descriptions) gets the new descriptions.
+        ''' time, then the three new descriptions), found by its audit date and time, gets the new descriptions.
         ''' </summary>
         Private Shared Function ChangeDescription(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = ServerText.L(c.Message, 517)
@@ -196,10 +202,11 @@ Namespace StandIns.Server
             cr.DateStamp = Part2.Dt(m, 309)
             Dim o As Object = Credits.FindParts(New String() {cr.WhNo, cr.YrNo, cr.IsNo, cr.LineNo, ServerText.D8(cr.DateStamp)})
             If o Is Nothing Then Return c.Refused("Credit not on file")
-            Dim n As String() = ReadNote(cr)
+            Dim notes As List(Of String()) = ReadNotes(CType(o, STRSYS.CREDIT))
+            Dim n As String() = notes.FirstOrDefault(Function(x) x(7).Trim() = Part2.Txt(m, 317, 8).Trim() AndAlso ServerText.ToInt(x(8)) = ServerText.ToInt(Part2.Txt(m, 329, 8)))
+            If n Is Nothing Then Return c.Refused("Credit not on file")
             n(0) = Part2.Txt(m, 337, 60).TrimEnd() : n(1) = Part2.Txt(m, 397, 60).TrimEnd() : n(2) = Part2.Txt(m, 457, 60).TrimEnd()
-            n(6) = ServerText.L(Part2.User(), 4).TrimEnd() : n(7) = ServerText.D8(Date.Today) : n(8) = Part2.NowTime().ToString()
-            WriteNote(cr, n)
+            WriteNotes(cr, notes)
             Return c.Done()
         End Function
 
