@@ -956,7 +956,8 @@ Partial Public Class frmAddReceiptsBatch
                     ' entries sharing a line number would all receive the same values.
                     If .LineNo = LineNo Then
                         .AUP = AggrCalc.Items(i).NewAUP
-                        .CUP = AggrCalc.Items(i).NewCUP
+                        ' A line on the "before" CUP (B) sends none, so the CUP stays.
+                        .CUP = If(ReceiptPreviewsInfo.Items(i).CalcCUP = "B", 0, AggrCalc.Items(i).NewCUP)
 
                     End If
 

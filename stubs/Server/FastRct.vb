@@ -192,7 +192,8 @@ Namespace StandIns.Server
 
         ''' <summary>
         ''' AddReceiptParms (197): received, damaged and back-ordered quantities of the order line go on
-        ''' file; the units received go on hand and move the AUP (and CUP). The answer (36): the order's
+        ''' file; the units received go on hand and move the AUP; the CUP sent becomes the CUP (none sent,
+        ''' 0: the CUP stays). The answer (36): the order's
         ''' value received, the back issues of the stock item still pending, and those resolved (none:
         ''' back issues are posted by the back-issue screen or job).
         ''' </summary>
@@ -222,7 +223,7 @@ Namespace StandIns.Server
                 Dim qoh As Double = Part2.OnHand(sk), value As Double = Part2.ValueOnHand(sk)
                 Dim newQoh As Double = qoh + toIssue
                 If newQoh > 0 Then sk.AvgUnitPrice = Math.Round((value + net) / newQoh, 4)
-                sk.ChgUnitPrice = If(cupSent > 0, cupSent, If(If(sk.CalcCup, "").Trim() = "N", sk.ChgUnitPrice, Part2.CupOf(sk, sk.AvgUnitPrice)))
+                If cupSent > 0 Then sk.ChgUnitPrice = cupSent
                 FastOrd.WriteLineRecord(it, FastOrd.KindReceived, qtyRcv, net, d)
                 sk.ReceiptsUoo += qtyRcv
                 sk.ReceiptsUoi += toIssue
