@@ -143,7 +143,7 @@ Namespace StandIns.Server
             Return r
         End Function
 
-        ''' <summary>The order header's amounts: items' cost, tax on it, handling.</summary>
+        ''' <summary>The order header's amounts: items' cost, tax on it, additional cost (tax and handling).</summary>
         Public Shared Sub Amounts(ByVal so As STRSYS.STORES_ORDER, ByRef itemsCost As Double, ByRef tax As Double, ByRef addtl As Double)
             itemsCost = 0
             For Each it As STRSYS.STORES_ORDR_ITEM In ItemsOf(so.DiNo, so.WhNo, so.YrNo, so.No)
@@ -151,10 +151,10 @@ Namespace StandIns.Server
             Next
             itemsCost = Math.Round(itemsCost, 2)
             tax = Math.Round(itemsCost * so.Taxp / 100, 2)
-            addtl = so.HndCharge
+            addtl = tax + so.HndCharge
         End Sub
 
-        ''' <summary>Keeps the header's order amount (cost of the items) and cost (with tax and handling) up to date.</summary>
+        ''' <summary>Keeps the header's order amount and cost (both the cost of the items) up to date.</summary>
         Public Shared Sub UpdateHeaderTotals(ByVal dist As String, ByVal wh As String, ByVal fy As String, ByVal no As String)
             Dim o As Object = FindOrder(dist, wh, fy, no)
             If o Is Nothing Then Exit Sub
@@ -162,7 +162,7 @@ Namespace StandIns.Server
             Dim cost, tax, addtl As Double
             Amounts(so, cost, tax, addtl)
             so.OrderAmt = cost
-            so.Cost = cost + tax + addtl
+            so.Cost = cost
             so.OrderRcv = ItemsOf(dist, wh, fy, no).Sum(Function(it) QtysOf(it).ValueReceived)
             Orders.Change(so)
         End Sub
@@ -186,7 +186,7 @@ Namespace StandIns.Server
                 If v Is Nothing Then v = Rec.NewRecord(vt.RecordType)
                 Dim cost, tax, addtl As Double
                 Amounts(so, cost, tax, addtl)
-                texts.Add(c.Text(so) & c.Text(v) & Part2.N2(tax) & Part2.N2(addtl) & Part2.N2(cost + tax + addtl))
+                texts.Add(c.Text(so) & c.Text(v) & Part2.N2(tax) & Part2.N2(addtl) & Part2.N2(cost + addtl))
             Next
             Return c.DoneRecords(texts, c.Size(t) + c.Size(vt) + 36, "Order " & no.Trim() & " not on file")
         End Function
