@@ -201,9 +201,9 @@ Namespace StandIns.Server
             Return False
         End Function
 
-        ''' <summary>Site flag I keeps the transactions of the sites listed, E drops them; A (or no site listed) keeps all.</summary>
+        ''' <summary>Site flag I keeps the transactions of the sites listed, E drops them; A (or no site listed) keeps all. It applies to the transactions that carry a site (issues and credits) only.</summary>
         Private Shared Function SiteChosen(ByVal t As Trx, ByVal flag As String, ByVal sites As List(Of String)) As Boolean
-            If sites.Count = 0 Then Return True
+            If sites.Count = 0 OrElse t.Site.Length = 0 Then Return True
             If flag = "I" Then Return sites.Contains(t.Site)
             If flag = "E" Then Return Not sites.Contains(t.Site)
             Return True
