@@ -1,7 +1,9 @@
 ' Stand-in for the finance side of the stores server (FASTAC): account-class validation, GL
 ' offset objects, budget and balance checks against the GL accounts and budgets kept in the data
-' folder (GLACCOUNT.txt, GLOBJECT.txt, GLPSEUDO.txt).
+' folder (GLACCOUNT.txt, GLOBJECT.txt, GLPSEUDO.txt), which the issues, cancels, credits and back
+' issues charge and refund.
 Imports System.IO
+Imports TELTANORSystem.Databases
 
 Namespace StandIns.Server
 
@@ -189,6 +191,32 @@ Namespace StandIns.Server
             Next
             Return c.DoneRecords(results, 159, "No budget lines sent")
         End Function
+
+        ''' <summary>
+        ''' Charges the account of an issue item in GLACCOUNT.txt with the cost at the item's unit price
+        ''' of qty issued (expended; encumbered when the issue's GL mode encumbers first) and of biQty
+        ''' back-issued (encumbered), so that the next budget check sees it; negative quantities refund.
+        ''' </summary>
+        Public Shared Sub ChargeIssueItem(ByVal it As STRSYS.ISSUE_ITEM, ByVal qty As Double, ByVal biQty As Double)
+            Dim g As GLAccount = GLAccount.Find(it.DiNo, it.YrNo, it.Acctclass)
+            If g Is Nothing Then Exit Sub
+            Dim issObj As Object = FastIss.FindIssue(it.DiNo, it.WhNo, it.YrNo, it.IsNo)
+            Dim mode As String = If(issObj Is Nothing, "", Rec.Str(issObj, "GlMode"))
+            Dim spent As Double = Math.Round(qty * it.UnitPrice, 2), held As Double = Math.Round(biQty * it.UnitPrice, 2)
+            If mode = "E" OrElse mode = "1" Then held += spent : spent = 0
+            Dim f As String = StoresServer.DataFile("GLACCOUNT.txt")
+            Dim lines As String() = File.ReadAllLines(f)
+            For i As Integer = 0 To lines.Length - 1
+                Dim p As String() = lines(i).Split("|"c)
+                If lines(i).StartsWith("#") OrElse p.Length < 7 Then Continue For
+                If ServerText.R0(p(0), 3) <> g.Dist OrElse ServerText.Year4(p(1)) <> g.FY OrElse p(2).Trim() <> g.Account Then Continue For
+                p(5) = Math.Round(Val(p(5)) + spent, 2).ToString("0.00", Globalization.CultureInfo.InvariantCulture)
+                p(6) = Math.Round(Val(p(6)) + held, 2).ToString("0.00", Globalization.CultureInfo.InvariantCulture)
+                lines(i) = String.Join("|", p)
+                File.WriteAllLines(f, lines)
+                Exit Sub
+            Next
+        End Sub
 
         ''' <summary>Account 50 + balance N(9.2) of the account of an 82-character request.</summary>
         Private Shared Function GetAccountBalance(ByVal c As ServerCall) As List(Of ServerReply)

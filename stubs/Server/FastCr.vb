@@ -167,6 +167,7 @@ Namespace StandIns.Server
                     it.CreditAmt += delta
                     it.OprIdChg = Part2.User() : it.DateChged = Date.Today : it.TimeStamp = Part2.NowTime()
                     FastIss.Items.Change(it)
+                    FastAc.ChargeIssueItem(it, -delta, 0)
                     Dim skObj As Object = FastIss.StockOf(it)
                     If skObj IsNot Nothing Then
                         Dim sk As STRSYS.STOCK = CType(skObj, STRSYS.STOCK)

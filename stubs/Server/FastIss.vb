@@ -256,8 +256,10 @@ Namespace StandIns.Server
                 Dim sk As STRSYS.STOCK = CType(StockOf(it), STRSYS.STOCK)
                 sk.Issued += it.OrderAmt - prevQty
                 sk.LastTransNo = iss.No
-                If ln.BIQty > 0 Then sk.EncBissues += WriteBackIssue(it, iss, ln)
+                Dim grew As Double = If(ln.BIQty > 0, WriteBackIssue(it, iss, ln), 0)
+                sk.EncBissues += grew
                 Part2.SaveStock(sk)
+                FastAc.ChargeIssueItem(it, it.OrderAmt - prevQty, grew)
             Next
             Return New List(Of ServerReply) From {c.Reply("03", c.Text(iss), 1, c.Size(ht))}
         End Function
@@ -298,11 +300,14 @@ Namespace StandIns.Server
                 sk.Cancelled -= it.CancelAmt
                 sk.Credits -= it.CreditAmt
                 Dim bi As Object = FindBackIssue(it)
+                Dim held As Double = 0
                 If bi IsNot Nothing Then
                     Dim b As STRSYS.BACK_ISSUE = CType(bi, STRSYS.BACK_ISSUE)
-                    sk.EncBissues -= Math.Max(0, b.OrderAmt - b.OrderRcv - b.CancelAmt)
+                    held = Math.Max(0, b.OrderAmt - b.OrderRcv - b.CancelAmt)
+                    sk.EncBissues -= held
                 End If
                 Part2.SaveStock(sk)
+                FastAc.ChargeIssueItem(it, -NetIssued(it), -held)
             End If
             FastCr.DeleteCreditsOf(it)
             Dim biT As RecordTable = BackIssues
@@ -356,6 +361,7 @@ Namespace StandIns.Server
             it.CancelAmt += qty
             it.OprIdChg = Part2.User() : it.DateChged = Date.Today : it.TimeStamp = Part2.NowTime()
             Items.Change(it)
+            FastAc.ChargeIssueItem(it, -qty, 0)
             Dim skObj As Object = StockOf(it)
             If skObj IsNot Nothing Then
                 Dim sk As STRSYS.STOCK = CType(skObj, STRSYS.STOCK)
@@ -467,6 +473,7 @@ Namespace StandIns.Server
             If cancel Then
                 b.CancelAmt += qty
                 sk.EncBissues -= qty
+                FastAc.ChargeIssueItem(it, 0, -qty)
                 If b.OrderAmt - b.OrderRcv - b.CancelAmt <= 0 Then b.Status = "C"
                 b.DateStamp = d : b.DateChged = Date.Today : b.TimeStamp = Part2.NowTime()
                 BackIssues.Change(b)
@@ -484,6 +491,7 @@ Namespace StandIns.Server
             it.OrderAmt += qty
             it.OprIdChg = Part2.User() : it.DateChged = Date.Today : it.TimeStamp = Part2.NowTime()
             Items.Change(it)
+            FastAc.ChargeIssueItem(it, qty, -qty)
             sk.Issued += qty
             sk.IssuedBissue += qty
             sk.EncBissues -= qty
