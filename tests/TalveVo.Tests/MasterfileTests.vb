@@ -203,6 +203,28 @@ Public Class MasterfileTests
         Assert.Equal("found 02 | changed closed 0072500+ | second add: A record already exists for this Warehouse/FY | deleted closed 0 True | added closed 1 0065000+" & Deleted & "STORES_SYSTEM record deleted successfully", s)
     End Sub
 
+    ''' <summary>Warehouse parameters of WH 01 FY 27 saved with nothing changed: the record stays as it was (but its change stamps), and an issue can be added after.</summary>
+    <Fact>
+    Public Sub WarehouseParmsSavedUnchangedStayAsTheyWere()
+        Dim before As String = App.Run(Function() WHParms("01"))
+        Dim s As String = App.Run(Function()
+                                      App.ClearMessages()
+                                      Search("WPUPDT", "txtFY", "27", "txtFrom", "01", "txtTo", "01")
+                                      Dim f As TalveVo.frmStoresSystemInfo = Change(Of TalveVo.frmStoresSystemInfo)()
+                                      App.Click(f, "tsbSaveAndReturn")
+                                      Dim r As String = Closed(f)
+                                      OpenTask("ISUPDT")
+                                      App.Click(App.Main, "tsbAdd")
+                                      Dim iss As TalveVo.frmIssuesInfo = App.OpenForm(Of TalveVo.frmIssuesInfo)()
+                                      iss.SkipAskingForSavedChanges = True
+                                      iss.Close()
+                                      Return r & " | " & App.AllMessages()
+                                  End Function)
+        Dim after As String = App.Run(Function() WHParms("01"))
+        Assert.Equal("closed | ", s)
+        Assert.Equal(before.Substring(0, before.Length - 24), after.Substring(0, after.Length - 24))
+    End Sub
+
     ''' <summary>The data-file line of a warehouse's FY 27 parameters, or Nothing.</summary>
     Private Shared Function WHParms(ByVal wh As String) As String
         Return DataLines("STORES_SYSTEM").FirstOrDefault(Function(l) l.StartsWith("001" & wh & "27"))
