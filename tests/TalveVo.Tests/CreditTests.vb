@@ -78,6 +78,23 @@ Public Class CreditTests
         Assert.Equal("2.00,1.00|2,1", result)
     End Sub
 
+    ''' <summary>A credit with a reason and the 5.00 fee of stock class 03, then a batch credit of the same line on the same day: the first credit keeps what it said.</summary>
+    <Fact>
+    Public Sub ASecondCreditOfALineOnOneDayKeepsTheFirst()
+        Dim result As String = App.Run(Function()
+                                           Dim no As String = AddIssue("0201", "000104", 5, 0, "")
+                                           AddCredit(no, "3", "FIRST OF THE DAY")
+                                           App.Click(App.Main, "tsbAddBatch")
+                                           Dim frm As frmAddCreditBatch = App.OpenForm(Of frmAddCreditBatch)()
+                                           App.Find(Of DataGridView)(frm, "grdCreditItems").Rows(0).Cells(8).Value = "1"
+                                           App.Click(frm, "tsbSaveAndStay")
+                                           frm.Close()
+                                           Dim credits As TELTANORGridNET = SearchCredits(no)
+                                           Return credits.Rows.Count & " " & String.Join(",", credits.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Trim(r.Cells(11).Value) = "3.00").Select(Function(r) Trim(r.Cells(13).Value) & "|" & r.Cells(16).Value))
+                                       End Function)
+        Assert.Equal("2 FIRST OF THE DAY|5.00", result)
+    End Sub
+
 #End Region
 
 #Region "Back issues"
