@@ -65,12 +65,12 @@ Public Class OrderTests
                        End Function)
     End Function
 
-    ''' <summary>On shelf, on order, on back order, the AUP and the value of a stock item of WH 01, FY 2027, as the program reads them.</summary>
+    ''' <summary>On shelf, on order, on back order, the AUP, the value and the CUP of a stock item of WH 01, FY 2027, as the program reads them.</summary>
     Private Shared Function Stock(ByVal stockNo As String) As Double()
         Return App.Run(Function()
                            Dim q As StockQuantityInfo = GetStockQuantityInfo(App.SocketProxy, New StockQuantityGetParms("001", "01", stockNo, "2027", "0000", True))
                            Dim sk As STOCKRecord = GetStockRecord(App.SocketProxy, New MasterfileGetParms.STOCKGetParms("001", "01", "27", stockNo))
-                           Return New Double() {q.StockOnShelf, q.OnOrder, q.OnBackOrder, CType(sk.Value, TELTANORSystem.Databases.STRSYS.STOCK).AvgUnitPrice, q.CurrentValue}
+                           Return New Double() {q.StockOnShelf, q.OnOrder, q.OnBackOrder, CType(sk.Value, TELTANORSystem.Databases.STRSYS.STOCK).AvgUnitPrice, q.CurrentValue, CType(sk.Value, TELTANORSystem.Databases.STRSYS.STOCK).ChgUnitPrice}
                        End Function)
     End Function
 
@@ -147,6 +147,17 @@ Public Class OrderTests
                                                         Return String.Join(" / ", g.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.FormattedValue)))))
                                                     End Function)
         Assert.Contains("|0001|000102|PENCILS #2|10.00|0.00|4.00|0|12.00|", summary)
+    End Sub
+
+    ''' <summary>The receipt screen offers the user the "before" CUP only: a receipt that moves the AUP leaves the CUP as it was.</summary>
+    <Fact>
+    Public Sub AReceiptOnTheBeforeCUPKeepsTheCUP()
+        Dim no As String = AddOrder("RECEIPT CUP TEST", "102", "5", "30.00")
+        Dim before As Double() = Stock("000102")
+        Assert.Contains("added successfully", Receive(no, "2"))
+        Dim after As Double() = Stock("000102")
+        Assert.NotEqual(before(3), after(3))
+        Assert.Equal(before(5), after(5))
     End Sub
 
     <Fact>
@@ -280,6 +291,14 @@ Public Class OrderTests
         Dim no As String = AddOrder("ORDER ADD TEST", "103", "5", "1.25")
         Assert.Equal(no & " 0001 000103 5.00 0.00 0.00 5.00 0.00", SearchOrder(no))
         Assert.Equal(before + 5, Stock("000103")(1))
+    End Sub
+
+    ''' <summary>10 at 13.00 with 10% tax and 3.00 handling: the order search shows the items' cost, the tax and handling as the additional cost, and their total.</summary>
+    <Fact>
+    Public Sub OrderSearchShowsItsCostAndAdditionalCost()
+        Dim no As String = AddOrder("ORDER COST TEST", "103", "10", "13.00", "", "10", "3.00")
+        Dim shown As String = OnOrderSearch(no, Function(ctrl) String.Join(" ", {"lblOrderCost", "lblTotalAddtlCost", "lblOrderTotal"}.Select(Function(n) App.Find(Of Label)(ctrl, n).Text)))
+        Assert.Equal("130.00 16.00 146.00", shown)
     End Sub
 
     <Fact>
