@@ -191,7 +191,7 @@ Public Class IssueTests
         Assert.Equal(before - 3, App.Run(Function() OnHand("103")))
     End Sub
 
-    ''' <summary>Account 100-120-4100-00 has 150.00 of its budget left (GLACCOUNT.txt); an issue of 100 units of stock 101 goes well past it.</summary>
+    ''' <summary>Account 100-120-4100-00 has at most 150.00 of its budget left (GLACCOUNT.txt); an issue of 100 units of stock 101 goes well past it.</summary>
     <Fact>
     Public Sub IssuePastItsAccountBudgetIsRefusedOnSave()
         Dim before As Double = App.Run(Function() OnHand("101"))
@@ -212,6 +212,35 @@ Public Class IssueTests
         Assert.Matches("100120410000 - Error: insufficient funds on BB summary record\. You are overdrawn by \$ [\d,]+\.\d\d\. - Line No\(s\): 1", App.AllMessages())
         Assert.DoesNotContain("was added successfully", App.AllMessages())
         Assert.Equal(before, App.Run(Function() OnHand("101")))
+    End Sub
+
+    ''' <summary>Two issues, each of two thirds of what account 100-120-4100-00 has left: the first spends its share, so the second is refused.</summary>
+    <Fact>
+    Public Sub AnIssueSpendsItsAccountsBudget()
+        Dim shown As String = App.Run(Function()
+                                          Dim qty As String = Nothing, r As String = ""
+                                          For i As Integer = 1 To 2
+                                              App.OpenTask("ISUPDT")
+                                              App.Click(App.Main, "tsbAdd")
+                                              Dim f As TalveVo.frmIssuesInfo = App.OpenForm(Of TalveVo.frmIssuesInfo)()
+                                              App.Type(App.Find(Of Control)(f, "txtHeaderDesc"), "BUDGET SPENT")
+                                              If qty Is Nothing Then
+                                                  App.Type(App.Find(Of Control)(f, "txtStockNo"), "101")
+                                                  App.Type(App.Find(Of Control)(f, "txtQtyIssued"), "1")
+                                                  App.Type(App.Find(Of Control)(f, "acctIAC"), "100-120-4100-00")
+                                                  Dim left As Double = CDbl(App.Find(Of Control)(f, "lblBalanceIAC").Text.Split(":"c)(1))
+                                                  qty = CStr(Math.Floor(left * 2 / 3 / CDbl(App.Find(Of Control)(f, "lblCUP").Text)))
+                                              End If
+                                              AddLine(f, "101", qty, "100-120-4100-00")
+                                              App.ClearMessages()
+                                              App.Click(f, "tsbSaveAndReturn")
+                                              r &= f.IsDisposed & "|"
+                                              CloseUnsaved(f)
+                                          Next
+                                          Return r & App.AllMessages()
+                                      End Function)
+        Assert.StartsWith("True|False|", shown)
+        Assert.Contains("100120410000 - Error: insufficient funds", shown)
     End Sub
 
     <Fact>
