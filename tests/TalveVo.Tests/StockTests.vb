@@ -326,6 +326,27 @@ Public Class StockTests
         Assert.Contains("RECOUNT", r)
     End Sub
 
+    ''' <summary>Including site 0201 keeps the order and the receipt of stock 000104, which carry no site, and drops its issue at site 0101.</summary>
+    <Fact>
+    Public Sub StockTrackingSiteSelectionKeepsOrdersAndReceipts()
+        Dim r As String = App.Run(Function()
+                                      App.OpenTask("SKTRCK", True)
+                                      Dim f As TalveVo.frmStockTracking = App.OpenForm(Of TalveVo.frmStockTracking)()
+                                      App.Type(App.Find(Of Control)(f.CtrlTrackingSearch, "txtStockNo"), "000104")
+                                      App.Find(Of ComboBox)(f.CtrlTrackingSearch, "cmbSiteSelection").SelectedIndex = 1
+                                      App.Type(App.Find(Of Control)(f.CtrlTrackingSearch, "txtSite_1"), "0201")
+                                      App.Click(f, "tsbView")
+                                      Dim b As TalveVo.frmBrowser = App.OpenForm(Of TalveVo.frmBrowser)()
+                                      Dim page As String = b.CurrHTMLPage.Html
+                                      b.Close()
+                                      f.Close()
+                                      Return page
+                                  End Function)
+        Assert.Contains("<td>Stores order</td>", r)
+        Assert.Contains("<td>Stores receipt</td>", r)
+        Assert.DoesNotContain("<td>0101</td>", r)
+    End Sub
+
 #End Region
 
 #Region "Stock lookup (dlgStockLookup)"
