@@ -1,7 +1,9 @@
 ' Stand-in for the finance side of the stores server (FASTAC): account-class validation, GL
 ' offset objects, budget and balance checks against the GL accounts and budgets kept in the data
-' folder (GLACCOUNT.txt, GLOBJECT.txt, GLPSEUDO.txt).
+' folder (GLACCOUNT.txt, GLOBJECT.txt, GLPSEUDO.txt), which the issues, cancels, credits and back
+' issues charge and refund.
 Imports System.IO
+Imports TELTANORSystem.Databases
 
 Namespace StandIns.Server
 
@@ -104,7 +106,7 @@ Namespace StandIns.Server
             Return c.Done(ServerText.R0(0, 9) & Space(9) & d.ToString())
         End Function
 
-        ''' <summary>The account a pseudocode stands for (GLPSEUDO.txt: DIST|CODE|ACCOUNT); 04 when not defined.</summary>
+        ''' <summary>The account a pseudocode stands for (GLPSEUDO.txt: DIST|CODE|ACCOUNT), bare as the account boxes take it; 04 when not defined.</summary>
         Private Shared Function ValidateAccountClassPseudoCode(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = c.Message
             Dim f As String = StoresServer.DataFile("GLPSEUDO.txt")
@@ -117,7 +119,7 @@ Namespace StandIns.Server
                     If p.Length < 3 OrElse ServerText.R0(p(0), 3) <> dist Then Continue For
                     Dim pc As String = GLAccount.Bare(p(1))
                     If pc = code OrElse pc = code2 Then
-                        Return c.Done(ServerText.L(m, If(c.DataType = "QDBI", 27, 24)) & p(2).Trim())
+                        Return c.Done(ServerText.L(m, If(c.DataType = "QDBI", 27, 24)) & GLAccount.Bare(p(2)))
                     End If
                 Next
             End If
@@ -190,6 +192,32 @@ Namespace StandIns.Server
             Return c.DoneRecords(results, 159, "No budget lines sent")
         End Function
 
+        ''' <summary>
+        ''' Charges the account of an issue item in GLACCOUNT.txt with the cost at the item's unit price
+        ''' of qty issued (expended; encumbered when the issue's GL mode encumbers first) and of biQty
+        ''' back-issued (encumbered), so that the next budget check sees it; negative quantities refund.
+        ''' </summary>
+        Public Shared Sub ChargeIssueItem(ByVal it As STRSYS.ISSUE_ITEM, ByVal qty As Double, ByVal biQty As Double)
+            Dim g As GLAccount = GLAccount.Find(it.DiNo, it.YrNo, it.Acctclass)
+            If g Is Nothing Then Exit Sub
+            Dim issObj As Object = FastIss.FindIssue(it.DiNo, it.WhNo, it.YrNo, it.IsNo)
+            Dim mode As String = If(issObj Is Nothing, "", Rec.Str(issObj, "GlMode"))
+            Dim spent As Double = Math.Round(qty * it.UnitPrice, 2), held As Double = Math.Round(biQty * it.UnitPrice, 2)
+            If mode = "E" OrElse mode = "1" Then held += spent : spent = 0
+            Dim f As String = StoresServer.DataFile("GLACCOUNT.txt")
+            Dim lines As String() = File.ReadAllLines(f)
+            For i As Integer = 0 To lines.Length - 1
+                Dim p As String() = lines(i).Split("|"c)
+                If lines(i).StartsWith("#") OrElse p.Length < 7 Then Continue For
+                If ServerText.R0(p(0), 3) <> g.Dist OrElse ServerText.Year4(p(1)) <> g.FY OrElse p(2).Trim() <> g.Account Then Continue For
+                p(5) = Math.Round(Val(p(5)) + spent, 2).ToString("0.00", Globalization.CultureInfo.InvariantCulture)
+                p(6) = Math.Round(Val(p(6)) + held, 2).ToString("0.00", Globalization.CultureInfo.InvariantCulture)
+                lines(i) = String.Join("|", p)
+                File.WriteAllLines(f, lines)
+                Exit Sub
+            Next
+        End Sub
+
         ''' <summary>Account 50 + balance N(9.2) of the account of an 82-character request.</summary>
         Private Shared Function GetAccountBalance(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = c.Message
@@ -211,7 +239,7 @@ Namespace StandIns.Server
 
 #Region "GL objects and warehouse parameters"
 
-        ''' <summary>True when the object (and sub-object, 0 = any) is on GLOBJECT.txt (DIST|FY|OBJECT|SUBOBJECT|DESCRIPTION).</summary>
+        ''' <summary>True when the object (and sub-object, 0 = any) is on GLOBJECT.txt (DIST|FY|OBJECT|SUBOBJECT|DESCRIPTION), compared as numbers ("00001400" is 1400).</summary>
         Public Shared Function ObjectOnFile(ByVal dist As String, ByVal fy As String, ByVal obj As String, ByVal subObj As String) As Boolean
             Dim f As String = StoresServer.DataFile("GLOBJECT.txt")
             If Not File.Exists(f) Then Return False
@@ -221,7 +249,7 @@ Namespace StandIns.Server
                 Dim p As String() = line.Split("|"c)
                 If p.Length < 4 OrElse ServerText.R0(p(0), 3) <> ServerText.R0(dist, 3) Then Continue For
                 If ServerText.Year4(p(1).Trim()) <> y Then Continue For
-                If p(2).Trim() <> o Then Continue For
+                If ServerText.ToInt(p(2)) <> ServerText.ToInt(o) Then Continue For
                 If ServerText.ToInt(subObj) = 0 OrElse ServerText.ToInt(p(3)) = ServerText.ToInt(subObj) Then Return True
             Next
             Return False
