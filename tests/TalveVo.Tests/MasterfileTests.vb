@@ -140,6 +140,25 @@ Public Class MasterfileTests
         Assert.Equal("added closed found TEST CLASS | change True saved closed grid RENAMED CLASS on file RENAMED CLASS                 TC        Y0075000 found RENAMED CLASS | deleted closed grid 0 found 0" & Deleted & "STOCK_CLASS record deleted successfully", s)
     End Sub
 
+    ''' <summary>A stock class's override account typed as a pseudo code (F7 in the box) is shown and saved as its account.</summary>
+    <Fact>
+    Public Sub StockClassOverrideAccountByPseudoCode()
+        Dim s As String = App.Run(Function()
+                                      OpenTask("SCUPDT")
+                                      App.Click(App.Main, "tsbAdd")
+                                      Dim f As TalveVo.frmStockClassInfo = App.OpenForm(Of TalveVo.frmStockClassInfo)()
+                                      Fill(f, "txtWH", "01", "txtNo", "97", "txtName", "PSEUDO CLASS", "txtAbbrev", "PC")
+                                      Dim acct As TELTANORAccountClass = App.Find(Of TELTANORAccountClass)(f, "acctWHOverrideSC")
+                                      acct.Focus()
+                                      GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(acct, New Object() {New KeyEventArgs(Keys.F7)})
+                                      App.Type(acct, "SUPPLY")
+                                      Dim r As String = acct.Text & " " & acct.PseudoMode & " "
+                                      App.Click(f, "tsbSaveAndReturn")
+                                      Return r & Closed(f) & " " & DataLines("STOCK_CLASS").First(Function(l) l.StartsWith("0010010197")).Substring(59, 12)
+                                  End Function)
+        Assert.Equal("100-110-4100-00 False closed 100110410000", s)
+    End Sub
+
     <Fact>
     Public Sub StockSiteAddChangeDelete()
         Dim s As String = AddChangeDelete(Of TalveVo.frmStockSiteInfo)("SSUPDT", {"txtWarehouse", "01", "txtFY", "27", "txtStockNo", "000103", "txtFrom", "0201", "txtTo", "0201"}, 4, {"txtWH", "01", "txtFY", "27", "txtStockNo", "103", "txtSiteNo", "201"}, {})
