@@ -98,7 +98,7 @@ Namespace StandIns.Server
                 If bo Is Nothing Then
                     b = New STRSYS.BACK_ISSUE(Rec.FileDataType)
                     b.WhNo = it.WhNo : b.YrNo = it.YrNo : b.IsNo = it.IsNo : b.LineNo = it.LineNo
-                    b.DateAdded = Date.Today : b.UnitPrice = it.UnitPrice : b.Status = "Y"
+                    b.DateAdded = Date.Today : b.UnitPrice = it.UnitPrice : b.Status = "Y" : b.Desc = ""
                 Else
                     b = CType(bo, STRSYS.BACK_ISSUE)
                 End If
