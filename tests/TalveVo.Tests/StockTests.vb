@@ -314,15 +314,7 @@ Public Class StockTests
         Dim r As String = App.Run(Function()
                                       App.Click(AddStockItem("000908", "TEST ERASER", "10", "1"), "tsbSaveAndReturn")
                                       Adjust("000908", "7", "RECOUNT")
-                                      App.OpenTask("SKTRCK", True)
-                                      Dim f As TalveVo.frmStockTracking = App.OpenForm(Of TalveVo.frmStockTracking)()
-                                      App.Type(App.Find(Of Control)(f.CtrlTrackingSearch, "txtStockNo"), "000908")
-                                      App.Click(f, "tsbView")
-                                      Dim b As TalveVo.frmBrowser = App.OpenForm(Of TalveVo.frmBrowser)()
-                                      Dim page As String = b.CurrHTMLPage.Html
-                                      b.Close()
-                                      f.Close()
-                                      Return page
+                                      Return TrackingPage("000908", Nothing)
                                   End Function)
         Assert.Contains("TEST ERASER", r)
         Assert.Contains("7.00", r)
@@ -332,23 +324,28 @@ Public Class StockTests
     ''' <summary>Including site 0201 keeps the order and the receipt of stock 000104, which carry no site, and drops its issue at site 0101.</summary>
     <Fact>
     Public Sub StockTrackingSiteSelectionKeepsOrdersAndReceipts()
-        Dim r As String = App.Run(Function()
-                                      App.OpenTask("SKTRCK", True)
-                                      Dim f As TalveVo.frmStockTracking = App.OpenForm(Of TalveVo.frmStockTracking)()
-                                      App.Type(App.Find(Of Control)(f.CtrlTrackingSearch, "txtStockNo"), "000104")
-                                      App.Find(Of ComboBox)(f.CtrlTrackingSearch, "cmbSiteSelection").SelectedIndex = 1
-                                      App.Type(App.Find(Of Control)(f.CtrlTrackingSearch, "txtSite_1"), "0201")
-                                      App.Click(f, "tsbView")
-                                      Dim b As TalveVo.frmBrowser = App.OpenForm(Of TalveVo.frmBrowser)()
-                                      Dim page As String = b.CurrHTMLPage.Html
-                                      b.Close()
-                                      f.Close()
-                                      Return page
-                                  End Function)
+        Dim r As String = App.Run(Function() TrackingPage("000104", "0201"))
         Assert.Contains("<td>Stores order</td>", r)
         Assert.Contains("<td>Stores receipt</td>", r)
         Assert.DoesNotContain("<td>0101</td>", r)
     End Sub
+
+    ''' <summary>The tracking page of a stock item, with site selection Include site when one is given.</summary>
+    Private Shared Function TrackingPage(ByVal stockNo As String, ByVal site As String) As String
+        App.OpenTask("SKTRCK", True)
+        Dim f As TalveVo.frmStockTracking = App.OpenForm(Of TalveVo.frmStockTracking)()
+        App.Type(App.Find(Of Control)(f.CtrlTrackingSearch, "txtStockNo"), stockNo)
+        If site IsNot Nothing Then
+            App.Find(Of ComboBox)(f.CtrlTrackingSearch, "cmbSiteSelection").SelectedIndex = 1
+            App.Type(App.Find(Of Control)(f.CtrlTrackingSearch, "txtSite_1"), site)
+        End If
+        App.Click(f, "tsbView")
+        Dim b As TalveVo.frmBrowser = App.OpenForm(Of TalveVo.frmBrowser)()
+        Dim page As String = b.CurrHTMLPage.Html
+        b.Close()
+        f.Close()
+        Return page
+    End Function
 
 #End Region
 
