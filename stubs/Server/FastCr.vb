@@ -102,6 +102,12 @@ Namespace StandIns.Server
             Return sb.ToString()
         End Function
 
+        ''' <summary>The credits of a CREDIT record, one a note, in the client's layout.</summary>
+        Private Shared Function CreditTexts(ByVal dist As String, ByVal o As Object) As IEnumerable(Of String)
+            Dim cr As STRSYS.CREDIT = CType(o, STRSYS.CREDIT)
+            Return ReadNotes(cr).Select(Function(n) CreditText(dist, cr, n))
+        End Function
+
         ''' <summary>CreditsGetParms (29): dist, wh, YYYY, issue, line, stock, site — the credits of the issue (of the line, when given).</summary>
         Private Shared Function GetCredits(ByVal c As ServerCall, ByVal ofItem As Boolean) As List(Of ServerReply)
             Dim m As String = ServerText.L(c.Message, 29)
@@ -110,7 +116,7 @@ Namespace StandIns.Server
             If ofItem AndAlso ServerText.ToInt(line) = 0 Then Return c.Refused("Issue line missing")
             Dim t As RecordTable = Credits
             Dim hits As List(Of Object) = t.Where(Function(o) t.Matches(o, New String() {wh, fy, If(ServerText.ToInt(issueNo) = 0, "", issueNo), If(ServerText.ToInt(line) = 0, "", line), ""}))
-            Return c.DoneRecords(hits.SelectMany(Function(o) ReadNotes(CType(o, STRSYS.CREDIT)).Select(Function(n) CreditText(dist, CType(o, STRSYS.CREDIT), n))).ToList(), CreditSize, "No credits on file")
+            Return c.DoneRecords(hits.SelectMany(Function(o) CreditTexts(dist, o)).ToList(), CreditSize, "No credits on file")
         End Function
 
 #End Region
@@ -182,7 +188,7 @@ Namespace StandIns.Server
             Dim texts As New List(Of String)
             For Each it As STRSYS.ISSUE_ITEM In touched
                 Dim i As STRSYS.ISSUE_ITEM = it
-                texts.AddRange(t.Where(Function(o) t.Matches(o, New String() {i.WhNo, i.YrNo, i.IsNo, i.LineNo, ""})).SelectMany(Function(o) ReadNotes(CType(o, STRSYS.CREDIT)).Select(Function(n) CreditText(dist, CType(o, STRSYS.CREDIT), n))))
+                texts.AddRange(t.Where(Function(o) t.Matches(o, New String() {i.WhNo, i.YrNo, i.IsNo, i.LineNo, ""})).SelectMany(Function(o) CreditTexts(dist, o)))
             Next
             Dim r As New List(Of ServerReply)
             For Each s As String In texts
