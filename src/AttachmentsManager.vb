@@ -70,7 +70,9 @@ Public Class AttachmentsManager
                 ' Connecting is set before Connect, so ChannelOpened cannot clear it before the
                 ' wait starts.
                 Connecting = True
+                Err.Clear()
                 appToken = serviceWrapper.Connect("Stores")
+                If Err.Number <> 0 Then Connecting = False
                 ' The loop ends only when ChannelOpened clears Connecting. DoEvents keeps the UI
                 ' working meanwhile, so other handlers can run during the wait.
                 While Connecting
@@ -92,7 +94,9 @@ Public Class AttachmentsManager
             If Not Connected Then
                 Connecting = True
                 ' This is the same connect-and-wait step as in LaunchAttachmentTool.
+                Err.Clear()
                 appToken = serviceWrapper.Connect("Stores")
+                If Err.Number <> 0 Then Connecting = False
                 While Connecting
                     Application.DoEvents()
                 End While
@@ -113,13 +117,16 @@ Public Class AttachmentsManager
         If InitServiceWrapper() Then
             If Not Connected Then
                 Connecting = True
+                Err.Clear()
                 appToken = serviceWrapper.Connect("Stores")
+                If Err.Number <> 0 Then Connecting = False
                 While Connecting
                     Application.DoEvents()
                 End While
             End If
 
             serviceWrapper.DisplayAttachment(appToken, ApplicationID, docType, Id, DiNo, fy, attachmentIdx)
+            If Err.Number <> 0 Then ShowServiceError()
         Else
             ShowServiceError()
         End If
@@ -158,6 +165,8 @@ Public Class AttachmentsManager
     Private Shared Sub serviceWrapper_ChannelClosed(sender As Object, e As EventArgs) Handles serviceWrapper.ChannelClosed
         Disconnected = True
         Disconnecting = False
+        Connected = False
+        Connecting = False
     End Sub
     'serviceWrapper_ChannelClosed
 
