@@ -305,7 +305,7 @@ Module EntryPoint
 
             ' Mid is 1-based.
             startpos = 1
-            For c As Integer = 0 To RecordBuffers(i).Length \ RecordLen - 1
+            For c As Integer = 0 To If(RecordBuffers(i) Is Nothing, 0, RecordBuffers(i).Length) \ RecordLen - 1
 
                 'added recordbuffer(i) to avoid out of range error
                 If RecordBuffers(i) IsNot Nothing AndAlso RecordBuffers(i).Trim <> "" Then
