@@ -1,3 +1,4 @@
+Imports System.Diagnostics
 Imports System.IO
 Imports System.Runtime.Serialization.Formatters.Binary
 Imports System.Text
@@ -106,6 +107,7 @@ Public Class FavoritesManager
             QSSXDSProxy.UpdateSettings()
 
         Catch ex As Exception
+            Trace.TraceError("SaveFavorites failed: " & ex.ToString())
         End Try
     End Sub
 
@@ -238,6 +240,7 @@ Public Class FavoritesManager
         With FavoritesLinkList
             Try
                 .Clear()
+                Return True
             Catch ex As Exception
 
             End Try
@@ -267,12 +270,11 @@ Public Class FavoritesManager
         Catch ex As Exception
             Return False
         Finally
+            outFile.Close()
             Try
                 System.IO.File.Encrypt(sFile)
             Catch ex As Exception
-
-            Finally
-                outFile.Close()
+                Trace.TraceError("Encrypt of favorites file failed: " & ex.ToString())
             End Try
         End Try
 
@@ -293,6 +295,7 @@ Public Class FavoritesManager
             Try
                 fm = CType(_BFormatter.Deserialize(inFile), FavoritesManager)
             Catch ex As Exception
+                Trace.TraceError("Deserialize of favorites file failed: " & ex.ToString())
                 fm = Nothing
             Finally
                 inFile.Close()
