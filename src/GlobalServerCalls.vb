@@ -112,6 +112,7 @@ Public NotInheritable Class GlobalServerCalls
     If MH.strCmd = "03" And MH.strOption = "05" Then
       '  Command = XX, Option = XX
       RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessGetSoftwareDate
+      RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
       _IsProcessing = True
       Dim Records As String() = _SCB.Records
       Try
@@ -311,6 +312,7 @@ Public NotInheritable Class GlobalServerCalls
     ' Command = XX, Option = XX
     If MH.strCmd = STR_18 And MH.strOption = "02" Then
       RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessValidateAccountClassNumber
+      RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
       Try
         ' The 19th character of the reply (offset 18) is a single status digit. Prefixing "-"
         ' maps it onto the negative enum values: "4" parses to -4 (AccountNotOnFileNoSuch) and
@@ -364,6 +366,7 @@ Public NotInheritable Class GlobalServerCalls
     ' Command = XX, Option = XX
     If MH.strCmd = STR_18 And MH.strOption = "03" Then
       RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessValidateAccountClassPseudoCode
+      RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
       Try
         If MH.strStatus <> STR_04 Then
           ' The reply is made 100 characters long so the substring below stays in range on a
@@ -442,6 +445,7 @@ Public NotInheritable Class GlobalServerCalls
     If MH.strCmd = STR_10 And MH.strOption = "06" Then
 
       RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessGetAdditionalAcctClassValidationInfo
+      RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
       Try
         Select Case MH.strStatus
           Case STR_03     ' 03
@@ -534,7 +538,6 @@ Public NotInheritable Class GlobalServerCalls
     callInfo.Status = "03"
     callInfo.Message = String.Empty
     SearchSocket.SendCommand(taskInfo, callInfo)
-    _MySocketProxy.SendCommand(taskInfo, callInfo)
     Do While _IsProcessing
       System.Windows.Forms.Application.DoEvents()
     Loop
@@ -549,6 +552,7 @@ Public NotInheritable Class GlobalServerCalls
     ' empty, and AreAllValid then returns True.
     If MH.strCmd = "03" And MH.strOption = "04" Then
       RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessPerformBudgetCheckConsolidated
+      RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
       If MH.strStatus = "03" Then
         Dim items As String() = _SCB.Records
         If items IsNot Nothing Then
@@ -597,6 +601,7 @@ Public NotInheritable Class GlobalServerCalls
   Private Shared Sub ProcessPerformBudgetCheck(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
     If MH.strCmd = "03" And MH.strOption = "01" Then
       RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessPerformBudgetCheck
+      RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
       Select Case strInfo
         Case Else
           ' Made 159 characters long so Parse can read every fixed position of a short reply.
@@ -639,6 +644,7 @@ Public NotInheritable Class GlobalServerCalls
   Private Shared Sub ProcessGetAccountBalance(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
     If MH.strCmd = "03" And MH.strOption = "02" Then
       RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessGetAccountBalance
+      RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
 
       Select Case strInfo
         Case Else
@@ -681,6 +687,7 @@ Public NotInheritable Class GlobalServerCalls
   Private Shared Sub ProcessGetBalanceCheckResult(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
     If MH.strCmd = "03" And MH.strOption = "03" Then
       RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessGetBalanceCheckResult
+      RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
 
       Select Case strInfo
         Case Else
@@ -788,6 +795,7 @@ Public NotInheritable Class GlobalServerCalls
   Private Shared Sub ProcessValidateGLOffsetObject(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
     If MH.strCmd = "02" And MH.strOption = "01" Then
       RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessValidateGLOffsetObject
+      RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
       ' Status 03 is valid, and 04 is invalid with the trimmed reply as the reason. Any other
       ' status keeps the starting result: invalid with no reason.
       Select Case MH.strStatus
@@ -828,6 +836,7 @@ Public NotInheritable Class GlobalServerCalls
   Private Shared Sub ProcessValidateStockSecurity(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
     If MH.strCmd = "04" And MH.strOption = "12" Then
       RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessValidateStockSecurity
+      RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
       Select Case MH.strStatus
 
         Case STR_03     ' Found
@@ -1584,11 +1593,10 @@ Public NotInheritable Class GlobalServerCalls
     Dim fromWarehouseNumber As Long = -1
     Dim toWarehouseNumber As Long = -1
     Try
-      ' TryParse writes 0 when a value does not parse, so here a non-numeric bound becomes
-      ' warehouse 0 rather than -1. For example, "05" to "" checks the range 5 to 0, which is
-      ' empty, and returns True.
-      Long.TryParse(fromVal, fromWarehouseNumber)
-      Long.TryParse(ToVal, toWarehouseNumber)
+      ' TryParse writes 0 when a value does not parse, so a non-numeric bound is set back to
+      ' -1. For example, "05" to "" checks warehouse 05 alone.
+      If Not Long.TryParse(fromVal, fromWarehouseNumber) Then fromWarehouseNumber = -1
+      If Not Long.TryParse(ToVal, toWarehouseNumber) Then toWarehouseNumber = -1
     Catch ex As Exception
       'suppress error
     End Try
@@ -1673,6 +1681,7 @@ Public NotInheritable Class GlobalServerCalls
     Catch ex As Exception
       ' do nothing
     End Try
+    _IsProcessing = False
   End Sub
 #End Region
 
@@ -1709,6 +1718,7 @@ Public NotInheritable Class GlobalServerCalls
 
     If MH.strCmd = STR_03 And MH.strOption = STR_04 Then
       RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessGetUsersecValidationInfo
+      RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
 
       Try
         Select Case MH.strStatus
@@ -2063,6 +2073,7 @@ Public NotInheritable Class GlobalServerCalls
         If Not Info.ContainsKey(acctKey) Then
           Info.Add(acctKey, item)
           AccountsLineNumbersMappingDic.Add(acctKey, lineNo)
+          added = True
         Else
           Info(acctKey).PaymentAmount += item.PaymentAmount
           Dim lineNumbers As String = AccountsLineNumbersMappingDic(acctKey)
