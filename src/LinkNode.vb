@@ -317,6 +317,7 @@ Public Class LinkNode
         Dim i As Integer
 
         RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessLinkNodeRetrieval
+        RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
         ' _IsProcessing is set before _IsSearching is cleared, so RetrieveAll never sees both
         ' flags false while the results are still being built.
         _IsProcessing = True
@@ -328,6 +329,10 @@ Public Class LinkNode
             Exit Sub
         Else
             Dim rec() As String = SplitRecords(buffer, BUFFER_LENGTH)
+            If rec Is Nothing Then
+                _IsProcessing = False
+                Exit Sub
+            End If
             ReDim _SearchResults(0)
             For i = LBound(rec) To UBound(rec)
                 ' The array grows one slot per record, so its length ends up equal to the number
@@ -351,15 +356,15 @@ Public Class LinkNode
 
         For EndPos = LBound(RecordBuffers) To UBound(RecordBuffers)
             StartPos = 1
-            ' CInt rounds half to even. With RecordLen 160, 400 characters give 2.5, which becomes
-            ' 2 slots, and 560 characters give 3.5, which becomes 4 slots.
-            For i As Integer = 0 To CInt(RecordBuffers(EndPos).Length / RecordLen) - 1
+            ' Integer division drops a partial slot at the end of a buffer. With RecordLen 160,
+            ' 400 characters give 2 slots and 560 characters give 3 slots.
+            For i As Integer = 0 To RecordBuffers(EndPos).Length \ RecordLen - 1
                 If Mid$(RecordBuffers(EndPos), StartPos, 1) <> " " AndAlso Mid$(RecordBuffers(EndPos), StartPos, 1) <> "0" Then
                     InstanceCount += 1
                     ReDim Preserve EmbeddedRecordArray(InstanceCount - 1)
                     EmbeddedRecordArray(InstanceCount - 1) = Mid$(RecordBuffers(EndPos), StartPos, RecordLen)
-                    StartPos += RecordLen
                 End If
+                StartPos += RecordLen
             Next
         Next
         SplitRecords = EmbeddedRecordArray
@@ -413,7 +418,7 @@ Public Class LinkNode
                     Dim found As Boolean = False
                     Try
                         found = LN.Category_2.Substring(0, 2) = "RP"
-                        found = found And Not String.IsNullOrEmpty(LN.Category_1.Substring(2, 2))
+                        found = found And Not String.IsNullOrEmpty(LN.Category_2.Substring(2, 2))
                     Catch ex As Exception
 
                     End Try
@@ -422,7 +427,7 @@ Public Class LinkNode
                     Dim found As Boolean = False
                     Try
                         found = LN.Category_3.Substring(0, 2) = "RP"
-                        found = found And Not String.IsNullOrEmpty(LN.Category_1.Substring(2, 2))
+                        found = found And Not String.IsNullOrEmpty(LN.Category_3.Substring(2, 2))
                     Catch ex As Exception
 
                     End Try
@@ -437,11 +442,33 @@ Public Class LinkNode
 #Region " Overrides "
 
     ''' <summary>
-    ''' This is a field-by-field copy, so the clone and the original refer to the same quick-peek
-    ''' arrays.
+    ''' The LinkNode fields are copied one by one, so the clone and the original refer to the same
+    ''' quick-peek arrays.
     ''' </summary>
     Public Overrides Function Clone() As Object
-        Return MemberwiseClone()
+        Dim theClone As LinkNode = CType(MyBase.Clone(), LinkNode)
+        theClone._RecordType = _RecordType
+        theClone._MasterFileID = _MasterFileID
+        theClone._filler_1 = _filler_1
+        theClone._Description = _Description
+        theClone._Version = _Version
+        theClone._Category_1 = _Category_1
+        theClone._Category_2 = _Category_2
+        theClone._Category_3 = _Category_3
+        theClone._Category_RFU = _Category_RFU
+        theClone._ModuleOrTaskFlag = _ModuleOrTaskFlag
+        theClone._ModuleOrTaskName = _ModuleOrTaskName
+        theClone._filler_2 = _filler_2
+        theClone._TitleBarDescription = _TitleBarDescription
+        theClone._AdditionalRFU = _AdditionalRFU
+        theClone._SecurityFlag = _SecurityFlag
+        theClone._enabled = _enabled
+        theClone._writable = _writable
+        theClone._HotKey = _HotKey
+        theClone._ChildQuickPeeks = _ChildQuickPeeks
+        theClone._UserAssociatedQuickPeeks = _UserAssociatedQuickPeeks
+        theClone._RequiresLogging = _RequiresLogging
+        Return theClone
     End Function
 
     Public Overrides Function ToString() As String
