@@ -388,13 +388,13 @@ Partial Public Class MasterfileBroker
             End If
 
             Dim sk1 As String = CoreRoutines.GetFixedLengthString(adj1.SkNo, 6, "0"c, False)
-            ' The date becomes MMDDYYYY text, so within one stock number the order is month, then
-            ' day, then year. For example, 01152021 sorts before 12012020.
-            Dim dt1 As String = getMMDDYYYYDateFromDate(adj1.AdjustmentDate)
+            ' The date becomes YYYYMMDD text, so within one stock number the order is year, then
+            ' month, then day. For example, 20201201 sorts before 20210115.
+            Dim dt1 As String = adj1.AdjustmentDate.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture)
             Dim k1 As String = sk1 & dt1
 
             Dim sk2 As String = CoreRoutines.GetFixedLengthString(adj2.SkNo, 6, "0"c, False)
-            Dim dt2 As String = getMMDDYYYYDateFromDate(adj2.AdjustmentDate)
+            Dim dt2 As String = adj2.AdjustmentDate.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture)
             Dim k2 As String = sk2 & dt2
             ' This comparison is on the joined text, so the stock part must be fixed-width for the
             ' date part to line up between the two keys.
