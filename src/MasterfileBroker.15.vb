@@ -341,7 +341,7 @@ Partial Public Class MasterfileBroker
                     End If
                 Next
                 If String.IsNullOrEmpty(strDescription) = False Then
-                    If strDescription.Substring(strDescription.Length - 1, 1) = vbCrLf Then
+                    If strDescription.Substring(strDescription.Length - 1, 1) = Space(1) Then
                         strDescription = strDescription.Substring(0, strDescription.Length - 1)
                     End If
                 End If
