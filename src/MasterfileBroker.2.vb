@@ -144,6 +144,8 @@ Partial Public Class MasterfileBroker
           _IsProcessing = False
       End Select
     Catch ex As Exception
+    Finally
+      _IsProcessing = False
     End Try
   End Sub
 #End Region
@@ -186,6 +188,8 @@ Partial Public Class MasterfileBroker
           _IsProcessing = False
       End Select
     Catch ex As Exception
+    Finally
+      _IsProcessing = False
     End Try
   End Sub
 #End Region
@@ -283,6 +287,9 @@ Partial Public Class MasterfileBroker
           _IsProcessing = False
       End Select
     Catch ex As Exception
+      _GetReceiptRecords = Nothing
+    Finally
+      _IsProcessing = False
     End Try
   End Sub
 
@@ -327,6 +334,8 @@ Partial Public Class MasterfileBroker
           _IsProcessing = False
       End Select
     Catch ex As Exception
+    Finally
+      _IsProcessing = False
     End Try
   End Sub
 #End Region
@@ -368,6 +377,8 @@ Partial Public Class MasterfileBroker
           _IsProcessing = False
       End Select
     Catch ex As Exception
+    Finally
+      _IsProcessing = False
     End Try
   End Sub
 #End Region
@@ -409,6 +420,8 @@ Partial Public Class MasterfileBroker
           _IsProcessing = False
       End Select
     Catch ex As Exception
+    Finally
+      _IsProcessing = False
     End Try
   End Sub
 #End Region
