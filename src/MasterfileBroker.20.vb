@@ -78,7 +78,7 @@ Partial Public Class MasterfileBroker
 					WarehouseAcctType = str.Substring(234, 2)
 					StockClassAcctType = str.Substring(236, 2)
 					StockItemAcctType = str.Substring(238, 2)
-					BegInv = Convert.ToInt32(QDBISignedNumToVar(str.Substring(240, 12), 2))
+					BegInv = Convert.ToDouble(QDBISignedNumToVar(str.Substring(240, 12), 2))
 					BegAUP = Convert.ToDouble(QDBISignedNumToVar(str.Substring(252, 12), 4))
 					' The last field ends at 264 + 12 = 276, which equals SIZE. A field added
 					' after it also needs SIZE raised, or the truncation above cuts it off.
@@ -567,7 +567,7 @@ Partial Public Class MasterfileBroker
         ''' </summary>
         Public Sub New()
             ' All amounts start at 0 and all status flags at False. This is the same state a blank
-            ' or unreadable answer produces.
+            ' answer produces.
             MyBase.New()
         End Sub
 
@@ -584,9 +584,9 @@ Partial Public Class MasterfileBroker
 					str = str.Substring(0, SIZE)
 				End If
 
-				' Fields are parsed in order, and the empty Catch stops at the first failure. For
+				' Fields are parsed in order, and the Catch rethrows the first failure. For
 				' example, a 72-character answer fills all six amounts; then Substring(72, 1)
-				' throws, and all four flags stay False with no error raised.
+				' throws, and the error reaches the caller.
 				Try
 					ExtendedPrice = Convert.ToDouble(QDBISignedNumToVar(str.Substring(0, 12), 2))
 					NetValue = Convert.ToDouble(QDBISignedNumToVar(str.Substring(12, 12), 2))
@@ -601,6 +601,7 @@ Partial Public Class MasterfileBroker
 					CalculateSummaryStatus = HPYesNoToBoolean(str.Substring(74, 1))
 					CalculateHandlingStatus = HPYesNoToBoolean(str.Substring(75, 1))
 				Catch ex As Exception
+					Throw
 
 				End Try
 			End If
@@ -612,8 +613,7 @@ Partial Public Class MasterfileBroker
 		''' <param name="str">The str.</param>
 		''' <returns>ReceiptAmountsInfo.</returns>
         Public Shared Function Parse(ByVal str As String) As ReceiptAmountsInfo
-            ' This never returns Nothing. A failed parse yields defaults, which cannot be told
-            ' apart from an all-zero, all-False answer.
+            ' This never returns Nothing. A failed parse raises its exception to the caller.
             Return New ReceiptAmountsInfo(str)
         End Function
 
@@ -840,10 +840,10 @@ Partial Public Class MasterfileBroker
 					str = str.Substring(0, SIZE)
 				End If
 
-				' Quantities are parsed in order, and the empty Catch stops at the first failure.
+				' Quantities are parsed in order, and the Catch rethrows the first failure.
 				' For example, a 48-character answer sets QtyOrdered, QtyOnOrder, QtyBOrdered and
-				' QtyBackOrderedRcvd. Substring(48, 12) then throws, so QtyReceived, QtyDamaged
-				' and QtyCancelled stay 0.
+				' QtyBackOrderedRcvd. Substring(48, 12) then throws, and the error reaches the
+				' caller.
 				Try
 					QtyOrdered = Convert.ToDouble(QDBISignedNumToVar(str.Substring(0, 12), 2))
 					QtyOnOrder = Convert.ToDouble(QDBISignedNumToVar(str.Substring(12, 12), 2))
@@ -853,6 +853,7 @@ Partial Public Class MasterfileBroker
 					QtyDamaged = Convert.ToDouble(QDBISignedNumToVar(str.Substring(60, 12), 2))
 					QtyCancelled = Convert.ToDouble(QDBISignedNumToVar(str.Substring(72, 12), 2))
 				Catch ex As Exception
+					Throw
 
 				End Try
 			End If
@@ -864,8 +865,8 @@ Partial Public Class MasterfileBroker
 		''' <param name="str">A string representing the quantities information.</param>
 		''' <returns>ReceiptQtysInfo.</returns>
         Public Shared Function Parse(ByVal str As String) As ReceiptQtysInfo
-            ' This never returns Nothing. A short or unreadable answer yields zeros for the fields
-            ' it did not reach.
+            ' This never returns Nothing. A short or unreadable answer raises the parse error to
+            ' the caller.
             Return New ReceiptQtysInfo(str)
         End Function
 
@@ -1112,15 +1113,16 @@ Partial Public Class MasterfileBroker
 					str = str.Substring(0, SIZE)
 				End If
 
-				' Values are parsed in order, and the empty Catch stops at the first failure. For
-				' example, a 24-character answer sets NewTotalValue and NewAUP, while NewCUP and
-				' NewQtyOnHand stay 0.
+				' Values are parsed in order, and the Catch rethrows the first failure. For
+				' example, a 24-character answer sets NewTotalValue and NewAUP, then the read of
+				' NewCUP throws to the caller.
 				Try
 					NewTotalValue = Convert.ToDouble(QDBISignedNumToVar(str.Substring(0, 12), 2))
 					NewAUP = Convert.ToDouble(QDBISignedNumToVar(str.Substring(12, 12), 4))
 					NewCUP = Convert.ToDouble(QDBISignedNumToVar(str.Substring(24, 12), 4))
 					NewQtyOnHand = Convert.ToDouble(QDBISignedNumToVar(str.Substring(36, 12), 2))
 				Catch ex As Exception
+					Throw
 
 				End Try
 			End If
@@ -1132,8 +1134,7 @@ Partial Public Class MasterfileBroker
 		''' <param name="str">The str.</param>
 		''' <returns>ReceiptNewValueAUPCUPInfo.</returns>
         Public Shared Function Parse(ByVal str As String) As ReceiptNewValueAUPCUPInfo
-            ' This never returns Nothing. A failed parse yields zeros, which cannot be told apart
-            ' from a real all-zero answer.
+            ' This never returns Nothing. A failed parse raises its exception to the caller.
             Return New ReceiptNewValueAUPCUPInfo(str)
         End Function
 
