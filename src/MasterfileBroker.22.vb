@@ -726,12 +726,14 @@ Partial Public Class MasterfileBroker
                 Else
                     .Append(getCCYYMMDDStringFromDate(Me.AdjustmentDate))
                 End If
-                ' Keep AdjustmentDescription at three entries. If it is Nothing or shorter, the
-                ' exception is swallowed after the lines already appended, and every later field
-                ' moves left by each missing 60-character block.
+                ' AdjustmentDescription is always sent as three 60-character blocks. If it is
+                ' Nothing or shorter, each missing entry goes out as a blank block, so later
+                ' fields keep their positions.
                 Try
                     For i As Integer = 0 To 2
-                        .Append(GetFixedLengthString(Me.AdjustmentDescription(i), 60, " "c, True))
+                        Dim desc As String = Nothing
+                        If Me.AdjustmentDescription IsNot Nothing AndAlso i < Me.AdjustmentDescription.Length Then desc = Me.AdjustmentDescription(i)
+                        .Append(GetFixedLengthString(desc, 60, " "c, True))
                     Next
                 Catch ex As Exception
 
