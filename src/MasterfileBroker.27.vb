@@ -219,9 +219,10 @@ Partial Public Class MasterfileBroker
                 If (Me.Count > 0) Then
                     ri = New BatchReceiptsEntryValuesInfo(Me.Count)
                     For i As Integer = 0 To (Me.Count - 1)
-                        ' An item that is Nothing throws here, and the swallowed exception leaves
-                        ' the items after it as Nothing in the copy.
-                        ri.Items(i) = CType(Items(i).Clone, BatchReceiptsEntryValues)
+                        ' An item that is Nothing stays Nothing in the copy.
+                        If (Items(i) IsNot Nothing) Then
+                            ri.Items(i) = CType(Items(i).Clone, BatchReceiptsEntryValues)
+                        End If
                     Next
                 End If
             Catch ex As Exception
