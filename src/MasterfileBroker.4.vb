@@ -115,10 +115,10 @@ Partial Public Class MasterfileBroker
                     _addChangeDeleteMasterfileRecord = New MasterfileAddChangeDeleteResult(False, strInfo, Nothing)
             End Select
         Catch ex As Exception
-
+            _addChangeDeleteMasterfileRecord = New MasterfileAddChangeDeleteResult(False, ex.Message, Nothing)
         Finally
             ' This is in Finally so the caller's wait loop ends even if Parse throws. In that case
-            ' the result is still the failure set before the send.
+            ' the result is a failure carrying the exception message.
             _MySocketProxy.ResetServerRespondFlag(True)
             _IsProcessing = False
         End Try
@@ -218,7 +218,7 @@ Partial Public Class MasterfileBroker
 
             End Select
         Catch ex As Exception
-
+            _addChangeDeleteMasterfileRecord = New MasterfileAddChangeDeleteResult(False, ex.Message, Nothing)
         Finally
             _MySocketProxy.ResetServerRespondFlag(True)
             _IsProcessing = False
@@ -527,8 +527,8 @@ Partial Public Class MasterfileBroker
 
             'get record info
             Select Case MH.strStatus
-                ' Status "03" means records are available. Status "04" gives Nothing. No other
-                ' status clears the flag here.
+                ' Status "03" means records are available. Status "04" gives Nothing. Any other
+                ' status also gives Nothing.
                 Case STR_03
 
                     Dim records() As String = _SCB.Records
@@ -560,10 +560,15 @@ Partial Public Class MasterfileBroker
                     _GetIssueHeaderRecords = Nothing
                     _IsProcessing = False
 
+                Case Else
+                    _GetIssueHeaderRecords = Nothing
+                    _IsProcessing = False
+
             End Select
 
         Catch ex As Exception
-
+            _GetIssueHeaderRecords = Nothing
+            _IsProcessing = False
         End Try
 
     End Sub
@@ -660,10 +665,15 @@ Partial Public Class MasterfileBroker
                     _GetIssueItemRecords = Nothing
                     _IsProcessing = False
 
+                Case Else
+                    _GetIssueItemRecords = Nothing
+                    _IsProcessing = False
+
             End Select
 
         Catch ex As Exception
-
+            _GetIssueItemRecords = Nothing
+            _IsProcessing = False
         End Try
     End Sub
 
