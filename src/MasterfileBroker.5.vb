@@ -98,7 +98,8 @@ Partial Public Class MasterfileBroker
             RemoveHandler EntryPoint._SCB.NotifyReceiveComplete, AddressOf MasterfileBroker.ProcessGetBackIssueRecords
             RemoveHandler EntryPoint._SCB.NotifyServerTimeout, AddressOf MasterfileBroker.HandleTimeout
 
-            ' "03" is the success status with records in the cache. "04" is treated as no result.
+            ' "03" is the success status with records in the cache. Any other status is treated as
+            ' no result.
             Select Case MH.strStatus
                 Case STR_03
                     Dim ReceivedValues() As String = EntryPoint._SCB.Records
@@ -140,12 +141,14 @@ Partial Public Class MasterfileBroker
                     Next
 
                     _IsProcessing = False
-                Case STR_04
+                Case Else
                     _GetBackIssueItemRecords = Nothing
                     _IsProcessing = False
             End Select
 
         Catch ex As Exception
+            _GetBackIssueItemRecords = Nothing
+            _IsProcessing = False
         End Try
     End Sub
 
@@ -382,7 +385,7 @@ Partial Public Class MasterfileBroker
 
                     End Try
                     _IsProcessing = False
-                Case STR_04
+                Case Else
                     'The routine that called this function can check for a value of NOTHING as signaling a failure.
                     _IsProcessing = False
             End Select
