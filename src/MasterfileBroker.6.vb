@@ -106,8 +106,8 @@ Partial Public Class MasterfileBroker
             RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
             Dim Status As String = MH.strStatus
             Select Case Status
-                ' Only status 03 or 04 clears the busy flag here. Any other status leaves it set,
-                ' and the caller keeps waiting.
+                ' Status 03 or 04 clears the busy flag here. Any other status also clears it and
+                ' returns no records.
                 Case STR_03
                     Dim Records() As String = _SCB.Records
                     If Records Is Nothing Then
@@ -147,9 +147,12 @@ Partial Public Class MasterfileBroker
                     _GetCreditRecords = Nothing
                     _IsProcessing = False
                 Case Else
+                    _GetCreditRecords = Nothing
+                    _IsProcessing = False
             End Select
         Catch ex As Exception
-
+            _GetCreditRecords = Nothing
+            _IsProcessing = False
         End Try
     End Sub
     Public Shared Function AddChangeCreditRecord(ByRef SearchSocket As TELTANORSocketProxy, ByVal Parms As CREDITRecord, ByVal sampleObjectInstance As MasterfileRecordBase,
@@ -396,14 +399,15 @@ Partial Public Class MasterfileBroker
                 Case STR_03
                     _GetCreditRestockingFeeInfo = New CreditRestockingFeeInfo().Parse(strInfo)
                     _IsProcessing = False
-                ' Status 04 clears the flag without a result. Any other status except 03 leaves
-                ' the flag set, and the caller keeps waiting.
+                ' Status 04 clears the flag without a result. Any other status except 03 also
+                ' clears the flag without a result.
                 Case STR_04
                     _IsProcessing = False
                 Case Else
+                    _IsProcessing = False
             End Select
         Catch ex As Exception
-
+            _IsProcessing = False
         End Try
     End Sub
 #End Region
@@ -479,14 +483,17 @@ Partial Public Class MasterfileBroker
                             End If
                         End If
                     End If
-                ' Only 03 and 04 clear the busy flag. Other statuses leave the caller waiting.
+                ' Statuses other than 03 return no records and clear the busy flag.
                 Case STR_04
                     _GetPLItemRecords = Nothing
                     _IsProcessing = False
                 Case Else
+                    _GetPLItemRecords = Nothing
+                    _IsProcessing = False
             End Select
         Catch ex As Exception
-
+            _GetPLItemRecords = Nothing
+            _IsProcessing = False
         End Try
     End Sub
 
