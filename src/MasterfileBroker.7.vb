@@ -71,7 +71,7 @@ Partial Public Class MasterfileBroker
             End Select
 
         Catch ex As Exception
-
+            _IsProcessing = False
         End Try
 
     End Sub
@@ -140,6 +140,8 @@ Partial Public Class MasterfileBroker
                     Next
 
                 Case STR_03
+                    RemoveHandler _SCB.NotifyProcessCommand, AddressOf ProcessAutofillPickList
+                    RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
                     With _generatePickListResult
                         .IsOK = True
                         ' On 03 the trimmed reply text is the job number of the launched job.
@@ -148,12 +150,16 @@ Partial Public Class MasterfileBroker
                     End With
                     _IsProcessing = False
                 Case STR_04
+                    RemoveHandler _SCB.NotifyProcessCommand, AddressOf ProcessAutofillPickList
+                    RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
                     ' Replaces the whole result, so script lines gathered from earlier 02 messages
                     ' are not returned with this status.
                     _generatePickListResult = New ReportLauncher.ReportRequestResponse(True, Nothing,
                                                                                        Trim$(strInfo))
                     _IsProcessing = False
                 Case Else
+                    RemoveHandler _SCB.NotifyProcessCommand, AddressOf ProcessAutofillPickList
+                    RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
                     _generatePickListResult = New ReportLauncher.ReportRequestResponse(False, Nothing,
                     "Unknown server response in ProcessAutofillPickList!!")
                     _IsProcessing = False
@@ -161,6 +167,7 @@ Partial Public Class MasterfileBroker
 
         Catch ex As Exception
             RemoveHandler _SCB.NotifyProcessCommand, AddressOf ProcessAutofillPickList
+            RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
             _IsProcessing = False
         End Try
     End Sub
@@ -224,6 +231,7 @@ Partial Public Class MasterfileBroker
                     ' Handler removed on every final status so later messages from the callback do
                     ' not reach it.
                     RemoveHandler _SCB.NotifyProcessCommand, AddressOf ProcessLaunchFYEndJobFY1200
+                    RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
                     With _launchFYEndJobFY1200Result
                         .IsOK = True
                         .JobNumber = Trim$(strInfo)
@@ -233,11 +241,13 @@ Partial Public Class MasterfileBroker
                     _IsProcessing = False
                 Case STR_04
                     RemoveHandler _SCB.NotifyProcessCommand, AddressOf ProcessLaunchFYEndJobFY1200
+                    RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
                     _launchFYEndJobFY1200Result = New ReportLauncher.ReportRequestResponse(True, Nothing,
                                                                                        Trim$(strInfo))
                     _IsProcessing = False
                 Case Else
                     RemoveHandler _SCB.NotifyProcessCommand, AddressOf ProcessLaunchFYEndJobFY1200
+                    RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
                     _launchFYEndJobFY1200Result = New ReportLauncher.ReportRequestResponse(False, Nothing,
                     "Unknown server response in ProcessRequestReport()!!")
                     _IsProcessing = False
@@ -245,6 +255,9 @@ Partial Public Class MasterfileBroker
             End Select
 
         Catch ex As Exception
+            RemoveHandler _SCB.NotifyProcessCommand, AddressOf ProcessLaunchFYEndJobFY1200
+            RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
+            _IsProcessing = False
         End Try
 
 
@@ -303,6 +316,7 @@ Partial Public Class MasterfileBroker
                     _ValidateWHParmsInfoResult = New ValidateWHParmsResult(strInfo)
                     _IsProcessing = False
                 Case Else
+                    _IsProcessing = False
 
             End Select
         Catch ex As Exception
@@ -516,7 +530,8 @@ Partial Public Class MasterfileBroker
                     _IsProcessing = False
             End Select
         Catch ex As Exception
-
+            _GetIssueHeaderRecords = Nothing
+            _IsProcessing = False
         End Try
 
     End Sub
