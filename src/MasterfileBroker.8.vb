@@ -667,19 +667,22 @@ Partial Public Class MasterfileBroker
 
 
     ''' <summary>
-    ''' HandleTimeout does not change _IsProcessing.
+    ''' HandleTimeout clears _IsProcessing, so a request waiting on the flag is released.
     ''' </summary>
     Private Shared Sub HandleTimeout(ByVal sender As Object)
         ' Each removal has its own Try block, so a failure removing the first handler still lets
         ' the timeout handler detach itself.
         Try
             RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessSearchMasterfileRecord
+            RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessGetReceiptsBatchCalculationInfo
+            RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessAddReceiptsBatch
         Catch ex As Exception
         End Try
         Try
             RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
         Catch ex As Exception
         End Try
+        _IsProcessing = False
     End Sub
 
 End Class
