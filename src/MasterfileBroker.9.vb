@@ -509,6 +509,9 @@ Partial Public Class MasterfileBroker
                 Odometers(0) = New ODOMETERRecord(Fy, ODOMETER_TYPES(0), str.Substring(0, 6))
                 Odometers(1) = New ODOMETERRecord(Fy, ODOMETER_TYPES(1), str.Substring(6, 6))
                 Odometers(2) = New ODOMETERRecord(Fy, ODOMETER_TYPES(2), str.Substring(12, 6))
+                For i As Integer = 0 To 2
+                    OdometersDic(ODOMETER_TYPES(i)) = Odometers(i)
+                Next
             End If
         End Sub
 
@@ -523,6 +526,9 @@ Partial Public Class MasterfileBroker
                 Prog_options(1) = New PROGRAM_OPTIONRecord(PROGNAMES(1), str.Substring(50, 50))
                 Prog_options(2) = New PROGRAM_OPTIONRecord(PROGNAMES(2), str.Substring(100, 50))
                 Prog_options(3) = New PROGRAM_OPTIONRecord(PROGNAMES(3), str.Substring(150, 50))
+                For i As Integer = 0 To 3
+                    ProgOptionsDic(PROGNAMES(i)) = Prog_options(i)
+                Next
             End If
         End Sub
 
