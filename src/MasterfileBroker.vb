@@ -246,9 +246,14 @@ Partial Public Class MasterfileBroker
 				Case "04"
 					_GetMasterfileRecordResult = Nothing
 					MasterfileBroker._IsProcessing = False
+				Case Else
+					_GetMasterfileRecordResult = Nothing
 			End Select
 
 		Catch ex As System.Exception
+			_GetMasterfileRecordResult = Nothing
+		Finally
+			MasterfileBroker._IsProcessing = False
 		End Try
 
 	End Sub
@@ -363,6 +368,9 @@ Partial Public Class MasterfileBroker
 			End Select
 
 		Catch ex As System.Exception
+			_GetStockDescRecords = New STOCK_DESCRecords
+		Finally
+			MasterfileBroker._IsProcessing = False
 		End Try
 
 	End Sub
