@@ -523,7 +523,7 @@ Imports TELTANORSystem.TELTANORNetBase.QSSHPNET
     ' into the expected type of object
     If str Is Nothing Then Return Nothing
     ' Only the first element is checked for Nothing before splitting.
-    If str(0) Is Nothing Then Return Nothing
+    If str.Length = 0 OrElse str(0) Is Nothing Then Return Nothing
     ' Credit records use a custom fixed layout of CUSTOMSIZE characters rather than the generated
     ' record layout. StringToObject is not used, and every field is cut out by offset below.
     Dim Creditsize As Integer = MasterfileBroker.CREDITRecord.CUSTOMSIZE
@@ -575,7 +575,7 @@ Imports TELTANORSystem.TELTANORNetBase.QSSHPNET
   End Function
   Public Function ParseMultiplePL_ITEMRecords(ByVal str() As String) As MasterfileRecordBase()
     If str Is Nothing Then Return Nothing
-    If str(0) Is Nothing Then Return Nothing
+    If str.Length = 0 OrElse str(0) Is Nothing Then Return Nothing
     ' Part sizes come from each record type's GetSize for the current server data type, so they
     ' follow that type rather than fixed numbers.
     Dim PL_ITEMSIZE As Integer = TELTANORSystem.Databases.STRSYS.PL_ITEM.GetSize(_MySocketProxy.ServerDataType)
