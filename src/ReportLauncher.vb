@@ -110,6 +110,7 @@ Public Class ReportLauncher
     While _IsProcessing
       Application.DoEvents()
     End While
+    RemoveHandler EntryPoint._SCB.NotifyServerTimeout, AddressOf HandleTimeout
     Return _requestReportResult
   End Function
 
@@ -190,6 +191,7 @@ Public Class ReportLauncher
     While _IsProcessing
       Application.DoEvents()
     End While
+    RemoveHandler EntryPoint._SCB.NotifyServerTimeout, AddressOf HandleTimeout
     Return _requestReportResult
   End Function
 
@@ -278,6 +280,7 @@ Public Class ReportLauncher
     While _IsProcessing
       Application.DoEvents()
     End While
+    RemoveHandler EntryPoint._SCB.NotifyServerTimeout, AddressOf HandleTimeout
     Return _requestReportResult
   End Function
 
@@ -366,6 +369,7 @@ Public Class ReportLauncher
     While _IsProcessing
       Application.DoEvents()
     End While
+    RemoveHandler EntryPoint._SCB.NotifyServerTimeout, AddressOf HandleTimeout
     Return _requestReportResult
   End Function
 
@@ -502,6 +506,7 @@ Public Class ReportLauncher
     While _IsProcessing
       Application.DoEvents()
     End While
+    RemoveHandler EntryPoint._SCB.NotifyServerTimeout, AddressOf HandleTimeout
 
     Return _getDuplicatePickListCheckInfo
   End Function
@@ -689,9 +694,25 @@ Public Class ReportLauncher
     End Try
 
     Try
+      RemoveHandler EntryPoint._SCB.NotifyProcessCommand, AddressOf ProcessGeneratePickList
+    Catch ex As Exception
+    End Try
+
+    Try
+      RemoveHandler EntryPoint._SCB.NotifyProcessCommand, AddressOf ProcessAutoPostBI
+    Catch ex As Exception
+    End Try
+
+    Try
+      RemoveHandler EntryPoint._SCB.NotifyProcessCommand, AddressOf ProcessGlobalDeleteIssue
+    Catch ex As Exception
+    End Try
+
+    Try
       RemoveHandler EntryPoint._SCB.NotifyServerTimeout, AddressOf HandleTimeout
     Catch ex As Exception
     End Try
+    _IsProcessing = False
   End Sub
 
   ''' <summary>
