@@ -67,7 +67,8 @@ Public Class ReportRequest
 
         '   NOTE: FOR NOW REP NAME AND MODKEY ID ARE THE SAME
         Try
-            req.RepName = Trim$(req.ModID.Substring(req.ModID.IndexOf("QSTORES") + "QSTORES".Length + 1))
+            Dim qIdx As Integer = req.ModID.IndexOf("QSTORES")
+            If qIdx >= 0 Then req.RepName = Trim$(req.ModID.Substring(qIdx + "QSTORES".Length + 1))
         Catch ex As Exception
 
         End Try
@@ -85,7 +86,7 @@ Public Class ReportRequest
         Dim keyValue As String
 
         If str.Contains("=") Then
-            Dim parts() As String = Split(str, "=")
+            Dim parts() As String = Split(str, "=", 2)
             keyName = Trim(parts(0))
             keyValue = parts(1)
             Try : keyValue.Replace(",", Space(1)) : Catch ex As Exception : End Try
@@ -226,10 +227,12 @@ Public Class ReportRequest
 #Region "   IEquatable"
 
     Public Overloads Function Equals(other As ReportRequest) As Boolean Implements IEquatable(Of ReportRequest).Equals
+        If other Is Nothing Then Return False
         Return Me.RepName = other.RepName
     End Function
 
     Public Overloads Shared Operator =(a As ReportRequest, b As ReportRequest) As Boolean
+        If a Is Nothing Then Return b Is Nothing
         Return a.Equals(b)
 
     End Operator
