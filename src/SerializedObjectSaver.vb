@@ -331,6 +331,9 @@ Public Class SerializedObjectSaver
     '   Handles timeouts
     Private Shared Sub HandleTimeout(ByVal sender As Object)
 
+        RemoveHandler _SCB.NotifyProcessCommand, AddressOf ProcessCommand
+        RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
+
         _IsSearching = False
         _IsProcessing = False
         _mainForm.DisplayStatus("Server timed out")
