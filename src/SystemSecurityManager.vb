@@ -51,7 +51,7 @@ Public NotInheritable Class SystemSecurityManager
                         QSSXDSProxy.SecurityRetrieveAccessFlag("QSTORES",
                         taskName, "", True)
                 node.Enabled = (vEnabled = "Y")
-                If (node.Enabled = False) Then System.Diagnostics.Debugger.Break()
+                If (node.Enabled = False) AndAlso System.Diagnostics.Debugger.IsAttached Then System.Diagnostics.Debugger.Break()
                 node.Writable = ((vAccess = "W") AndAlso
                                  (__GlobalSecurityFlag = "W") AndAlso
                                  TELTANORGlobal.GlobalWriteAccess)
