@@ -866,12 +866,13 @@ Public NotInheritable Class UserSecurityManager
                     ' A blank low-year field returns before the high year is read, so HiYear keeps
                     ' the logon year even if indexes 4-5 hold a value.
                     If String.IsNullOrEmpty(thestring) Then Return
-                    ' Integer.TryParse writes 0 when the text does not parse. A non-numeric low
-                    ' year therefore makes LoYear 0 instead of leaving the logon year in place.
-                    Integer.TryParse(getFullYear(thestring), _loYear)
+                    ' A non-numeric low year leaves the logon year in place.
+                    Dim parsedYear As Integer
+                    If Integer.TryParse(getFullYear(thestring), parsedYear) Then _loYear = parsedYear
                     thestring = Trim(str.Substring(4, 2))
                     If String.IsNullOrEmpty(thestring) Then Return
-                    ' As with the low year, a value that does not parse sets HiYear to 0.
+                    ' Integer.TryParse writes 0 when the text does not parse, so a value that does
+                    ' not parse sets HiYear to 0.
                     Integer.TryParse(getFullYear(thestring), _hiYear)
                 Catch ex As Exception
                     ' Continue On error
@@ -932,9 +933,8 @@ Public NotInheritable Class UserSecurityManager
             If Not AllowChange Then
                 'return the user's logon year only
                 Dim retArr(0) As String
-                ' LoYear equals the logon year unless the record's indexes 2-3 supplied another
-                ' year, so this single entry can differ from LogonYear.
-                retArr(0) = LoYear.ToString()
+                ' The single entry is the logon year, whatever the record's indexes 2-3 hold.
+                retArr(0) = LogonYear.ToString()
                 Return retArr
             Else
                 If Not RestrictedRange Then
@@ -3179,10 +3179,11 @@ Public NotInheritable Class UserSecurityManager
                         Next
                     End If
                 Catch ex As Exception
+                    opErrInfo = ex.Message
+                    Return False
                 End Try
             End With
-            ' The check ends here with True both when nothing matched and when any exception was
-            ' raised during the split or the comparison.
+            ' The check ends here with True only when nothing matched.
             Return True
         End Function
 
@@ -3226,7 +3227,7 @@ Public NotInheritable Class UserSecurityManager
         Private Sub New()
         End Sub
         Shared Sub New()
-            Parse(ProcessRequestForUSERSEC("STRLVLPW", 1, 70))
+            Parse(ProcessRequestForUSERSEC(ID, 1, 70))
         End Sub
         Private Shared Sub Parse(ByVal str As String)
             _buffer = str 'only the buffer is set, nothing else
