@@ -346,6 +346,7 @@ Public Class dlgBatchReceiptsVerification
                             Dim x As Single = newRect.X + ((combinedWidth - cellTextWidth) / 2 - 2)
                             Dim y As Single = newRect.Y + 5
                             e.Graphics.DrawString(cellText, fnt, Brushes.Black, x, y, StringFormat.GenericDefault)
+                            fnt.Dispose()
                             e.Handled = True
                         End Using
                     End Using
@@ -380,6 +381,7 @@ Public Class dlgBatchReceiptsVerification
                             Dim x As Single = newRect.X + ((combinedWidth - cellTextWidth) / 2 - 2)
                             Dim y As Single = newRect.Y + 5
                             e.Graphics.DrawString(cellText, fnt, Brushes.Black, x, y, StringFormat.GenericDefault)
+                            fnt.Dispose()
                             e.Handled = True
                         End Using
                     End Using
@@ -415,6 +417,7 @@ Public Class dlgBatchReceiptsVerification
                             Dim x As Single = newRect.X + ((combinedWidth - cellTextWidth) / 2 - 2)
                             Dim y As Single = newRect.Y + 5
                             e.Graphics.DrawString(cellText, fnt, Brushes.Black, x, y, StringFormat.GenericDefault)
+                            fnt.Dispose()
                             e.Handled = True
                         End Using
                     End Using
@@ -429,7 +432,7 @@ Public Class dlgBatchReceiptsVerification
                             e.Graphics.FillRectangle(backPaint, e.CellBounds)
                             e.Graphics.DrawLine(borderPen, e.CellBounds.Left, e.CellBounds.Bottom - 1, e.CellBounds.Right - 1, e.CellBounds.Bottom - 1)
 
-                            If col = 14 Then
+                            If col = 16 Then
                                 Using backColorPen As New Pen(backPaint)
                                     e.Graphics.DrawLine(borderPen, e.CellBounds.Right - 1, e.CellBounds.Top, e.CellBounds.Right - 1, e.CellBounds.Bottom)
                                 End Using
@@ -449,6 +452,7 @@ Public Class dlgBatchReceiptsVerification
                             Dim x As Single = newRect.X + ((combinedWidth - cellTextWidth) / 2 - 2)
                             Dim y As Single = newRect.Y + 5
                             e.Graphics.DrawString(cellText, fnt, Brushes.Black, x, y, StringFormat.GenericDefault)
+                            fnt.Dispose()
                             e.Handled = True
                         End Using
                     End Using
@@ -568,6 +572,7 @@ Public Class dlgBatchReceiptsVerification
                             Dim x As Single = newRect.X + ((combinedWidth - cellTextWidth) / 2 - 2)
                             Dim y As Single = newRect.Y + 5
                             e.Graphics.DrawString(cellText, fnt, Brushes.Black, x, y, StringFormat.GenericDefault)
+                            fnt.Dispose()
                             e.Handled = True
                         End Using
                     End Using
@@ -603,6 +608,7 @@ Public Class dlgBatchReceiptsVerification
                             Dim x As Single = newRect.X + (combinedWidth - cellTextWidth - 2)
                             Dim y As Single = newRect.Y + 5
                             e.Graphics.DrawString(cellText, fnt, Brushes.Black, x, y, StringFormat.GenericDefault)
+                            fnt.Dispose()
                             e.Handled = True
                         End Using
                     End Using
@@ -617,7 +623,7 @@ Public Class dlgBatchReceiptsVerification
                             e.Graphics.FillRectangle(backPaint, e.CellBounds)
                             e.Graphics.DrawLine(borderPen, e.CellBounds.Left, e.CellBounds.Bottom - 1, e.CellBounds.Right - 1, e.CellBounds.Bottom - 1)
 
-                            If col = 14 Then
+                            If col = 16 Then
                                 Using backColorPen As New Pen(backPaint)
                                     e.Graphics.DrawLine(borderPen, e.CellBounds.Right - 1, e.CellBounds.Top, e.CellBounds.Right - 1, e.CellBounds.Bottom)
                                 End Using
@@ -637,6 +643,7 @@ Public Class dlgBatchReceiptsVerification
                             Dim x As Single = newRect.X + ((combinedWidth - cellTextWidth) / 2 - 2)
                             Dim y As Single = newRect.Y + 5
                             e.Graphics.DrawString(cellText, fnt, Brushes.Black, x, y, StringFormat.GenericDefault)
+                            fnt.Dispose()
                             e.Handled = True
                         End Using
                     End Using
