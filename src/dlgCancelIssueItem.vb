@@ -123,9 +123,9 @@ Public Class dlgCancelIssueItem
                 Return False
             End If
             Dim dblVal As Double = 0.0
-            ' Text that does not parse gives 0, which passes both range checks.
+            ' Text that does not parse gives 0, which the first range check rejects.
             Double.TryParse(Me.txtQtyCancelled.Text, dblVal)
-            If dblVal < 0 Then
+            If dblVal <= 0 Then
                 MsgBox("Please enter a positive cancel quantity", MsgBoxStyle.Critical, "Invalid input")
                 Return False
             ElseIf dblVal > Me.CancelLimit Then
