@@ -183,7 +183,8 @@ Public Class dlgChangeAdjustmentDescription
 
 
         Catch ex As Exception
-
+            MsgBox("There was an error saving the Adjustment description" & vbNewLine & ex.Message, MsgBoxStyle.Critical, "Error")
+            Return False
         End Try
     End Function
     Private Function ValidateData() As Boolean
