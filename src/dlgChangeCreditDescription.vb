@@ -112,7 +112,8 @@ Public Class dlgChangeCreditDescription
                 Return False
             End If
         Catch ex As Exception
-
+            MsgBox("There was an error saving the Credit description: " + vbCrLf + ex.Message, MsgBoxStyle.Critical, "Error")
+            Return False
         End Try
     End Function
 
