@@ -73,10 +73,12 @@ Public Class dlgFYRecordCounts
                 MsgBox("The fiscal year control file for " + Me.CurrData.FromYear + " is not defined", _
                     MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, "FY undefined")
                 Me.Close()
+                Exit Sub
             ElseIf toFY.CurrFYControlRecord Is Nothing Then
                 MsgBox("The fiscal year control file for " + Me.CurrData.ToYear + " is not defined", _
                     MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, "FY undefined")
                 Me.Close()
+                Exit Sub
             End If
 
             ' Maps display position to a HeaderArray index. The first four rows keep their order,
