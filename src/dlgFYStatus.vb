@@ -6,8 +6,11 @@ Public Class dlgFYStatus
         On Error Resume Next
         If matrix Is Nothing Then
             MsgBox("No data!", MsgBoxStyle.Critical, "No data")
+            OK_Button.Enabled = False
             Me.Close()
+            Exit Sub
         End If
+        OK_Button.Enabled = True
         ' Rows 0 to 5 fill lblFY_1 to lblFY_6 by name. Column 0 holds the year text and column 1
         ' holds its status. Renaming a designer label breaks this lookup.
         For i As Integer = 0 To 5
