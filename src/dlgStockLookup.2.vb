@@ -13,18 +13,26 @@ Partial Public Class dlgStockLookup : Inherits System.Windows.Forms.Form
     ' 
     ' Converts a bitmap to a cursor so it can be used with the Cursor.Current property
     '
+    Private Declare Function DestroyIconHandle Lib "user32.dll" Alias "DestroyIcon" (ByVal hIcon As IntPtr) As Boolean
+    Private Declare Function DeleteGdiObject Lib "gdi32.dll" Alias "DeleteObject" (ByVal hObject As IntPtr) As Boolean
+
     Public Shared Function CreateCursor(ByVal bmp As Bitmap, ByVal xHotSpot As Int32, ByVal yHotSpot As Int32) As Cursor
         Dim tmp As IconInfo = New IconInfo()
+        Dim hIcon As IntPtr = bmp.GetHicon()
         ' GetIconInfo fills the structure from the bitmap's icon handle, so only the hotspot and
         ' the cursor flag need to be overridden.
-        GetIconInfo(bmp.GetHicon(), tmp)
+        GetIconInfo(hIcon, tmp)
         ' Hotspot values are pixel offsets from the bitmap's top-left corner.
         tmp.xHotspot = xHotSpot
         tmp.yHotspot = yHotSpot
         ' False makes CreateIconIndirect build a cursor rather than an icon, so the hotspot is
         ' honoured.
         tmp.fIcon = False
-        Return New Cursor(CreateIconIndirect(tmp))
+        Dim hCursor As IntPtr = CreateIconIndirect(tmp)
+        DestroyIconHandle(hIcon)
+        DeleteGdiObject(tmp.hbmMask)
+        DeleteGdiObject(tmp.hbmColor)
+        Return New Cursor(hCursor)
     End Function
 #End Region
 
