@@ -195,6 +195,9 @@ Partial Public Class dlgStockLookup
     Return True
   End Function
 
+  ' Handle of the cursor ChangeCursor last created, destroyed when the next one replaces it.
+  Private _dragCursorHandle As IntPtr = IntPtr.Zero
+
   Private Sub ChangeCursor()
     Dim cursorText As String = "Stock item"
     ' The short description is used only when CurrRecord was Nothing and the current row's Tag is
@@ -209,14 +212,23 @@ Partial Public Class dlgStockLookup
 
     Dim f As Font = New Font(FontFamily.GenericSansSerif, 10, FontStyle.Bold)
     ' The 1x1 bitmap exists only to get a Graphics object for measuring the text.
-    Dim size As SizeF = Graphics.FromImage(New Bitmap(1, 1)).MeasureString(cursorText, f)
+    Dim size As SizeF
+    Using measureBmp As New Bitmap(1, 1), measureG As Graphics = Graphics.FromImage(measureBmp)
+      size = measureG.MeasureString(cursorText, f)
+    End Using
 
     ' Ceiling keeps the text from being clipped; a 87.3 x 15.6 measurement gives an 88 x 16
     ' bitmap.
     Dim bmp As Bitmap = New Bitmap(CInt(Math.Ceiling(size.Width)), CInt(Math.Ceiling(size.Height)))
 
-    Graphics.FromImage(bmp).DrawString(cursorText, f, Brushes.Black, 0, 0)
-    Windows.Forms.Cursor.Current = CreateCursor(bmp, 0, 0)
+    Using drawG As Graphics = Graphics.FromImage(bmp)
+      drawG.DrawString(cursorText, f, Brushes.Black, 0, 0)
+    End Using
+    Dim newCursor As Cursor = CreateCursor(bmp, 0, 0)
+    Windows.Forms.Cursor.Current = newCursor
+    ' The cursor made on the previous call is no longer current, so its handle is destroyed.
+    If _dragCursorHandle <> IntPtr.Zero Then DestroyIconHandle(_dragCursorHandle)
+    _dragCursorHandle = newCursor.Handle
     bmp.Dispose()
     f.Dispose()
   End Sub
