@@ -129,7 +129,7 @@ Partial Public Class dlgStockLookup
                     .SetCellValue(8, i, stockRecToReplace.UnitIssue) ' UNIT OF ISSUE
                     .SetCellValue(9, i, GetFormattedNumericValue(stockRecToReplace.RatioUoi, prec, 9, True)) ' CONV  RATIO UOI
                     .SetCellValue(10, i, stockRecToReplace.UnitOrder) ' UNIT OF ORDER
-                    .SetCellValue(11, i, stockRecToReplace.RatioUoo) ' CONV RATIO UOO
+                    .SetCellValue(11, i, GetFormattedNumericValue(stockRecToReplace.RatioUoo, prec, 9, True)) ' CONV RATIO UOO
                     .SetCellValue(14, i, GetFormattedNumericValue(stockRecToReplace.InitInventory, prec, 9, True)) ' BY MONTH INITIAL INVENTORY
                     .SetCellValue(15, i, FormatNumericString(stockRecToReplace.InitAup, "#0.0000")) ' BY MONTH AVERAGE UNIT PRICE
                     .SetCellValue(16, i, GetFormattedNumericValue(stockRecToReplace.Orders, prec, 9, True)) ' BY MONTH ORDERS STOCK UNITS
