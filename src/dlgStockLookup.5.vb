@@ -444,7 +444,8 @@ Partial Public Class dlgStockLookup
 
     Private Sub CallerForm_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs)
         Try
-            RemoveHandler CallingForm.FormClosed, AddressOf CallerForm_FormClosed
+            RemoveHandler DirectCast(sender, Form).FormClosed, AddressOf CallerForm_FormClosed
+            If sender IsNot CallingForm Then Return
             Dim sForm As Form = Me
             SaveCustomSettings.SaveFormSettings(sForm, "")
             ' This Close goes through FormClosing, which only hides the form. Settings are saved
@@ -458,7 +459,8 @@ Partial Public Class dlgStockLookup
     Private Sub dlgStockLookup_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
             CallbackDelegate = Nothing
-            ' Closing is always cancelled and the form is hidden, so one instance is reused across
+            If e.CloseReason <> CloseReason.UserClosing Then Return
+            ' A user close is cancelled and the form is hidden, so one instance is reused across
             ' launches. Dropping the callback means the return actions reach no caller until the
             ' next launch sets a new one.
             e.Cancel = True
