@@ -533,12 +533,13 @@ Partial Public Class dlgStockLookup
 
     ''' <summary>
     ''' Handles both the menu item and the toolbar button. Any error from SavePresets is caught and
-    ''' discarded, so a failed save shows no message.
+    ''' shown in a message box, so a failed save is reported to the user.
     ''' </summary>
     Private Sub tsmSaveReportPreset_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmSaveReportPreset.Click, tsbSaveReportPreset.Click
         Try
             SavePresets()
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message, Me.Text, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
 
         End Try
     End Sub
