@@ -573,9 +573,9 @@ Public Class frmAddOrderHeader
                 DisplayData()
 
                 If AutoNumberingOn() Then
-                    txtOrderNo.Focus()
-                Else
                     qdtOrderDt.Focus()
+                Else
+                    txtOrderNo.Focus()
                 End If
 
             Else
