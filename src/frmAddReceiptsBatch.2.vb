@@ -111,7 +111,7 @@ Partial Public Class frmAddReceiptsBatch
 
             If Not ValidateData() Then Return False
 
-            ' Throws if grdOrderItems.Tag is not this composite type; the catch below swallows it.
+            ' Throws if grdOrderItems.Tag is not this composite type; the catch below reports it.
             ' The dialog gets the Clone result rather than the Tag object itself.
             Dim pckg As ReceiptsCalculationsInfoAndReceiptsSaveParmsInfoComposite = DirectCast((DirectCast(grdOrderItems.Tag, ReceiptsCalculationsInfoAndReceiptsSaveParmsInfoComposite)).Clone, ReceiptsCalculationsInfoAndReceiptsSaveParmsInfoComposite)
             ' Passes Not PreviewMode, which is always False here. A cancel clears the status and
@@ -136,7 +136,8 @@ Partial Public Class frmAddReceiptsBatch
             End If
 
         Catch ex As Exception
-            'ignore it
+            DisplayStatus(ex.Message)
+            MsgBox("The Receipt records were not added." & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Batch Receipts")
         Finally
             tsbSaveAndStay.Enabled = True
             tsmSaveAndStay.Enabled = True
