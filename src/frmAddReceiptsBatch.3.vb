@@ -372,9 +372,8 @@ Partial Public Class frmAddReceiptsBatch
 
         For i As Integer = 0 To MyReceiptsCount - 1
 
-            ' An exception anywhere in a row ends that row's remaining steps, including any
-            ' entries not yet added, and the loop moves on to the next row. A Return False inside
-            ' the block still ends validation.
+            ' An exception anywhere in a row ends validation with False, in the same way as a
+            ' Return False inside the block.
             Try
                 'Get the row to validate
 
@@ -619,10 +618,10 @@ Partial Public Class frmAddReceiptsBatch
                             DisplayStatus("FY is not open for Line No: " & LineNoString)
                             Return False
                         Else
-                            ' The range is tested against today's date, not the receipt date in
-                            ' cell 17. OverrideFY lifts only this range test; a closed FY still
-                            ' blocks the line.
-                            If Not (USERSEC_SRUPDT.OverrideFY = True OrElse CurrFYRecord.ValidateNewItemDateRange(Date.Today, FYValidityChecks.STORES_RECEIPT_ADD)) Then
+                            ' The range is tested against the receipt date in cell 17, or today's
+                            ' date when that is blank. OverrideFY lifts only this range test; a
+                            ' closed FY still blocks the line.
+                            If Not (USERSEC_SRUPDT.OverrideFY = True OrElse CurrFYRecord.ValidateNewItemDateRange(If(isZeroDate(ReceiptDate), Date.Today, ReceiptDate), FYValidityChecks.STORES_RECEIPT_ADD)) Then
                                 DisplayStatus("Your FY Control settings do not allow Receipts on this date for Line No: " & LineNoString)
                                 grdOrderItems.GotoCell(i, 17, True)
                                 Return False
@@ -897,7 +896,9 @@ Partial Public Class frmAddReceiptsBatch
                 End If 'End if case for register values
 
             Catch ex As Exception
-
+                DisplayStatus("Could not validate row " & (i + 1).ToString & ": " & ex.Message)
+                grdOrderItems.GotoCell(i, 8, True)
+                Return False
             End Try
 
 
