@@ -90,10 +90,10 @@ Partial Public Class frmAddReceiptsBatch
                                 .DatePosted = currResultItem.ReceiptDate
                                 .ItemNo = currResultItem.LineNo
                                 .QtyReceived = currResultItem.QtyReceived.ToString
-                                ' A line is partial when more is back-ordered than received, for
-                                ' example 10 back-ordered with 4 received.
+                                ' A line is partial while any quantity stays back-ordered, for
+                                ' example 6 still back-ordered after 4 received.
                                 .IsPartial = _
-                                    (currResultItem.QtyBOrdered > currResultItem.QtyReceived)
+                                    (currResultItem.QtyBOrdered > 0)
 
                                 ' Figure out the UOI based on the item line in the local cache of the order items
                                 For Each currItemRcd As MasterfileBroker.STORES_ORDR_ITEMRecord In CurrMFRecord.TheOrderRecord.ItemRecords
@@ -155,15 +155,16 @@ Partial Public Class frmAddReceiptsBatch
                         ctrlSearch.LaunchBatchAddScreen()
                     End If
                 End If
+                Return True
             Else
                 DisplayStatus(currResults.ErrDesc)
             End If
         Catch ex As Exception
-            ' Ignore
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Batch Receipts")
         Finally
             ' Re-enable the save buttons now that we are done saving
             tsbSaveAndStay.Enabled = True
-            ' This runs after success, cancel, validation failure and swallowed exceptions alike,
+            ' This runs after success, cancel, validation failure and caught exceptions alike,
             ' so the save buttons always come back.
             tsmSaveAndStay.Enabled = True
         End Try
@@ -489,6 +490,7 @@ Partial Public Class frmAddReceiptsBatch
         End With
         'Update the calc cup combo
         With DirectCast(grdOrderItems.Columns(13), DataGridViewComboBoxColumn).Items
+            .Clear()
             If cmbCalcCUP.ContainsTag("1") Then .Add("B")
             If cmbCalcCUP.ContainsTag("2") Then .Add("A")
         End With
