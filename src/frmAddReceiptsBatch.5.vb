@@ -67,6 +67,7 @@ Partial Public Class frmAddReceiptsBatch
         Try
             GlobalServerCalls.LaunchStockInspect(Me, InitStockItemInCurrentGridRow())
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
