@@ -118,6 +118,7 @@ Partial Public Class frmAddReceiptsBatch
                 Dim d = dtp.DateOnScreen
                 If isZeroDate(d) Then
                     dtp.Value = __GlobalSoftwareDate
+                    d = __GlobalSoftwareDate
                 End If
                 ' The editing control's Name must hold the row index as a number. Otherwise the
                 ' conversion throws, the exception is swallowed and no change is registered.
@@ -221,6 +222,11 @@ Partial Public Class frmAddReceiptsBatch
                     Else
                         sUOI = GetFormattedNumericValue(vUOI, __DecPrec, txt.MaxLength, True)
                     End If
+                Else
+                    txt.Text = ostr
+                    TheGrid.Item(25, rowIdx).Value = ostr
+                    result = False
+                    Exit Sub
                 End If
                 ' The textbox and cell 25 are both given the normalized text so that they agree
                 ' when the grid validates the cell.
@@ -472,6 +478,7 @@ Partial Public Class frmAddReceiptsBatch
                         'Since current value is invalid, , reset it to original value 
                         grdOrderItems.SetCellValue(colIdx, rowIdx, GetFormattedNumericValue(ri.QtyBackOrdered, __DecPrec, 9, True))
                         grdOrderItems.EndEdit()
+                        vQtyBOrd = ri.QtyBackOrdered
                     End If
                     If vQtyBOrd <> BOrderdQty Then
                         CurrChangeCounters.RegisterChange(rowIdx, ChangeCounters.ChangeCounterIndex.QtyBOrd, True)
