@@ -325,7 +325,7 @@ Public Class frmAdjustmentInfo
             End If
 
             'apply checking here start at 19 okt 08
-            If Not (UserSecurityManager.USERSEC_SAUPDT.OverrideFY) AndAlso Not fy.ValidateNewItemDateRange(Date.Today, 0) Then
+            If Not (UserSecurityManager.USERSEC_SAUPDT.OverrideFY) AndAlso Not fy.ValidateNewItemDateRange(Me.qdtAdjDate.DateOnScreen, 0) Then
                 Me.DisplayStatus("Your security settings do not allow adding an adjustment record on this date")
                 Me.qdtAdjDate.Focus()
                 Return False
@@ -802,11 +802,18 @@ Public Class frmAdjustmentInfo
 
             Else
                 MasterfileBroker.ShowWHParmsValidationDialog(sender, e, valResult)
-                ' This falls back to the global warehouse and validates again. The recursion ends
-                ' only when the global warehouse passes.
-                Me.txtWH.Text = __GlobalWarehouse.WhNo
-                HandleWarehouseValidation(sender, e)
-                Return
+                ' This falls back to the global warehouse and validates again. When the global
+                ' warehouse itself fails, the warehouse is marked as not defined instead.
+                If wh <> __GlobalWarehouse.WhNo Then
+                    Me.txtWH.Text = __GlobalWarehouse.WhNo
+                    HandleWarehouseValidation(sender, e)
+                    Return
+                End If
+                With Me.lblWHName
+                    .ForeColor = clr2
+                    .Text = "<WAREHOUSE NOT DEFINED>"
+                    .Tag = Nothing
+                End With
             End If
 
         Else
@@ -1099,7 +1106,7 @@ Public Class frmAdjustmentInfo
                 .Clear()
 
                 'Make txtAfterCup editable?
-                If cmbCalcCUP.SelectedIndex = 2 Then    ' Manually enter "after" CUP value. Before 28 May 2011 
+                If CStr(GetSelectedListItemTag(Me.cmbCalcCUP)) = "3" Then    ' Manually enter "after" CUP value. Before 28 May 2011 
                     'it was =1
                     .Editable = True
                     .TabStop = True
@@ -1210,6 +1217,8 @@ Public Class frmAdjustmentInfo
             ' don't eat into the 180 visible characters. With two breaks the limit is 184.
             maxLen = 180 + (moreThan40 * 2)
             Me.txtAdjDescription.MaxLength = maxLen
+        Else
+            moreThan40 = 0
         End If
     End Sub
 
