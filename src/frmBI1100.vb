@@ -781,6 +781,7 @@ Public Class frmBI1100
         ElseIf itemName.Contains("ClearOnExit") Then
             Me.tsmClearOnExit.Checked = Not Me.tsmClearOnExit.Checked
             If Me.tsmClearOnExit.Checked Then Me.tsmRetainParameters.Checked = False
+            Me.CurrPresets.RetainPresets = Me.tsmRetainParameters.Checked
         ElseIf itemName.Contains("SaveReportPreset") Then
             ' Saving a preset also turns off Clear on exit.
             Me.tsmClearOnExit.Checked = False
