@@ -557,6 +557,8 @@ Public Class frmBackIssueInfo
                         CurrMasterfileRecord = candidate
                         DisplayData()
                     Catch ex As Exception
+                        Enabled = True
+                        MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                     End Try
                 Catch ex As Exception
 
@@ -671,15 +673,15 @@ Public Class frmBackIssueInfo
             lblApprovalStatus_1.Text = lblApprovalStatus_1.Tag + Trim(issueRecord.ApprovalStatus(0))
             lblApprovalDate_1.Text = lblApprovalDate_1.Tag + GetDateInStandardTELTANORFomat(issueRecord.ApprovalDate(0)) '10/24/2014
             ' A time is shown only for an approval status of "A".
-            If issueRecord.ApprovalStatus(0) = "A" Then lblApprovalTime_1.Text = lblApprovalTime_1.Tag + MakeTime(issueRecord.ApprovalTime(0))
+            If issueRecord.ApprovalStatus(0) = "A" Then lblApprovalTime_1.Text = lblApprovalTime_1.Tag + MakeTime(issueRecord.ApprovalTime(0)) Else lblApprovalTime_1.Text = lblApprovalTime_1.Tag
 
             lblApprovalStatus_2.Text = lblApprovalStatus_2.Tag + Trim(issueRecord.ApprovalStatus(1))
             lblApprovalDate_2.Text = lblApprovalDate_2.Tag + GetDateInStandardTELTANORFomat(issueRecord.ApprovalDate(1)) '10/24/2014
-            If issueRecord.ApprovalStatus(1) = "A" Then lblApprovalTime_2.Text = lblApprovalTime_2.Tag + MakeTime(issueRecord.ApprovalTime(1))
+            If issueRecord.ApprovalStatus(1) = "A" Then lblApprovalTime_2.Text = lblApprovalTime_2.Tag + MakeTime(issueRecord.ApprovalTime(1)) Else lblApprovalTime_2.Text = lblApprovalTime_2.Tag
 
             lblApprovalStatus_3.Text = lblApprovalStatus_3.Tag + Trim(issueRecord.ApprovalStatus(2))
             lblApprovalDate_3.Text = lblApprovalDate_3.Tag + GetDateInStandardTELTANORFomat(issueRecord.ApprovalDate(2)) '10/24/2014
-            If issueRecord.ApprovalStatus(2) = "A" Then lblApprovalTime_3.Text = lblApprovalTime_3.Tag + MakeTime(issueRecord.ApprovalTime(2))
+            If issueRecord.ApprovalStatus(2) = "A" Then lblApprovalTime_3.Text = lblApprovalTime_3.Tag + MakeTime(issueRecord.ApprovalTime(2)) Else lblApprovalTime_3.Text = lblApprovalTime_3.Tag
         End If
 
         Dim site As SITERecord = CurrMFRecord.TheSiteRecord
@@ -725,7 +727,7 @@ Public Class frmBackIssueInfo
 
         ' lblBIPrice is parsed by UpdateBICost as the unit price. It keeps 4 decimals so the cost
         ' is not rounded before the multiplication.
-        lblBIPrice.Text = GetFormattedNumericValue(tempVar.UnitPrice, 4, 9, True)
+        If tempVar IsNot Nothing Then lblBIPrice.Text = GetFormattedNumericValue(tempVar.UnitPrice, 4, 9, True)
 
         UpdateBICost(Me, System.EventArgs.Empty)
 
