@@ -785,6 +785,8 @@ Public Class frmBrowser
                     End Try
                 End If
             Catch ex As Exception
+            Finally
+                locked = False
             End Try
         End If
     End Sub
@@ -925,6 +927,7 @@ Public Class frmBrowser
                             Next
                             .Columns.AddRange(cols)
                             .ClearGrid()
+                            Dim rowIdx As Integer = 0
                             For j As Integer = 1 To str.Length - 1
                                 Dim cell() As String = Split(str(j), vbTab)
                                 ' Blank lines add no grid row.
@@ -936,15 +939,16 @@ Public Class frmBrowser
                                 For Each c As String In cell
                                     ' Cells beyond the header's column count are dropped.
                                     If k >= cols.Length Then Exit For
-                                    .SetCellValue(k, j - 1, Trim(c))
+                                    .SetCellValue(k, rowIdx, Trim(c))
                                     k += 1
                                 Next
+                                rowIdx += 1
                             Next
                             .AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
                             .OutputGrid()
                         End With
                     Catch ex As Exception
-
+                        MsgBox(ex.Message, MsgBoxStyle.Critical, "Grid output")
                     Finally
                         ' The status text is cleared on every exit from the Try, including the
                         ' early Exit Sub.
