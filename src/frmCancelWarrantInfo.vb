@@ -47,9 +47,23 @@ Public Class frmCancelWarrantInfo
 
     Private Function ValidateData() As Boolean
 
+        If Not qdtCancelDate.MaskedTB.MaskCompleted Then
+            ShowStatus("Please enter a cancel date.")
+            qdtCancelDate.MaskedTB.Focus()
+            Return False
+        End If
+        If txtCancelDesc.Text.Trim.Length = 0 Then
+            ShowStatus("Please enter a cancel description.")
+            txtCancelDesc.Focus()
+            Return False
+        End If
+        Return True
+
     End Function
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        If Not ValidateData() Then Return
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
 
