@@ -121,6 +121,7 @@ Public Class frmCopyIssue
             Dim copyIndicator As Integer = -1
             ' Any value other than "S" means All, and every item line is flagged for copying.
             If cboItems.SelectedValue.ToString <> "S" Then
+                If _currIssueRecord.ItemRecords IsNot Nothing Then
                 For Each IssueItemRecord As MasterfileBroker.ISSUE_ITEMRecord In _currIssueRecord.ItemRecords
                     copyIndicator += 1
                     ' The flag array grows by one for each line, so it ends with exactly one flag
@@ -128,6 +129,7 @@ Public Class frmCopyIssue
                     ReDim Preserve __CopyItemsSelected(copyIndicator)
                     __CopyItemsSelected(copyIndicator) = True
                 Next
+                End If
             Else
 
                 For indx As Integer = 0 To grdMain.RowCount - 1
@@ -142,19 +144,6 @@ Public Class frmCopyIssue
                 Next
             End If
 
-            ' These globals carry the copy to the issue entry screen after this form closes.
-            __MakeACopy = True
-            __CopyIssueRecord = _currIssueRecord
-
-            'if an account is selected, replace the account that came from the source issue record
-            If acctIAC.Visible Then
-                If acctIAC.ClipText.Trim <> "" Then
-                    For Each updItem As MasterfileBroker.ISSUE_ITEMRecord In __CopyIssueRecord.ItemRecords
-                        updItem.AcctClass = acctIAC.ClipText
-                    Next
-                End If
-            End If
-
             ' The row index is used for both ItemRecords and __CopyItemsSelected, so grid rows
             ' must stay in the same order as ItemRecords. Every row's quantity is written back,
             ' ticked or not. A blank quantity stops the copy only on a ticked row.
@@ -162,7 +151,7 @@ Public Class frmCopyIssue
                 'to prevent falling to "cint" blank when setting update/insert parms
                 If Me.grdMain.Item(5, intRow).Value IsNot Nothing _
                 AndAlso Me.grdMain.Item(5, intRow).Value.ToString <> "" Then
-                    __CopyIssueRecord.ItemRecords(intRow).NetQtyIssued = CDbl(Me.grdMain.Item(5, intRow).Value.ToString)
+                    _currIssueRecord.ItemRecords(intRow).NetQtyIssued = CDbl(Me.grdMain.Item(5, intRow).Value.ToString)
                 Else
                     If __CopyItemsSelected(intRow) = True Then
                         DisplayStatus("Requisition Qty is required for selected lines.")
@@ -170,6 +159,19 @@ Public Class frmCopyIssue
                     End If
                 End If
             Next
+
+            ' These globals carry the copy to the issue entry screen after this form closes.
+            __MakeACopy = True
+            __CopyIssueRecord = _currIssueRecord
+
+            'if an account is selected, replace the account that came from the source issue record
+            If acctIAC.Visible Then
+                If acctIAC.ClipText.Trim <> "" AndAlso __CopyIssueRecord.ItemRecords IsNot Nothing Then
+                    For Each updItem As MasterfileBroker.ISSUE_ITEMRecord In __CopyIssueRecord.ItemRecords
+                        updItem.AcctClass = acctIAC.ClipText
+                    Next
+                End If
+            End If
 
             Close()
         End If
@@ -184,11 +186,12 @@ Public Class frmCopyIssue
         ' first finishes.
         If Not bb Then
             bb = True
-
-            GetIssue()
-
-            bb = False
-            Me.Enabled = True
+            Try
+                GetIssue()
+            Finally
+                bb = False
+                Me.Enabled = True
+            End Try
         End If
 
     End Sub
@@ -288,6 +291,7 @@ Public Class frmCopyIssue
                     Me.Size = New System.Drawing.Size(702, 189)
                     tsGrid.Visible = False
                     grdMain.Visible = False
+                    grdMain.Rows.Clear()
                 End If
             Else
 
@@ -334,12 +338,6 @@ Public Class frmCopyIssue
 
                     ' A failure for one item is swallowed and the loop goes on with the next item.
                     Try
-                        Dim stkqparms As New MasterfileBroker.StockQuantityGetParms _
-                            (__GlobalDistrict.DistNo, _ItemRecord.WhNo, _ItemRecord.SkNo, TELTANORNetBase.TELTANORClass.UserYear, "0000", False)
-
-                        CurrStockQuantityInfo = MasterfileBroker.GetStockQuantityInfo(EntryPoint._MySocketProxy, stkqparms)
-
-
                         grdMain.AddRow()
                         lineCntr += 1
 
@@ -353,6 +351,12 @@ Public Class frmCopyIssue
                         grdMain.SetCellValue(5, lineCntr, GetFormattedNumericValue(_ItemRecord.OrderAmt, intOrderDecPlaces, 9, True))
                         grdMain.SetCellValue(6, lineCntr, FormatNumericString(_ItemRecord.TotalCost, "#,##0.00"))
                         grdMain.SetCellValue(7, lineCntr, _ItemRecord.UnitOfIssue)
+
+                        Dim stkqparms As New MasterfileBroker.StockQuantityGetParms _
+                            (__GlobalDistrict.DistNo, _ItemRecord.WhNo, _ItemRecord.SkNo, TELTANORNetBase.TELTANORClass.UserYear, "0000", False)
+
+                        CurrStockQuantityInfo = MasterfileBroker.GetStockQuantityInfo(EntryPoint._MySocketProxy, stkqparms)
+
                         grdMain.SetCellValue(8, lineCntr, CurrStockQuantityInfo.StockOnShelf)
                     Catch ex As Exception
 
