@@ -193,6 +193,7 @@ Partial Public Class frmCreditsInfo
                 End With
             End If
 
+            _currWHParmRecord = Nothing
             Dim parmGetParms As New MasterfileBroker.MasterfileGetParms.STORES_SYSTEMGetParms(dist, whNo, fy)
             CurrWHParmRecord = MasterfileBroker.GetMasterfileRecord(EntryPoint._MySocketProxy,
                                                                 parmGetParms)
