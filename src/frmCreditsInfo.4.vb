@@ -77,6 +77,7 @@ Partial Public Class frmCreditsInfo
                 MsgBox("CREDIT record added successfully. No more credit records can be added for this Issue. Closing form.", _
                     MsgBoxStyle.Exclamation, "No more credits")
                 .CloseForm(Me)
+                Return retVal
 
             Else
                 ' CR000228 - 4/13/2010
@@ -578,7 +579,11 @@ Partial Public Class frmCreditsInfo
                 ' An invalid warehouse is replaced by the global warehouse number and validated
                 ' again, so CurrWH is never left pointing at a rejected entry.
                 txtWH.Text = __GlobalWarehouse.WhNo
-                HandleWarehouseValidation(sender, e)
+                If txtWH.Text <> aWHNo Then
+                    HandleWarehouseValidation(sender, e)
+                Else
+                    CurrWH = Nothing
+                End If
                 Exit Sub
             End If
         Else
