@@ -300,6 +300,7 @@ Partial Public Class frmCreditsInfo
                 ' First check to see if we have a pos no to validate the issue item against
                 ' 
                 issueItemRecord = CurrIssueRecord.GetIssueItemRecordByLineNo(_LineNo)
+                Dim lineNoFound As Boolean = (issueItemRecord IsNot Nothing)
 
                 ' An unmatched line number falls back to the issue's first item. If ItemRecords is
                 ' Nothing or empty, the exception is swallowed and the record stays Nothing.
@@ -315,7 +316,7 @@ Partial Public Class frmCreditsInfo
                 Try
                     ' If the item cannot be selected on the grid, the first grid row's item is
                     ' used instead, or Nothing when the grid is empty.
-                    If (Not SelectIssueItemOnGrid(issueItemRecord)) Then
+                    If (Not lineNoFound) OrElse (Not SelectIssueItemOnGrid(issueItemRecord)) Then
                         MsgBox("Invalid line number!", CType((MsgBoxStyle.OkOnly + MsgBoxStyle.Critical), MsgBoxStyle),
                                "Invalid line number")
                         lineNo = 0
@@ -386,6 +387,7 @@ Partial Public Class frmCreditsInfo
                     ' Stock numbers are matched only after the same "0" fill to MaxLength.
                     issueItemRecord = CurrIssueRecord.GetIssueItemRecordBySkNo(_stkNo)
                 End If
+                Dim stockNoFound As Boolean = (issueItemRecord IsNot Nothing)
 
                 ' Select the item on the grid as long as the issue item record is not nothing
 
@@ -396,7 +398,7 @@ Partial Public Class frmCreditsInfo
                     End Try
                 End If
 
-                If (Not SelectIssueItemOnGrid(issueItemRecord)) Then
+                If (Not stockNoFound) OrElse (Not SelectIssueItemOnGrid(issueItemRecord)) Then
                     MsgBox("Invalid stock number!", CType((MsgBoxStyle.OkOnly + MsgBoxStyle.Critical), MsgBoxStyle),
                            "Invalid stock")
                     lineNo = 0
