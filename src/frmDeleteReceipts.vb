@@ -643,8 +643,8 @@ Public Class frmDeleteReceipts
                     If cellTriggeringContextMenu Is Nothing Then
                         Exit Sub
                     Else
-                        Dim x As Integer = Me.PointToScreen(cellTriggeringContextMenu.ContentBounds.Location).X
-                        Dim y As Integer = Me.PointToScreen(cellTriggeringContextMenu.ContentBounds.Location).Y
+                        Dim x As Integer = Me.grdReceipts.GetCellDisplayRectangle(cellTriggeringContextMenu.ColumnIndex, cellTriggeringContextMenu.RowIndex, False).X + cellTriggeringContextMenu.ContentBounds.X
+                        Dim y As Integer = Me.grdReceipts.GetCellDisplayRectangle(cellTriggeringContextMenu.ColumnIndex, cellTriggeringContextMenu.RowIndex, False).Y + cellTriggeringContextMenu.ContentBounds.Y
 
                         ' The Enter key opens the context menu by passing a simulated right-click
                         ' to the MouseUp handler.
