@@ -134,8 +134,7 @@ Public Class frmDeleteReceiptsConfirmation
     ''' <remarks></remarks>
     Private Sub DisplayOrderItemInfo(ByVal item As MasterfileBroker.STORES_ORDR_ITEMRecord)
         Dim parentOrder As TELTANORSystem.Databases.STRSYS.STORES_ORDER = CurrOrderItemrecord.TheOrderRecord.Value
-        ' Without a vendor record this is Nothing. vendor.No then throws, and the remaining labels
-        ' and the GL checkbox stay unset.
+        ' Without a vendor record this is Nothing, and the vendor fields show empty.
         Dim vendor As TELTANORSystem.Databases.GLDSYS.VENDOR = CurrOrderItemrecord.TheOrderRecord.TheVendorRecord?.Value
         Dim whABBRName As String = Nothing
         Try
@@ -246,6 +245,7 @@ Public Class frmDeleteReceiptsConfirmation
             ' reads lblSkCUP and NewCUP. Those must already be filled in.
             Me.UpdateCUPDropdown(Me.CurrWHParmRecord)
         Catch ex As Exception
+            Me.cmbCalcCUP.Clear()
 
         End Try
 
@@ -260,9 +260,8 @@ Public Class frmDeleteReceiptsConfirmation
             With Me.txtAfterCUP
                 ' Switching to manual entry leaves the box empty, so OK insists on a value.
                 .Clear()
-                ' Manual entry is detected by list position 2, not by the tag "3". It therefore
-                ' depends on the order in which UpdateCUPDropdown added the entries.
-                If Me.cmbCalcCUP.SelectedIndex = 2 Then
+                ' Manual entry is detected by the tag "3", not by its list position.
+                If CStr(modGlobal.GetSelectedListItemTag(Me.cmbCalcCUP)) = "3" Then
                     .Editable = True
                     .TabStop = True
                     Try
@@ -293,7 +292,12 @@ Public Class frmDeleteReceiptsConfirmation
     Private Sub OK_Button_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OK_Button.Click
         'dialog flow
 
-        If Me.cmbCalcCUP.SelectedIndex = 2 AndAlso String.IsNullOrEmpty(Me.txtAfterCUP.Text) Then
+        If Me.cmbCalcCUP.SelectedIndex < 0 Then
+            MsgBox("Please select a CUP calculation method.", MsgBoxStyle.Critical, "CUP missing")
+            Return
+        End If
+
+        If CStr(modGlobal.GetSelectedListItemTag(Me.cmbCalcCUP)) = "3" AndAlso String.IsNullOrEmpty(Me.txtAfterCUP.Text) Then
             MsgBox("Please specify the chargeable unit price.", MsgBoxStyle.Critical, "CUP missing")
             Me.txtAfterCUP.Focus()
             Return
