@@ -300,10 +300,10 @@ Public Class frmFY1300
             Me.txtReportTitle.Text = __globalPreset.BulkTagsValue("title", Nothing)
             Me.cmbReportMode.SelectedIndex = CInt(__globalPreset.BulkTagsValue("cmbrm", "0"))
             Me.cmbReportSort.SelectedIndex = CInt(__globalPreset.BulkTagsValue("cmbrs", "0"))
+            Me.HandleReportModeChange(idx:=Me.cmbReportMode.SelectedIndex)
             Me.chkIncludeNCEnc.Checked = HPYesNoToBoolean(__globalPreset.BulkTagsValue("chkinc", "N"))
             Me.chkIncludeRBEnc.Checked = HPYesNoToBoolean(__globalPreset.BulkTagsValue("chkirb", "N"))
             Me.chkIncludeZBEnc.Checked = HPYesNoToBoolean(__globalPreset.BulkTagsValue("chkizb", "N"))
-            Me.HandleReportModeChange(idx:=Me.cmbReportMode.SelectedIndex)
             ' The stored date is restored only when the current mode shows the date picker.
             If Not Me.lblPostingDate.Visible Then
                 Me.dtpPostingDate.ClearDate()
