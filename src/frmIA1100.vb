@@ -373,11 +373,16 @@ Public Class frmIA1100
     Public Overrides Sub ClearForm()
         Try
             ' Restores the logon warehouse and year and reruns the warehouse lookup so that
-            ' lblWHName and CurrWH match the box. Exceptions are swallowed, so a failing step
-            ' leaves every later field as it was.
+            ' lblWHName and CurrWH match the box. A failing warehouse lookup is reported and the
+            ' reset carries on; other exceptions are swallowed, so a failing step there leaves
+            ' every later field as it was.
             Me.txtWarehouse.Text = __GlobalWarehouse.Key
             Me.txtFY.Text = TELTANORClass.UserYear
-            HandleWarehouseValidation(Me, EventArgs.Empty)
+            Try
+                HandleWarehouseValidation(Me, EventArgs.Empty)
+            Catch ex As Exception
+                DisplayStatus("Could not resolve warehouse information.")
+            End Try
             Me.txtReportTitle.Clear()
             Me.txtIssueNoFrom.Clear()
             Me.txtIssueNoTo.Clear()
@@ -633,7 +638,7 @@ Public Class frmIA1100
         Dim startDate As Date = Me.qdtStartDate.DateOnScreen
         Dim endDate As Date = Me.qdtEndDate.DateOnScreen
 
-        If startDate <> endDate Then
+        If startDate <> endDate AndAlso isZeroDate(endDate) = False Then
             '
             ' If BOTH dates are entered...then check order
             '
