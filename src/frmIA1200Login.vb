@@ -106,8 +106,10 @@ Public Class frmIA1200Login
     Public Sub ValidatePasswords(ByVal sender As System.Object, ByVal e As System.EventArgs, ByVal pv As PasswordValidation, ByVal allowToDismissWithWrongPassword As Boolean)
         If pv Is Nothing Then
             Me.Close()
+            Return
         ElseIf pv.RequestDic.Count <= 0 Then
             Me.Close()
+            Return
         End If
         Me.CurrPasswordValidation = pv
         Me.AllowToDismissWithWrongPassword = allowToDismissWithWrongPassword
