@@ -214,7 +214,12 @@ Public Class frmIS1130
         ' the remaining fields from loading.
         On Error Resume Next
         ' lookup presets and load bulk tags
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "IS1130", UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "IS1130", UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
 
             ' The second argument is the value used when the preset has no such tag.
             txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
