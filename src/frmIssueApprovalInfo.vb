@@ -562,8 +562,10 @@ Public Class frmIssueApprovalInfo
                         .SetCellValue(4, iLine, Trim(CurrMFRecord.Desc))
 
                         ' Site
-                        .SetCellValue(5, iLine, CurrMFRecord.TheSiteRecord.No)
-                        .SetCellValue(6, iLine, Trim(CurrMFRecord.TheSiteRecord.Name))
+                        If CurrMFRecord.TheSiteRecord IsNot Nothing Then
+                            .SetCellValue(5, iLine, CurrMFRecord.TheSiteRecord.No)
+                            .SetCellValue(6, iLine, Trim(CurrMFRecord.TheSiteRecord.Name))
+                        End If
 
                         .SetCellValue(7, iLine, issueItemRec.LineNo)
                         .SetCellValue(8, iLine, issueItemRec.SkNo)
@@ -898,17 +900,19 @@ Public Class frmIssueApprovalInfo
                     ' Temporary store orginal propery(rename, only use to synchronize the change)
                     Dim theOriIssueRec As MasterfileBroker.ISSUERecord = CurrMasterfileRecord
                     ' Refresh the Data
-                    With theOriIssueRec
-                        ' Only the approval fields are copied. The current record keeps its cached
-                        ' warehouse, site and item records, so DisplayData does not fetch them
-                        ' again.
-                        For counter = 0 To 2
-                            .ApprovalStatus(counter) = theIssueRec.ApprovalStatus(counter)
-                        Next
-                        .ApprOprId = theIssueRec.ApprOprId
-                        .ApprovalDate = theIssueRec.ApprovalDate
-                        .ApprovalTime = theIssueRec.ApprovalTime
-                    End With
+                    If theIssueRec IsNot Nothing Then
+                        With theOriIssueRec
+                            ' Only the approval fields are copied. The current record keeps its cached
+                            ' warehouse, site and item records, so DisplayData does not fetch them
+                            ' again.
+                            For counter = 0 To 2
+                                .ApprovalStatus(counter) = theIssueRec.ApprovalStatus(counter)
+                            Next
+                            .ApprOprId = theIssueRec.ApprOprId
+                            .ApprovalDate = theIssueRec.ApprovalDate
+                            .ApprovalTime = theIssueRec.ApprovalTime
+                        End With
+                    End If
                     ' Preserve the change.
                     CurrMasterfileRecord = theOriIssueRec
 
