@@ -39,9 +39,10 @@ Partial Public Class frmIssuesInfo
         Try
             lRetVal = TELTANORSystem.TELTANORNetBase.GLLookupWrapper.InitLookup
         Catch ex As Exception
-            ' Any exception from InitLookup is given the same code as a cancel, so a failed start
-            ' only shows "Account Lookup cancelled" and raises no error.
-            lRetVal = 12321
+            ' An exception from InitLookup is shown to the user and the lookup is not started.
+            MsgBox("Account lookup could not be started: " & ex.Message)
+            DisplayStatus(Nothing)
+            Exit Sub
         End Try
 
         If lRetVal = 12321 Then
