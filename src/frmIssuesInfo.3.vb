@@ -383,6 +383,7 @@ Partial Public Class frmIssuesInfo
                     instaprintLine &= Item.SkNo.PadLeft(instaprintGridCellWidth(1), " "c) & lineSpace
 
                     gridDataLine = Space(instaprintGridCellWidth(2)) & lineSpace
+                    miscLineElements(1) = String.Empty
                     Try
                         ' labelindex is reset to 0 before this loop and advanced once per item, so
                         ' it indexes the same record the For Each is on.
