@@ -205,6 +205,7 @@ Partial Public Class frmIssuesInfo
             ' or throws; the Catch below lets the line still print.
             Dim STKRecord As STOCKRecord, varItemWhLocation As String = String.Concat(Space(GrdColJustificationPaddingLength(2)), ItemSep)
             Dim theAcctClass As String
+            SubSummaryGrdColHeaderText(1) = String.Empty
             Try
                 ' colIdx is reused here as the position in ItemRecords and advances in step with
                 ' the For Each. It was reset to 0 above and is reset again before the recap loop,
