@@ -148,6 +148,7 @@ Partial Public Class frmIssuesInfo
                     acctCtrl.Focus()
                     Me._validationFailingControl = acctCtrl
                 End If
+                Return False
             Else
                 'Account class entry is OPTIONAL; fund check NOT required: 
                 If CurrWHParmRecord.OneAccountPerIssue Then
