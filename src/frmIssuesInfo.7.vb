@@ -50,6 +50,7 @@ Partial Public Class frmIssuesInfo
         ' The form stays disabled while fields are filled, so the user cannot act on a half-filled
         ' record.
         Me.Enabled = False
+        Try
 
 
         txtWH.Text = theIssue.WhNo
@@ -235,7 +236,9 @@ Partial Public Class frmIssuesInfo
         HandleWarehouseValidation(Me, New System.ComponentModel.CancelEventArgs())
         HandleSiteValidation(Me, New System.ComponentModel.CancelEventArgs())
 
-        Me.Enabled = True
+        Finally
+            Me.Enabled = True
+        End Try
 
         ' Turned on only after every field is filled. Moving it earlier would let the fill above
         ' run with tracking on.
