@@ -140,6 +140,7 @@ Partial Public Class frmIssuesInfo
             Me.BringToFront()
             Return success
         Catch ex As Exception
+            MsgBox("An error occurred while saving the issue: " & ex.Message, MsgBoxStyle.Critical, "Issues maintenance")
         Finally
             tsbSaveAndReturn.Enabled = True
             tsbSaveAndNext.Enabled = True
