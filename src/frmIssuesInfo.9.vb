@@ -564,7 +564,8 @@ Inherits frmMasterfileMaintenanceFormBase
 		Try
 
             If ipLines Is Nothing Then
-                DisplayData("No data for instaprint")
+                DisplayStatus("No data for instaprint")
+                Exit Sub
             End If
 
             DisplayStatus("Generating Instaprint. Please wait...")
@@ -588,7 +589,8 @@ Inherits frmMasterfileMaintenanceFormBase
             GetData()
 
             If CurrClonedMasterfileRecord Is Nothing Then 'no data
-                DisplayData("No data for instaprint")
+                DisplayStatus("No data for instaprint")
+                Exit Sub
             End If
 
             DisplayStatus("Generating Instaprint. Please wait...")
