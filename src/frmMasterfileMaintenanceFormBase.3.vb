@@ -55,11 +55,11 @@ Partial Public Class frmMasterfileMaintenanceFormBase
         End Get
         Set(ByVal value As LinkNode)
             _currCallingNode = value
-            ' A Nothing value throws on value.Writable and is swallowed, as is any exception from
-            ' EnforceWritability. The field is still assigned and the controls keep their previous
-            ' writability.
+            ' A Nothing value is enforced as writable, as IsWritable reports, which leaves the buttons
+            ' as they are. Any exception from EnforceWritability is swallowed; the field is still
+            ' assigned.
             Try
-                EnforceWritability(value.Writable)
+                EnforceWritability(IsWritable)
             Catch ex As Exception
                 'do nothing.
             End Try
@@ -286,7 +286,7 @@ Partial Public Class frmMasterfileMaintenanceFormBase
             currMaintForm.ClearDirtyFlag()
 
             ' When a restart is pending, the result is shown in a modal box and the main form is
-            ' asked to close. There is no return after Close, so the steps below still run.
+            ' asked to close. The function then returns, so the steps below do not run.
             If EntryPoint.__RestartPending = True Then
                 If commitOp = MasterfileBroker.MasterfileCommitOperation.Add Then
                     MsgBox(currRecordName & " record added successfully", MsgBoxStyle.Information, "Add succeeded")
@@ -296,6 +296,7 @@ Partial Public Class frmMasterfileMaintenanceFormBase
                     MsgBox(currRecordName & " record deleted successfully", MsgBoxStyle.Information, "Delete succeeded")
                 End If
                 EntryPoint._mainForm.Close()
+                Return True
             End If
 
             If Not commitOp = MasterfileBroker.MasterfileCommitOperation.Delete Then
@@ -425,6 +426,7 @@ Partial Public Class frmMasterfileMaintenanceFormBase
                     MsgBox(currRecordName & " record deleted successfully. " & extraInfo, MsgBoxStyle.Information, "Delete succeeded")
                 End If
                 EntryPoint._mainForm.Close()
+                Return True
             End If
 
             If Not commitOp = MasterfileBroker.MasterfileCommitOperation.Delete Then
