@@ -35,6 +35,7 @@ Partial Public Class frmMasterfileMaintenanceFormBase
             End If
             AttachmentsManager.LaunchAttachmentTool(_CurrAttachmentDocType, sDist, sFY, sCode)
         Catch ex As Exception
+            DisplayStatus("The attachments could not be opened: " & ex.Message)
         Finally
             ' Runs on every exit, including early returns after the cursor was set, so the busy
             ' flag is always cleared.
