@@ -421,12 +421,12 @@ Partial Class frmMasterfileMaintenanceFormBase
         Me.tsbAttachments.Name = "tsbAttachments"
         Me.tsbAttachments.Size = New System.Drawing.Size(28, 28)
         Me.tsbAttachments.Text = "Launch Attachments"
-        Me.tsbAttachments.ToolTipText = "Launch Attachments [Ctrl+T]"
+        Me.tsbAttachments.ToolTipText = "Launch Attachments [Ctrl+Shift+T]"
         Me.tsbAttachments.Visible = False
         '
         'tslDeactivate
         '
-        Me.tslDeactivate.BackColor = System.Drawing.Color.Red
+        Me.tslDeactivate.BackColor = System.Drawing.Color.Transparent
         Me.tslDeactivate.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tslDeactivate.ForeColor = System.Drawing.Color.Red
         Me.tslDeactivate.Name = "tslDeactivate"
@@ -741,7 +741,8 @@ Partial Class frmMasterfileMaintenanceFormBase
         'tsmAttachments
         '
         Me.tsmAttachments.Name = "tsmAttachments"
-        Me.tsmAttachments.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.T), System.Windows.Forms.Keys)
+        Me.tsmAttachments.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
+            Or System.Windows.Forms.Keys.T), System.Windows.Forms.Keys)
         Me.tsmAttachments.Size = New System.Drawing.Size(327, 22)
         Me.tsmAttachments.Text = "Launch Attachments"
         Me.tsmAttachments.Visible = False
