@@ -94,11 +94,16 @@ Partial Public Class frmOrdersInfo
                         Me.Close()
 
                     Else
-                        DisplayStatus("Failed to save order header record")
-                        Return False
+                        DisplayStatus("Order No " & updatedOrAddedOrderHdrRec.OrderNo & " has been added successfully")
+
+                        'Reset the dirty flag
+                        Me.IsDirty = False
+                        Me.Close()
                     End If
 
                 Catch ex As Exception
+                    success = False
+                    DisplayStatus("Failed to save order items: " & ex.Message)
                 End Try
 
 
@@ -168,7 +173,11 @@ Partial Public Class frmOrdersInfo
                                 'Add the faulty line to the record so it can be corrected.
                                 'NOTE: The purpose of doing this is basically to hide the fact that the transaction failed
                                 'and only show that a few lines may have failed to add.
-                                ReDim Preserve CurrOrderRecord.ItemRecords(CurrOrderRecord.ItemRecords.Length)
+                                If CurrOrderRecord.ItemRecords Is Nothing Then
+                                    ReDim CurrOrderRecord.ItemRecords(0)
+                                Else
+                                    ReDim Preserve CurrOrderRecord.ItemRecords(CurrOrderRecord.ItemRecords.Length)
+                                End If
                                 CurrOrderRecord.ItemRecords(CurrOrderRecord.ItemRecords.Length - 1) = rec
 
                             End If
@@ -197,6 +206,7 @@ Partial Public Class frmOrdersInfo
                         Me.PopulateOrderItemsForOrderRecord(CurrOrderRecord)
                     Else
                         DisplayStatus("Update successful")
+                        success = True
                     End If
 
                     'Attempt to update the REQUESTER search form
@@ -222,6 +232,8 @@ Partial Public Class frmOrdersInfo
                 End If
 
             Catch ex As Exception
+                success = False
+                DisplayStatus("Failed to update order: " & ex.Message)
             End Try
 
             Return success
