@@ -812,10 +812,15 @@ Public Class frmPL1200
 
             Else
                 ' When the warehouse parameters fail, the dialog is shown, the box falls back to
-                ' the global warehouse, and validation runs again with that number.
+                ' the global warehouse, and validation runs again with that number unless it was
+                ' already the number that failed.
                 MasterfileBroker.ShowWHParmsValidationDialog(sender, e, valResults)
-                txtWarehouse.Text = __GlobalWarehouse.WhNo
-                HandleWarehouseValidation(sender, e)
+                If whNo <> __GlobalWarehouse.WhNo Then
+                    txtWarehouse.Text = __GlobalWarehouse.WhNo
+                    HandleWarehouseValidation(sender, e)
+                Else
+                    CurrWH = Nothing
+                End If
             End If
         Else
             ' Clearing CurrWH on an empty box makes ValidateData fail on the empty-warehouse check
