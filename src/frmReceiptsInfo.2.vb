@@ -161,7 +161,11 @@ Partial Public Class frmReceiptsInfo
 
             qdtRctDate.ClearDate()
             qdtRctDate.Value = GetTomorrow()
-            qdtRctDate.Value = GlobalServerCalls.GetSoftwareDate(UserYear).SoftwareDate
+            Try
+                qdtRctDate.Value = GlobalServerCalls.GetSoftwareDate(UserYear).SoftwareDate
+            Catch ex As Exception
+                qdtRctDate.Value = Date.Today
+            End Try
 
             ' Only the codes "Y" and "C" check the ledger option; any other value leaves it
             ' unchecked.
