@@ -29,10 +29,11 @@ Partial Public Class frmReceiptsInfo
         End If
 
         ' A ledger receipt is posted only when the box is checked, the user's AffectGL setting is
-        ' "C" and the cumulative total is not negative. A zero total still posts.
+        ' "C", an order record is loaded and the cumulative total is not negative. A zero total
+        ' still posts.
         If chkAffectGL.Checked Then
             If UserSecurityManager.USERSEC_SRUPDT.AffectGL = "C" Then
-                If Me.CurrCumulativeOrderTotal >= 0.0R Then
+                If Me.CurrCumulativeOrderTotal >= 0.0R AndAlso Me.CurrOrderRecord IsNot Nothing Then
                     Dim GLReceiptStuff As New MasterfileBroker.AddGLReceiptParms(Me.CurrOrderRecord.DiNo, Me.CurrOrderRecord.WhNo, Me.CurrOrderRecord.YrNo, Me.CurrOrderRecord.OrderNo, Me.CurrLastLineNo, Me.CurrCumulativeOrderTotal)
                     SaveGLReceiptRecord(GLReceiptStuff)
                 End If
