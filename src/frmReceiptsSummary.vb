@@ -688,10 +688,11 @@ Public Class frmReceiptsSummary
 
             Catch ex As Exception
                 'Most likely no or bad fy control record
+                Me.DisplayStatus("The FY control record could not be obtained. Can't allow adding of Receipts")
+                Return False
             End Try
 
-            ' An exception while reading the FY record is swallowed and falls through to here, so
-            ' the add is allowed.
+            ' Reaching here means the FY record was read and its settings allow the add.
             Return True
 
         End Function
@@ -961,10 +962,10 @@ Public Class frmReceiptsSummary
                 If info.RowIndex >= 0 Then
                     'Goto the row
                     Try
-                        ' Moving the row here does not change CurrMasterfileRecord. The context
-                        ' menu that follows still acts on the line last loaded through
-                        ' HandleGridCellDoubleClick.
+                        ' On the order items grid the clicked line is also loaded through
+                        ' HandleGridCellDoubleClick, so the context menu acts on that line.
                         theGrid.GoToRow(info.RowIndex)
+                        If theGrid Is grdOrderItems Then HandleGridCellDoubleClick(grdOrderItems, New DataGridViewCellEventArgs(0, info.RowIndex))
 
                     Catch ex As Exception
 
@@ -1005,8 +1006,8 @@ Public Class frmReceiptsSummary
                     ' Catch leaves Enter unhandled.
                     Dim detailCell As DataGridViewCell = grdReceipts.Item(1, grdReceipts.GetCurrentRow)
                     If detailCell Is Nothing Then Exit Sub
-                    Dim intX As Integer = Me.PointToScreen(detailCell.ContentBounds.Location).X
-                    Dim intY As Integer = Me.PointToScreen(detailCell.ContentBounds.Location).Y
+                    Dim intX As Integer = grdReceipts.GetCellDisplayRectangle(detailCell.ColumnIndex, detailCell.RowIndex, False).X
+                    Dim intY As Integer = grdReceipts.GetCellDisplayRectangle(detailCell.ColumnIndex, detailCell.RowIndex, False).Y
 
                     Dim ms As New MouseEventArgs(MouseButtons.Right, 1, intX, intY, 0)
                     HandleGridMouseUpMouseUp(grdReceipts, ms)
