@@ -121,6 +121,7 @@ Public Class frmSK1150
                                      "0001")
                 Case True
                     Me.txtWarehouse.Text = .BulkTagsValue("wh", __GlobalWarehouse.WhNo)
+                    Call FilterStockClassesByWH(Me.txtWarehouse.Text)
                     Me.txtFY.Text = .BulkTagsValue("fy", TELTANORClass.UserYear)
                     ' Combos are restored by position, not by tag, so the result depends on the
                     ' order the list holds at load time.
