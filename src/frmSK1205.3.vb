@@ -144,6 +144,8 @@ Partial Public Class frmSK1205
         If __globalPreset.GetBulkTags(__globalPresetSystem, "SK1205", QSSClass.UserDiNo, "0001") Then
 
             Me.txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
+            ' Re-filter the stock classes drop downs for the preset's warehouse before restoring them
+            FilterStockClassesByWH(Me.txtWarehouse.Text)
             Me.txtFY.Text = __globalPreset.BulkTagsValue("fy", QSSClass.UserYear)
 
             ' Presets hold combo positions, not tags, so reordering or inserting items in the
