@@ -99,11 +99,13 @@ Public Class frmSTRYRE
     ''' </summary>
     Private Sub SubmitJob(ByVal sender As Object, ByVal e As System.EventArgs)
         tsbSubmitJob.Enabled = False
-        DisplayStatus("Submitting report. Please wait...")
+        Try
+            DisplayStatus("Submitting report. Please wait...")
 
-        If (SaveData()) Then IsDirty = False
-
-        tsbSubmitJob.Enabled = True
+            If (SaveData()) Then IsDirty = False
+        Finally
+            tsbSubmitJob.Enabled = True
+        End Try
     End Sub
 
     Private Sub SetupToolbarAndMenus()
@@ -816,11 +818,11 @@ CheckAndExit:
     End Sub
 
     ''' <summary>
-    ''' This array is Shared, so it is one array for every open instance of this form.
+    ''' This array belongs to each instance of this form.
     ''' PopulateSetupOptions and UpdateComboAndLabelDescription replace it with year-specific text.
     ''' Its entries are indexed by the combo's SelectedIndex and must match the items one for one.
     ''' </summary>
-    Private Shared rules() As String = {"('From year' and 'To year' must be open)",
+    Private rules() As String = {"('From year' and 'To year' must be open)",
                                  "('From year' must be closed, 'To year' must be open)"}
     Private Sub cmbProcessStockBalances_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles cmbProcessStockBalances.SelectedIndexChanged
         Try
@@ -898,7 +900,8 @@ CheckAndExit:
                 .ShowDialog(Me)
             End With
         Catch ex As Exception
-            'Leave this empty
+            'The counts could not be shown, so the job is not confirmed
+            Return Windows.Forms.DialogResult.Cancel
         End Try
 
         Return dlgFYRecordCounts.DialogResult
