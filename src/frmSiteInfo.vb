@@ -155,6 +155,7 @@ Public Class frmSiteInfo
             'when readonly, set the text boxes uneditable
             txtNo.Editable = (theMode = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.TRANS_ADD_ONLY_MODE)
             txtName.Editable = (theMode <> TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.READ_ONLY_MODE)
+            txtAbbrev.Editable = (theMode <> TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.READ_ONLY_MODE)
             If theMode = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.TRANS_ADD_ONLY_MODE Then
                 ' Entering add mode replaces the current record with a new empty SITERecord and
                 ' redisplays it, so the audit labels show the add-mode defaults.
