@@ -24,6 +24,7 @@ Public Class frmStockClassInfo
             ' Without the district object the account fields and header cannot be set up.
             MsgBox("Could not obtain GLDSYS.DISTRICT object.", MsgBoxStyle.Critical)
             Me.CloseForm()
+            Exit Sub
         End If
         Me.PeformStartupChores()
         ' MRU loading failures are swallowed, so the fields still work without history.
@@ -621,10 +622,11 @@ Public Class frmStockClassInfo
                     'its pk is DI/WH, so it cant be anything on this earth
                     'apart from the whRec.Key
                     Try
-                        ' If this lookup fails, the previous warehouse parameters and default
-                        ' labels stay on screen.
+                        ' If this lookup fails, the parameter record is cleared and the default
+                        ' labels show dashes.
                         Me.CurrWHParmRecord = MasterfileBroker.GetWHParmRecordForWH(Me.txtWH.Text)
                     Catch ex As Exception
+                        Me.CurrWHParmRecord = Nothing
                     End Try
                 End With
             Else
