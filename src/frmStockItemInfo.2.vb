@@ -436,7 +436,8 @@ Partial Public Class frmStockItemInfo
         For Each descStr As String In descRecords
             ' Only allow 96 rows, exit when we get more than that
             If descRows > 95 Then
-                Exit Sub
+                ReDim Preserve recordEntries(95)
+                Exit For
             End If
             descRecord = New STOCK_DESC(Nothing)
             descRecord.DiNo = formattedDistNo
