@@ -156,7 +156,11 @@ Partial Public Class frmStockItemInfo
                 ' TryParse leaves last_po_no at 0 for non-numeric text, so the PO box is
                 ' filled only for a positive number.
                 Integer.TryParse(CurrStockRecord.LastPoNo, last_po_no)
-                If last_po_no > 0 Then txtLastPO.Text = GetFormattedNumericValue(CurrStockRecord.LastPoNo, 0, 6, False)
+                If last_po_no > 0 Then
+                    txtLastPO.Text = GetFormattedNumericValue(CurrStockRecord.LastPoNo, 0, 6, False)
+                Else
+                    txtLastPO.Clear()
+                End If
                 txtLastVendor.Text = GetFormattedNumericValue(CurrStockRecord.LastVendor, 0, 6, False)
                 If isZeroDate(CurrStockRecord.LastRecDate) Then
                     lblLastReceiptDt.Text = Trim(lblLastReceiptDt.Tag)
@@ -342,6 +346,10 @@ Partial Public Class frmStockItemInfo
             ClearDirtyFlag()
             DisplayStatus(vbNullString)
         Catch ex As Exception
+            TrackDataChange = True
+            ClearDirtyFlag()
+            DisplayStatus(vbNullString)
+            System.Windows.Forms.MessageBox.Show(ex.Message, "Stock Item Information", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
