@@ -198,7 +198,7 @@ Partial Public Class frmStockItemInfo
                 ' TryParse leaves iPoNo at 0 on failure. Only a PO number that parses to a
                 ' positive integer is shown.
                 Int32.TryParse(CurrStockRecord.LastPoNo, iPoNo) 'convert int from string if possible
-                If iPoNo > 0 Then txtLastPO.Text = GetFormattedNumericValue(CurrStockRecord.LastPoNo, 0, 6, False)
+                If iPoNo > 0 Then txtLastPO.Text = GetFormattedNumericValue(CurrStockRecord.LastPoNo, 0, 6, False) Else txtLastPO.Clear()
                 txtLastVendor.Text = GetFormattedNumericValue(CurrStockRecord.LastVendor, 0, 6, False)
 
                 'Last Receipt Date and Unit Price
@@ -418,13 +418,16 @@ Partial Public Class frmStockItemInfo
             HandleLastVendorValidation(txtLastVendor, New System.EventArgs)
 
             ' This is done last so the values written above leave the form unchanged. An exception
-            ' anywhere earlier skips these steps, and the status message stays on screen.
+            ' anywhere earlier skips to the handler below, which does these steps and shows the error.
             TrackDataChange = True
             ClearDirtyFlag()
             DisplayStatus(Nothing)
 
         Catch ex As Exception
-
+            TrackDataChange = True
+            ClearDirtyFlag()
+            DisplayStatus(Nothing)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
