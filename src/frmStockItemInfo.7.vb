@@ -84,7 +84,7 @@ Partial Public Class frmStockItemInfo
 
                 Double.TryParse(txtRestockingFee.Text, .RestockFee)
                 .RestockFeeInd = CStr(GetSelectedListItemTag(cmbDollarPct))
-                Double.TryParse(txtStockSurchargePct.Text, .SurchgPer)
+                If chkAddSISC.Checked Then Double.TryParse(txtStockSurchargePct.Text, .SurchgPer)
                 Double.TryParse(txtAUP.Text, .AvgUnitPrice)
                 Double.TryParse(txtCUP.Text, .ChgUnitPrice)
 
@@ -429,8 +429,8 @@ Partial Public Class frmStockItemInfo
 
         If Not String.IsNullOrEmpty(whNo) Then
             ' If the number fails validation, the global warehouse number replaces it and
-            ' validation runs again. The recursive call ends only when that number passes or is
-            ' empty.
+            ' validation runs again. It runs again only when the number differs from the global
+            ' warehouse number.
             Dim whValidationResult As MasterfileBroker.ValidateWHParmsResult = MasterfileBroker.GetWHParmsValidationResult(sender, e, whNo)
             If whValidationResult IsNot Nothing AndAlso whValidationResult.IsAllValid Then
                 Dim whseRecord As MasterfileBroker.WAREHOUSERecord =
@@ -455,11 +455,12 @@ Partial Public Class frmStockItemInfo
                         Me.ValidateAllWHLocators()
 
                         Try
-                            ' If this call throws, CurrWHParmRecord keeps its previous value.
+                            ' If this call throws, the warehouse surcharge setting and CurrWHParmRecord are cleared.
                             Me.CurrWHParmRecord = MasterfileBroker.GetWHParmRecordForWH(Me.txtWH.Text)
 
                         Catch ex1 As Exception
-
+                            Me.lblWHSetting.Tag = Nothing
+                            Me.CurrWHParmRecord = Nothing
                         End Try
 
                     End With
@@ -477,8 +478,10 @@ Partial Public Class frmStockItemInfo
                     Return
                 End If
             Else
-                Me.txtWH.Text = __GlobalWarehouse.WhNo
-                Me.HandleWarehouseValidation(sender, e)
+                If whNo <> __GlobalWarehouse.WhNo Then
+                    Me.txtWH.Text = __GlobalWarehouse.WhNo
+                    Me.HandleWarehouseValidation(sender, e)
+                End If
                 Return
             End If
         Else
