@@ -239,10 +239,11 @@ Public Class frmStockTracking
                     Application.DoEvents()
                 ElseIf name.Contains("View") Then
                     Try
-                        ' Errors here are swallowed, including the case where the search control
-                        ' has not been created yet.
+                        ' Errors here are reported to the user, including the case where the search
+                        ' control has not been created yet.
                         CtrlTrackingSearch.PerformSearch()
                     Catch ex As Exception
+                        MessageBox.Show(Me, ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 ElseIf name.Contains("ResetTrackingPanels") Then
                     Try
@@ -258,6 +259,7 @@ Public Class frmStockTracking
                     Try
                         CtrlTrackingSearch.DeleteCurrentlyActiveTransactionPanel()
                     Catch ex As Exception
+                        MessageBox.Show(Me, ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 ElseIf name.Contains("ClearSelection") Then
                     CtrlTrackingSearch.ClearAll()
