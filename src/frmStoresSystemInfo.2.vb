@@ -239,7 +239,7 @@ Partial Public Class frmStoresSystemInfo
                 lblAddedBy.Text = "Added by: " & addByID & " on: " & addDateStr & " at: " & addTimeStr
                 lblLastChangedBy.Text = "Changed by: " & changeByID & " on: " & changeDateStr
 
-            ElseIf Mode = DATA_FORM_MODE.NORMAL_MODE Then
+            ElseIf Mode = DATA_FORM_MODE.NORMAL_MODE AndAlso Not isZeroDate(changeDate) Then
                 lblAddedBy.Text = "Added by: " & addByID & " on: " & addDateStr
                 lblLastChangedBy.Text = "Changed by: " & changeByID & " on: " & changeDateStr & " at: " & addTimeStr
 
