@@ -563,10 +563,10 @@ Partial Public Class frmStoresSystemInfo
 
                 .OneAcct = CStr(GetSelectedListItemTag(cmbBudgetAcctCtrl))
                 .GlMode = CStr(GetSelectedListItemTag(cmbGLMode))
-                ' These are padded with '0' here, unlike the '*' fill used when validating.
-                .AdjObject = GetFixedLengthString(txtAdjGLOffset.Text, 8, "0"c, False)
-                .RecObject = GetFixedLengthString(txtRctGLOffset.Text, 8, "0"c, False)
-                .SkObject = GetFixedLengthString(txtNsiGLOffset.Text, 8, "0"c, False)
+                ' These are trimmed as when validating, and padded with '0' where the check uses '*'.
+                .AdjObject = GetFixedLengthString(Trim(txtAdjGLOffset.Text), 8, "0"c, False)
+                .RecObject = GetFixedLengthString(Trim(txtRctGLOffset.Text), 8, "0"c, False)
+                .SkObject = GetFixedLengthString(Trim(txtNsiGLOffset.Text), 8, "0"c, False)
                 ' Account classes are stored as ClipText without the trim used in validation.
                 .AssetAcct = acctWHAS.ClipText
                 .WhScAcctclass = acctWHSC.ClipText
