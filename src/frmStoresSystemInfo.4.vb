@@ -224,7 +224,7 @@ Partial Public Class frmStoresSystemInfo
 #Region "account class handlers"
     Private Sub acctWHOverrideSC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
         Handles acctWHSC.TextChanged, acctWHRF.TextChanged, acctSCSC.TextChanged, _
-        acctSCRF.TextChanged, acctSIRF.TextChanged, acctWHRV.TextChanged, acctSISC.TextChanged
+        acctSCRF.TextChanged, acctSIRF.TextChanged, acctWHRV.TextChanged, acctSISC.TextChanged, acctWHAS.TextChanged
 
         IsDirty = Mode <> TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.DATA_NOT_USED AndAlso TrackDataChange
     End Sub
