@@ -92,6 +92,7 @@ Partial Public Class frmStoresSystemInfo
         If __GlobalDistrict Is Nothing Then
             MsgBox("Could not obtain GLDSYS.DISTRICT object.", MsgBoxStyle.Critical)
             CloseForm()
+            Return
         End If
         ' Startup chores read __GlobalDistrict.Value, so this runs after the district check.
         PeformStartupChores()
