@@ -200,11 +200,16 @@ Public Class frmStprodInfo
             End If
             ' The loop stops at the first failed write. Nothing here undoes records already
             ' written on earlier passes.
-            If Not ChangeReply.IsSuccessful Then
+            If ChangeReply IsNot Nothing AndAlso Not ChangeReply.IsSuccessful Then
                 Exit For
             End If
         Next
 
+        ' With every odometer blank in add mode nothing was written.
+        If ChangeReply Is Nothing Then
+            DisplayStatus("Please enter the odometers")
+            Return False
+        End If
         ' The base post-commit handling works on a single record, so the first odometer stands in
         ' for the whole set.
         If ChangeReply.IsSuccessful Then ChangeReply.UpdatedOrAddedOrDeletedRecord = CurrClonedOdometerAndProgOptionRecords.Odometers(0)
