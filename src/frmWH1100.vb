@@ -16,6 +16,7 @@ Public Class frmWH1100
 
         ' This call is required by the designer.
         InitializeComponent()
+        _SSManager = New TELTANORStatusStripManager(Me)
 
         ' Add any initialization after the InitializeComponent() call.
         'Initializing now
@@ -30,6 +31,7 @@ Public Class frmWH1100
 
         ' This call is required by the designer.
         InitializeComponent()
+        _SSManager = New TELTANORStatusStripManager(Me)
 
         ' Add any initialization after the InitializeComponent() call.
         'Initializing now
@@ -44,7 +46,6 @@ Public Class frmWH1100
         SetupToolbarAndMenus()
 
         'initializing status bar
-        _SSManager = New TELTANORStatusStripManager(Me)
         ' The status strip manager must exist before ClearForm or LoadPresets, because
         ' DisplayStatus goes through it.
         SSManager.SetUpStatusStrips(True, True, True, False, False, False, True, True, True, TELTANOREnumerations.TELTANORStatusStripMode.Basic, TELTANOREnumerations.DATA_FORM_MODE.MODE_ADD)
