@@ -118,7 +118,7 @@ Public Class frmWarehouseLocatorInfo
                 lblAddedBy.Text = "Added by: " + adder + " on: " + strDateAdded + " at: " + strTimeAdded
                 lblLastChangedBy.Text = "Changed by: " + changer + " on: " + strDateChanged
             Else
-                If (Me.Mode = TELTANOREnumerations.DATA_FORM_MODE.UPDATE_RECORD) Then
+                If (Me.Mode = TELTANOREnumerations.DATA_FORM_MODE.UPDATE_RECORD AndAlso Not modGlobal.isZeroDate(dteChanged)) Then
                     lblAddedBy.Text = "Added by: " + adder + " on: " + strDateAdded
                     lblLastChangedBy.Text = "Changed by: " + changer + " on: " + strDateChanged + " at: " + strTimeAdded
                 Else
