@@ -164,16 +164,26 @@ Module modGlobal
     ''' </summary>
     Public Declare Function CreateIconIndirect Lib "user32" Alias "CreateIconIndirect" (ByRef icon As IconInfo) As IntPtr
     Public Declare Function GetIconInfo Lib "user32" Alias "GetIconInfo" (ByVal hIcon As IntPtr, ByRef piconinfo As IconInfo) As Boolean
+    Private Declare Function DestroyIcon Lib "user32" Alias "DestroyIcon" (ByVal hIcon As IntPtr) As Boolean
+    Private Declare Function DeleteObject Lib "gdi32" Alias "DeleteObject" (ByVal hObject As IntPtr) As Boolean
+
+    ' Handle of the cursor ChangeCursor last created, destroyed when the next one replaces it.
+    Private _changeCursorHandle As IntPtr = IntPtr.Zero
 
     Public Function CreateCursor(ByVal bmp As Bitmap, ByVal xHotSpot As Integer, ByVal yHotSpot As Integer) As System.Windows.Forms.Cursor
         Dim iinfo As New IconInfo
         ' GetIconInfo fills the mask and colour bitmaps from the icon. fIcon False makes the
         ' result a cursor, which is the only case in which the hotspot fields are honoured.
-        GetIconInfo(bmp.GetHicon, iinfo)
+        Dim hIcon As IntPtr = bmp.GetHicon
+        GetIconInfo(hIcon, iinfo)
         iinfo.xHotspot = xHotSpot
         iinfo.yHotspot = yHotSpot
         iinfo.fIcon = False
-        Return New Cursor(CreateIconIndirect(iinfo))
+        Dim hCursor As IntPtr = CreateIconIndirect(iinfo)
+        DestroyIcon(hIcon)
+        DeleteObject(iinfo.hbmMask)
+        DeleteObject(iinfo.hbmColor)
+        Return New Cursor(hCursor)
     End Function ' CreateCursor
 
     Public Sub DisplayStatusInMainForm(ByVal sender As Object, ByVal e As EventArgs, ByVal msg As String)
@@ -342,10 +352,19 @@ Module modGlobal
         Dim textFont As New Font(FontFamily.GenericSansSerif, 10, FontStyle.Bold)
         ' The text is measured on a throwaway 1x1 bitmap so the real bitmap can be sized to fit.
         ' Hotspot 0,0 puts the pointer at the top-left of the text.
-        textSize = Graphics.FromImage(New Bitmap(1, 1)).MeasureString(cursorText, textFont)
+        Using measureBmp As New Bitmap(1, 1), measureGraphics As Graphics = Graphics.FromImage(measureBmp)
+            textSize = measureGraphics.MeasureString(cursorText, textFont)
+        End Using
         Dim bmp As New Bitmap(CInt(Math.Ceiling(textSize.Width)), CInt(Math.Ceiling(textSize.Height)))
-        Graphics.FromImage(bmp).DrawString(cursorText, textFont, textBrush, 0, 0)
-        Cursor.Current = CreateCursor(bmp, 0, 0)
+        Using drawGraphics As Graphics = Graphics.FromImage(bmp)
+            drawGraphics.DrawString(cursorText, textFont, textBrush, 0, 0)
+        End Using
+        Dim newCursor As Cursor = CreateCursor(bmp, 0, 0)
+        Cursor.Current = newCursor
+        If _changeCursorHandle <> IntPtr.Zero Then
+            DestroyIcon(_changeCursorHandle)
+        End If
+        _changeCursorHandle = newCursor.Handle
         ' The cursor comes from the icon handle that GetHicon created, so the bitmap can be
         ' disposed once the cursor exists.
         bmp.Dispose()
@@ -667,8 +686,8 @@ Module modGlobal
                     recCount += 1
                     ReDim Preserve records(recCount - 1)
                     records(recCount - 1) = Mid(RecordBuffers(i), pos, RecordLen)
-                    pos += RecordLen
                 End If
+                pos += RecordLen
             Next
         Next
         Return records
@@ -1050,8 +1069,8 @@ Module modGlobal
     ''' <summary>
     ''' Exact type match: subclasses and TELTANORDateTimePicker2 keep their style.
     ''' </summary>
-    Friend Sub ChangeDatePickerStyle(ByVal theForm As Form, ByVal theStyle As TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORDatePickerStyle)
-        Dim allControls As ArrayList = getAllControlsOnForm(theForm)
+    Friend Sub ChangeDatePickerStyle(ByVal theContainer As Control, ByVal theStyle As TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORDatePickerStyle)
+        Dim allControls As ArrayList = getAllControlsOnContainer(theContainer, True)
         If allControls IsNot Nothing Then
             For Each ctrl As Control In allControls
                 If ctrl.GetType() Is GetType(TELTANORDateTimePicker) Then
