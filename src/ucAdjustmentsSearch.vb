@@ -228,7 +228,7 @@ Public Class ucAdjustmentsSearch
         '2. Set the date picker styles
         Try
             ' Runs from the constructor; any failure of the style change is ignored.
-            ChangeDatePickerStyle(Me.FindForm, TELTANOREnumerations.TELTANORDatePickerStyle._Backdrop)
+            ChangeDatePickerStyle(Me, TELTANOREnumerations.TELTANORDatePickerStyle._Backdrop)
         Catch ex As Exception
 
         End Try
@@ -289,7 +289,6 @@ Public Class ucAdjustmentsSearch
         If state = False Then
             MyClass.txtXFerWH.Clear()
             MyClass.cmbWHTransferFlag.SelectedIndex = -1
-            MyClass.txtDescription.Clear()
 
         Else
             Try
@@ -530,7 +529,7 @@ Public Class ucAdjustmentsSearch
                     .SetCellValue(6, rowInOpn, GetFormattedNumericValue(zi.WhNo, 0, 2, False))
                     .SetCellValue(2, rowInOpn, GetFormattedNumericValue(sk, 0, 6, False))
                     .SetCellValue(3, rowInOpn, sD)
-                    If Not isZeroDate(zi.DateAdded) Then
+                    If Not isZeroDate(zi.DateStamp) Then
                         .SetCellValue(5, rowInOpn, GetDateInStandardTELTANORFomat(zi.DateStamp))
                     End If
                     .SetCellValue(4, rowInOpn, zi.AdjQty.ToString)
@@ -570,7 +569,7 @@ Public Class ucAdjustmentsSearch
                     .SetCellValue(1, rowInOpn, raw_desc)
 
                     .SetCellValue(10, rowInOpn, zi.OprIdAdd)
-                    If Not isZeroDate(zi.DateStamp) Then
+                    If Not isZeroDate(zi.DateAdded) Then
                         .SetCellValue(11, rowInOpn, GetDateInStandardTELTANORFomat(zi.DateAdded))
                     End If
                     raw_desc = MakeTime(zi.TimeStamp)
