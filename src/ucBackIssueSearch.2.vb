@@ -374,8 +374,8 @@ Partial Public Class ucBackIssueSearch
 #Region "Class-only Procedures"
 
     ''' <summary>
-    ''' Called from the constructor, before the control has a parent. There FindForm returns
-    ''' Nothing, and the Try keeps the date picker call from stopping the rest of startup.
+    ''' Called from the constructor, before the control has a parent. The Try keeps the date
+    ''' picker call from stopping the rest of startup.
     ''' </summary>
     Public Sub PerformStartupChores()
 
@@ -384,7 +384,7 @@ Partial Public Class ucBackIssueSearch
 
         'Set the date picker style to 'enhanced'
         Try
-            ChangeDatePickerStyle(Me.FindForm, TELTANORDatePickerStyle.enhanced)
+            ChangeDatePickerStyle(Me, TELTANORDatePickerStyle.enhanced)
         Catch ex As Exception
 
         End Try
