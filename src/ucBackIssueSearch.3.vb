@@ -243,6 +243,7 @@ Partial Public Class ucBackIssueSearch
             ' The status message is cleared only after the form has been shown.
             modGlobal.DisplayStatusInMainForm(sender, e, Nothing)
         Catch ex As Exception
+            DisplayStatusInMainForm("The back issue resolution screen could not be launched: " & ex.Message)
 
         End Try
     End Sub
@@ -360,6 +361,7 @@ Partial Public Class ucBackIssueSearch
 
             modGlobal.DisplayStatusInMainForm(sender, e, Nothing)
         Catch ex As Exception
+            DisplayStatusInMainForm("The cancel outstanding back issues screen could not be launched: " & ex.Message)
 
         End Try
     End Sub
