@@ -179,8 +179,10 @@ Partial Public Class ucCreditsSearch
                     ' A zero date leaves the cell blank rather than showing a formatted zero date.
                     If Not isZeroDate(aDate) Then .SetCellValue(3, counter, GetDateInStandardTELTANORFomat(aDate))
                     .SetCellValue(4, counter, Trim(TheIssueRecord.Desc))
-                    .SetCellValue(5, counter, TheIssueRecord.TheSiteRecord.No)
-                    .SetCellValue(6, counter, Trim(TheIssueRecord.TheSiteRecord.Name))
+                    If Not (TheIssueRecord.TheSiteRecord Is Nothing) Then
+                        .SetCellValue(5, counter, TheIssueRecord.TheSiteRecord.No)
+                        .SetCellValue(6, counter, Trim(TheIssueRecord.TheSiteRecord.Name))
+                    End If
                     .SetCellValue(7, counter, rec.LineNo)
                     .SetCellValue(8, counter, rec.SkNo)
                     .SetCellValue(9, counter, TheIssueItemRecord.StockLongDescription)
