@@ -501,7 +501,14 @@ Public Class ucFYControlSearch
                     'Get grid
                     With grdSearchResults
                         .SetCellValue(0, rowCount, currRec.YrNo)
-                        .SetCellValue(1, rowCount, currRec.WhNo)
+                        Dim currWh As String = GetFormattedNumericValue(currRec.WhNo.ToString, 0, 2, False)
+                        .SetCellValue(1, rowCount, currWh)
+                        Dim whRec As WAREHOUSERecord = DirectCast(GetMasterfileRecord(_MySocketProxy, New MasterfileGetParms.WAREHOUSEGetParms(__GlobalDistrict.DistNo, currWh)), WAREHOUSERecord)
+                        If Not whRec Is Nothing Then
+                            .SetCellValue(2, rowCount, Trim(DirectCast(whRec.Value, TELTANORSystem.Databases.STRSYS.WAREHOUSE).Name))
+                        Else
+                            .SetCellValue(2, rowCount, "WAREHOUSE NOT DEFINED")
+                        End If
                         Dim status As String = currRec.Status
                         If Not String.IsNullOrEmpty(status) Then
                             status = IIf(status.Contains("O"), "Open", "Closed")
