@@ -492,8 +492,8 @@ Public Class ucIssueApprovalSearch
             Dim msg As String = "Failed to update approval status flag(s)" & vbCrLf
             If Not String.IsNullOrEmpty(Trim(result.ServerMessage)) Then
                 msg &= "Server says: " & Trim(result.ServerMessage)
-                DisplayStatusInMainForm(msg)
             End If
+            DisplayStatusInMainForm(msg)
         End If
         Return result.IsSuccessful
     End Function
@@ -507,10 +507,9 @@ Public Class ucIssueApprovalSearch
 
         grdSearchResults.FileSaveLocation = TELTANORGlobal.TELTANORPathDataQCCUser & "\temp\"
         ' PerformStartupChores runs from the constructor, before the control has a parent form, so
-        ' FindForm gives Nothing here. The Try absorbs any failure, and ClearSearchPanel returns
-        ' at once in that case.
+        ' ClearSearchPanel returns at once in ClearAll below. The Try absorbs any failure.
         Try
-            ChangeDatePickerStyle(Me.FindForm, TELTANOREnumerations.TELTANORDatePickerStyle.ProperCaseMonth)
+            ChangeDatePickerStyle(Me, TELTANOREnumerations.TELTANORDatePickerStyle.ProperCaseMonth)
         Catch ex As Exception
 
         End Try
@@ -545,7 +544,9 @@ Public Class ucIssueApprovalSearch
                 For Ctr As Integer = 1 To 3
                     chk = "chk" & Ctr.ToString
                     If .Controls.ContainsKey(chk) Then
+                        Dim oldChk As Control = .Controls(chk)
                         .Controls.RemoveByKey(chk)
+                        oldChk.Dispose()
                     End If
                 Next Ctr
             End With
@@ -851,8 +852,12 @@ Public Class ucIssueApprovalSearch
                     .SetCellValue(2, CurrentRowNo, iArray.YrNo)
                     .SetCellValue(3, CurrentRowNo, iArray.IssueNo)
                     .SetCellValue(7, CurrentRowNo, iArray.Desc)
-                    .SetCellValue(8, CurrentRowNo, iArray.TheSiteRecord.No)
-                    .SetCellValue(9, CurrentRowNo, iArray.TheSiteRecord.Name)
+                    If Not iArray.TheSiteRecord Is Nothing Then
+                        .SetCellValue(8, CurrentRowNo, iArray.TheSiteRecord.No)
+                        .SetCellValue(9, CurrentRowNo, iArray.TheSiteRecord.Name)
+                    Else
+                        .SetCellValue(8, CurrentRowNo, iArray.SiteNo)
+                    End If
 
                     'Add check boxes or change to constant strings for the Approval status fields
                     For Ctr As Integer = 0 To 2
@@ -1046,9 +1051,7 @@ Public Class ucIssueApprovalSearch
                     validateDelete = True
                 ElseIf UserSecurityManager.USERSEC_ISUPDT.AllowDelete = UserSecurityManager.USERSEC_ISUPDT.DeleteOptions.DisallowIfApproved Then
                     'user is allowed to delete only non-approved issues
-                    If CurrRecord Is Nothing Then
-                        CurrRecord = CType(sender, DataGridView).Rows(grdSearchResults.GetCurrentRow).Tag
-                    End If
+                    CurrRecord = CType(sender, DataGridView).Rows(grdSearchResults.GetCurrentRow).Tag
                     ' Under DisallowIfApproved, delete is enabled only for an issue not yet
                     ' approved.
                     validateDelete = Not CurrRecord.IsApproved
