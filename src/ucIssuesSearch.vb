@@ -1054,6 +1054,7 @@ ExitHandler:
 
 
                 Catch ex As Exception
+                    DisplayStatusInMainForm("The cancel request could not be completed. " & ex.Message)
                 End Try
 
             End If
@@ -1194,6 +1195,10 @@ ExitHandler:
         lblApprovalStatus_3.Text = CStr(lblApprovalStatus_3.Tag)
         lblApprovalDate_3.Text = CStr(lblApprovalDate_3.Tag)
         lblApprovalTime_3.Text = CStr(lblApprovalTime_3.Tag)
+
+        lblApprover_1.Text = CStr(lblApprover_1.Tag)
+        lblApprover_2.Text = CStr(lblApprover_2.Tag)
+        lblApprover_3.Text = CStr(lblApprover_3.Tag)
 
         lblAddedBy.Text = CStr(lblAddedBy.Tag)
         lblLastChangedBy.Text = CStr(lblLastChangedBy.Tag)
