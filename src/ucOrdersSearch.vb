@@ -602,8 +602,9 @@ Public Class ucOrdersSearch
                                 ' while the FY control lookup above uses the item's own DiNo.
                                 Dim cancelParms As New CancelOrderItemRequestParms(__GlobalDistrict.DistNo, CurrRecord.WhNo, CurrRecord.YrNo, CurrRecord.TheOrderRecord.OrderNo, CurrRecord.LineNo,
                                 CurrRecord.SkNo, cancelledQty, CurrRecord.UnitPrice, .AdjustBackOrders)
-                                ' A Nothing result or an exception from this call produces no
-                                ' message. Only an unsuccessful result reports the server text.
+                                ' A Nothing result or an exception from this call reports that the
+                                ' cancel could not be completed. An unsuccessful result also
+                                ' reports the server text.
                                 Dim result As MasterfileAddChangeDeleteResult = CancelOrderItemRecord(EntryPoint._MySocketProxy, cancelParms)
                                 If result IsNot Nothing Then
                                     If result.IsSuccessful Then
@@ -620,9 +621,11 @@ Public Class ucOrdersSearch
                                         DisplayStatusInMainForm("The cancel request could not be completed. Msg from server: " &
                                                       Trim(result.ServerMessage))
                                     End If
+                                Else
+                                    DisplayStatusInMainForm("The cancel request could not be completed.")
                                 End If
                             Catch ex As Exception
-
+                                DisplayStatusInMainForm("The cancel request could not be completed. " & ex.Message)
                             End Try
                         End If
                     End With
