@@ -70,10 +70,12 @@ Public Class ucSiteSearch
     End Property
 
     Private Function ValidateSearchParms() As Boolean
-        ' This always returns True. The Cancel flag set by the numeric check is never read, so the
-        ' search goes ahead regardless.
-        FormatNumericFields()
-        Return True
+        ' The search goes ahead only when neither numeric check sets its Cancel flag.
+        Dim fromArgs As New System.ComponentModel.CancelEventArgs
+        Dim toArgs As New System.ComponentModel.CancelEventArgs
+        HandleNumericFieldsValidating(txtFrom, fromArgs)
+        HandleNumericFieldsValidating(txtTo, toArgs)
+        Return Not (fromArgs.Cancel OrElse toArgs.Cancel)
     End Function
 
     Private Sub DisplayStatusInMainForm(ByVal msg As String)
@@ -205,6 +207,7 @@ Public Class ucSiteSearch
     Private _ImageAccess As Image = TELTANORGlobal.GetTELTANORIcon("icoDOCOPTIONS24").ToBitmap()
     Private _ImageNoAccess As Image = TELTANORGlobal.GetTELTANORIcon("icoDOCNOACCESS24").ToBitmap()
     Private _ImageToBeLoaded As Image() = Nothing
+    Private _loadGeneration As Integer
 
     Public Sub PerformSearch()
         DisplayStatusInMainForm(Nothing)
@@ -252,6 +255,8 @@ Public Class ucSiteSearch
     Friend Sub DisplaySearchResults(ByVal searchResults() As MasterfileRecordBase)
         With grdSearchResults
             .ClearGrid()
+            _loadGeneration += 1
+            Dim gen As Integer = _loadGeneration
             If Not searchResults Is Nothing Then
                 Dim counter As Integer = 0
                 For Each rec As MasterfileRecordBase In searchResults
@@ -273,6 +278,8 @@ Public Class ucSiteSearch
                         currRec.CellImage = _ImageToBeLoaded(counter)
                         Dim SITE As STRSYS.SITE = currRec.Value
 
+                        ' Stop if a clear or a new search ran meanwhile (DoEvents, server waits).
+                        If gen <> _loadGeneration OrElse .RowCount <> counter Then Exit Sub
                         .AddRow()
                         ' Column 0 receives a yes/no value, but CellFormatting replaces what is
                         ' shown with the access icon.
@@ -379,6 +386,7 @@ Public Class ucSiteSearch
     End Sub
 
     Friend Sub ClearResultsGrid()
+        _loadGeneration += 1
         grdSearchResults.ClearGrid()
     End Sub
 
@@ -431,15 +439,16 @@ Public Class ucSiteSearch
 
     Private Sub grdSearchResults_CellPainting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles grdSearchResults.CellPainting
         Try
-            Dim sf As New StringFormat
-            sf.Alignment = StringAlignment.Center
-            ' Column index -1 is the row header, which gets a 1-based row number. For example, row
-            ' index 0 shows "1".
-            If e.ColumnIndex < 0 AndAlso e.RowIndex >= 0 Then
-                e.PaintBackground(e.ClipBounds, True)
-                e.Graphics.DrawString((e.RowIndex + 1).ToString(), Me.Font, Brushes.Black, e.CellBounds, sf)
-                e.Handled = True
-            End If
+            Using sf As New StringFormat
+                sf.Alignment = StringAlignment.Center
+                ' Column index -1 is the row header, which gets a 1-based row number. For example, row
+                ' index 0 shows "1".
+                If e.ColumnIndex < 0 AndAlso e.RowIndex >= 0 Then
+                    e.PaintBackground(e.ClipBounds, True)
+                    e.Graphics.DrawString((e.RowIndex + 1).ToString(), Me.Font, Brushes.Black, e.CellBounds, sf)
+                    e.Handled = True
+                End If
+            End Using
         Catch ex As Exception
         End Try
     End Sub
