@@ -45,6 +45,7 @@ Public Class ucStockClassSearch
     Private _currDist As String = TELTANORClass.UserDiNo
     Private _currFY As String = TELTANORClass.UserYear
     Private _currRecord As MasterfileBroker.STOCK_CLASSRecord
+    Private _loadGeneration As Integer
 
     Public Property CurrWH() As String
         Get
@@ -282,6 +283,8 @@ Public Class ucStockClassSearch
     Friend Sub DisplaySearchResults(ByVal searchResults As MasterfileRecordBase())
         With grdSearchResults
             .ClearGrid()
+            _loadGeneration += 1
+            Dim gen As Integer = _loadGeneration
             If searchResults IsNot Nothing Then
                 Dim idx As Integer = 0
                 For Each result As MasterfileRecordBase In searchResults
@@ -291,6 +294,8 @@ Public Class ucStockClassSearch
                         ' This pumps the message queue so the status text repaints while rows
                         ' load. User input is processed too, so clicks can run during the loop.
                         Application.DoEvents()
+                        ' Stop if the grid was cleared, changed or reloaded while messages ran.
+                        If gen <> _loadGeneration OrElse .RowCount <> idx Then Exit Sub
                         strucRec.CellImage = Nothing
                         Dim stockClass As TELTANORSystem.Databases.STRSYS.STOCK_CLASS = CType(strucRec.Value, TELTANORSystem.Databases.STRSYS.STOCK_CLASS)
                         'Don't load images here, load only when 'Show last detail line" is pressed. Use OnCellExit event handler
@@ -404,7 +409,7 @@ Public Class ucStockClassSearch
     End Sub
     Private Sub grdSearchResults_CellPainting(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs) Handles grdSearchResults.CellPainting
         Try
-            Dim strForrmat As New StringFormat
+            Using strForrmat As New StringFormat
             strForrmat.Alignment = StringAlignment.Center
             ' A negative column index with a non-negative row is the row header. It shows a
             ' 1-based row number, e.g. row index 0 shows "1". Handled stops the default header
@@ -415,6 +420,7 @@ Public Class ucStockClassSearch
                      Me.Font, Brushes.Black, e.CellBounds, strForrmat)
                 e.Handled = True
             End If
+            End Using
         Catch ex As Exception
         End Try
     End Sub
