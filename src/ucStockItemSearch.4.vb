@@ -129,7 +129,7 @@ proceedWithPopulatingGrid:
                     .SetCellValue(8, i, s.UnitIssue)
                     .SetCellValue(9, i, getFormattedNumericValue(s.RatioUoi, rowsToProcess, 9, True))
                     .SetCellValue(10, i, s.UnitOrder)
-                    .SetCellValue(11, i, s.RatioUoo)
+                    .SetCellValue(11, i, getFormattedNumericValue(s.RatioUoo, rowsToProcess, 9, True))
                     .SetCellValue(14, i, getFormattedNumericValue(s.InitInventory, rowsToProcess, 9, True))
                     .SetCellValue(15, i, formatNumericString(s.InitAup, "#0.0000"))
                     .SetCellValue(16, i, getFormattedNumericValue(s.Orders, rowsToProcess, 9, True))
@@ -235,6 +235,8 @@ proceedWithPopulatingGrid:
         With grdSearchResults
             ' The grid is cleared before the null check, so passing Nothing leaves an empty grid.
             .ClearGrid()
+            _loadGeneration += 1
+            Dim gen As Integer = _loadGeneration
             If searchResults Is Nothing Then Exit Sub
             Dim numRecs As Integer = 0
             Dim whNo As String = Nothing
@@ -312,6 +314,8 @@ proceedWithPopulatingGrid:
                 End If
 proceedWithPopulatingGrid:
 
+                ' Stop if a clear or a new search ran meanwhile (DoEvents, server waits).
+                If gen <> _loadGeneration OrElse .RowCount <> numRecs Then Exit Sub
                 ' numRecs is the index of the row just added. This holds because the grid was
                 ' cleared at the start and numRecs only grows when a row is added.
                 .AddRow()
@@ -506,8 +510,11 @@ proceedWithPopulatingGrid:
     End Sub
 
     Friend Sub ClearResultsGrid()
+        _loadGeneration += 1
         grdSearchResults.ClearGrid()
     End Sub
+
+    Private _loadGeneration As Integer
 
     ''' <summary>
     ''' Clears both criteria and results and marks that no search has been run.
