@@ -138,6 +138,8 @@ Public Class ucStockSiteSearch
         'Clear results
         With Me.grdSearchResults
             Dim newRow As Integer = 0
+            _displayVersion += 1
+            Dim myVersion As Integer = _displayVersion
             ' These caches are per call, so each distinct site or stock number is fetched from the
             ' server at most once per display.
             Dim siteDict As New Dictionary(Of String, String)
@@ -171,6 +173,8 @@ Public Class ucStockSiteSearch
                         ' This lets the status text repaint during a long load. Other UI events
                         ' can also run before the loop continues.
                         Application.DoEvents()
+                        ' A newer search or clear replaced the grid contents; stop filling it.
+                        If myVersion <> _displayVersion Then Exit Sub
 
                         Dim stockSiteInfo As QSSDBStrsys.STOCK_SITE = CType(SiteSrchResults.Value, QSSDBStrsys.STOCK_SITE)
 
@@ -226,6 +230,8 @@ Public Class ucStockSiteSearch
                         End If
 
 
+                        ' The lookups above wait on the server and run messages too; check again.
+                        If myVersion <> _displayVersion Then Exit Sub
                         .AddRow()
 
 
@@ -453,6 +459,7 @@ Public Class ucStockSiteSearch
 
         'grid to clear
         With Me.grdSearchResults
+            _displayVersion += 1
             .ClearGrid()
 
             If searchResults IsNot Nothing Then
@@ -722,6 +729,7 @@ Public Class ucStockSiteSearch
     ' Remarks:
     ' ////////////////////////////////////////////////////////////////////////////////////////////
     Friend Sub ClearResultsGrid()
+        _displayVersion += 1
         grdSearchResults.ClearGrid()
     End Sub
 #End Region
@@ -776,17 +784,18 @@ Public Class ucStockSiteSearch
         Try
 
 
-            Dim format As New StringFormat()
-            format.Alignment = StringAlignment.Center
+            Using format As New StringFormat()
+                format.Alignment = StringAlignment.Center
 
-            ' Row header cells (column index below 0) show a 1-based row number, so row index 0
-            ' shows "1".
-            If e.ColumnIndex < 0 AndAlso e.RowIndex >= 0 Then
+                ' Row header cells (column index below 0) show a 1-based row number, so row index 0
+                ' shows "1".
+                If e.ColumnIndex < 0 AndAlso e.RowIndex >= 0 Then
 
-                e.PaintBackground(e.ClipBounds, True)
-                e.Graphics.DrawString((e.RowIndex + 1).ToString(), Me.Font, Brushes.Black, e.CellBounds, format)
-                e.Handled = True
-            End If
+                    e.PaintBackground(e.ClipBounds, True)
+                    e.Graphics.DrawString((e.RowIndex + 1).ToString(), Me.Font, Brushes.Black, e.CellBounds, format)
+                    e.Handled = True
+                End If
+            End Using
         Catch ex As Exception
 
         End Try
@@ -813,6 +822,7 @@ Public Class ucStockSiteSearch
     Private ReadOnly _ImageAccess As Image = TELTANORSystem.TELTANORNetBase.TELTANORGlobal.GetTELTANORIcon("icoDOCOPTIONS24").ToBitmap
     Private ReadOnly _ImageNoAccess As Image = TELTANORSystem.TELTANORNetBase.TELTANORGlobal.GetTELTANORIcon("icoDOCNOACCESS24").ToBitmap
     Private _ImageToBeLoaded() As Image = Nothing
+    Private _displayVersion As Integer = 0
 
 #End Region
 
