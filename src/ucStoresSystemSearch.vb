@@ -18,6 +18,7 @@ Public Class ucStoresSystemSearch
     Private _currFY As String = TELTANORClass.UserYear
     Private _currRecord As STORES_SYSTEMRecord
     Private _callingNode As LinkNode
+    Private _loadGeneration As Integer
 
     Public Sub New()
         InitializeComponent()
@@ -291,6 +292,8 @@ Public Class ucStoresSystemSearch
     Friend Sub DisplaySearchResults(ByVal searchResults() As MasterfileRecordBase)
         With grdSearchResults
             .ClearGrid()
+            _loadGeneration += 1
+            Dim gen As Integer = _loadGeneration
             If searchResults Is Nothing Then Exit Sub
 
             Dim currRow As Integer = 0
@@ -331,6 +334,8 @@ Public Class ucStoresSystemSearch
                     currWHName = warehouses(searchWH)
                 End If
 
+                ' Stop if a clear or a new search ran meanwhile (DoEvents, server waits).
+                If gen <> _loadGeneration OrElse .RowCount <> currRow Then Exit Sub
                 .AddRow()
                 .SetCellValue(0, currRow, GetFormattedNumericValue(storesSystem.YrNo.ToString, 0, 2, False))
                 .SetCellValue(1, currRow, searchWH)
@@ -433,6 +438,7 @@ Public Class ucStoresSystemSearch
 
 
     Friend Sub ClearResultsGrid()
+        _loadGeneration += 1
         grdSearchResults.ClearGrid()
     End Sub
 
@@ -455,7 +461,7 @@ Public Class ucStoresSystemSearch
 
     Private Sub grdSearchResults_CellPainting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles grdSearchResults.CellPainting
         Try
-            Dim thisFormat As New StringFormat
+            Using thisFormat As New StringFormat
             thisFormat.Alignment = StringAlignment.Center
 
             ' Row header cells get a 1-based row number, for example row index 0 shows "1".
@@ -465,6 +471,7 @@ Public Class ucStoresSystemSearch
                 e.Graphics.DrawString((e.RowIndex + 1).ToString, Me.Font, Brushes.Black, e.CellBounds, thisFormat)
                 e.Handled = True
             End If
+            End Using
         Catch ex As Exception
 
         End Try
