@@ -377,7 +377,7 @@ Public Class ucTrackingTrans
 
         If qdtFromDate.DateOnScreen > qdtToDate.DateOnScreen Then
             If deleg IsNot Nothing Then deleg.Invoke("'From Date' can't be later than 'To Date'")
-            txtFromNo.Focus()
+            qdtFromDate.Focus()
             Return False
         End If
 
