@@ -512,11 +512,9 @@ Public Class ucTrackingTransContainer
         If t Is Nothing Then Exit Sub
         If e.KeyCode = Windows.Forms.Keys.Up Then
             'Move focus Up
-            If e.Control Then
+            If t.PositionIndex = 1 Then
                 RaiseEvent UpArrowPressedOnFirstLine(Me, System.EventArgs.Empty)
             Else
-                ' A plain Up on the first row does nothing.
-                If t.PositionIndex = 1 Then Exit Sub
                 Try
                     Me.TransactionPanels(t.PositionIndex - 2).Focus()
                 Catch ex As Exception
