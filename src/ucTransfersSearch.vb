@@ -46,6 +46,7 @@ Public Class ucTransfersSearch
     Private Shared _imageTrackStock As Image = TELTANORNetBase.TELTANORGlobal.GetTELTANORIcon("icoDOCRIGHTGREEN24").ToBitmap
 
     Private _ImageToBeLoaded As Image() = Nothing
+    Private _loadGeneration As Integer
 #End Region
 
 #Region "Public 'interface'"
@@ -259,9 +260,9 @@ Public Class ucTransfersSearch
         Me.grdSearchResults.FileSaveLocation = TELTANORGlobal.TELTANORPathDataQCCUser & "\temp\"
 
         Try
-            ' Date pickers are switched from the designer's up-down style to a calendar. During
-            ' construction there is no form yet, and any failure is ignored.
-            ChangeDatePickerStyle(Me.FindForm, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORDatePickerStyle.Calendar)
+            ' Date pickers are switched from the designer's up-down style to a calendar. Any failure
+            ' is ignored.
+            ChangeDatePickerStyle(Me, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORDatePickerStyle.Calendar)
         Catch ex As System.Exception
             'eat this exception
         End Try
@@ -522,6 +523,8 @@ Public Class ucTransfersSearch
 
             'Clear grid
             If (clearGrid) Then .ClearGrid() Else cRow = .RowCount
+            _loadGeneration += 1
+            Dim gen As Integer = _loadGeneration
 
 
             If (searchResults IsNot Nothing) Then
@@ -538,6 +541,9 @@ Public Class ucTransfersSearch
                         Dim fullSkNo As String = GetFormattedNumericValue(rec.SkNo, 0, 6, False)
                         stockDesc = Trim$(adjRec.StockDescription)
 
+                        ' Stop if a clear or a new search ran meanwhile (DoEvents, server waits).
+                        If gen <> _loadGeneration OrElse .RowCount <> cRow Then Exit Sub
+
                         ' Cell indexes follow the designer's AddRange order: 0 FY, 1 type, 2
                         ' stock, 3 stock desc, 4 qty, 5 adj date, 6 WH, 7 xfer WH, 8 value, 9
                         ' description, 10 audit ID, 11 audit date, 12 time. Reordering that array
@@ -553,7 +559,7 @@ Public Class ucTransfersSearch
                         tempVal = fullSkNo
                         .SetCellValue(2, cRow, GetFormattedNumericValue(tempVal, 0, 6, False))
                         .SetCellValue(3, cRow, stockDesc)
-                        If (Not isZeroDate(rec.DateAdded)) Then .SetCellValue(5, cRow, GetDateInStandardTELTANORFomat(rec.DateStamp))
+                        If (Not isZeroDate(rec.DateStamp)) Then .SetCellValue(5, cRow, GetDateInStandardTELTANORFomat(rec.DateStamp))
                         .SetCellValue(4, cRow, rec.AdjQty.ToString)
                         .SetCellValue(8, cRow, FormatNumericString(rec.AdjValue, "#,##0.00"))
 
@@ -590,7 +596,7 @@ Public Class ucTransfersSearch
 
                         .SetCellValue(10, cRow, rec.OprIdAdd)
 
-                        If (Not isZeroDate(rec.DateStamp)) Then .SetCellValue(11, cRow, GetDateInStandardTELTANORFomat(rec.DateAdded))
+                        If (Not isZeroDate(rec.DateAdded)) Then .SetCellValue(11, cRow, GetDateInStandardTELTANORFomat(rec.DateAdded))
                         tempVal = MakeTime(rec.TimeStamp)
                         .SetCellValue(12, cRow, tempVal)
 
@@ -667,6 +673,7 @@ Public Class ucTransfersSearch
     End Sub
 
     Friend Sub ClearResultsGrid()
+        _loadGeneration += 1
         Me.grdSearchResults.ClearGrid()
     End Sub
 
