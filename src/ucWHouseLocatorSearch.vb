@@ -35,6 +35,7 @@ Public Class ucWHouseLocatorSearch
     Private _currFY As String = TELTANORSystem.TELTANORNetBase.TELTANORClass.UserYear
     Private _currRecord As MasterfileBroker.WHOUSE_LOCATORRecord
     Private _callingNode As LinkNode
+    Private _displayVersion As Integer = 0
 
     Public Property CallingNode() As LinkNode
         Get
@@ -297,6 +298,7 @@ Public Class ucWHouseLocatorSearch
             recs = GetRecords(rec)
 
             ' Old results are cleared even when the search returns nothing.
+            _displayVersion += 1
             grdSearchResults.ClearGrid()
 
             If Not recs Is Nothing Then
@@ -322,6 +324,8 @@ Public Class ucWHouseLocatorSearch
         'first display the row 
         With grdSearchResults
             ' The grid is emptied first, so x always equals the index of the row just added.
+            _displayVersion += 1
+            Dim myVersion As Integer = _displayVersion
             .ClearGrid()
 
             If searchResults Is Nothing Then Exit Sub
@@ -336,6 +340,7 @@ Public Class ucWHouseLocatorSearch
                     ' while rows are still being added.
                     DisplayStatusInMainForm("Displaying " & (x + 1).ToString & " of " & searchResults.Length & " record(s)")
                     System.Windows.Forms.Application.DoEvents()
+                    If myVersion <> _displayVersion Then Exit Sub
 
                     recRow.CellImage = Nothing
 
@@ -444,6 +449,7 @@ Public Class ucWHouseLocatorSearch
 
 
     Friend Sub ClearResultsGrid()
+        _displayVersion += 1
         grdSearchResults.ClearGrid()
     End Sub
 
@@ -469,16 +475,17 @@ Public Class ucWHouseLocatorSearch
 
     Private Sub grdSearchResults_CellPainting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles grdSearchResults.CellPainting
         Try
-            Dim strFormat As New StringFormat
-            strFormat.Alignment = StringAlignment.Center
+            Using strFormat As New StringFormat
+                strFormat.Alignment = StringAlignment.Center
 
-            ' Row headers show 1-based numbers: row index 0 is drawn as "1". Handled suppresses
-            ' the default header paint.
-            If e.ColumnIndex < 0 AndAlso e.RowIndex >= 0 Then
-                e.PaintBackground(e.ClipBounds, True)
-                e.Graphics.DrawString((e.RowIndex + 1).ToString, Me.Font, Brushes.Black, e.CellBounds, strFormat)
-                e.Handled = True
-            End If
+                ' Row headers show 1-based numbers: row index 0 is drawn as "1". Handled suppresses
+                ' the default header paint.
+                If e.ColumnIndex < 0 AndAlso e.RowIndex >= 0 Then
+                    e.PaintBackground(e.ClipBounds, True)
+                    e.Graphics.DrawString((e.RowIndex + 1).ToString, Me.Font, Brushes.Black, e.CellBounds, strFormat)
+                    e.Handled = True
+                End If
+            End Using
 
         Catch ex As Exception
         End Try
