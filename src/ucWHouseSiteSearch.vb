@@ -30,6 +30,7 @@ Public Class ucWHouseSiteSearch
     Private _ImageAccess As Image = QSSGlobal.GetQSSIcon("icoDOCOPTIONS24").ToBitmap
     Private _ImageNoAccess As Image = QSSGlobal.GetQSSIcon("icoDOCNOACCESS24").ToBitmap
     Private _ImageToBeLoaded() As Image = Nothing
+    Private _loadGeneration As Integer
 #End Region
 
 #Region "Constructor"
@@ -341,6 +342,8 @@ Public Class ucWHouseSiteSearch
 
         With grdSearchResults
             .ClearGrid()
+            _loadGeneration += 1
+            Dim gen As Integer = _loadGeneration
             If (searchResults IsNot Nothing) Then
                 Dim reading As MasterfileRecordBase
 
@@ -397,6 +400,8 @@ Public Class ucWHouseSiteSearch
                             siteName = siteNames.Item(siteNo)
                         End If
 
+                        ' Stop if a clear or a new search ran meanwhile (DoEvents, server waits).
+                        If gen <> _loadGeneration OrElse .RowCount <> counter Then Exit Sub
                         .AddRow()
                         ' Column 0 is the image column. CellFormatting replaces this value with
                         ' the access icon when the cell is drawn.
@@ -447,7 +452,7 @@ Public Class ucWHouseSiteSearch
                 With grdSearchResults
                     ' Columns 0 and 3, the access icon and the site name, are left as they were.
                     .SetCellValue(1, counter, whSite.YrNo)
-                    .SetCellValue(2, counter, whSite.SiNo)
+                    .SetCellValue(2, counter, GetFormattedNumericValue(whSite.SiNo.ToString, 0, 4, False))
                     .SetCellValue(4, counter, whSite.OprIdAdd)
                     .SetCellValue(5, counter, GetDateInStandardQSSFomat(whSite.DateAdded))
                     .SetCellValue(6, counter, whSite.OprIdChg)
@@ -507,6 +512,7 @@ Public Class ucWHouseSiteSearch
     End Sub
 
     Friend Sub ClearResultsGrid()
+        _loadGeneration += 1
         grdSearchResults.ClearGrid()
     End Sub
 
@@ -563,7 +569,7 @@ Public Class ucWHouseSiteSearch
     Private Sub grdSearchResults_CellPainting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles grdSearchResults.CellPainting
 
         Try
-            Dim renderArgs As New System.Drawing.StringFormat
+            Using renderArgs As New System.Drawing.StringFormat
             renderArgs.Alignment = System.Drawing.StringAlignment.Center
 
             ' Column index -1 is the row header. It is painted with a one-based row number, so row
@@ -573,6 +579,7 @@ Public Class ucWHouseSiteSearch
                 e.Graphics.DrawString((e.RowIndex + 1).ToString(), Me.Font, Brushes.Black, e.CellBounds, renderArgs)
                 e.Handled = True
             End If
+            End Using
         Catch ex As Exception : End Try
 
     End Sub
