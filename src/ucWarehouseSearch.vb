@@ -211,6 +211,7 @@ Public Class ucWarehouseSearch
                                                             srcParms.FromVal, srcParms.ToVal, _
                                                             srcParms.NameOrDesc, srcParms.AuditID, Nothing)
         Dim results() As MasterfileRecordBase = GetRecords(globalParms)
+        _loadGeneration += 1
         grdSearchResults.ClearGrid()
         If Not results Is Nothing Then
             If results.Length > 0 Then
@@ -236,11 +237,14 @@ Public Class ucWarehouseSearch
     Dim _ImageAccess As Image = GetTELTANORIcon("icoDOCOPTIONS24").ToBitmap()
     Dim _ImageNoAccess As Image = GetTELTANORIcon("icoDOCNOACCESS24").ToBitmap()
     Dim _ImageToBeLoaded() As Image = Nothing
+    Dim _loadGeneration As Integer = 0
     ''' <summary>
     ''' Fills the grid from scratch. row advances only when a row is added, so grid row n,
     ''' _ImageToBeLoaded(n) and the record in Rows(n).Tag always refer to the same warehouse.
     ''' </summary>
     Friend Sub DisplaySearchResults(ByVal searchResults() As MasterfileRecordBase)
+        _loadGeneration += 1
+        Dim generation As Integer = _loadGeneration
         With grdSearchResults
             .ClearGrid()
             If Not searchResults Is Nothing Then
@@ -254,6 +258,7 @@ Public Class ucWarehouseSearch
                         ' events, including clicks on this control, can also run before the loop
                         ' ends.
                         System.Windows.Forms.Application.DoEvents()
+                        If generation <> _loadGeneration Then Exit Sub
                         Dim hasAccess As Boolean = GlobalServerCalls.IsWarehouseAccessible(res.Key)
                         ' The icon array grows by one slot per row and its index must match the
                         ' grid row. CellFormatting, UpdateRecordOnGrid and RemoveRecordFromGrid
@@ -369,6 +374,7 @@ Public Class ucWarehouseSearch
         End Try
     End Sub
     Friend Sub ClearResultsGrid()
+        _loadGeneration += 1
         grdSearchResults.ClearGrid()
     End Sub
     Public Sub ClearAll()
@@ -410,16 +416,17 @@ Public Class ucWarehouseSearch
     End Sub
     Private Sub grdSearchResults_CellPainting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles grdSearchResults.CellPainting
         Try
-            Dim format As New StringFormat()
-            format.Alignment = StringAlignment.Center
-            ' A negative column index is the row header. RowIndex >= 0 leaves out the top-left
-            ' corner cell. Rows are numbered from 1.
-            If e.ColumnIndex < 0 AndAlso e.RowIndex >= 0 Then
-                e.PaintBackground(e.ClipBounds, True)
-                e.Graphics.DrawString((e.RowIndex + 1).ToString, Me.Font, Brushes.Black, _
-                                      e.CellBounds, format)
-                e.Handled = True
-            End If
+            Using format As New StringFormat()
+                format.Alignment = StringAlignment.Center
+                ' A negative column index is the row header. RowIndex >= 0 leaves out the top-left
+                ' corner cell. Rows are numbered from 1.
+                If e.ColumnIndex < 0 AndAlso e.RowIndex >= 0 Then
+                    e.PaintBackground(e.ClipBounds, True)
+                    e.Graphics.DrawString((e.RowIndex + 1).ToString, Me.Font, Brushes.Black, _
+                                          e.CellBounds, format)
+                    e.Handled = True
+                End If
+            End Using
         Catch ex As Exception
         End Try
     End Sub
