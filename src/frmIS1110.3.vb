@@ -108,7 +108,12 @@ Partial Public Class frmIS1110
         ' Under On Error Resume Next, a statement that fails is skipped and its control keeps the
         ' value set by ClearForm. The "IS1110", user and "0001" keys must match SaveBulkTags in
         ' SavePresets, or saved settings are never found.
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "IS1110", UserDiNo, "0001") = True Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "IS1110", UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found = True Then
 
             ' When a tag is missing, the warehouse falls back to the current warehouse and the
             ' year to the user's year.
