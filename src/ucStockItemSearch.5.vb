@@ -30,7 +30,7 @@ Partial Public Class ucStockItemSearch
         ' A failure to change the date picker style is ignored so the rest of startup still runs.
         Try
             'change date picker to combo boxes (they're easier and faster to set than the date pickers with date popups)
-            ChangeDatePickerStyle(Me.FindForm(), TELTANOREnumerations.TELTANORDatePickerStyle.Combo)
+            ChangeDatePickerStyle(Me, TELTANOREnumerations.TELTANORDatePickerStyle.Combo)
 
         Catch ex As Exception
             'should never hit
