@@ -96,6 +96,26 @@ Public Class CreditTests
         Assert.Equal("2 FIRST OF THE DAY|5.00", result)
     End Sub
 
+    ''' <summary>A line number typed on the credit screen that the issue does not have is refused with its message.</summary>
+    <Fact>
+    Public Sub ALineNumberNotOnTheIssueIsRefused()
+        Dim result As String = App.Run(Function()
+                                           Dim no As String = AddIssue("0201", "000101", 2, 0, "", "000102")
+                                           SearchCredits(no)
+                                           App.Click(App.Main, "tsbAdd")
+                                           Dim frm As frmCreditsInfo = App.OpenForm(Of frmCreditsInfo)()
+                                           Try
+                                               App.ClearMessages()
+                                               App.Type(App.Find(Of Control)(frm, "txtLineNo"), "0009")
+                                               Return App.AllMessages()
+                                           Finally
+                                               frm.SkipAskingForSavedChanges = True
+                                               If Not frm.IsDisposed Then frm.Close()
+                                           End Try
+                                       End Function)
+        Assert.Equal("Invalid line number!", result)
+    End Sub
+
 #End Region
 
 #Region "Back issues"

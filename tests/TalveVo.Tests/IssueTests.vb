@@ -174,6 +174,32 @@ Public Class IssueTests
         End Try
     End Sub
 
+    ''' <summary>A copy in All mode takes the quantities of the issue fetched, not those of the grid of an issue fetched before in Select mode.</summary>
+    <Fact>
+    Public Sub CopyInAllModeKeepsTheQuantitiesOfTheIssueFetched()
+        Dim first As String = App.Run(Function() AddIssue("101", "3"))
+        Dim source As String = App.Run(Function() AddIssue("101", "4"))
+        OnDialog(Of TalveVo.frmCopyIssue)(Sub(d)
+                                              App.Type(App.Find(Of Control)(d, "txtCopyIssueNum"), first)
+                                              App.Find(Of ComboBox)(d, "cboItems").SelectedValue = "S"
+                                              App.Click(d, "tsbProcess")
+                                              App.Find(Of ComboBox)(d, "cboItems").SelectedValue = "A"
+                                              App.Type(App.Find(Of Control)(d, "txtCopyIssueNum"), source)
+                                              App.Click(d, "tsbProcess")
+                                              App.Click(d, "tsbSave")
+                                          End Sub)
+        Try
+            Dim qty As String = App.Run(Function()
+                                            App.OpenTask("ISUPDT")
+                                            App.Click(App.Main, "tsbCopy")
+                                            Return Cell(Search(Save(App.OpenForm(Of TalveVo.frmIssuesInfo)())), 0, "colQtyIssued")
+                                        End Function)
+            Assert.Equal("4.00", qty)
+        Finally
+            EndDialogs()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub CancelPartOfAnItemPutsItBackOnHand()
         Dim before As Double = App.Run(Function() OnHand("103"))

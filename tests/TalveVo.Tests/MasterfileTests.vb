@@ -279,12 +279,54 @@ Public Class MasterfileTests
         Assert.Equal("27 True | changed 00127PL000123 closed True | add 27: This FY already has odometer data | added closed 00128IS000500,00128PL000600,00128SO000700 | ", s)
     End Sub
 
+    ''' <summary>A new year's odometers with the issue odometer left blank: the other two are added.</summary>
+    <Fact>
+    Public Sub OdometersAddWithTheFirstOneBlank()
+        Dim s As String = App.Run(Function()
+                                      OpenTask("STPROD", True)
+                                      Dim f As TalveVo.frmStprodInfo = App.OpenForm(Of TalveVo.frmStprodInfo)()
+                                      App.Click(f, "tsbAdd")
+                                      Fill(f, "txtFY", "33", "txtISUPDT_OD", "", "txtPLUPDT_OD", "000610", "txtSOUPDT_OD", "000710")
+                                      App.Click(f, "tsbSaveAndReturn")
+                                      Dim r As String = Closed(f) & " " & String.Join(",", DataLines("ODOMETER").Where(Function(l) l.StartsWith("00133")))
+                                      If Not f.IsDisposed Then f.Close()
+                                      Return r
+                                  End Function)
+        Assert.Equal("closed 00133PL000610,00133SO000710", s)
+    End Sub
+
     ''' <summary>A From/To search returns just the records in the key range, in key order.</summary>
     <Fact>
     Public Sub SearchReturnsTheKeyRangeInKeyOrder()
         Dim s As String = App.Run(Function() String.Join(",", Column(Search("SIUPDT", "txtFrom", "1", "txtTo", "101"), 1)) & " | " &
                                              String.Join(",", Column(Search("SIUPDT", "txtFrom", "101", "txtTo", "201"), 1)))
         Assert.Equal("0001,0101 | 0101,0201", s)
+    End Sub
+
+    ''' <summary>Search pressed again while the warehouses still load: the grid shows the new results once, with no empty or stale rows.</summary>
+    <Fact>
+    Public Sub SearchPressedAgainWhileLoadingShowsTheResultsOnce()
+        Dim s As String = App.Run(Function()
+                                      Dim g As TELTANORGridNET = Search("WHUPDT", "txtFrom", "", "txtTo", "")
+                                      Dim expected As String = String.Join(",", Column(g, 1))
+                                      Dim status As ToolStripItem = App.Find(Of StatusStrip)(App.Main, "ssStatus").Items("sspMessage")
+                                      Dim pressed As Boolean = False
+                                      Dim again As EventHandler = Sub(sender, e)
+                                                                      If Not pressed AndAlso status.Text.StartsWith("Displaying 2 of") Then
+                                                                          pressed = True
+                                                                          App.Main.BeginInvoke(New MethodInvoker(Sub() App.Click(App.Main, "tsbSearch")))
+                                                                      End If
+                                                                  End Sub
+                                      AddHandler status.TextChanged, again
+                                      Try
+                                          App.Click(App.Main, "tsbSearch")
+                                      Finally
+                                          RemoveHandler status.TextChanged, again
+                                      End Try
+                                      Dim tagged As Integer = g.Rows.Cast(Of DataGridViewRow)().Count(Function(r) r.Tag IsNot Nothing)
+                                      Return pressed & " " & (String.Join(",", Column(g, 1)) = expected) & " " & (tagged = g.Rows.Count)
+                                  End Function)
+        Assert.Equal("True True True", s)
     End Sub
 
     ''' <summary>Inspect from the main toolbar, then the screen's own First/Next/Last buttons walk the search results.</summary>

@@ -293,6 +293,27 @@ Public Class OrderTests
         Assert.Equal(no & " 0001 000104 3.00 0.00 3.00 0.00 0.00 / " & no & " 0002 000103 1.00 0.00 1.00 0.00 0.00 / " & no & " 0003 000102 2.00 0.00 0.00 2.00 0.00", SearchOrder(no))
     End Sub
 
+    ''' <summary>A batch receipt of 2 of 3 with 1 back-ordered leaves the line open, so purchasing gets it as partial (P).</summary>
+    <Fact>
+    Public Sub BatchReceiptThatBackOrdersPartOfALineIsPostedAsPartial()
+        Dim no As String = AddOrder("BATCH PARTIAL TEST", "104", "3", "2.00", "700104")
+        AnswerDialog(Of dlgBatchReceiptsVerification)(Sub(d)
+                                                      End Sub)
+        Dim msg As String = OnReceiptSearch(no, Function(ctrl)
+                                                    App.ClearMessages()
+                                                    App.Click(App.Main, "tsbAddBatch")
+                                                    Dim b As frmAddReceiptsBatch = App.OpenForm(Of frmAddReceiptsBatch)()
+                                                    Dim g As DataGridView = App.Find(Of DataGridView)(b, "grdOrderItems")
+                                                    g.Item(14, 0).Value = "2"
+                                                    g.Item(22, 0).Value = "1"
+                                                    App.Click(b, "tsbSaveAndStay")
+                                                    Return App.AllMessages()
+                                                End Function)
+        App.DialogHandler = Nothing
+        Assert.Contains("The Receipt records were added successfully.", msg)
+        Assert.Matches("\|700104\|0001\|[^|]*\|2\.00\|[^|]*\|[^|]*\|P\|", IO.File.ReadAllText(IO.Path.Combine(App.DataFolder, "PORECEIPTS.txt")))
+    End Sub
+
     <Fact>
     Public Sub AddOrderPutsItsLineOnOrder()
         Dim before As Double = Stock("000103")(1)

@@ -72,6 +72,35 @@ Public Class StockTests
         Assert.Equal("TEST STAPLER|HEAVY DUTY                    20 SHEETS|A-01-02|True|2.5000", shown)
     End Sub
 
+    ''' <summary>An expanded description of more than 96 lines keeps its first 96 lines.</summary>
+    <Fact>
+    Public Sub StockItemLongExpandedDescriptionKeepsItsFirst96Lines()
+        Dim n As Integer = App.Run(Function()
+                                       Dim f As TalveVo.frmStockItemInfo = AddStockItem("000961", "TEST MANY LINES", "0", "1")
+                                       App.Type(App.Find(Of Control)(f, "txtExpandedDesc"), String.Join(vbCrLf, Enumerable.Range(1, 97).Select(Function(i) "LINE " & i)))
+                                       App.Click(f, "tsbSaveAndReturn")
+                                       If Not f.IsDisposed Then f.Close()
+                                       Return IO.File.ReadAllLines(IO.Path.Combine(App.DataFolder, "STRSYS.STOCK_DESC.dat")).Count(Function(l) l.StartsWith("00101000961"))
+                                   End Function)
+        Assert.Equal(96, n)
+    End Sub
+
+    <Fact>
+    Public Sub StockItemBeginningInventoryKeepsItsDecimals()
+        Dim shown As String = App.Run(Function()
+                                          Dim f As TalveVo.frmStockItemInfo = AddStockItem("000962", "TEST RIBBON", "7.75", "2")
+                                          Dim typed As String = Text(f, "txtBegInventory") & "|" & Text(f, "txtBegValue")
+                                          App.Click(f, "tsbSaveAndReturn")
+                                          SearchStock("000962")
+                                          App.Click(App.Main, "tsbInspect")
+                                          f = App.OpenForm(Of TalveVo.frmStockItemInfo)()
+                                          Dim r As String = typed & "|" & Text(f, "txtBegInventory")
+                                          f.Close()
+                                          Return r
+                                      End Function)
+        Assert.Equal("7.75|15.50|7.75", shown)
+    End Sub
+
     <Fact>
     Public Sub StockItemChangeIsSaved()
         Dim row As String = App.Run(Function()
@@ -229,6 +258,33 @@ Public Class StockTests
                                       Return Rows(Grid(SearchAdjustments("000906"))).Single()
                                   End Function)
         Assert.Contains(",BROKEN IN TRANSIT,", r)
+    End Sub
+
+    <Fact>
+    Public Sub AdjustmentSearchKeepsDescriptionWhenAdjustmentsOnlyIsChosen()
+        Dim r As String = App.Run(Function()
+                                      App.Click(AddStockItem("000947", "TEST BINDER CLIPS", "10", "1"), "tsbSaveAndReturn")
+                                      Adjust("000947", "3", "FOUND IN DRAWER")
+                                      Adjust("000947", "-1", "LOST")
+                                      App.OpenTask("SAUPDT")
+                                      Dim ctrl As Control = CType(App.Main.CurrVisibleSearchControl, Control)
+                                      Dim type As ComboBox = App.Find(Of ComboBox)(ctrl, "cmbAdjustmentType")
+                                      Dim desc As TextBox = App.Find(Of TextBox)(ctrl, "txtDescription")
+                                      Dim oldType As Integer = type.SelectedIndex
+                                      Try
+                                          App.Find(Of TextBox)(ctrl, "txtStockNo_1").Text = "000947"
+                                          type.SelectedIndex = 0
+                                          desc.Text = "LOST"
+                                          type.SelectedIndex = 1
+                                          App.Click(App.Main, "tsbSearch")
+                                          Return String.Join("|", Rows(Grid(ctrl)))
+                                      Finally
+                                          desc.Text = ""
+                                          type.SelectedIndex = oldType
+                                      End Try
+                                  End Function)
+        Assert.Contains(",LOST,", r)
+        Assert.DoesNotContain("FOUND IN DRAWER", r)
     End Sub
 
     <Fact>
