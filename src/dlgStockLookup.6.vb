@@ -110,7 +110,12 @@ Partial Public Class dlgStockLookup
         ' Any step that fails is skipped and the next one runs. A bad tag value, such as a
         ' non-numeric combo index, leaves only that control unchanged while the rest still load.
         On Error Resume Next
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "SKLU", TELTANORClass.UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "SKLU", TELTANORClass.UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            System.Windows.Forms.MessageBox.Show("Unable to load report presets", Me.Text, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        If found Then
             ' Tag names here must match the ones written in SavePresets. A missing tag gives the
             ' default: the current warehouse, the user's year, index 0, blank text or "N".
             txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)

@@ -286,7 +286,12 @@ Public Class frmBI1100
         ' leaves that control as it was instead of aborting the load.
         On Error Resume Next
 
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "BI1100", UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "BI1100", UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             Me.txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             Me.txtFY.Text = __globalPreset.BulkTagsValue("fy", UserYear)
             Me.txtReportTitle.Text = __globalPreset.BulkTagsValue("title", Nothing)

@@ -249,7 +249,12 @@ Public Class frmBI1101
         ' carries on with the next line.
         On Error Resume Next
         'load the previously saved bulk tags
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "BI1101", UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "BI1101", UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             'process the bulk tags loading data on the form
             txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             txtFY.Text = __globalPreset.BulkTagsValue("fy", UserYear)

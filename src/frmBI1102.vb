@@ -325,7 +325,12 @@ Public Class frmBI1102
     ''' </summary>
     Private Sub LoadPresets()
         On Error Resume Next
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "BI1102", UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "BI1102", UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             txtFY.Text = __globalPreset.BulkTagsValue("fy", UserYear)
             txtReportTitle.Text = __globalPreset.BulkTagsValue("title", Nothing)

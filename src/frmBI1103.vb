@@ -95,7 +95,12 @@ Public Class frmBI1103
 
         On Error Resume Next
 
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "BI1103", TELTANORClass.UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "BI1103", TELTANORClass.UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             ' The report type is set before the range fields are filled, because its change
             ' handler clears both the issue-number boxes and the dates.
             Dim d As Date

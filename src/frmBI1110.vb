@@ -236,7 +236,12 @@ Public Class frmBI1110
     On Error Resume Next
     ' This key ("BI1110", UserDiNo, "0001") must match the one in SavePresets for presets to
     ' round-trip.
-    If __globalPreset.GetBulkTags(__globalPresetSystem, "BI1110", UserDiNo, "0001") Then
+    Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "BI1110", UserDiNo, "0001")
+    If Err.Number <> 0 Then
+      DisplayStatus("Unable to load report presets")
+      Exit Sub
+    End If
+    If found Then
       txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
       txtFY.Text = __globalPreset.BulkTagsValue("fy", UserYear)
       txtReportTitle.Text = __globalPreset.BulkTagsValue("title", Nothing)

@@ -116,7 +116,12 @@ Partial Public Class frmBI1200
         On Error Resume Next
         ' The system, "BI1200", user and "0001" keys must match the SaveBulkTags call in
         ' SavePresets, or a different preset slot is read.
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "BI1200", TELTANORClass.UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "BI1200", TELTANORClass.UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             txtFY.Text = __globalPreset.BulkTagsValue("fy", TELTANORClass.UserYear)
 

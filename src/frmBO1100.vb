@@ -300,7 +300,12 @@ Public Class frmBO1100
         On Error Resume Next
 
         ' The key ("BO1100", UserDiNo, "0001") and the tag names must match those in SavePresets.
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "BO1100", UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "BO1100", UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             With Me
                 .txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
                 .txtFY.Text = __globalPreset.BulkTagsValue("fy", UserYear)

@@ -89,7 +89,12 @@ Public Class frmCA1100
         ' Any failing step is skipped and the rest still run, so a bad stored value leaves that
         ' one control unchanged.
         On Error Resume Next
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "CA1100", UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "CA1100", UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             txtFY.Text = __globalPreset.BulkTagsValue("fy", UserYear)
             txtReportTitle.Text = __globalPreset.BulkTagsValue("title")

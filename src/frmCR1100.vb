@@ -282,7 +282,12 @@ Public Class frmCR1100
         ' A stored value that fails, such as a non-numeric index for CInt, skips only that
         ' assignment, and the rest of the preset still loads.
         On Error Resume Next
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "CR1100", UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "CR1100", UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             txtFY.Text = __globalPreset.BulkTagsValue("fy", UserYear)
             txtReportTitle.Text = __globalPreset.BulkTagsValue("title", Nothing)

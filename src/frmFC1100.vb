@@ -42,7 +42,12 @@ Public Class frmFC1100
 
         ' The system, form id, district and "0001" must match the keys used in SavePresets, or
         ' saved values are not found.
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "FC1100", QSSClass.UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "FC1100", QSSClass.UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             ' The second argument is the fallback used when the tag is absent.
             txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             txtFY.Text = __globalPreset.BulkTagsValue("fy", QSSClass.UserYear)

@@ -294,7 +294,12 @@ Public Class frmFY1300
         On Error Resume Next
         ' The system, program, district and "0001" keys must stay the same as in SavePresets, or
         ' saved presets will not be found.
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "FY1300", TELTANORClass.UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "FY1300", TELTANORClass.UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             Me.txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             Me.txtFY.Text = __globalPreset.BulkTagsValue("fy", TELTANORClass.UserYear)
             Me.txtReportTitle.Text = __globalPreset.BulkTagsValue("title", Nothing)

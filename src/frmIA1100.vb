@@ -120,7 +120,12 @@ Public Class frmIA1100
         On Error Resume Next
         ' The system, "IA1100", user and "0001" keys must match the SaveBulkTags call in
         ' SavePresets, or presets are read from a different set.
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "IA1100", TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "IA1100", TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             Me.txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             Me.txtFY.Text = __globalPreset.BulkTagsValue("fy", TELTANORSystem.TELTANORNetBase.TELTANORClass.UserYear)
 

@@ -116,7 +116,12 @@ Public Class frmIS1100
         ' loaded.
         On Error Resume Next
         ' Nothing is changed if no preset is stored under this key.
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "IS1100", UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "IS1100", UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
 
             txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             txtFY.Text = __globalPreset.BulkTagsValue("fy", UserYear)

@@ -62,7 +62,12 @@ Public Class frmIS1140
         On Error Resume Next
         ' Presets are keyed by system, report name, the user's diNo and site "0001". SavePresets
         ' writes under the same key.
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "IS1140", TELTANORClass.UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "IS1140", TELTANORClass.UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             ' A missing fy tag falls back to the user's year, the same default ClearForm uses.
             txtFY.Text = __globalPreset.BulkTagsValue("fy", TELTANORClass.UserYear)
             txtReportTitle.Text = __globalPreset.BulkTagsValue("title", Nothing)

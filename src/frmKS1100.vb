@@ -99,7 +99,12 @@ Public Class frmKS1100
         On Error Resume Next  ' To prevent error if file does not exist
 
         ' Use  global presets only is needed, i.e. when you wish to actually save presets
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "KS1100", TELTANORClass.UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "KS1100", TELTANORClass.UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
 
             txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             txtReportTitle.Text = __globalPreset.BulkTagsValue("title", Nothing)

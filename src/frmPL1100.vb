@@ -212,7 +212,12 @@ Public Class frmPL1100
         ' Each assignment that fails, such as an out-of-range index or a non-numeric stored value,
         ' is skipped and the remaining fields still load.
         On Error Resume Next
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "PL1100", TELTANORClass.UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "PL1100", TELTANORClass.UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             Me.txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             Me.txtFY.Text = __globalPreset.BulkTagsValue("fy", TELTANORClass.UserYear)
             Me.txtPickListNumber.Text = __globalPreset.BulkTagsValue("pl", Nothing)

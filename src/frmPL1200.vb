@@ -313,7 +313,12 @@ Public Class frmPL1200
         ' Any failed step is skipped and the next line still runs. A missing control or a bad
         ' "cmbsb" value leaves that one field as it was instead of aborting the load.
         On Error Resume Next
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "PL1200", TELTANORClass.UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "PL1200", TELTANORClass.UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             Dim s As String
 
             Me.txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)

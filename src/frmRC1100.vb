@@ -326,7 +326,12 @@ Partial Public Class frmRC1100
         ' that is out of range leaves that combo as it was.
         On Error Resume Next
         ' If no preset is stored, nothing on the form is changed.
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "RC1100", TELTANORClass.UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "RC1100", TELTANORClass.UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             Me.txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             Me.txtFY.Text = __globalPreset.BulkTagsValue("fy", TELTANORClass.UserYear)
             Me.txtStockNumber.Text = __globalPreset.BulkTagsValue("sk", TELTANORClass.UserYear)

@@ -431,7 +431,12 @@ Public Class frmSA1100
         ' On Error Resume Next skips any failing statement and runs the next, so a bad or missing
         ' tag affects only its own control. A False result means no preset is stored, and the form
         ' keeps its current values.
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "SA1100", UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "SA1100", UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             Me.txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             Me.txtFY.Text = __globalPreset.BulkTagsValue("fy", UserYear)
             Me.txtReportTitle.Text = __globalPreset.BulkTagsValue("title", Nothing)

@@ -65,7 +65,12 @@ Public Class frmSI1100
         On Error Resume Next
 
         ' The preset keys must match those used in SavePresets: form id, user district and "0001".
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "SI1100", TELTANORClass.UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "SI1100", TELTANORClass.UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             ' If the tag is absent, the warehouse falls back to the global warehouse number and
             ' the title falls back to Nothing.
             txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)

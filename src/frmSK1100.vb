@@ -579,7 +579,12 @@ Public Class frmSK1100
         On Error Resume Next
         ' The preset system, "SK1100", district and "0001" must match the arguments in
         ' SavePresets, or saved settings are not found.
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "SK1100", UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "SK1100", UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             Me.txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             Me.txtFY.Text = __globalPreset.BulkTagsValue("fy", UserYear)
             ' Presets store list positions, not tags, so reordering items in the Populate routines

@@ -141,7 +141,12 @@ Partial Public Class frmSK1205
         On Error Resume Next
 
         ' When no preset is stored for this user and key the form keeps its current values.
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "SK1205", QSSClass.UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "SK1205", QSSClass.UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
 
             Me.txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             ' Re-filter the stock classes drop downs for the preset's warehouse before restoring them

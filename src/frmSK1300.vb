@@ -80,7 +80,12 @@ Public Class frmSK1300
         ' On Error Resume Next lets each field load on its own, so one bad stored value does not
         ' stop the rest. The system, "SK1300" and "0001" must match SavePresets, or nothing is
         ' found.
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "SK1300", TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "SK1300", TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             txtFY.Text = __globalPreset.BulkTagsValue("fy", TELTANORSystem.TELTANORNetBase.TELTANORClass.UserYear)
             txtReportTitle.Text = __globalPreset.BulkTagsValue("title", Nothing)

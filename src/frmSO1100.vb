@@ -94,9 +94,14 @@ Public Class frmSO1100
         ' Any failing step, such as CInt on a bad stored tag or an index out of range, is skipped
         ' and loading carries on with the next field. A bad preset can therefore load only partly.
         On Error Resume Next
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "SO1100", _
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "SO1100", _
                                  UserDiNo, _
-                                 "0001") Then
+                                 "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", _
                                                          __GlobalWarehouse.WhNo)
             txtFY.Text = __globalPreset.BulkTagsValue("fy", UserYear)

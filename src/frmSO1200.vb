@@ -92,7 +92,12 @@ Partial Public Class frmSO1200
         ' Any failing statement is skipped and the next one runs, so a damaged preset loads
         ' partially instead of raising.
         On Error Resume Next
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "SO1200", UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "SO1200", UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             txtFY.Text = __globalPreset.BulkTagsValue("fy", UserYear)
             txtReportTitle.Text = __globalPreset.BulkTagsValue("title", Nothing)

@@ -98,7 +98,12 @@ Public Class frmSR1100
         ' Any failing step is skipped and the rest still run. For example, a non-numeric "cmbrt"
         ' leaves the type unchanged and loading goes on.
         On Error Resume Next
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "SR1100", TELTANORClass.UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "SR1100", TELTANORClass.UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             txtFY.Text = __globalPreset.BulkTagsValue("fy", TELTANORClass.UserYear)
             txtReportTitle.Text = __globalPreset.BulkTagsValue("title", Nothing)

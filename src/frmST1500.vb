@@ -61,7 +61,12 @@ Public Class frmST1500
 
         ' The system, "ST1500", user and "0001" keys must match those passed to SaveBulkTags, or
         ' saved presets are never found.
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "ST1500", TELTANORClass.UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "ST1500", TELTANORClass.UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
 
             Me.txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
 

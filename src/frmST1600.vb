@@ -512,7 +512,12 @@ Public Class frmST1600
         ' the next field. Examples are CInt on a non-numeric tag or an index outside the list.
         On Error Resume Next
         With __globalPreset
-            If .GetBulkTags(__globalPresetSystem, "ST1600", UserDiNo, "0001") Then
+            Dim found As Boolean = .GetBulkTags(__globalPresetSystem, "ST1600", UserDiNo, "0001")
+            If Err.Number <> 0 Then
+                DisplayStatus("Unable to load report presets")
+                Exit Sub
+            End If
+            If found Then
                 txtWarehouse.Text = .BulkTagsValue("wh", __GlobalWarehouse.WhNo)
                 txtFY.Text = .BulkTagsValue("fy", UserYear)
                 txtReportTitle.Text = .BulkTagsValue("title")

@@ -80,7 +80,12 @@ Public Class frmTA1100
         On Error Resume Next
         ' Presets are stored under "TA1100" and the user's district, the same key SavePresets
         ' writes.
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "TA1100", TELTANORClass.UserDiNo) Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "TA1100", TELTANORClass.UserDiNo)
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             txtFY.Text = __globalPreset.BulkTagsValue("fy", TELTANORClass.UserYear)
             txtReportTitle.Text = __globalPreset.BulkTagsValue("title")

@@ -178,7 +178,12 @@ Public Class frmWS1100
         On Error Resume Next
         ' The "WS1100" and "0001" keys must match those used in SavePresets, or saved entries will
         ' not be found.
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "WS1100", TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "WS1100", TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
 
 
             txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWareHouse.WhNo)
