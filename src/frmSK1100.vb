@@ -596,9 +596,10 @@ Public Class frmSK1100
             Me.cmbReportType.SelectedIndex = __globalPreset.BulkTagsValue("cmbrt", "0")
             Me.cmbExtractType.SelectedIndex = __globalPreset.BulkTagsValue("cmbet", "3")
             Me.cmbReportSort.SelectedIndex = __globalPreset.BulkTagsValue("cmbrs", "0")
-            ' The -1 default leaves no stock class selected. These indexes apply to whatever class
-            ' lists are loaded now. Setting txtWarehouse.Text above raises TextChanged, not
-            ' Validated, so the lists are not refiltered here.
+            ' The -1 default leaves no stock class selected. Setting txtWarehouse.Text above raises
+            ' TextChanged, not Validated, so the class lists are reloaded here for the saved
+            ' warehouse before the saved indexes are applied.
+            FilterStockClassesByWH(Me.txtWarehouse.Text)
             Me.cmbStockClassFrom.SelectedIndex = __globalPreset.BulkTagsValue("cmbscf", "-1")
             Me.cmbStockClassTo.SelectedIndex = __globalPreset.BulkTagsValue("cmbsct", "-1")
             Me.cmbValueToUse.SelectedIndex = __globalPreset.BulkTagsValue("cmbvtu", "0")
