@@ -239,6 +239,8 @@ Partial Public Class dlgStockLookup
             ' The grid is cleared before the Nothing check, so a Nothing result still leaves an
             ' empty grid.
             .ClearGrid()
+            _loadGeneration += 1
+            Dim gen As Integer = _loadGeneration
             If searchResults Is Nothing Then Exit Sub
 
             ' i only advances after a row is filled, so it stays the index of the row just added
@@ -274,7 +276,7 @@ Partial Public Class dlgStockLookup
                     DisplayStatus("Displaying " & (i + 1).ToString & " of " & searchResults.Length & " record(s)")
                     ' This pumps the message queue so the status text repaints during a long fill.
                     ' Any queued UI event can also run here, including one that clears or refills
-                    ' this grid, before the loop continues.
+                    ' this grid; the check before AddRow then stops this fill.
                     Application.DoEvents()
 
                     Dim stockRec As STRSYS.STOCK = CType(newRec.Value, STRSYS.STOCK)
@@ -318,6 +320,8 @@ Partial Public Class dlgStockLookup
                         currentVendorDesc = vendorDict(currentVendorString)
                     End If
                     '-----------
+                    ' Stop if a clear or a new search ran meanwhile (DoEvents, server waits).
+                    If gen <> _loadGeneration OrElse .RowCount <> i Then Exit Sub
                     .AddRow()
                     Dim tempString = CStr(Nothing)
                     ' Quantities get 2 decimals when __IsQDBI is set and 0 otherwise. Prices
@@ -490,8 +494,12 @@ Partial Public Class dlgStockLookup
     End Sub
     Public Sub ClearResultsGrid()
         'Clears resultsGrid
+        _loadGeneration += 1
         grdSearchResults.ClearGrid()
     End Sub
+
+    Private _loadGeneration As Integer
+
     Public Sub ClearAll()
         ' The search panel is reset before the grid is emptied.
         ClearSearchPanel()

@@ -24,6 +24,7 @@ Public Class ucAdjustmentsSearch
     Private _ImageAccess As Image = TELTANORGlobal.GetTELTANORIcon("icoDOCOPTIONS24").ToBitmap
     Private _ImageNoAccess As Image = TELTANORGlobal.GetTELTANORIcon("icoDOCNOACCESS24").ToBitmap
     Private _ImageToBeLoaded() As Image = Nothing
+    Private _loadGeneration As Integer
     Private Shared _imageStockItem As Image = TELTANORGlobal.GetTELTANORIcon("icoDISAPPEAR24").ToBitmap
     Private Shared _imageInspectStock As Image = TELTANORGlobal.GetTELTANORIcon("icoBINOCULRGO124").ToBitmap
     Private Shared _imageTrackStock As Image = TELTANORGlobal.GetTELTANORIcon("icoDOCRIGHTGREEN24").ToBitmap
@@ -505,6 +506,8 @@ Public Class ucAdjustmentsSearch
                 ' calling with False.
                 rowInOpn = .RowCount
             End If
+            _loadGeneration += 1
+            Dim gen As Integer = _loadGeneration
             If searchResults IsNot Nothing Then
                 For Each mfrb As MasterfileRecordBase In searchResults
                     Dim ar As MasterfileBroker.ADJUSTMENTRecord = TryCast(mfrb, MasterfileBroker.ADJUSTMENTRecord)
@@ -519,6 +522,8 @@ Public Class ucAdjustmentsSearch
                     Dim sk As String = GetFormattedNumericValue(zi.SkNo, 0, 6, False)
                     Dim sD As String = Trim(ar.StockDescription)
 
+                    ' Stop if a clear or a new search ran meanwhile (DoEvents, server waits).
+                    If gen <> _loadGeneration OrElse .RowCount <> rowInOpn Then Exit Sub
                     .AddRow()
                     ' Column indices follow the designer order: 0 FY, 1 type, 2 stock, 3 stock
                     ' desc, 4 qty, 5 adj date, 6 WH, 7 xfer WH, 8 value, 9 adj desc, 10 audit ID,
@@ -656,6 +661,7 @@ Public Class ucAdjustmentsSearch
     End Property
 
     Friend Sub ClearResultsGrid()
+        _loadGeneration += 1
         MyClass.grdSearchResults.ClearGrid()
     End Sub
     Public Sub ClearAll()

@@ -480,6 +480,8 @@ Partial Public Class ucBackIssueSearch
             ' When appending, new rows are written from the current row count onward. This assumes
             ' AddRow appends at the end.
             If clearGrid Then .ClearGrid() Else indx = .RowCount
+            _loadGeneration += 1
+            Dim gen As Integer = _loadGeneration
 
             If searchResults IsNot Nothing Then
                 If searchResults.Length > 1 Then
@@ -505,6 +507,8 @@ Partial Public Class ucBackIssueSearch
                         Dim currYrNo As String = GetFormattedNumericValue(searchResult.TheIssueItemRecord.YrNo, 0, 2, False)
                         Dim currSkNo As String = GetFormattedNumericValue(searchResult.TheIssueItemRecord.SkNo, 0, 6, False)
                         Dim currSkLongDesc As String = Trim(searchResult.TheIssueItemRecord.StockLongDescription)
+                        ' Stop if a clear or a new search ran meanwhile (DoEvents, server waits).
+                        If gen <> _loadGeneration OrElse .RowCount <> indx Then Exit Sub
                         .AddRow()
                         .SetCellValue(0, indx, theIssueRecord.DiNo)
                         .SetCellValue(1, indx, theIssueRecord.WhNo)

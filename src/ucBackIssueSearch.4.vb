@@ -71,8 +71,12 @@ Partial Public Class ucBackIssueSearch
     End Property
 
     Friend Sub ClearResultsGrid()
+        _loadGeneration += 1
         grdSearchResults.ClearGrid()
     End Sub
+
+    Private _loadGeneration As Integer
+
     Public Sub ClearAll()
         ClearSearchPanel(True)
         ClearResultsGrid()

@@ -17,6 +17,7 @@ Public Class ucFYControlSearch
     Private _currFY As String = TELTANORClass.UserYear
     Private _currRecord As FY_CONTROLRecord
     Private _callingNode As LinkNode
+    Private _loadGeneration As Integer
 
     Public Sub New()
 
@@ -369,6 +370,8 @@ Public Class ucFYControlSearch
 
             'Clear out the grid 
             .ClearGrid()
+            _loadGeneration += 1
+            Dim gen As Integer = _loadGeneration
 
             If Not searchResults Is Nothing Then
 
@@ -427,6 +430,8 @@ Public Class ucFYControlSearch
                             currWHName = assocCurrentWHNoDescriptionDictionary.Item(currWh)
                         End If
 
+                        ' Stop if a clear or a new search ran meanwhile (DoEvents, server waits).
+                        If gen <> _loadGeneration OrElse .RowCount <> searchResultsRowCount Then Exit Sub
                         ' Column indices 0 to 8 follow the designer's AddRange order (colFY
                         ' through colTime). Reordering columns in the designer means changing
                         ' these indices here and in UpdateRecordOnGrid. Each row's Tag gets its
@@ -600,6 +605,7 @@ Public Class ucFYControlSearch
     End Sub
 
     Friend Sub ClearResultsGrid()
+        _loadGeneration += 1
         grdSearchResults.ClearGrid()
     End Sub
 
@@ -628,17 +634,18 @@ Public Class ucFYControlSearch
 
         Try
 
-            Dim sf As New System.Drawing.StringFormat
-            sf.Alignment = StringAlignment.Center
+            Using sf As New System.Drawing.StringFormat
+                sf.Alignment = StringAlignment.Center
 
-            'Paint row num
-            If e.ColumnIndex < 0 AndAlso e.RowIndex >= 0 Then
-                ' Row header cells (column index below zero) are painted with a 1-based row
-                ' number. Painting errors are swallowed so a bad cell never breaks the grid.
-                e.PaintBackground(e.ClipBounds, True)
-                e.Graphics.DrawString((e.RowIndex + 1).ToString, Me.Font, Brushes.Black, e.CellBounds, sf)
-                e.Handled = True
-            End If
+                'Paint row num
+                If e.ColumnIndex < 0 AndAlso e.RowIndex >= 0 Then
+                    ' Row header cells (column index below zero) are painted with a 1-based row
+                    ' number. Painting errors are swallowed so a bad cell never breaks the grid.
+                    e.PaintBackground(e.ClipBounds, True)
+                    e.Graphics.DrawString((e.RowIndex + 1).ToString, Me.Font, Brushes.Black, e.CellBounds, sf)
+                    e.Handled = True
+                End If
+            End Using
 
         Catch ex As Exception
         End Try

@@ -32,6 +32,7 @@ Public Class ucIssueApprovalSearch
     Private Shared _imageInspectStock As System.Drawing.Image = TELTANORGlobal.GetTELTANORIcon("icoBINOCULRGO124").ToBitmap
     Private Shared _imageTrackStock As System.Drawing.Image = TELTANORGlobal.GetTELTANORIcon("icoDOCRIGHTGREEN24").ToBitmap
     Private _ImageToBeLoaded() As System.Drawing.Image = Nothing
+    Private _loadGeneration As Integer
 
     Private _glModeDictionary As Generic.Dictionary(Of String, String) = New Generic.Dictionary(Of String, String)
     Private _statusDictionary As Generic.Dictionary(Of String, String) = New Generic.Dictionary(Of String, String)
@@ -812,6 +813,8 @@ Public Class ucIssueApprovalSearch
                 ' AddRecordToGrid relies on this.
                 CurrentRowNo = .RowCount
             End If
+            _loadGeneration += 1
+            Dim gen As Integer = _loadGeneration
 
             If searchResults Is Nothing Then Return
 
@@ -832,6 +835,8 @@ Public Class ucIssueApprovalSearch
                     ' DoEvents lets the status text repaint for each row. It also lets other UI
                     ' events run while rows are being added.
                     System.Windows.Forms.Application.DoEvents()
+                    ' Stop if a clear or a new search ran meanwhile (DoEvents, server waits).
+                    If gen <> _loadGeneration OrElse .RowCount <> CurrentRowNo Then Exit Sub
                     .AddRow()
                     If Not iArray.SiteNo Is Nothing Then
                         If sites.ContainsKey(iArray.SiteNo) Then
@@ -843,6 +848,8 @@ Public Class ucIssueApprovalSearch
                             sites.Add(iArray.SiteNo, iArray.TheSiteRecord)
                         End If
                     End If
+                    ' The site lookup waits on the server and runs messages too; check again.
+                    If gen <> _loadGeneration OrElse .RowCount <> CurrentRowNo + 1 Then Exit Sub
 
                     Dim approveString As String = Nothing
 
@@ -975,6 +982,7 @@ Public Class ucIssueApprovalSearch
     End Property
 
     Friend Sub ClearResultsGrid()
+        _loadGeneration += 1
         grdSearchResults.ClearGrid()
     End Sub
 
