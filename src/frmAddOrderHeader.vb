@@ -73,9 +73,8 @@ Public Class frmAddOrderHeader
             Try
                 retcode = VendorLookupWrapper.InitLookup()
             Catch ex As Exception
-                ' Any exception from InitLookup is mapped to the same code as a cancel, so it is
-                ' reported as "cancelled" rather than as an error.
-                retcode = 12321
+                ' An exception from InitLookup goes to the outer Catch, which reports the error.
+                Throw
             End Try
 
             If (retcode = 12321) Then

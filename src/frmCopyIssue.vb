@@ -696,9 +696,11 @@ Public Class frmCopyIssue
         Try
             intInitSuccessful = TELTANORNetBase.GLLookupWrapper.InitLookup()
         Catch ex As Exception
-            intInitSuccessful = 12321
+            ' An exception from InitLookup is shown to the user and the lookup is not started.
+            MsgBox("Account lookup could not be started: " & ex.Message)
+            DisplayStatus(Nothing)
+            Exit Sub
         End Try
-        ' A thrown exception is mapped to the same return code, so both end on the cancel path.
         If intInitSuccessful = 12321 Then
             DisplayStatus("Account Lookup cancelled")
             DisplayStatus(Nothing)

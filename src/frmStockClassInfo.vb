@@ -87,11 +87,14 @@ Public Class frmStockClassInfo
         Try
             numFigureSets = GLLookupWrapper.InitLookup()
         Catch ex As Exception
-            numFigureSets = 12321
+            ' An exception from InitLookup is shown to the user and the lookup is not started.
+            MsgBox("Account lookup could not be started: " & ex.Message)
+            DisplayStatus(Nothing)
+            Exit Sub
         End Try
 
-        ' 12321 is treated as a cancelled lookup. An exception from InitLookup takes the same
-        ' quiet exit, and any other non-zero count means a lookup screen is already open.
+        ' 12321 is treated as a cancelled lookup, and any other non-zero count means a lookup
+        ' screen is already open.
         If numFigureSets = 12321 Then
             'GUI mode only
             'If the lookup returns with Cancel Return data.

@@ -149,8 +149,10 @@ Partial Public Class frmStoresSystemInfo
         Try
             retInt = TELTANORSystem.TELTANORNetBase.GLLookupWrapper.InitLookup()
         Catch ex As System.Exception
-            ' An exception is folded into the same code as a cancelled lookup.
-            retInt = 12321
+            ' An exception from InitLookup is shown to the user and the lookup is not started.
+            MsgBox("Account lookup could not be started: " & ex.Message)
+            DisplayStatus(Nothing)
+            Exit Sub
         End Try
 
         If retInt = 12321 Then
