@@ -271,6 +271,7 @@ Partial Public Class frmReceiptsInfo
 
         Dim computedData As MasterfileBroker.ReceiptAmountsInfo =
             MasterfileBroker.GetReceiptAmountsInfo(EntryPoint._MySocketProxy, computeData)
+        If computedData Is Nothing Then Exit Sub
 
         ' Quantities show 2 decimals when __IsQDBI is set and none otherwise. Money amounts below
         ' always use 2.
