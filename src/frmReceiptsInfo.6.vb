@@ -175,7 +175,7 @@ Partial Public Class frmReceiptsInfo
     End Sub
 
     ''' <summary>
-    ''' Position 2 (tag "3") lets the "after" CUP be typed; tag "1" keeps the "before" CUP and tag
+    ''' Tag "3" lets the "after" CUP be typed; tag "1" keeps the "before" CUP and tag
     ''' "2" has it computed.
     ''' </summary>
     Private Sub cmbCalcCUP_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCalcCUP.SelectedIndexChanged
@@ -183,7 +183,7 @@ Partial Public Class frmReceiptsInfo
             IsDirty = Me.Mode <> DATA_FORM_MODE.READ_ONLY_MODE AndAlso TrackDataChange
             With Me.txtAfterCUP
                 .Clear()
-                If cmbCalcCUP.SelectedIndex = 2 Then
+                If CStr(GetSelectedListItemTag(Me.cmbCalcCUP)) = "3" Then
                     .Editable = True
                     .TabStop = True
                 Else
