@@ -461,7 +461,7 @@ Partial Public Class frmBI1200
         Dim startDate As Date = qdtStartDate.DateOnScreen
         Dim endDate As Date = qdtEndDate.DateOnScreen
 
-        If startDate <> endDate Then
+        If startDate <> endDate AndAlso Not isZeroDate(endDate) Then
             If startDate > endDate Then
                 DisplayStatus("'Start date' should be earlier than the 'End date'")
                 qdtStartDate.MaskedTB.Focus()

@@ -395,8 +395,9 @@ Partial Public Class frmPL0100
                 End If
             End If
 
-            ' Equal dates skip the ordering test, and a single-day range is allowed.
-            If .StartDate <> .EndDate Then
+            ' Equal dates and a zero end date skip the ordering test, and a single-day range is
+            ' allowed.
+            If .StartDate <> .EndDate AndAlso Not (isZeroDate(.EndDate)) Then
                 If .StartDate > .EndDate Then
                     Me.DisplayStatus("'Start date' should be earlier than the 'End date'")
                     qdtStartDate.MaskedTB.Focus()
