@@ -110,7 +110,12 @@ Partial Public Class dlgStockLookup
         ' Any step that fails is skipped and the next one runs. A bad tag value, such as a
         ' non-numeric combo index, leaves only that control unchanged while the rest still load.
         On Error Resume Next
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "SKLU", TELTANORClass.UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "SKLU", TELTANORClass.UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            System.Windows.Forms.MessageBox.Show("Unable to load report presets", Me.Text, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        If found Then
             ' Tag names here must match the ones written in SavePresets. A missing tag gives the
             ' default: the current warehouse, the user's year, index 0, blank text or "N".
             txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
@@ -533,12 +538,13 @@ Partial Public Class dlgStockLookup
 
     ''' <summary>
     ''' Handles both the menu item and the toolbar button. Any error from SavePresets is caught and
-    ''' discarded, so a failed save shows no message.
+    ''' shown in a message box, so a failed save is reported to the user.
     ''' </summary>
     Private Sub tsmSaveReportPreset_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmSaveReportPreset.Click, tsbSaveReportPreset.Click
         Try
             SavePresets()
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message, Me.Text, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
 
         End Try
     End Sub

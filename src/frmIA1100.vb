@@ -120,7 +120,12 @@ Public Class frmIA1100
         On Error Resume Next
         ' The system, "IA1100", user and "0001" keys must match the SaveBulkTags call in
         ' SavePresets, or presets are read from a different set.
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "IA1100", TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "IA1100", TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             Me.txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             Me.txtFY.Text = __globalPreset.BulkTagsValue("fy", TELTANORSystem.TELTANORNetBase.TELTANORClass.UserYear)
 
@@ -373,11 +378,16 @@ Public Class frmIA1100
     Public Overrides Sub ClearForm()
         Try
             ' Restores the logon warehouse and year and reruns the warehouse lookup so that
-            ' lblWHName and CurrWH match the box. Exceptions are swallowed, so a failing step
-            ' leaves every later field as it was.
+            ' lblWHName and CurrWH match the box. A failing warehouse lookup is reported and the
+            ' reset carries on; other exceptions are swallowed, so a failing step there leaves
+            ' every later field as it was.
             Me.txtWarehouse.Text = __GlobalWarehouse.Key
             Me.txtFY.Text = TELTANORClass.UserYear
-            HandleWarehouseValidation(Me, EventArgs.Empty)
+            Try
+                HandleWarehouseValidation(Me, EventArgs.Empty)
+            Catch ex As Exception
+                DisplayStatus("Could not resolve warehouse information.")
+            End Try
             Me.txtReportTitle.Clear()
             Me.txtIssueNoFrom.Clear()
             Me.txtIssueNoTo.Clear()
@@ -633,7 +643,7 @@ Public Class frmIA1100
         Dim startDate As Date = Me.qdtStartDate.DateOnScreen
         Dim endDate As Date = Me.qdtEndDate.DateOnScreen
 
-        If startDate <> endDate Then
+        If startDate <> endDate AndAlso isZeroDate(endDate) = False Then
             '
             ' If BOTH dates are entered...then check order
             '

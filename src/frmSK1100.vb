@@ -579,7 +579,12 @@ Public Class frmSK1100
         On Error Resume Next
         ' The preset system, "SK1100", district and "0001" must match the arguments in
         ' SavePresets, or saved settings are not found.
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "SK1100", UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "SK1100", UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             Me.txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)
             Me.txtFY.Text = __globalPreset.BulkTagsValue("fy", UserYear)
             ' Presets store list positions, not tags, so reordering items in the Populate routines
@@ -591,9 +596,10 @@ Public Class frmSK1100
             Me.cmbReportType.SelectedIndex = __globalPreset.BulkTagsValue("cmbrt", "0")
             Me.cmbExtractType.SelectedIndex = __globalPreset.BulkTagsValue("cmbet", "3")
             Me.cmbReportSort.SelectedIndex = __globalPreset.BulkTagsValue("cmbrs", "0")
-            ' The -1 default leaves no stock class selected. These indexes apply to whatever class
-            ' lists are loaded now. Setting txtWarehouse.Text above raises TextChanged, not
-            ' Validated, so the lists are not refiltered here.
+            ' The -1 default leaves no stock class selected. Setting txtWarehouse.Text above raises
+            ' TextChanged, not Validated, so the class lists are reloaded here for the saved
+            ' warehouse before the saved indexes are applied.
+            FilterStockClassesByWH(Me.txtWarehouse.Text)
             Me.cmbStockClassFrom.SelectedIndex = __globalPreset.BulkTagsValue("cmbscf", "-1")
             Me.cmbStockClassTo.SelectedIndex = __globalPreset.BulkTagsValue("cmbsct", "-1")
             Me.cmbValueToUse.SelectedIndex = __globalPreset.BulkTagsValue("cmbvtu", "0")

@@ -24,6 +24,7 @@ Public Class frmStockClassInfo
             ' Without the district object the account fields and header cannot be set up.
             MsgBox("Could not obtain GLDSYS.DISTRICT object.", MsgBoxStyle.Critical)
             Me.CloseForm()
+            Exit Sub
         End If
         Me.PeformStartupChores()
         ' MRU loading failures are swallowed, so the fields still work without history.
@@ -86,11 +87,14 @@ Public Class frmStockClassInfo
         Try
             numFigureSets = GLLookupWrapper.InitLookup()
         Catch ex As Exception
-            numFigureSets = 12321
+            ' An exception from InitLookup is shown to the user and the lookup is not started.
+            MsgBox("Account lookup could not be started: " & ex.Message)
+            DisplayStatus(Nothing)
+            Exit Sub
         End Try
 
-        ' 12321 is treated as a cancelled lookup. An exception from InitLookup takes the same
-        ' quiet exit, and any other non-zero count means a lookup screen is already open.
+        ' 12321 is treated as a cancelled lookup, and any other non-zero count means a lookup
+        ' screen is already open.
         If numFigureSets = 12321 Then
             'GUI mode only
             'If the lookup returns with Cancel Return data.
@@ -621,10 +625,11 @@ Public Class frmStockClassInfo
                     'its pk is DI/WH, so it cant be anything on this earth
                     'apart from the whRec.Key
                     Try
-                        ' If this lookup fails, the previous warehouse parameters and default
-                        ' labels stay on screen.
+                        ' If this lookup fails, the parameter record is cleared and the default
+                        ' labels show dashes.
                         Me.CurrWHParmRecord = MasterfileBroker.GetWHParmRecordForWH(Me.txtWH.Text)
                     Catch ex As Exception
+                        Me.CurrWHParmRecord = Nothing
                     End Try
                 End With
             Else

@@ -92,6 +92,7 @@ Partial Public Class frmStoresSystemInfo
         If __GlobalDistrict Is Nothing Then
             MsgBox("Could not obtain GLDSYS.DISTRICT object.", MsgBoxStyle.Critical)
             CloseForm()
+            Return
         End If
         ' Startup chores read __GlobalDistrict.Value, so this runs after the district check.
         PeformStartupChores()
@@ -148,8 +149,10 @@ Partial Public Class frmStoresSystemInfo
         Try
             retInt = TELTANORSystem.TELTANORNetBase.GLLookupWrapper.InitLookup()
         Catch ex As System.Exception
-            ' An exception is folded into the same code as a cancelled lookup.
-            retInt = 12321
+            ' An exception from InitLookup is shown to the user and the lookup is not started.
+            MsgBox("Account lookup could not be started: " & ex.Message)
+            DisplayStatus(Nothing)
+            Exit Sub
         End Try
 
         If retInt = 12321 Then

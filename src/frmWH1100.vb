@@ -16,6 +16,7 @@ Public Class frmWH1100
 
         ' This call is required by the designer.
         InitializeComponent()
+        _SSManager = New TELTANORStatusStripManager(Me)
 
         ' Add any initialization after the InitializeComponent() call.
         'Initializing now
@@ -30,6 +31,7 @@ Public Class frmWH1100
 
         ' This call is required by the designer.
         InitializeComponent()
+        _SSManager = New TELTANORStatusStripManager(Me)
 
         ' Add any initialization after the InitializeComponent() call.
         'Initializing now
@@ -44,7 +46,6 @@ Public Class frmWH1100
         SetupToolbarAndMenus()
 
         'initializing status bar
-        _SSManager = New TELTANORStatusStripManager(Me)
         ' The status strip manager must exist before ClearForm or LoadPresets, because
         ' DisplayStatus goes through it.
         SSManager.SetUpStatusStrips(True, True, True, False, False, False, True, True, True, TELTANOREnumerations.TELTANORStatusStripMode.Basic, TELTANOREnumerations.DATA_FORM_MODE.MODE_ADD)
@@ -65,7 +66,12 @@ Public Class frmWH1100
         On Error Resume Next
 
         ' The preset keys must match those used in SavePresets: form id, user district and "0001".
-        If __globalPreset.GetBulkTags(__globalPresetSystem, "WH1100", TELTANORClass.UserDiNo, "0001") Then
+        Dim found As Boolean = __globalPreset.GetBulkTags(__globalPresetSystem, "WH1100", TELTANORClass.UserDiNo, "0001")
+        If Err.Number <> 0 Then
+            DisplayStatus("Unable to load report presets")
+            Exit Sub
+        End If
+        If found Then
             ' If the tag is absent, the warehouse falls back to the global warehouse number and
             ' the title falls back to Nothing.
             txtWarehouse.Text = __globalPreset.BulkTagsValue("wh", __GlobalWarehouse.WhNo)

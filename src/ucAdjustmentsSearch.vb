@@ -24,6 +24,7 @@ Public Class ucAdjustmentsSearch
     Private _ImageAccess As Image = TELTANORGlobal.GetTELTANORIcon("icoDOCOPTIONS24").ToBitmap
     Private _ImageNoAccess As Image = TELTANORGlobal.GetTELTANORIcon("icoDOCNOACCESS24").ToBitmap
     Private _ImageToBeLoaded() As Image = Nothing
+    Private _loadGeneration As Integer
     Private Shared _imageStockItem As Image = TELTANORGlobal.GetTELTANORIcon("icoDISAPPEAR24").ToBitmap
     Private Shared _imageInspectStock As Image = TELTANORGlobal.GetTELTANORIcon("icoBINOCULRGO124").ToBitmap
     Private Shared _imageTrackStock As Image = TELTANORGlobal.GetTELTANORIcon("icoDOCRIGHTGREEN24").ToBitmap
@@ -228,7 +229,7 @@ Public Class ucAdjustmentsSearch
         '2. Set the date picker styles
         Try
             ' Runs from the constructor; any failure of the style change is ignored.
-            ChangeDatePickerStyle(Me.FindForm, TELTANOREnumerations.TELTANORDatePickerStyle._Backdrop)
+            ChangeDatePickerStyle(Me, TELTANOREnumerations.TELTANORDatePickerStyle._Backdrop)
         Catch ex As Exception
 
         End Try
@@ -289,7 +290,6 @@ Public Class ucAdjustmentsSearch
         If state = False Then
             MyClass.txtXFerWH.Clear()
             MyClass.cmbWHTransferFlag.SelectedIndex = -1
-            MyClass.txtDescription.Clear()
 
         Else
             Try
@@ -506,6 +506,8 @@ Public Class ucAdjustmentsSearch
                 ' calling with False.
                 rowInOpn = .RowCount
             End If
+            _loadGeneration += 1
+            Dim gen As Integer = _loadGeneration
             If searchResults IsNot Nothing Then
                 For Each mfrb As MasterfileRecordBase In searchResults
                     Dim ar As MasterfileBroker.ADJUSTMENTRecord = TryCast(mfrb, MasterfileBroker.ADJUSTMENTRecord)
@@ -520,6 +522,8 @@ Public Class ucAdjustmentsSearch
                     Dim sk As String = GetFormattedNumericValue(zi.SkNo, 0, 6, False)
                     Dim sD As String = Trim(ar.StockDescription)
 
+                    ' Stop if a clear or a new search ran meanwhile (DoEvents, server waits).
+                    If gen <> _loadGeneration OrElse .RowCount <> rowInOpn Then Exit Sub
                     .AddRow()
                     ' Column indices follow the designer order: 0 FY, 1 type, 2 stock, 3 stock
                     ' desc, 4 qty, 5 adj date, 6 WH, 7 xfer WH, 8 value, 9 adj desc, 10 audit ID,
@@ -530,7 +534,7 @@ Public Class ucAdjustmentsSearch
                     .SetCellValue(6, rowInOpn, GetFormattedNumericValue(zi.WhNo, 0, 2, False))
                     .SetCellValue(2, rowInOpn, GetFormattedNumericValue(sk, 0, 6, False))
                     .SetCellValue(3, rowInOpn, sD)
-                    If Not isZeroDate(zi.DateAdded) Then
+                    If Not isZeroDate(zi.DateStamp) Then
                         .SetCellValue(5, rowInOpn, GetDateInStandardTELTANORFomat(zi.DateStamp))
                     End If
                     .SetCellValue(4, rowInOpn, zi.AdjQty.ToString)
@@ -570,7 +574,7 @@ Public Class ucAdjustmentsSearch
                     .SetCellValue(1, rowInOpn, raw_desc)
 
                     .SetCellValue(10, rowInOpn, zi.OprIdAdd)
-                    If Not isZeroDate(zi.DateStamp) Then
+                    If Not isZeroDate(zi.DateAdded) Then
                         .SetCellValue(11, rowInOpn, GetDateInStandardTELTANORFomat(zi.DateAdded))
                     End If
                     raw_desc = MakeTime(zi.TimeStamp)
@@ -657,6 +661,7 @@ Public Class ucAdjustmentsSearch
     End Property
 
     Friend Sub ClearResultsGrid()
+        _loadGeneration += 1
         MyClass.grdSearchResults.ClearGrid()
     End Sub
     Public Sub ClearAll()

@@ -32,6 +32,7 @@ Public Class ucIssueApprovalSearch
     Private Shared _imageInspectStock As System.Drawing.Image = TELTANORGlobal.GetTELTANORIcon("icoBINOCULRGO124").ToBitmap
     Private Shared _imageTrackStock As System.Drawing.Image = TELTANORGlobal.GetTELTANORIcon("icoDOCRIGHTGREEN24").ToBitmap
     Private _ImageToBeLoaded() As System.Drawing.Image = Nothing
+    Private _loadGeneration As Integer
 
     Private _glModeDictionary As Generic.Dictionary(Of String, String) = New Generic.Dictionary(Of String, String)
     Private _statusDictionary As Generic.Dictionary(Of String, String) = New Generic.Dictionary(Of String, String)
@@ -492,8 +493,8 @@ Public Class ucIssueApprovalSearch
             Dim msg As String = "Failed to update approval status flag(s)" & vbCrLf
             If Not String.IsNullOrEmpty(Trim(result.ServerMessage)) Then
                 msg &= "Server says: " & Trim(result.ServerMessage)
-                DisplayStatusInMainForm(msg)
             End If
+            DisplayStatusInMainForm(msg)
         End If
         Return result.IsSuccessful
     End Function
@@ -507,10 +508,9 @@ Public Class ucIssueApprovalSearch
 
         grdSearchResults.FileSaveLocation = TELTANORGlobal.TELTANORPathDataQCCUser & "\temp\"
         ' PerformStartupChores runs from the constructor, before the control has a parent form, so
-        ' FindForm gives Nothing here. The Try absorbs any failure, and ClearSearchPanel returns
-        ' at once in that case.
+        ' ClearSearchPanel returns at once in ClearAll below. The Try absorbs any failure.
         Try
-            ChangeDatePickerStyle(Me.FindForm, TELTANOREnumerations.TELTANORDatePickerStyle.ProperCaseMonth)
+            ChangeDatePickerStyle(Me, TELTANOREnumerations.TELTANORDatePickerStyle.ProperCaseMonth)
         Catch ex As Exception
 
         End Try
@@ -545,7 +545,9 @@ Public Class ucIssueApprovalSearch
                 For Ctr As Integer = 1 To 3
                     chk = "chk" & Ctr.ToString
                     If .Controls.ContainsKey(chk) Then
+                        Dim oldChk As Control = .Controls(chk)
                         .Controls.RemoveByKey(chk)
+                        oldChk.Dispose()
                     End If
                 Next Ctr
             End With
@@ -811,6 +813,8 @@ Public Class ucIssueApprovalSearch
                 ' AddRecordToGrid relies on this.
                 CurrentRowNo = .RowCount
             End If
+            _loadGeneration += 1
+            Dim gen As Integer = _loadGeneration
 
             If searchResults Is Nothing Then Return
 
@@ -831,6 +835,8 @@ Public Class ucIssueApprovalSearch
                     ' DoEvents lets the status text repaint for each row. It also lets other UI
                     ' events run while rows are being added.
                     System.Windows.Forms.Application.DoEvents()
+                    ' Stop if a clear or a new search ran meanwhile (DoEvents, server waits).
+                    If gen <> _loadGeneration OrElse .RowCount <> CurrentRowNo Then Exit Sub
                     .AddRow()
                     If Not iArray.SiteNo Is Nothing Then
                         If sites.ContainsKey(iArray.SiteNo) Then
@@ -842,6 +848,8 @@ Public Class ucIssueApprovalSearch
                             sites.Add(iArray.SiteNo, iArray.TheSiteRecord)
                         End If
                     End If
+                    ' The site lookup waits on the server and runs messages too; check again.
+                    If gen <> _loadGeneration OrElse .RowCount <> CurrentRowNo + 1 Then Exit Sub
 
                     Dim approveString As String = Nothing
 
@@ -851,8 +859,12 @@ Public Class ucIssueApprovalSearch
                     .SetCellValue(2, CurrentRowNo, iArray.YrNo)
                     .SetCellValue(3, CurrentRowNo, iArray.IssueNo)
                     .SetCellValue(7, CurrentRowNo, iArray.Desc)
-                    .SetCellValue(8, CurrentRowNo, iArray.TheSiteRecord.No)
-                    .SetCellValue(9, CurrentRowNo, iArray.TheSiteRecord.Name)
+                    If Not iArray.TheSiteRecord Is Nothing Then
+                        .SetCellValue(8, CurrentRowNo, iArray.TheSiteRecord.No)
+                        .SetCellValue(9, CurrentRowNo, iArray.TheSiteRecord.Name)
+                    Else
+                        .SetCellValue(8, CurrentRowNo, iArray.SiteNo)
+                    End If
 
                     'Add check boxes or change to constant strings for the Approval status fields
                     For Ctr As Integer = 0 To 2
@@ -970,6 +982,7 @@ Public Class ucIssueApprovalSearch
     End Property
 
     Friend Sub ClearResultsGrid()
+        _loadGeneration += 1
         grdSearchResults.ClearGrid()
     End Sub
 
@@ -1046,9 +1059,7 @@ Public Class ucIssueApprovalSearch
                     validateDelete = True
                 ElseIf UserSecurityManager.USERSEC_ISUPDT.AllowDelete = UserSecurityManager.USERSEC_ISUPDT.DeleteOptions.DisallowIfApproved Then
                     'user is allowed to delete only non-approved issues
-                    If CurrRecord Is Nothing Then
-                        CurrRecord = CType(sender, DataGridView).Rows(grdSearchResults.GetCurrentRow).Tag
-                    End If
+                    CurrRecord = CType(sender, DataGridView).Rows(grdSearchResults.GetCurrentRow).Tag
                     ' Under DisallowIfApproved, delete is enabled only for an issue not yet
                     ' approved.
                     validateDelete = Not CurrRecord.IsApproved
