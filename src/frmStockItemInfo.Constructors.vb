@@ -242,7 +242,7 @@ Partial Public Class frmStockItemInfo
         End If
 
         PeformStartupChores()
-        ' Filling the combo boxes fires their change handlers (frmStockItemInfo.8.vb); start-up
+        ' Filling the combo boxes fires their change handlers (frmStockItemInfo.FieldEvents.vb); start-up
         ' leaves the screen unchanged.
         ClearDirtyFlag()
 
