@@ -1,4 +1,0 @@
-Partial Class frmStoresSystemInfo
-    Inherits frmMasterfileMaintenanceFormBase
-
-End Class
