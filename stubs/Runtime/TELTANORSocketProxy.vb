@@ -203,8 +203,7 @@ Namespace TELTANORSystem.TELTANORNetBase
                 TELTANORGlobal.PostToUIThread(Sub() DeliverTimeout(cb))
             Else
                 For Each reply As ServerReply In replies
-                    Dim r As ServerReply = reply
-                    TELTANORGlobal.PostToUIThread(Sub() Deliver(cb, r))
+                    TELTANORGlobal.PostToUIThread(Sub() Deliver(cb, reply))
                 Next
             End If
         End Sub

@@ -87,8 +87,7 @@ Namespace TELTANORSystem.TELTANORNetBase
             If entries Is Nothing Then entries = New QSSXDSProxy.SettingsEntryNET() {}
             Dim cb As TELTANORXDSCallBack = TELTANORGlobal.XDSCallBack
             If cb Is Nothing Then Exit Sub
-            Dim answer As QSSXDSProxy.SettingsEntryNET() = entries
-            TELTANORGlobal.PostToUIThread(Sub() cb.RaiseDoneGettingSettings(answer))
+            TELTANORGlobal.PostToUIThread(Sub() cb.RaiseDoneGettingSettings(entries))
         End Sub
 
     End Class

@@ -33,7 +33,7 @@ Namespace StandIns.Server
 
         Public Shared ReadOnly Property Credits As RecordTable
             Get
-                Part2.EnsureTables()
+                Transactions.EnsureTables()
                 Return Tables.Open("CREDIT")
             End Get
         End Property
@@ -47,7 +47,7 @@ Namespace StandIns.Server
         End Property
 
         Private Shared Function NoteKey(ByVal cr As STRSYS.CREDIT) As String
-            Return Part2.K(cr.WhNo, 2) & Part2.Yr2(cr.YrNo) & Part2.K(cr.IsNo, 6) & Part2.K(cr.LineNo, 4) & ServerText.D8(cr.DateStamp)
+            Return Transactions.K(cr.WhNo, 2) & Transactions.Yr2(cr.YrNo) & Transactions.K(cr.IsNo, 6) & Transactions.K(cr.LineNo, 4) & ServerText.D8(cr.DateStamp)
         End Function
 
         ''' <summary>The notes of a CREDIT record, one a credit of its day: desc1, desc2, desc3, surcharge flag, restock flag, fee, audit id, audit date, audit time, quantity.</summary>
@@ -91,13 +91,13 @@ Namespace StandIns.Server
             Dim itObj As Object = FastIss.FindItem(dist, cr.WhNo, cr.YrNo, cr.IsNo, cr.LineNo)
             Dim it As STRSYS.ISSUE_ITEM = If(itObj Is Nothing, New STRSYS.ISSUE_ITEM(Rec.FileDataType), CType(itObj, STRSYS.ISSUE_ITEM))
             Dim sb As New Text.StringBuilder
-            sb.Append(Part2.K(dist, 3)).Append(Part2.K(cr.WhNo, 2)).Append(ServerText.Year4(Part2.Yr2(cr.YrNo))).Append(Part2.K(cr.IsNo, 6)).Append(Part2.K(cr.LineNo, 4))
-            sb.Append(Part2.K(it.SkNo, 6)).Append(Part2.K(it.SiteNo, 4))
-            sb.Append(Part2.N2(ServerText.ToNum(n(9), 2)))
+            sb.Append(Transactions.K(dist, 3)).Append(Transactions.K(cr.WhNo, 2)).Append(ServerText.Year4(Transactions.Yr2(cr.YrNo))).Append(Transactions.K(cr.IsNo, 6)).Append(Transactions.K(cr.LineNo, 4))
+            sb.Append(Transactions.K(it.SkNo, 6)).Append(Transactions.K(it.SiteNo, 4))
+            sb.Append(Transactions.N2(ServerText.ToNum(n(9), 2)))
             sb.Append(ServerText.L(n(0), 60)).Append(ServerText.L(n(1), 60)).Append(ServerText.L(n(2), 60))
-            sb.Append(Part2.N4(it.UnitPrice)).Append(ServerText.L(it.Acctclass, 50)).Append(Part2.N4(it.Surcharge))
+            sb.Append(Transactions.N4(it.UnitPrice)).Append(ServerText.L(it.Acctclass, 50)).Append(Transactions.N4(it.Surcharge))
             sb.Append(ServerText.L(n(3), 1)).Append(ServerText.L(n(4), 1))
-            sb.Append(Part2.N2(ServerText.ToNum(n(5), 2)))
+            sb.Append(Transactions.N2(ServerText.ToNum(n(5), 2)))
             sb.Append(ServerText.D8(cr.DateStamp)).Append(ServerText.L(n(7), 8)).Append(ServerText.L(n(6), 4)).Append(ServerText.R0(n(8), 8))
             Return sb.ToString()
         End Function
@@ -111,8 +111,8 @@ Namespace StandIns.Server
         ''' <summary>CreditsGetParms (29): dist, wh, YYYY, issue, line, stock, site — the credits of the issue (of the line, when given).</summary>
         Private Shared Function GetCredits(ByVal c As ServerCall, ByVal ofItem As Boolean) As List(Of ServerReply)
             Dim m As String = ServerText.L(c.Message, 29)
-            Dim dist As String = Part2.Txt(m, 0, 3), wh As String = Part2.Txt(m, 3, 2), fy As String = Part2.Txt(m, 5, 4)
-            Dim issueNo As String = Part2.Txt(m, 9, 6).Trim(), line As String = Part2.Txt(m, 15, 4).Trim()
+            Dim dist As String = Transactions.Txt(m, 0, 3), wh As String = Transactions.Txt(m, 3, 2), fy As String = Transactions.Txt(m, 5, 4)
+            Dim issueNo As String = Transactions.Txt(m, 9, 6).Trim(), line As String = Transactions.Txt(m, 15, 4).Trim()
             If ofItem AndAlso ServerText.ToInt(line) = 0 Then Return c.Refused("Issue line missing")
             Dim t As RecordTable = Credits
             Dim hits As List(Of Object) = t.Where(Function(o) t.Matches(o, New String() {wh, fy, If(ServerText.ToInt(issueNo) = 0, "", issueNo), If(ServerText.ToInt(line) = 0, "", line), ""}))
@@ -137,17 +137,17 @@ Namespace StandIns.Server
                 For start As Integer = 0 To Math.Max(0, msg.TrimEnd().Length - 1) Step CreditSize
                     Dim m As String = ServerText.Cut(msg, start, CreditSize)
                     If m.Trim().Length = 0 Then Continue For
-                    dist = Part2.Txt(m, 0, 3)
-                    Dim wh As String = Part2.Txt(m, 3, 2), fy As String = Part2.Txt(m, 5, 4)
-                    Dim itObj As Object = FastIss.FindItem(dist, wh, fy, Part2.Txt(m, 9, 6), Part2.Txt(m, 15, 4))
-                    If itObj Is Nothing Then Return c.Refused("Issue item " & Part2.Txt(m, 9, 6).Trim() & "/" & Part2.Txt(m, 15, 4).Trim() & " not on file")
+                    dist = Transactions.Txt(m, 0, 3)
+                    Dim wh As String = Transactions.Txt(m, 3, 2), fy As String = Transactions.Txt(m, 5, 4)
+                    Dim itObj As Object = FastIss.FindItem(dist, wh, fy, Transactions.Txt(m, 9, 6), Transactions.Txt(m, 15, 4))
+                    If itObj Is Nothing Then Return c.Refused("Issue item " & Transactions.Txt(m, 9, 6).Trim() & "/" & Transactions.Txt(m, 15, 4).Trim() & " not on file")
                     Dim it As STRSYS.ISSUE_ITEM = CType(itObj, STRSYS.ISSUE_ITEM)
-                    Dim qty As Double = Part2.Num(m, 29, 2)
-                    Dim d As Date = Part2.DateOr(Part2.Dt(m, 309))
-                    Dim why As String = Part2.OutsideWindow(dist, wh, fy, 4, d)
+                    Dim qty As Double = Transactions.Num(m, 29, 2)
+                    Dim d As Date = Transactions.DateOr(Transactions.Dt(m, 309))
+                    Dim why As String = Transactions.OutsideWindow(dist, wh, fy, 4, d)
                     If why IsNot Nothing Then Return c.Refused(why)
                     Dim cr As New STRSYS.CREDIT(Rec.FileDataType)
-                    cr.WhNo = Part2.K(wh, 2) : cr.YrNo = Part2.Yr2(fy) : cr.IsNo = Part2.K(it.IsNo, 6) : cr.LineNo = Part2.K(it.LineNo, 4) : cr.DateStamp = d
+                    cr.WhNo = Transactions.K(wh, 2) : cr.YrNo = Transactions.Yr2(fy) : cr.IsNo = Transactions.K(it.IsNo, 6) : cr.LineNo = Transactions.K(it.LineNo, 4) : cr.DateStamp = d
                     Dim oldObj As Object = t.FindParts(New String() {cr.WhNo, cr.YrNo, cr.IsNo, cr.LineNo, ServerText.D8(d)})
                     Dim oldQty As Double = If(oldObj Is Nothing, 0, CType(oldObj, STRSYS.CREDIT).OrderAmt)
                     Dim newQty As Double = If(adding, oldQty + qty, qty)
@@ -164,21 +164,21 @@ Namespace StandIns.Server
                         ' An added credit joins those of its day; a change stands for them all.
                         Dim notes As List(Of String()) = If(adding AndAlso oldObj IsNot Nothing, ReadNotes(CType(oldObj, STRSYS.CREDIT)), New List(Of String()))
                         t.Put(cr)
-                        Dim note As String() = {Part2.Txt(m, 41, 60).TrimEnd(), Part2.Txt(m, 101, 60).TrimEnd(), Part2.Txt(m, 161, 60).TrimEnd(),
-                                                Part2.Txt(m, 295, 1), Part2.Txt(m, 296, 1), Part2.Num(m, 297, 2).ToString("0.00", Globalization.CultureInfo.InvariantCulture),
-                                                ServerText.L(Part2.User(), 4).TrimEnd(), ServerText.D8(Date.Today), Part2.NowTime().ToString(), qty.ToString("0.00", Globalization.CultureInfo.InvariantCulture)}
+                        Dim note As String() = {Transactions.Txt(m, 41, 60).TrimEnd(), Transactions.Txt(m, 101, 60).TrimEnd(), Transactions.Txt(m, 161, 60).TrimEnd(),
+                                                Transactions.Txt(m, 295, 1), Transactions.Txt(m, 296, 1), Transactions.Num(m, 297, 2).ToString("0.00", Globalization.CultureInfo.InvariantCulture),
+                                                ServerText.L(Transactions.User(), 4).TrimEnd(), ServerText.D8(Date.Today), Transactions.NowTime().ToString(), qty.ToString("0.00", Globalization.CultureInfo.InvariantCulture)}
                         notes.Add(note)
                         WriteNotes(cr, notes)
                     End If
                     it.CreditAmt += delta
-                    it.OprIdChg = Part2.User() : it.DateChged = Date.Today : it.TimeStamp = Part2.NowTime()
+                    it.OprIdChg = Transactions.User() : it.DateChged = Date.Today : it.TimeStamp = Transactions.NowTime()
                     FastIss.Items.Change(it)
                     FastAc.ChargeIssueItem(it, -delta, 0)
                     Dim skObj As Object = FastIss.StockOf(it)
                     If skObj IsNot Nothing Then
                         Dim sk As STRSYS.STOCK = CType(skObj, STRSYS.STOCK)
                         sk.Credits += delta
-                        Part2.SaveStock(sk)
+                        Transactions.SaveStock(sk)
                         pending = FastRct.PendingBackIssues(sk)
                     End If
                     If Not touched.Any(Function(x) x.IsNo = it.IsNo AndAlso x.LineNo = it.LineNo) Then touched.Add(it)
@@ -194,7 +194,7 @@ Namespace StandIns.Server
             For Each s As String In texts
                 r.Add(c.Reply("02", s, 1, CreditSize))
             Next
-            r.Add(c.Reply("03", Part2.N2(pending) & Part2.N2(0)))
+            r.Add(c.Reply("03", Transactions.N2(pending) & Transactions.N2(0)))
             Return r
         End Function
 
@@ -205,14 +205,14 @@ Namespace StandIns.Server
         Private Shared Function ChangeDescription(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = ServerText.L(c.Message, 517)
             Dim cr As New STRSYS.CREDIT(Rec.FileDataType)
-            cr.WhNo = Part2.K(Part2.Txt(m, 3, 2), 2) : cr.YrNo = Part2.Yr2(Part2.Txt(m, 5, 4)) : cr.IsNo = Part2.K(Part2.Txt(m, 9, 6), 6) : cr.LineNo = Part2.K(Part2.Txt(m, 15, 4), 4)
-            cr.DateStamp = Part2.Dt(m, 309)
+            cr.WhNo = Transactions.K(Transactions.Txt(m, 3, 2), 2) : cr.YrNo = Transactions.Yr2(Transactions.Txt(m, 5, 4)) : cr.IsNo = Transactions.K(Transactions.Txt(m, 9, 6), 6) : cr.LineNo = Transactions.K(Transactions.Txt(m, 15, 4), 4)
+            cr.DateStamp = Transactions.Dt(m, 309)
             Dim o As Object = Credits.FindParts(New String() {cr.WhNo, cr.YrNo, cr.IsNo, cr.LineNo, ServerText.D8(cr.DateStamp)})
             If o Is Nothing Then Return c.Refused("Credit not on file")
             Dim notes As List(Of String()) = ReadNotes(CType(o, STRSYS.CREDIT))
-            Dim n As String() = notes.FirstOrDefault(Function(x) x(7).Trim() = Part2.Txt(m, 317, 8).Trim() AndAlso ServerText.ToInt(x(8)) = ServerText.ToInt(Part2.Txt(m, 329, 8)))
+            Dim n As String() = notes.FirstOrDefault(Function(x) x(7).Trim() = Transactions.Txt(m, 317, 8).Trim() AndAlso ServerText.ToInt(x(8)) = ServerText.ToInt(Transactions.Txt(m, 329, 8)))
             If n Is Nothing Then Return c.Refused("Credit not on file")
-            n(0) = Part2.Txt(m, 337, 60).TrimEnd() : n(1) = Part2.Txt(m, 397, 60).TrimEnd() : n(2) = Part2.Txt(m, 457, 60).TrimEnd()
+            n(0) = Transactions.Txt(m, 337, 60).TrimEnd() : n(1) = Transactions.Txt(m, 397, 60).TrimEnd() : n(2) = Transactions.Txt(m, 457, 60).TrimEnd()
             WriteNotes(cr, notes)
             Return c.Done()
         End Function
@@ -228,18 +228,18 @@ Namespace StandIns.Server
         ''' </summary>
         Private Shared Function GetRestockingFee(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = ServerText.L(c.Message, 41)
-            Dim dist As String = Part2.Txt(m, 0, 3), wh As String = Part2.Txt(m, 3, 2), fy As String = Part2.Txt(m, 5, 4)
-            Dim skObj As Object = Part2.FindStock(dist, wh, fy, Part2.Txt(m, 19, 6))
-            If skObj Is Nothing Then Return c.Refused("Stock item " & Part2.Txt(m, 19, 6).Trim() & " not on file")
+            Dim dist As String = Transactions.Txt(m, 0, 3), wh As String = Transactions.Txt(m, 3, 2), fy As String = Transactions.Txt(m, 5, 4)
+            Dim skObj As Object = Transactions.FindStock(dist, wh, fy, Transactions.Txt(m, 19, 6))
+            If skObj Is Nothing Then Return c.Refused("Stock item " & Transactions.Txt(m, 19, 6).Trim() & " not on file")
             Dim sk As STRSYS.STOCK = CType(skObj, STRSYS.STOCK)
-            Dim parms As Object = Part2.WhParms(dist, wh, fy)
+            Dim parms As Object = Transactions.WhParms(dist, wh, fy)
             Dim sc As Object = Tables.Open("STOCK_CLASS").FindParts(New String() {dist, wh, sk.ScNo})
-            Dim itObj As Object = FastIss.FindItem(dist, wh, fy, Part2.Txt(m, 9, 6), Part2.Txt(m, 15, 4))
-            Dim value As Double = Part2.Num(m, 29, 2) * If(itObj Is Nothing, 0, CType(itObj, STRSYS.ISSUE_ITEM).UnitPrice)
+            Dim itObj As Object = FastIss.FindItem(dist, wh, fy, Transactions.Txt(m, 9, 6), Transactions.Txt(m, 15, 4))
+            Dim value As Double = Transactions.Num(m, 29, 2) * If(itObj Is Nothing, 0, CType(itObj, STRSYS.ISSUE_ITEM).UnitPrice)
             Dim whFee As Double = If(parms Is Nothing, 0, Fee(Rec.Str(parms, "RestockFeeInd"), Rec.Dbl(parms, "RestockFee"), value))
             Dim scFee As Double = If(sc Is Nothing, 0, Fee(Rec.Str(sc, "RestockFeeInd"), Rec.Dbl(sc, "RestockFee"), value))
             Dim skFee As Double = Fee(sk.RestockFeeInd, sk.RestockFee, value)
-            Return c.Done(m.Substring(0, 29) & Part2.N2(whFee) & Part2.N2(scFee) & Part2.N2(skFee) & Part2.N2(whFee + scFee + skFee))
+            Return c.Done(m.Substring(0, 29) & Transactions.N2(whFee) & Transactions.N2(scFee) & Transactions.N2(skFee) & Transactions.N2(whFee + scFee + skFee))
         End Function
 
         ''' <summary>A restocking fee by its indicator: D the amount, P the percentage of the value, else none.</summary>

@@ -34,21 +34,21 @@ Namespace StandIns.Server
 
         Public Shared ReadOnly Property Issues As RecordTable
             Get
-                Part2.EnsureTables()
+                Transactions.EnsureTables()
                 Return Tables.Open("ISSUE")
             End Get
         End Property
 
         Public Shared ReadOnly Property Items As RecordTable
             Get
-                Part2.EnsureTables()
+                Transactions.EnsureTables()
                 Return Tables.Open("ISSUE_ITEM")
             End Get
         End Property
 
         Public Shared ReadOnly Property BackIssues As RecordTable
             Get
-                Part2.EnsureTables()
+                Transactions.EnsureTables()
                 Return Tables.Open("BACK_ISSUE")
             End Get
         End Property
@@ -56,17 +56,17 @@ Namespace StandIns.Server
         ''' <summary>The issue items of one issue, in line order.</summary>
         Public Shared Function ItemsOf(ByVal dist As String, ByVal wh As String, ByVal fy As String, ByVal issueNo As String) As List(Of STRSYS.ISSUE_ITEM)
             Dim t As RecordTable = Items
-            Return t.Where(Function(o) t.Matches(o, New String() {dist, wh, fy, Part2.K(issueNo, 6), ""})).Select(Function(o) CType(o, STRSYS.ISSUE_ITEM)).ToList()
+            Return t.Where(Function(o) t.Matches(o, New String() {dist, wh, fy, Transactions.K(issueNo, 6), ""})).Select(Function(o) CType(o, STRSYS.ISSUE_ITEM)).ToList()
         End Function
 
         Public Shared Function FindItem(ByVal dist As String, ByVal wh As String, ByVal fy As String, ByVal issueNo As String, ByVal lineNo As String) As Object
             If ServerText.ToInt(issueNo) = 0 OrElse ServerText.ToInt(lineNo) = 0 Then Return Nothing
-            Return Items.FindParts(New String() {dist, wh, fy, Part2.K(issueNo, 6), Part2.K(lineNo, 4)})
+            Return Items.FindParts(New String() {dist, wh, fy, Transactions.K(issueNo, 6), Transactions.K(lineNo, 4)})
         End Function
 
         Public Shared Function FindIssue(ByVal dist As String, ByVal wh As String, ByVal fy As String, ByVal issueNo As String) As Object
             If ServerText.ToInt(issueNo) = 0 Then Return Nothing
-            Return Issues.FindParts(New String() {dist, wh, fy, Part2.K(issueNo, 6)})
+            Return Issues.FindParts(New String() {dist, wh, fy, Transactions.K(issueNo, 6)})
         End Function
 
         ''' <summary>The back issue of an issue item, or Nothing.</summary>
@@ -81,7 +81,7 @@ Namespace StandIns.Server
 
         ''' <summary>The stock record of an issue item.</summary>
         Public Shared Function StockOf(ByVal it As STRSYS.ISSUE_ITEM) As Object
-            Return Part2.FindStock(it.DiNo, it.WhNo, it.YrNo, it.SkNo)
+            Return Transactions.FindStock(it.DiNo, it.WhNo, it.YrNo, it.SkNo)
         End Function
 
         ''' <summary>An issue item's text followed by the 206 characters the issue screens read (X2).</summary>
@@ -96,12 +96,12 @@ Namespace StandIns.Server
             End If
             Dim net As Double = NetIssued(it)
             Dim sb As New Text.StringBuilder(c.Text(it))
-            sb.Append(Part2.N2(net * it.UnitPrice))
+            sb.Append(Transactions.N2(net * it.UnitPrice))
             sb.Append(ServerText.L(sk.UnitIssue, 8)).Append(ServerText.L(sk.Desc, 40))
-            sb.Append(Part2.N2(biQty)).Append(Part2.N2(biRcv)).Append(Part2.N2(it.CancelAmt)).Append(Part2.N2(it.CreditAmt))
-            sb.Append(Part2.N2(net)).Append(Part2.N2(Math.Max(0, net)))
+            sb.Append(Transactions.N2(biQty)).Append(Transactions.N2(biRcv)).Append(Transactions.N2(it.CancelAmt)).Append(Transactions.N2(it.CreditAmt))
+            sb.Append(Transactions.N2(net)).Append(Transactions.N2(Math.Max(0, net)))
             sb.Append(ServerText.L(biDesc, 30)).Append(ServerText.L(sk.DescShort, 24)).Append(ServerText.L(sk.WlNo, 8))
-            sb.Append(Part2.N2(Math.Max(0, net)))
+            sb.Append(Transactions.N2(Math.Max(0, net)))
             Return sb.ToString()
         End Function
 
@@ -117,23 +117,23 @@ Namespace StandIns.Server
         Private Shared Function GetIssueHeaderRecords(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = c.Message
             Dim t As RecordTable = Issues
-            Dim issueNo As String = Part2.Txt(m, 9, 6)
-            Dim hits As List(Of Object) = t.Where(Function(o) t.Matches(o, New String() {Part2.Txt(m, 0, 3), Part2.Txt(m, 3, 2), Part2.Txt(m, 5, 4), If(ServerText.ToInt(issueNo) = 0, "", issueNo)}))
+            Dim issueNo As String = Transactions.Txt(m, 9, 6)
+            Dim hits As List(Of Object) = t.Where(Function(o) t.Matches(o, New String() {Transactions.Txt(m, 0, 3), Transactions.Txt(m, 3, 2), Transactions.Txt(m, 5, 4), If(ServerText.ToInt(issueNo) = 0, "", issueNo)}))
             Return c.DoneRecords(hits.Select(Function(o) c.Text(o)).ToList(), c.Size(t), "Issue " & issueNo.Trim() & " not on file")
         End Function
 
         ''' <summary>dist, wh, YYYY, issue (15): the issue's items, each with its 206 characters.</summary>
         Private Shared Function GetIssueItemRecords(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = c.Message
-            Dim list As List(Of STRSYS.ISSUE_ITEM) = ItemsOf(Part2.Txt(m, 0, 3), Part2.Txt(m, 3, 2), Part2.Txt(m, 5, 4), Part2.Txt(m, 9, 6))
-            Return c.DoneRecords(list.Select(Function(it) ItemText(c, it)).ToList(), ItemSize(c), "No items on file for issue " & Part2.Txt(m, 9, 6).Trim())
+            Dim list As List(Of STRSYS.ISSUE_ITEM) = ItemsOf(Transactions.Txt(m, 0, 3), Transactions.Txt(m, 3, 2), Transactions.Txt(m, 5, 4), Transactions.Txt(m, 9, 6))
+            Return c.DoneRecords(list.Select(Function(it) ItemText(c, it)).ToList(), ItemSize(c), "No items on file for issue " & Transactions.Txt(m, 9, 6).Trim())
         End Function
 
         ''' <summary>dist, wh, YYYY, issue, line (19): the one item.</summary>
         Private Shared Function GetIssueItemLine(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = c.Message
-            Dim o As Object = FindItem(Part2.Txt(m, 0, 3), Part2.Txt(m, 3, 2), Part2.Txt(m, 5, 4), Part2.Txt(m, 9, 6), Part2.Txt(m, 15, 4))
-            If o Is Nothing Then Return c.Refused("Issue item " & Part2.Txt(m, 9, 6).Trim() & "/" & Part2.Txt(m, 15, 4).Trim() & " not on file")
+            Dim o As Object = FindItem(Transactions.Txt(m, 0, 3), Transactions.Txt(m, 3, 2), Transactions.Txt(m, 5, 4), Transactions.Txt(m, 9, 6), Transactions.Txt(m, 15, 4))
+            If o Is Nothing Then Return c.Refused("Issue item " & Transactions.Txt(m, 9, 6).Trim() & "/" & Transactions.Txt(m, 15, 4).Trim() & " not on file")
             Return New List(Of ServerReply) From {c.Reply("03", ItemText(c, CType(o, STRSYS.ISSUE_ITEM)), 1, ItemSize(c))}
         End Function
 
@@ -158,10 +158,10 @@ Namespace StandIns.Server
         Private Shared Function AddChangeIssue(ByVal c As ServerCall, ByVal adding As Boolean) As List(Of ServerReply)
             Dim ht As RecordTable = Issues, itT As RecordTable = Items
             Dim iss As STRSYS.ISSUE = CType(c.Parse(ht, c.First.Message), STRSYS.ISSUE)
-            Dim dist As String = Part2.K(iss.DiNo, 3), wh As String = Part2.K(iss.WhNo, 2), fy As String = Part2.Yr2(iss.YrNo)
+            Dim dist As String = Transactions.K(iss.DiNo, 3), wh As String = Transactions.K(iss.WhNo, 2), fy As String = Transactions.Yr2(iss.YrNo)
             iss.DiNo = dist : iss.WhNo = wh : iss.YrNo = fy
             If iss.DateStamp = Date.MinValue Then iss.DateStamp = Date.Today
-            Dim why As String = Part2.OutsideWindow(dist, wh, fy, 1, iss.DateStamp)
+            Dim why As String = Transactions.OutsideWindow(dist, wh, fy, 1, iss.DateStamp)
             If why IsNot Nothing Then Return c.Refused(why)
 
             Dim recSize As Integer = c.Size(itT)
@@ -171,7 +171,7 @@ Namespace StandIns.Server
                 If s.Trim().Length = 0 Then Continue For
                 Dim it As STRSYS.ISSUE_ITEM = CType(c.Parse(itT, ServerText.L(s, recSize)), STRSYS.ISSUE_ITEM)
                 Dim extra As String = ServerText.Cut(s, recSize, 107)
-                lines.Add(New ItemLine With {.Item = it, .BIQty = Part2.Num(extra, 52, 2), .BIFlag = Part2.Txt(extra, 64, 1) = "Y", .BIDesc = Part2.Txt(extra, 65, 30).TrimEnd()})
+                lines.Add(New ItemLine With {.Item = it, .BIQty = Transactions.Num(extra, 52, 2), .BIFlag = Transactions.Txt(extra, 64, 1) = "Y", .BIDesc = Transactions.Txt(extra, 65, 30).TrimEnd()})
             Next
 
             Dim old As Object = Nothing
@@ -187,7 +187,7 @@ Namespace StandIns.Server
                 old = FindIssue(dist, wh, fy, iss.No)
                 If old Is Nothing Then Return c.Refused("Issue " & iss.No & " not on file")
             End If
-            iss.No = Part2.K(iss.No, 6)
+            iss.No = Transactions.K(iss.No, 6)
             Dim oldItems As List(Of STRSYS.ISSUE_ITEM) = If(adding, New List(Of STRSYS.ISSUE_ITEM), ItemsOf(dist, wh, fy, iss.No))
 
             ' What each stock item would give and take: checked before anything is written.
@@ -198,32 +198,32 @@ Namespace StandIns.Server
                 Dim it As STRSYS.ISSUE_ITEM = ln.Item
                 If ServerText.ToInt(it.LineNo) = 0 Then it.LineNo = ServerText.R0(n, 4)
                 it.DiNo = dist : it.WhNo = wh : it.YrNo = fy : it.IsNo = iss.No : it.IsNo1 = iss.No
-                it.LineNo = Part2.K(it.LineNo, 4)
-                it.SkNo = Part2.K(it.SkNo, 6)
+                it.LineNo = Transactions.K(it.LineNo, 4)
+                it.SkNo = Transactions.K(it.SkNo, 6)
                 ln.Item = it
-                Dim prev As STRSYS.ISSUE_ITEM = oldItems.FirstOrDefault(Function(x) Part2.K(x.LineNo, 4) = it.LineNo)
+                Dim prev As STRSYS.ISSUE_ITEM = oldItems.FirstOrDefault(Function(x) Transactions.K(x.LineNo, 4) = it.LineNo)
                 Dim prevQty As Double = 0
-                If prev.SkNo IsNot Nothing AndAlso Part2.K(prev.SkNo, 6) = it.SkNo Then
+                If prev.SkNo IsNot Nothing AndAlso Transactions.K(prev.SkNo, 6) = it.SkNo Then
                     ' The issue screen sends a line on file with its net quantity issued.
                     prevQty = prev.OrderAmt
                     it.OrderAmt += prev.CancelAmt + prev.CreditAmt
                     ln.Item = it
                 End If
-                If Part2.FindStock(dist, wh, fy, it.SkNo) Is Nothing Then Return c.Refused("Stock item " & it.SkNo & " not on file for FY " & ServerText.Year4(fy))
+                If Transactions.FindStock(dist, wh, fy, it.SkNo) Is Nothing Then Return c.Refused("Stock item " & it.SkNo & " not on file for FY " & ServerText.Year4(fy))
                 Dim key As String = it.SkNo
                 need(key) = If(need.ContainsKey(key), need(key), 0) + it.OrderAmt - prevQty
             Next
             For Each kv As KeyValuePair(Of String, Double) In need
-                Dim sk As STRSYS.STOCK = CType(Part2.FindStock(dist, wh, fy, kv.Key), STRSYS.STOCK)
-                If kv.Value > 0 AndAlso kv.Value > Part2.OnHand(sk) + 0.000001 Then
-                    Return c.Refused(String.Format("Stock item {0}: quantity issued {1:0.00} is more than the {2:0.00} on hand", kv.Key, kv.Value, Part2.OnHand(sk)))
+                Dim sk As STRSYS.STOCK = CType(Transactions.FindStock(dist, wh, fy, kv.Key), STRSYS.STOCK)
+                If kv.Value > 0 AndAlso kv.Value > Transactions.OnHand(sk) + 0.000001 Then
+                    Return c.Refused(String.Format("Stock item {0}: quantity issued {1:0.00} is more than the {2:0.00} on hand", kv.Key, kv.Value, Transactions.OnHand(sk)))
                 End If
             Next
 
             ' The header.
-            iss.OprIdChg = Part2.User() : iss.DateChged = Date.Today : iss.TimeStamp = Part2.NowTime()
+            iss.OprIdChg = Transactions.User() : iss.DateChged = Date.Today : iss.TimeStamp = Transactions.NowTime()
             If adding Then
-                iss.OprIdAdd = Part2.User() : iss.DateAdded = Date.Today
+                iss.OprIdAdd = Transactions.User() : iss.DateAdded = Date.Today
                 iss.LineNo = ServerText.R0(lines.Count, 4)
                 ht.Add(iss)
             Else
@@ -231,7 +231,7 @@ Namespace StandIns.Server
                 iss.OprIdAdd = o.OprIdAdd : iss.DateAdded = o.DateAdded
                 ' Approvals are given through the approval requests (13/02), not by an extend.
                 iss.ApprFlag = o.ApprFlag : iss.ApprOprId = o.ApprOprId : iss.ApprDate = o.ApprDate : iss.ApprTime = o.ApprTime
-                iss.LineNo = ServerText.R0(oldItems.Select(Function(x) Part2.K(x.LineNo, 4)).Union(lines.Select(Function(l) l.Item.LineNo)).Count(), 4)
+                iss.LineNo = ServerText.R0(oldItems.Select(Function(x) Transactions.K(x.LineNo, 4)).Union(lines.Select(Function(l) l.Item.LineNo)).Count(), 4)
                 ht.Change(iss)
             End If
 
@@ -246,9 +246,9 @@ Namespace StandIns.Server
                     it.CancelAmt = p.CancelAmt : it.CreditAmt = p.CreditAmt : it.PlNo = p.PlNo
                     it.OprIdAdd = p.OprIdAdd : it.DateAdded = p.DateAdded
                 Else
-                    it.OprIdAdd = Part2.User() : it.DateAdded = Date.Today
+                    it.OprIdAdd = Transactions.User() : it.DateAdded = Date.Today
                 End If
-                it.OprIdChg = Part2.User() : it.DateChged = Date.Today : it.TimeStamp = Part2.NowTime()
+                it.OprIdChg = Transactions.User() : it.DateChged = Date.Today : it.TimeStamp = Transactions.NowTime()
                 If String.IsNullOrWhiteSpace(it.SiteNo) Then it.SiteNo = iss.SiteNo
                 If String.IsNullOrWhiteSpace(it.Status) Then it.Status = "O"
                 itT.Put(it)
@@ -258,7 +258,7 @@ Namespace StandIns.Server
                 sk.LastTransNo = iss.No
                 Dim grew As Double = If(ln.BIQty > 0, WriteBackIssue(it, iss, ln), 0)
                 sk.EncBissues += grew
-                Part2.SaveStock(sk)
+                Transactions.SaveStock(sk)
                 FastAc.ChargeIssueItem(it, it.OrderAmt - prevQty, grew)
             Next
             Return New List(Of ServerReply) From {c.Reply("03", c.Text(iss), 1, c.Size(ht))}
@@ -286,7 +286,7 @@ Namespace StandIns.Server
             b.PlNo = it.PlNo
             b.Status = If(ln.BIFlag, "Y", "N")
             b.Desc = ln.BIDesc
-            b.DateChged = Date.Today : b.TimeStamp = Part2.NowTime()
+            b.DateChged = Date.Today : b.TimeStamp = Transactions.NowTime()
             t.Put(b)
             Return grew
         End Function
@@ -306,7 +306,7 @@ Namespace StandIns.Server
                     held = Math.Max(0, b.OrderAmt - b.OrderRcv - b.CancelAmt)
                     sk.EncBissues -= held
                 End If
-                Part2.SaveStock(sk)
+                Transactions.SaveStock(sk)
                 FastAc.ChargeIssueItem(it, -NetIssued(it), -held)
             End If
             FastCr.DeleteCreditsOf(it)
@@ -323,7 +323,7 @@ Namespace StandIns.Server
         ''' <summary>dist, wh, YYYY, issue (15): the issue and its items go; what they issued goes back on hand.</summary>
         Private Shared Function DeleteIssue(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = c.Message
-            Dim dist As String = Part2.Txt(m, 0, 3), wh As String = Part2.Txt(m, 3, 2), fy As String = Part2.Txt(m, 5, 4), no As String = Part2.Txt(m, 9, 6)
+            Dim dist As String = Transactions.Txt(m, 0, 3), wh As String = Transactions.Txt(m, 3, 2), fy As String = Transactions.Txt(m, 5, 4), no As String = Transactions.Txt(m, 9, 6)
             Dim o As Object = FindIssue(dist, wh, fy, no)
             If o Is Nothing Then Return c.Refused("Issue " & no.Trim() & " not on file")
             DeleteWholeIssue(CType(o, STRSYS.ISSUE))
@@ -341,13 +341,13 @@ Namespace StandIns.Server
         ''' <summary>dist, wh, YYYY, issue, line, cancel date D8, cancel qty N(9.2) (39): the quantity goes back on hand.</summary>
         Private Shared Function CancelIssueItem(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = c.Message
-            Dim dist As String = Part2.Txt(m, 0, 3), wh As String = Part2.Txt(m, 3, 2), fy As String = Part2.Txt(m, 5, 4)
-            Dim o As Object = FindItem(dist, wh, fy, Part2.Txt(m, 9, 6), Part2.Txt(m, 15, 4))
+            Dim dist As String = Transactions.Txt(m, 0, 3), wh As String = Transactions.Txt(m, 3, 2), fy As String = Transactions.Txt(m, 5, 4)
+            Dim o As Object = FindItem(dist, wh, fy, Transactions.Txt(m, 9, 6), Transactions.Txt(m, 15, 4))
             If o Is Nothing Then Return c.Refused("Issue item not on file")
-            Dim d As Date = Part2.DateOr(Part2.Dt(m, 19))
-            Dim why As String = Part2.OutsideWindow(dist, wh, fy, 1, d)
+            Dim d As Date = Transactions.DateOr(Transactions.Dt(m, 19))
+            Dim why As String = Transactions.OutsideWindow(dist, wh, fy, 1, d)
             If why IsNot Nothing Then Return c.Refused(why)
-            Dim qty As Double = Part2.Num(m, 27, 2)
+            Dim qty As Double = Transactions.Num(m, 27, 2)
             Dim it As STRSYS.ISSUE_ITEM = CType(o, STRSYS.ISSUE_ITEM)
             Dim why2 As String = CancelQty(it, qty)
             If why2 IsNot Nothing Then Return c.Refused(why2)
@@ -359,7 +359,7 @@ Namespace StandIns.Server
             If qty <= 0 Then Return "Cancel quantity must be greater than zero"
             If qty > NetIssued(it) + 0.000001 Then Return String.Format("Cancel quantity {0:0.00} is more than the {1:0.00} available for cancel", qty, NetIssued(it))
             it.CancelAmt += qty
-            it.OprIdChg = Part2.User() : it.DateChged = Date.Today : it.TimeStamp = Part2.NowTime()
+            it.OprIdChg = Transactions.User() : it.DateChged = Date.Today : it.TimeStamp = Transactions.NowTime()
             Items.Change(it)
             FastAc.ChargeIssueItem(it, -qty, 0)
             Dim skObj As Object = StockOf(it)
@@ -367,7 +367,7 @@ Namespace StandIns.Server
                 Dim sk As STRSYS.STOCK = CType(skObj, STRSYS.STOCK)
                 sk.Issued -= qty
                 sk.Cancelled += qty
-                Part2.SaveStock(sk)
+                Transactions.SaveStock(sk)
             End If
             Return Nothing
         End Function
@@ -383,23 +383,23 @@ Namespace StandIns.Server
         ''' </summary>
         Private Shared Function BackIssueHits(ByVal m As String) As List(Of Tuple(Of STRSYS.BACK_ISSUE, STRSYS.ISSUE_ITEM, Object))
             m = ServerText.L(m, 181)
-            Dim dist As String = Part2.Txt(m, 0, 3)
-            Dim wh As String = Part2.Txt(m, 9, 2).Trim()
-            If wh.Length = 0 Then wh = Part2.Txt(m, 3, 2)
-            Dim fy As String = Part2.Txt(m, 27, 4).Trim()
-            If ServerText.ToInt(fy) = 0 Then fy = Part2.Txt(m, 5, 4)
-            Dim fromD As Date = Part2.Dt(m, 11), toD As Date = Part2.Dt(m, 19)
-            Dim isFrom As String = Part2.Txt(m, 31, 6).Trim(), isTo As String = Part2.Txt(m, 37, 6).Trim(), line As String = Part2.Txt(m, 43, 4).Trim()
+            Dim dist As String = Transactions.Txt(m, 0, 3)
+            Dim wh As String = Transactions.Txt(m, 9, 2).Trim()
+            If wh.Length = 0 Then wh = Transactions.Txt(m, 3, 2)
+            Dim fy As String = Transactions.Txt(m, 27, 4).Trim()
+            If ServerText.ToInt(fy) = 0 Then fy = Transactions.Txt(m, 5, 4)
+            Dim fromD As Date = Transactions.Dt(m, 11), toD As Date = Transactions.Dt(m, 19)
+            Dim isFrom As String = Transactions.Txt(m, 31, 6).Trim(), isTo As String = Transactions.Txt(m, 37, 6).Trim(), line As String = Transactions.Txt(m, 43, 4).Trim()
             Dim stocks As New List(Of String)
             For i As Integer = 0 To 9
-                Dim s As String = Part2.Txt(m, 47 + i * 6, 6).Trim()
-                If s.Length > 0 Then stocks.Add(Part2.K(s, 6))
+                Dim s As String = Transactions.Txt(m, 47 + i * 6, 6).Trim()
+                If s.Length > 0 Then stocks.Add(Transactions.K(s, 6))
             Next
-            Dim siteFlag As String = Part2.Txt(m, 107, 1)
+            Dim siteFlag As String = Transactions.Txt(m, 107, 1)
             Dim sites As New List(Of String)
             For i As Integer = 0 To 9
-                Dim s As String = Part2.Txt(m, 108 + i * 4, 4).Trim()
-                If s.Length > 0 AndAlso ServerText.ToInt(s) <> 0 Then sites.Add(Part2.K(s, 4))
+                Dim s As String = Transactions.Txt(m, 108 + i * 4, 4).Trim()
+                If s.Length > 0 AndAlso ServerText.ToInt(s) <> 0 Then sites.Add(Transactions.K(s, 4))
             Next
             Dim t As RecordTable = BackIssues
             Dim hits As New List(Of Tuple(Of STRSYS.BACK_ISSUE, STRSYS.ISSUE_ITEM, Object))
@@ -408,14 +408,14 @@ Namespace StandIns.Server
                 If b.OrderAmt - b.OrderRcv - b.CancelAmt <= 0 Then Continue For
                 If fromD.Year > 1900 AndAlso b.DateStamp < fromD Then Continue For
                 If toD.Year > 1900 AndAlso b.DateStamp > toD Then Continue For
-                If Not FastCm.InRange(Part2.K(b.IsNo, 6), If(isFrom.Length > 0, Part2.K(isFrom, 6), ""), If(isTo.Length > 0, Part2.K(isTo, 6), "")) Then Continue For
+                If Not FastCm.InRange(Transactions.K(b.IsNo, 6), If(isFrom.Length > 0, Transactions.K(isFrom, 6), ""), If(isTo.Length > 0, Transactions.K(isTo, 6), "")) Then Continue For
                 If line.Length > 0 AndAlso ServerText.ToInt(line) <> ServerText.ToInt(b.LineNo) Then Continue For
                 Dim itObj As Object = FindItem(dist, wh, fy, b.IsNo, b.LineNo)
                 Dim issObj As Object = FindIssue(dist, wh, fy, b.IsNo)
                 If itObj Is Nothing OrElse issObj Is Nothing Then Continue For
                 Dim it As STRSYS.ISSUE_ITEM = CType(itObj, STRSYS.ISSUE_ITEM)
-                If stocks.Count > 0 AndAlso Not stocks.Contains(Part2.K(it.SkNo, 6)) Then Continue For
-                If sites.Count > 0 AndAlso sites.Contains(Part2.K(it.SiteNo, 4)) = (siteFlag = "E") Then Continue For
+                If stocks.Count > 0 AndAlso Not stocks.Contains(Transactions.K(it.SkNo, 6)) Then Continue For
+                If sites.Count > 0 AndAlso sites.Contains(Transactions.K(it.SiteNo, 4)) = (siteFlag = "E") Then Continue For
                 hits.Add(Tuple.Create(b, it, issObj))
             Next
             Return hits
@@ -433,7 +433,7 @@ Namespace StandIns.Server
         ''' is posted as far as the stock on hand allows. Returns the lines posted.
         ''' </summary>
         Public Shared Function AutoPostBackIssues(ByVal m As String) As Integer
-            Part2.EnsureTables()
+            Transactions.EnsureTables()
             Dim posted As Integer = 0
             For Each h As Tuple(Of STRSYS.BACK_ISSUE, STRSYS.ISSUE_ITEM, Object) In BackIssueHits(m)
                 Dim it As STRSYS.ISSUE_ITEM = CType(FindItem(h.Item2.DiNo, h.Item2.WhNo, h.Item2.YrNo, h.Item2.IsNo, h.Item2.LineNo), STRSYS.ISSUE_ITEM)
@@ -442,7 +442,7 @@ Namespace StandIns.Server
                 If bo Is Nothing OrElse skObj Is Nothing Then Continue For
                 Dim b As STRSYS.BACK_ISSUE = CType(bo, STRSYS.BACK_ISSUE)
                 Dim sk As STRSYS.STOCK = CType(skObj, STRSYS.STOCK)
-                Dim qty As Double = Math.Min(b.OrderAmt - b.OrderRcv - b.CancelAmt, Part2.OnHand(sk))
+                Dim qty As Double = Math.Min(b.OrderAmt - b.OrderRcv - b.CancelAmt, Transactions.OnHand(sk))
                 If qty <= 0 Then Continue For
                 PostQty(it, b, sk, qty, Date.Today)
                 posted += 1
@@ -456,19 +456,19 @@ Namespace StandIns.Server
         ''' </summary>
         Private Shared Function PostOrCancelBackIssue(ByVal c As ServerCall, ByVal cancel As Boolean) As List(Of ServerReply)
             Dim m As String = c.Message
-            Dim dist As String = Part2.Txt(m, 0, 3), wh As String = Part2.Txt(m, 3, 2), fy As String = Part2.Txt(m, 5, 4)
-            Dim itObj As Object = FindItem(dist, wh, fy, Part2.Txt(m, 9, 6), Part2.Txt(m, 15, 4))
+            Dim dist As String = Transactions.Txt(m, 0, 3), wh As String = Transactions.Txt(m, 3, 2), fy As String = Transactions.Txt(m, 5, 4)
+            Dim itObj As Object = FindItem(dist, wh, fy, Transactions.Txt(m, 9, 6), Transactions.Txt(m, 15, 4))
             If itObj Is Nothing Then Return c.Refused("Issue item not on file")
             Dim it As STRSYS.ISSUE_ITEM = CType(itObj, STRSYS.ISSUE_ITEM)
             Dim bo As Object = FindBackIssue(it)
             If bo Is Nothing Then Return c.Refused("The issue item has no back issue")
             Dim b As STRSYS.BACK_ISSUE = CType(bo, STRSYS.BACK_ISSUE)
-            Dim qty As Double = Part2.Num(m, 31, 2)
+            Dim qty As Double = Transactions.Num(m, 31, 2)
             Dim outstanding As Double = b.OrderAmt - b.OrderRcv - b.CancelAmt
             If qty <= 0 Then Return c.Refused("Quantity must be greater than zero")
             If qty > outstanding + 0.000001 Then Return c.Refused(String.Format("Quantity {0:0.00} is more than the {1:0.00} outstanding on back issue", qty, outstanding))
-            Dim d As Date = Part2.DateOr(Part2.Dt(m, 67))
-            Dim why As String = Part2.OutsideWindow(dist, wh, fy, 1, d)
+            Dim d As Date = Transactions.DateOr(Transactions.Dt(m, 67))
+            Dim why As String = Transactions.OutsideWindow(dist, wh, fy, 1, d)
             If why IsNot Nothing Then Return c.Refused(why)
             Dim sk As STRSYS.STOCK = CType(StockOf(it), STRSYS.STOCK)
             If cancel Then
@@ -476,11 +476,11 @@ Namespace StandIns.Server
                 sk.EncBissues -= qty
                 FastAc.ChargeIssueItem(it, 0, -qty)
                 If b.OrderAmt - b.OrderRcv - b.CancelAmt <= 0 Then b.Status = "C"
-                b.DateStamp = d : b.DateChged = Date.Today : b.TimeStamp = Part2.NowTime()
+                b.DateStamp = d : b.DateChged = Date.Today : b.TimeStamp = Transactions.NowTime()
                 BackIssues.Change(b)
-                Part2.SaveStock(sk)
+                Transactions.SaveStock(sk)
             Else
-                If qty > Part2.OnHand(sk) + 0.000001 Then Return c.Refused(String.Format("Quantity {0:0.00} is more than the {1:0.00} on hand", qty, Part2.OnHand(sk)))
+                If qty > Transactions.OnHand(sk) + 0.000001 Then Return c.Refused(String.Format("Quantity {0:0.00} is more than the {1:0.00} on hand", qty, Transactions.OnHand(sk)))
                 PostQty(it, b, sk, qty, d)
             End If
             Return c.Done()
@@ -490,16 +490,16 @@ Namespace StandIns.Server
         Private Shared Sub PostQty(ByVal it As STRSYS.ISSUE_ITEM, ByVal b As STRSYS.BACK_ISSUE, ByVal sk As STRSYS.STOCK, ByVal qty As Double, ByVal d As Date)
             b.OrderRcv += qty
             it.OrderAmt += qty
-            it.OprIdChg = Part2.User() : it.DateChged = Date.Today : it.TimeStamp = Part2.NowTime()
+            it.OprIdChg = Transactions.User() : it.DateChged = Date.Today : it.TimeStamp = Transactions.NowTime()
             Items.Change(it)
             FastAc.ChargeIssueItem(it, qty, -qty)
             sk.Issued += qty
             sk.IssuedBissue += qty
             sk.EncBissues -= qty
             If b.OrderAmt - b.OrderRcv - b.CancelAmt <= 0 Then b.Status = "C"
-            b.DateStamp = d : b.DateChged = Date.Today : b.TimeStamp = Part2.NowTime()
+            b.DateStamp = d : b.DateChged = Date.Today : b.TimeStamp = Transactions.NowTime()
             BackIssues.Change(b)
-            Part2.SaveStock(sk)
+            Transactions.SaveStock(sk)
         End Sub
 
 #End Region
@@ -509,19 +509,19 @@ Namespace StandIns.Server
         ''' <summary>IssueApprovalsSearchParms (85): the issues pending or approved at the levels asked.</summary>
         Private Shared Function GetIssuesForApproval(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = ServerText.L(c.Message, 85)
-            Dim dist As String = Part2.Txt(m, 0, 3), wh As String = Part2.Txt(m, 3, 2), fy As String = Part2.Txt(m, 5, 4)
-            Dim fromD As Date = Part2.Dt(m, 9), toD As Date = Part2.Dt(m, 17)
-            Dim isFrom As String = Part2.Txt(m, 25, 6).Trim(), isTo As String = Part2.Txt(m, 31, 6).Trim()
+            Dim dist As String = Transactions.Txt(m, 0, 3), wh As String = Transactions.Txt(m, 3, 2), fy As String = Transactions.Txt(m, 5, 4)
+            Dim fromD As Date = Transactions.Dt(m, 9), toD As Date = Transactions.Dt(m, 17)
+            Dim isFrom As String = Transactions.Txt(m, 25, 6).Trim(), isTo As String = Transactions.Txt(m, 31, 6).Trim()
             Dim pend(2) As Boolean, appr(2) As Boolean
             For i As Integer = 0 To 2
-                pend(i) = Part2.Txt(m, 37 + i, 1) = "Y"
-                appr(i) = Part2.Txt(m, 40 + i, 1) = "Y"
+                pend(i) = Transactions.Txt(m, 37 + i, 1) = "Y"
+                appr(i) = Transactions.Txt(m, 40 + i, 1) = "Y"
             Next
-            Dim siteFlag As String = Part2.Txt(m, 43, 1)
+            Dim siteFlag As String = Transactions.Txt(m, 43, 1)
             Dim sites As New List(Of String)
             For i As Integer = 0 To 9
-                Dim s As String = Part2.Txt(m, 44 + i * 4, 4).Trim()
-                If s.Length > 0 AndAlso ServerText.ToInt(s) <> 0 Then sites.Add(Part2.K(s, 4))
+                Dim s As String = Transactions.Txt(m, 44 + i * 4, 4).Trim()
+                If s.Length > 0 AndAlso ServerText.ToInt(s) <> 0 Then sites.Add(Transactions.K(s, 4))
             Next
             Dim t As RecordTable = Issues
             Dim hits As List(Of Object) = t.Where(Function(o) t.Matches(o, New String() {dist, wh, fy, ""}) AndAlso ApprovalMatch(CType(o, STRSYS.ISSUE), fromD, toD, isFrom, isTo, pend, appr, siteFlag, sites))
@@ -537,8 +537,8 @@ Namespace StandIns.Server
                                               ByVal pend As Boolean(), ByVal appr As Boolean(), ByVal siteFlag As String, ByVal sites As List(Of String)) As Boolean
             If fromD.Year > 1900 AndAlso iss.DateStamp < fromD Then Return False
             If toD.Year > 1900 AndAlso iss.DateStamp > toD Then Return False
-            If Not FastCm.InRange(Part2.K(iss.No, 6), If(isFrom.Length > 0, Part2.K(isFrom, 6), ""), If(isTo.Length > 0, Part2.K(isTo, 6), "")) Then Return False
-            If sites.Count > 0 AndAlso siteFlag <> "A" AndAlso sites.Contains(Part2.K(iss.SiteNo, 4)) = (siteFlag = "E") Then Return False
+            If Not FastCm.InRange(Transactions.K(iss.No, 6), If(isFrom.Length > 0, Transactions.K(isFrom, 6), ""), If(isTo.Length > 0, Transactions.K(isTo, 6), "")) Then Return False
+            If sites.Count > 0 AndAlso siteFlag <> "A" AndAlso sites.Contains(Transactions.K(iss.SiteNo, 4)) = (siteFlag = "E") Then Return False
             Dim flags As String() = If(iss.ApprFlag, New String() {})
             Dim f As Func(Of Integer, String) = Function(i) If(i < flags.Length AndAlso flags(i) IsNot Nothing, flags(i).Trim(), "")
             If Not (pend.Any(Function(x) x) OrElse appr.Any(Function(x) x)) Then Return f(0) = "P" OrElse f(1) = "P" OrElse f(2) = "P" OrElse f(0) = "A" OrElse f(1) = "A" OrElse f(2) = "A"
@@ -557,33 +557,33 @@ Namespace StandIns.Server
         ''' Returns the issues deleted.
         ''' </summary>
         Public Shared Function GlobalDeleteIssues(ByVal m As String) As Integer
-            Part2.EnsureTables()
+            Transactions.EnsureTables()
             m = ServerText.L(m, 126)
-            Dim dist As String = Part2.Txt(m, 0, 3)
-            Dim wh As String = Part2.Txt(m, 9, 2).Trim()
-            If wh.Length = 0 Then wh = Part2.Txt(m, 3, 2)
-            Dim fy As String = Part2.Txt(m, 27, 4).Trim()
-            If ServerText.ToInt(fy) = 0 Then fy = Part2.Txt(m, 5, 4)
+            Dim dist As String = Transactions.Txt(m, 0, 3)
+            Dim wh As String = Transactions.Txt(m, 9, 2).Trim()
+            If wh.Length = 0 Then wh = Transactions.Txt(m, 3, 2)
+            Dim fy As String = Transactions.Txt(m, 27, 4).Trim()
+            If ServerText.ToInt(fy) = 0 Then fy = Transactions.Txt(m, 5, 4)
             Dim pend(2) As Boolean, appr(2) As Boolean
             For i As Integer = 0 To 2
-                pend(i) = Part2.Txt(m, 43 + i, 1) = "Y"
-                appr(i) = Part2.Txt(m, 46 + i, 1) = "Y"
+                pend(i) = Transactions.Txt(m, 43 + i, 1) = "Y"
+                appr(i) = Transactions.Txt(m, 46 + i, 1) = "Y"
             Next
             ' The levels asked (none: every level) count only where the access flag (123) is Y.
             Dim all As Boolean = Not (pend.Contains(True) OrElse appr.Contains(True))
             For i As Integer = 0 To 2
-                Dim access As Boolean = Part2.Txt(m, 123 + i, 1) = "Y"
+                Dim access As Boolean = Transactions.Txt(m, 123 + i, 1) = "Y"
                 pend(i) = (pend(i) OrElse all) AndAlso access : appr(i) = (appr(i) OrElse all) AndAlso access
             Next
             If Not (pend.Contains(True) OrElse appr.Contains(True)) Then Return 0
             Dim sites As New List(Of String)
             For i As Integer = 0 To 9
-                Dim s As String = Part2.Txt(m, 50 + i * 4, 4).Trim()
-                If s.Length > 0 AndAlso ServerText.ToInt(s) <> 0 Then sites.Add(Part2.K(s, 4))
+                Dim s As String = Transactions.Txt(m, 50 + i * 4, 4).Trim()
+                If s.Length > 0 AndAlso ServerText.ToInt(s) <> 0 Then sites.Add(Transactions.K(s, 4))
             Next
             Dim t As RecordTable = Issues
             Dim doomed As List(Of STRSYS.ISSUE) = t.Where(Function(o) t.Matches(o, New String() {dist, wh, fy, ""})).Select(Function(o) CType(o, STRSYS.ISSUE)).
-                Where(Function(iss) ApprovalMatch(iss, Part2.Dt(m, 11), Part2.Dt(m, 19), Part2.Txt(m, 31, 6).Trim(), Part2.Txt(m, 37, 6).Trim(), pend, appr, Part2.Txt(m, 49, 1), sites)).ToList()
+                Where(Function(iss) ApprovalMatch(iss, Transactions.Dt(m, 11), Transactions.Dt(m, 19), Transactions.Txt(m, 31, 6).Trim(), Transactions.Txt(m, 37, 6).Trim(), pend, appr, Transactions.Txt(m, 49, 1), sites)).ToList()
             For Each iss As STRSYS.ISSUE In doomed
                 DeleteWholeIssue(iss)
             Next
@@ -598,20 +598,20 @@ Namespace StandIns.Server
                 Dim m As String = If(p.Message, "")
                 For start As Integer = 0 To m.Length - 22 Step 22
                     Dim s As String = m.Substring(start, 22)
-                    Dim o As Object = FindIssue(Part2.Txt(s, 0, 3), Part2.Txt(s, 3, 2), Part2.Txt(s, 5, 4), Part2.Txt(s, 9, 6))
-                    If o Is Nothing Then Return c.Refused("Issue " & Part2.Txt(s, 9, 6).Trim() & " not on file")
+                    Dim o As Object = FindIssue(Transactions.Txt(s, 0, 3), Transactions.Txt(s, 3, 2), Transactions.Txt(s, 5, 4), Transactions.Txt(s, 9, 6))
+                    If o Is Nothing Then Return c.Refused("Issue " & Transactions.Txt(s, 9, 6).Trim() & " not on file")
                     Dim iss As STRSYS.ISSUE = CType(o, STRSYS.ISSUE)
                     If iss.ApprFlag Is Nothing OrElse iss.ApprFlag.Length < 3 Then ReDim Preserve iss.ApprFlag(2)
                     If iss.ApprOprId Is Nothing OrElse iss.ApprOprId.Length < 3 Then ReDim Preserve iss.ApprOprId(2)
                     If iss.ApprDate Is Nothing OrElse iss.ApprDate.Length < 3 Then ReDim Preserve iss.ApprDate(2)
                     If iss.ApprTime Is Nothing OrElse iss.ApprTime.Length < 3 Then ReDim Preserve iss.ApprTime(2)
                     For i As Integer = 0 To 2
-                        Dim f As String = Part2.Txt(s, 19 + i, 1)
+                        Dim f As String = Transactions.Txt(s, 19 + i, 1)
                         If f.Trim().Length = 0 OrElse f = If(iss.ApprFlag(i), "").Trim() Then Continue For
                         iss.ApprFlag(i) = f
-                        iss.ApprOprId(i) = Part2.User() : iss.ApprDate(i) = Date.Today : iss.ApprTime(i) = Part2.NowTime()
+                        iss.ApprOprId(i) = Transactions.User() : iss.ApprDate(i) = Date.Today : iss.ApprTime(i) = Transactions.NowTime()
                     Next
-                    iss.OprIdChg = Part2.User() : iss.DateChged = Date.Today : iss.TimeStamp = Part2.NowTime()
+                    iss.OprIdChg = Transactions.User() : iss.DateChged = Date.Today : iss.TimeStamp = Transactions.NowTime()
                     t.Change(iss)
                     done += 1
                 Next
@@ -631,10 +631,10 @@ Namespace StandIns.Server
         ''' </summary>
         Private Shared Function GetIssueBackIssueCounts(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = ServerText.L(c.Message, 19)
-            Dim dist As String = Part2.Txt(m, 0, 3), wh As String = Part2.Txt(m, 3, 2), fy As String = Part2.Txt(m, 5, 4)
-            Dim stock As String = Part2.K(Part2.Txt(m, 9, 6), 6), site As String = Part2.Txt(m, 15, 4).Trim()
+            Dim dist As String = Transactions.Txt(m, 0, 3), wh As String = Transactions.Txt(m, 3, 2), fy As String = Transactions.Txt(m, 5, 4)
+            Dim stock As String = Transactions.K(Transactions.Txt(m, 9, 6), 6), site As String = Transactions.Txt(m, 15, 4).Trim()
             Dim t As RecordTable = Items
-            Dim list As List(Of STRSYS.ISSUE_ITEM) = t.Where(Function(o) t.Matches(o, New String() {dist, wh, fy, "", ""})).Select(Function(o) CType(o, STRSYS.ISSUE_ITEM)).Where(Function(it) Part2.K(it.SkNo, 6) = stock AndAlso (ServerText.ToInt(site) = 0 OrElse ServerText.ToInt(it.SiteNo) = ServerText.ToInt(site))).ToList()
+            Dim list As List(Of STRSYS.ISSUE_ITEM) = t.Where(Function(o) t.Matches(o, New String() {dist, wh, fy, "", ""})).Select(Function(o) CType(o, STRSYS.ISSUE_ITEM)).Where(Function(it) Transactions.K(it.SkNo, 6) = stock AndAlso (ServerText.ToInt(site) = 0 OrElse ServerText.ToInt(it.SiteNo) = ServerText.ToInt(site))).ToList()
             Dim nIss As Integer = 0, nBI As Integer = 0, nIB As Integer = 0, nCan As Integer = 0, nCr As Integer = 0
             Dim qIss As Double = 0, qBI As Double = 0, qIB As Double = 0, qCan As Double = 0, qCr As Double = 0
             For Each it As STRSYS.ISSUE_ITEM In list
@@ -654,7 +654,7 @@ Namespace StandIns.Server
             For Each n As Integer In New Integer() {nIss, nBI, nIB, nCan, nCr}
                 sb.Append(ServerText.R0(n, 8))
             Next
-            sb.Append(Part2.N2(qIss)).Append(Part2.N2(qBI)).Append(Part2.N2(qIB)).Append(Part2.N2(qCan)).Append(Part2.N4(qCr))
+            sb.Append(Transactions.N2(qIss)).Append(Transactions.N2(qBI)).Append(Transactions.N2(qIB)).Append(Transactions.N2(qCan)).Append(Transactions.N4(qCr))
             Return c.Done(sb.ToString())
         End Function
 

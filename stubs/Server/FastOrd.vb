@@ -68,38 +68,38 @@ Namespace StandIns.Server
 
         Public Shared ReadOnly Property Orders As RecordTable
             Get
-                Part2.EnsureTables()
+                Transactions.EnsureTables()
                 Return Tables.Open("STORES_ORDER")
             End Get
         End Property
 
         Public Shared ReadOnly Property Items As RecordTable
             Get
-                Part2.EnsureTables()
+                Transactions.EnsureTables()
                 Return Tables.Open("STORES_ORDR_ITEM")
             End Get
         End Property
 
         Public Shared ReadOnly Property Receipts As RecordTable
             Get
-                Part2.EnsureTables()
+                Transactions.EnsureTables()
                 Return Tables.Open("STORES_RECEIPT")
             End Get
         End Property
 
         Public Shared Function FindOrder(ByVal dist As String, ByVal wh As String, ByVal fy As String, ByVal no As String) As Object
             If ServerText.ToInt(no) = 0 Then Return Nothing
-            Return Orders.FindParts(New String() {dist, wh, fy, Part2.K(no, 6)})
+            Return Orders.FindParts(New String() {dist, wh, fy, Transactions.K(no, 6)})
         End Function
 
         Public Shared Function FindItem(ByVal dist As String, ByVal wh As String, ByVal fy As String, ByVal no As String, ByVal line As String) As Object
             If ServerText.ToInt(no) = 0 OrElse ServerText.ToInt(line) = 0 Then Return Nothing
-            Return Items.FindParts(New String() {dist, wh, fy, Part2.K(no, 6), Part2.K(line, 4)})
+            Return Items.FindParts(New String() {dist, wh, fy, Transactions.K(no, 6), Transactions.K(line, 4)})
         End Function
 
         Public Shared Function ItemsOf(ByVal dist As String, ByVal wh As String, ByVal fy As String, ByVal no As String) As List(Of STRSYS.STORES_ORDR_ITEM)
             Dim t As RecordTable = Items
-            Return t.Where(Function(o) t.Matches(o, New String() {dist, wh, fy, Part2.K(no, 6), ""})).Select(Function(o) CType(o, STRSYS.STORES_ORDR_ITEM)).ToList()
+            Return t.Where(Function(o) t.Matches(o, New String() {dist, wh, fy, Transactions.K(no, 6), ""})).Select(Function(o) CType(o, STRSYS.STORES_ORDR_ITEM)).ToList()
         End Function
 
         ''' <summary>The STORES_RECEIPT records of an order line.</summary>
@@ -133,9 +133,9 @@ Namespace StandIns.Server
             Dim r As New STRSYS.STORES_RECEIPT(Rec.FileDataType)
             r.WhNo = it.WhNo : r.YrNo = it.YrNo : r.SoNo = it.SoNo : r.LineNo = it.LineNo
             r.SkWhNo = it.WhNo : r.SkYrNo = it.YrNo
-            r.DateStamp = Part2.DateOr(d) : r.ReceiptAmt = qty : r.DamagedFlag = k : r.Value = Math.Round(value, 2)
-            r.OprIdAdd = Part2.User() : r.DateAdded = Date.Today : r.OprIdChg = Part2.User() : r.DateChged = Date.Today
-            r.TimeStamp = Part2.NowTime()
+            r.DateStamp = Transactions.DateOr(d) : r.ReceiptAmt = qty : r.DamagedFlag = k : r.Value = Math.Round(value, 2)
+            r.OprIdAdd = Transactions.User() : r.DateAdded = Date.Today : r.OprIdChg = Transactions.User() : r.DateChged = Date.Today
+            r.TimeStamp = Transactions.NowTime()
             Dim t As RecordTable = Receipts
             While Not t.Add(r)
                 r.TimeStamp += 1
@@ -175,9 +175,9 @@ Namespace StandIns.Server
         Private Shared Function GetOrderHeaderRecords(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = c.Message
             Dim t As RecordTable = Orders
-            Dim no As String = Part2.Txt(m, 9, 6)
-            Dim dist As String = Part2.Txt(m, 0, 3)
-            Dim hits As List(Of Object) = t.Where(Function(o) t.Matches(o, New String() {dist, Part2.Txt(m, 3, 2), Part2.Txt(m, 5, 4), If(ServerText.ToInt(no) = 0, "", no)}))
+            Dim no As String = Transactions.Txt(m, 9, 6)
+            Dim dist As String = Transactions.Txt(m, 0, 3)
+            Dim hits As List(Of Object) = t.Where(Function(o) t.Matches(o, New String() {dist, Transactions.Txt(m, 3, 2), Transactions.Txt(m, 5, 4), If(ServerText.ToInt(no) = 0, "", no)}))
             Dim vt As RecordTable = Tables.Open("VENDOR")
             Dim texts As New List(Of String)
             For Each o As Object In hits
@@ -186,34 +186,34 @@ Namespace StandIns.Server
                 If v Is Nothing Then v = Rec.NewRecord(vt.RecordType)
                 Dim cost, tax, addtl As Double
                 Amounts(so, cost, tax, addtl)
-                texts.Add(c.Text(so) & c.Text(v) & Part2.N2(tax) & Part2.N2(addtl) & Part2.N2(cost + addtl))
+                texts.Add(c.Text(so) & c.Text(v) & Transactions.N2(tax) & Transactions.N2(addtl) & Transactions.N2(cost + addtl))
             Next
             Return c.DoneRecords(texts, c.Size(t) + c.Size(vt) + 36, "Order " & no.Trim() & " not on file")
         End Function
 
         ''' <summary>The order item's text and the 298 characters the order screens read (G7).</summary>
         Public Shared Function ItemText(ByVal c As ServerCall, ByVal it As STRSYS.STORES_ORDR_ITEM) As String
-            Dim skObj As Object = Part2.FindStock(it.DiNo, it.WhNo, it.YrNo, it.SkNo)
+            Dim skObj As Object = Transactions.FindStock(it.DiNo, it.WhNo, it.YrNo, it.SkNo)
             Dim sk As STRSYS.STOCK = If(skObj Is Nothing, New STRSYS.STOCK(Rec.FileDataType), CType(skObj, STRSYS.STOCK))
             Dim q As OrderLineQtys = QtysOf(it)
             Dim sb As New Text.StringBuilder(c.Text(it))
             sb.Append(ServerText.L(sk.UnitOrder, 8)).Append(ServerText.L(sk.Desc, 40)).Append(ServerText.L(sk.DescShort, 24))
-            sb.Append(Part2.N2(q.OnBackOrder)).Append(Part2.N2(q.Damaged)).Append(Part2.N2(q.Received)).Append(Part2.N2(q.Ordered))
-            sb.Append(Part2.N2(q.ValueReceived)).Append(Part2.N2(it.OrderAmt * it.UnitPrice))
-            sb.Append(Part2.N2(q.BackOrdered)).Append(Part2.N2(q.BackOrderReceived)).Append(Part2.N2(q.Cancelled))
-            sb.Append(Part2.N2(q.Ordered)).Append(Part2.N2(q.OnOrder))
-            sb.Append(ServerText.L(sk.UnitIssue, 8)).Append(Part2.N2(sk.RatioUoo)).Append(Part2.N2(sk.RatioUoi))
+            sb.Append(Transactions.N2(q.OnBackOrder)).Append(Transactions.N2(q.Damaged)).Append(Transactions.N2(q.Received)).Append(Transactions.N2(q.Ordered))
+            sb.Append(Transactions.N2(q.ValueReceived)).Append(Transactions.N2(it.OrderAmt * it.UnitPrice))
+            sb.Append(Transactions.N2(q.BackOrdered)).Append(Transactions.N2(q.BackOrderReceived)).Append(Transactions.N2(q.Cancelled))
+            sb.Append(Transactions.N2(q.Ordered)).Append(Transactions.N2(q.OnOrder))
+            sb.Append(ServerText.L(sk.UnitIssue, 8)).Append(Transactions.N2(sk.RatioUoo)).Append(Transactions.N2(sk.RatioUoi))
             sb.Append(ServerText.L(sk.Status, 2))
-            sb.Append(Part2.N2(Part2.ValueOnHand(sk))).Append(Part2.N2(Part2.OnHand(sk))).Append(Part2.N2(Part2.OnHand(sk) - sk.EncIssues - sk.EncBissues))
-            sb.Append(Part2.N4(sk.AvgUnitPrice)).Append(Part2.N4(sk.ChgUnitPrice))
+            sb.Append(Transactions.N2(Transactions.ValueOnHand(sk))).Append(Transactions.N2(Transactions.OnHand(sk))).Append(Transactions.N2(Transactions.OnHand(sk) - sk.EncIssues - sk.EncBissues))
+            sb.Append(Transactions.N4(sk.AvgUnitPrice)).Append(Transactions.N4(sk.ChgUnitPrice))
             Return sb.ToString()
         End Function
 
         ''' <summary>dist, wh, YYYY, order (15): the order's items with their 298 characters.</summary>
         Private Shared Function GetOrderItemRecords(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = c.Message
-            Dim list As List(Of STRSYS.STORES_ORDR_ITEM) = ItemsOf(Part2.Txt(m, 0, 3), Part2.Txt(m, 3, 2), Part2.Txt(m, 5, 4), Part2.Txt(m, 9, 6))
-            Return c.DoneRecords(list.Select(Function(it) ItemText(c, it)).ToList(), c.Size(Items) + 298, "No items on file for order " & Part2.Txt(m, 9, 6).Trim())
+            Dim list As List(Of STRSYS.STORES_ORDR_ITEM) = ItemsOf(Transactions.Txt(m, 0, 3), Transactions.Txt(m, 3, 2), Transactions.Txt(m, 5, 4), Transactions.Txt(m, 9, 6))
+            Return c.DoneRecords(list.Select(Function(it) ItemText(c, it)).ToList(), c.Size(Items) + 298, "No items on file for order " & Transactions.Txt(m, 9, 6).Trim())
         End Function
 
 #End Region
@@ -224,11 +224,11 @@ Namespace StandIns.Server
         Private Shared Function AddChangeHeader(ByVal c As ServerCall, ByVal adding As Boolean) As List(Of ServerReply)
             Dim t As RecordTable = Orders
             Dim so As STRSYS.STORES_ORDER = CType(c.Parse(t, c.Message), STRSYS.STORES_ORDER)
-            Dim dist As String = Part2.K(so.DiNo, 3), wh As String = Part2.K(so.WhNo, 2), fy As String = Part2.Yr2(so.YrNo)
+            Dim dist As String = Transactions.K(so.DiNo, 3), wh As String = Transactions.K(so.WhNo, 2), fy As String = Transactions.Yr2(so.YrNo)
             so.DiNo = dist : so.WhNo = wh : so.YrNo = fy
             If so.DateStamp = Date.MinValue Then so.DateStamp = Date.Today
             If adding Then
-                Dim why As String = Part2.OutsideWindow(dist, wh, fy, 2, so.DateStamp)
+                Dim why As String = Transactions.OutsideWindow(dist, wh, fy, 2, so.DateStamp)
                 If why IsNot Nothing Then Return c.Refused(why)
                 If ServerText.ToInt(so.No) = 0 Then
                     Do
@@ -237,8 +237,8 @@ Namespace StandIns.Server
                 ElseIf FindOrder(dist, wh, fy, so.No) IsNot Nothing Then
                     Return c.Refused("Order " & so.No & " is already on file")
                 End If
-                so.No = Part2.K(so.No, 6)
-                so.OprIdAdd = Part2.User() : so.DateAdded = Date.Today
+                so.No = Transactions.K(so.No, 6)
+                so.OprIdAdd = Transactions.User() : so.DateAdded = Date.Today
                 so.OrderAmt = 0 : so.OrderRcv = 0 : so.Cost = 0
             Else
                 Dim o As Object = FindOrder(dist, wh, fy, so.No)
@@ -246,7 +246,7 @@ Namespace StandIns.Server
                 Dim old As STRSYS.STORES_ORDER = CType(o, STRSYS.STORES_ORDER)
                 so.No = old.No : so.OprIdAdd = old.OprIdAdd : so.DateAdded = old.DateAdded
             End If
-            so.OprIdChg = Part2.User() : so.DateChged = Date.Today : so.TimeStamp = Part2.NowTime()
+            so.OprIdChg = Transactions.User() : so.DateChged = Date.Today : so.TimeStamp = Transactions.NowTime()
             t.Put(so)
             UpdateHeaderTotals(dist, wh, fy, so.No)
             so = CType(FindOrder(dist, wh, fy, so.No), STRSYS.STORES_ORDER)
@@ -261,7 +261,7 @@ Namespace StandIns.Server
                 Dim so As STRSYS.STORES_ORDER = CType(c.Parse(Orders, m), STRSYS.STORES_ORDER)
                 dist = so.DiNo : wh = so.WhNo : fy = so.YrNo : no = so.No
             Else
-                dist = Part2.Txt(m, 0, 3) : wh = Part2.Txt(m, 3, 2) : fy = Part2.Txt(m, 5, 4) : no = Part2.Txt(m, 9, 6)
+                dist = Transactions.Txt(m, 0, 3) : wh = Transactions.Txt(m, 3, 2) : fy = Transactions.Txt(m, 5, 4) : no = Transactions.Txt(m, 9, 6)
             End If
             Dim o As Object = FindOrder(dist, wh, fy, no)
             If o Is Nothing Then Return c.Refused("Order " & no.Trim() & " not on file")
@@ -287,18 +287,18 @@ Namespace StandIns.Server
         Private Shared Function AddChangeItem(ByVal c As ServerCall, ByVal adding As Boolean) As List(Of ServerReply)
             Dim t As RecordTable = Items
             Dim it As STRSYS.STORES_ORDR_ITEM = CType(c.Parse(t, ServerText.L(c.Message, c.Size(t))), STRSYS.STORES_ORDR_ITEM)
-            Dim dist As String = Part2.K(it.DiNo, 3), wh As String = Part2.K(it.WhNo, 2), fy As String = Part2.Yr2(it.YrNo)
-            it.DiNo = dist : it.WhNo = wh : it.YrNo = fy : it.SoNo = Part2.K(it.SoNo, 6) : it.SkNo = Part2.K(it.SkNo, 6)
+            Dim dist As String = Transactions.K(it.DiNo, 3), wh As String = Transactions.K(it.WhNo, 2), fy As String = Transactions.Yr2(it.YrNo)
+            it.DiNo = dist : it.WhNo = wh : it.YrNo = fy : it.SoNo = Transactions.K(it.SoNo, 6) : it.SkNo = Transactions.K(it.SkNo, 6)
             it.SoNo1 = it.SoNo
             Dim hdr As Object = FindOrder(dist, wh, fy, it.SoNo)
             If hdr Is Nothing Then Return c.Refused("Order " & it.SoNo & " not on file")
             Dim so As STRSYS.STORES_ORDER = CType(hdr, STRSYS.STORES_ORDER)
-            Dim skObj As Object = Part2.FindStock(dist, wh, fy, it.SkNo)
+            Dim skObj As Object = Transactions.FindStock(dist, wh, fy, it.SkNo)
             If skObj Is Nothing Then Return c.Refused("Stock item " & it.SkNo & " not on file for FY " & ServerText.Year4(fy))
             If adding AndAlso it.OrderAmt = 0 Then
                 ' An insta-order line comes with no order quantity: what is received, damaged and back-ordered on it is ordered.
                 Dim rest As String = ServerText.L(c.Message, c.Size(t) + 36).Substring(c.Size(t))
-                it.OrderAmt = Part2.Num(rest, 0, 2) + Part2.Num(rest, 12, 2) + Part2.Num(rest, 24, 2)
+                it.OrderAmt = Transactions.Num(rest, 0, 2) + Transactions.Num(rest, 12, 2) + Transactions.Num(rest, 24, 2)
             End If
             If it.OrderAmt <= 0 Then Return c.Refused("Order quantity must be greater than zero")
             Dim prevQty As Double = 0
@@ -307,27 +307,27 @@ Namespace StandIns.Server
                     Dim last As Integer = ItemsOf(dist, wh, fy, it.SoNo).Select(Function(x) ServerText.ToInt(x.LineNo)).DefaultIfEmpty(0).Max()
                     it.LineNo = ServerText.R0(last + 1, 4)
                 End If
-                it.LineNo = Part2.K(it.LineNo, 4)
+                it.LineNo = Transactions.K(it.LineNo, 4)
                 If FindItem(dist, wh, fy, it.SoNo, it.LineNo) IsNot Nothing Then Return c.Refused("Order line " & it.LineNo & " is already on file")
-                it.OprIdAdd = Part2.User() : it.DateAdded = Date.Today
+                it.OprIdAdd = Transactions.User() : it.DateAdded = Date.Today
             Else
                 Dim o As Object = FindItem(dist, wh, fy, it.SoNo, it.LineNo)
                 If o Is Nothing Then Return c.Refused("Order line " & it.LineNo.Trim() & " not on file")
                 Dim old As STRSYS.STORES_ORDR_ITEM = CType(o, STRSYS.STORES_ORDR_ITEM)
-                If Part2.K(old.SkNo, 6) <> it.SkNo Then Return c.Refused("The stock item of an order line cannot be changed")
+                If Transactions.K(old.SkNo, 6) <> it.SkNo Then Return c.Refused("The stock item of an order line cannot be changed")
                 Dim q As OrderLineQtys = QtysOf(old)
                 If it.OrderAmt < q.Received + q.Cancelled Then Return c.Refused(String.Format("Order quantity cannot be less than the {0:0.00} received and cancelled", q.Received + q.Cancelled))
                 prevQty = old.OrderAmt
                 it.LineNo = old.LineNo : it.OprIdAdd = old.OprIdAdd : it.DateAdded = old.DateAdded
             End If
-            it.OprIdChg = Part2.User() : it.DateChged = Date.Today : it.TimeStamp = Part2.NowTime()
+            it.OprIdChg = Transactions.User() : it.DateChged = Date.Today : it.TimeStamp = Transactions.NowTime()
             t.Put(it)
             Dim sk As STRSYS.STOCK = CType(skObj, STRSYS.STOCK)
             sk.Orders += it.OrderAmt - prevQty
             sk.OnOrder += it.OrderAmt - prevQty
             sk.LastPoNo = so.PoNo : sk.LastVendor = so.VeNo
             sk.LastOrderDate = so.DateStamp : sk.LastOrderPrice = it.UnitPrice
-            Part2.SaveStock(sk)
+            Transactions.SaveStock(sk)
             UpdateHeaderTotals(dist, wh, fy, it.SoNo)
             Return New List(Of ServerReply) From {c.Reply("03", c.Text(it), 1, c.Size(t))}
         End Function
@@ -335,13 +335,13 @@ Namespace StandIns.Server
         ''' <summary>Deletes an order line: what is still on order comes off the stock item's orders.</summary>
         Private Shared Sub RemoveItem(ByVal it As STRSYS.STORES_ORDR_ITEM)
             Dim q As OrderLineQtys = QtysOf(it)
-            Dim skObj As Object = Part2.FindStock(it.DiNo, it.WhNo, it.YrNo, it.SkNo)
+            Dim skObj As Object = Transactions.FindStock(it.DiNo, it.WhNo, it.YrNo, it.SkNo)
             If skObj IsNot Nothing Then
                 Dim sk As STRSYS.STOCK = CType(skObj, STRSYS.STOCK)
                 sk.Orders -= it.OrderAmt
                 sk.OnOrder -= q.OnOrder
                 sk.OnBorder -= q.OnBackOrder
-                Part2.SaveStock(sk)
+                Transactions.SaveStock(sk)
             End If
             Dim rt As RecordTable = Receipts
             For Each r As STRSYS.STORES_RECEIPT In ReceiptsOf(it)
@@ -369,13 +369,13 @@ Namespace StandIns.Server
         Private Shared Function CancelOrderItem(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = c.Message
             If m.Trim().Length = 0 Then m = c.First.Message
-            Dim o As Object = FindItem(Part2.Txt(m, 0, 3), Part2.Txt(m, 3, 2), Part2.Txt(m, 5, 4), Part2.Txt(m, 9, 6), Part2.Txt(m, 15, 4))
+            Dim o As Object = FindItem(Transactions.Txt(m, 0, 3), Transactions.Txt(m, 3, 2), Transactions.Txt(m, 5, 4), Transactions.Txt(m, 9, 6), Transactions.Txt(m, 15, 4))
             If o Is Nothing Then Return c.Refused("Order line not on file")
             Dim it As STRSYS.STORES_ORDR_ITEM = CType(o, STRSYS.STORES_ORDR_ITEM)
-            Dim why As String = Part2.OutsideWindow(it.DiNo, it.WhNo, it.YrNo, 2, Date.Today)
+            Dim why As String = Transactions.OutsideWindow(it.DiNo, it.WhNo, it.YrNo, 2, Date.Today)
             If why IsNot Nothing Then Return c.Refused(why)
-            Dim qty As Double = Part2.Num(m, 25, 2)
-            Dim adjustBO As Boolean = Part2.Txt(m, 49, 1) = "Y"
+            Dim qty As Double = Transactions.Num(m, 25, 2)
+            Dim adjustBO As Boolean = Transactions.Txt(m, 49, 1) = "Y"
             Dim q As OrderLineQtys = QtysOf(it)
             If qty <= 0 Then Return c.Refused("Cancel quantity must be greater than zero")
             If qty > q.OnOrder + 0.000001 Then Return c.Refused(String.Format("Cancel quantity {0:0.00} is more than the {1:0.00} on order", qty, q.OnOrder))
@@ -385,12 +385,12 @@ Namespace StandIns.Server
                 boOff = Math.Min(qty, q.OnBackOrder)
                 If boOff > 0 Then WriteLineRecord(it, KindBOAdjust, -boOff, 0, Date.Today)
             End If
-            Dim skObj As Object = Part2.FindStock(it.DiNo, it.WhNo, it.YrNo, it.SkNo)
+            Dim skObj As Object = Transactions.FindStock(it.DiNo, it.WhNo, it.YrNo, it.SkNo)
             If skObj IsNot Nothing Then
                 Dim sk As STRSYS.STOCK = CType(skObj, STRSYS.STOCK)
                 sk.OnOrder -= qty
                 sk.OnBorder -= boOff
-                Part2.SaveStock(sk)
+                Transactions.SaveStock(sk)
             End If
             UpdateHeaderTotals(it.DiNo, it.WhNo, it.YrNo, it.SoNo)
             Return c.Done()
@@ -402,25 +402,25 @@ Namespace StandIns.Server
         ''' </summary>
         Private Shared Function AdjustBackOrder(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = c.Message
-            Dim o As Object = FindItem(Part2.Txt(m, 0, 3), Part2.Txt(m, 3, 2), Part2.Txt(m, 5, 4), Part2.Txt(m, 9, 6), Part2.Txt(m, 15, 4))
+            Dim o As Object = FindItem(Transactions.Txt(m, 0, 3), Transactions.Txt(m, 3, 2), Transactions.Txt(m, 5, 4), Transactions.Txt(m, 9, 6), Transactions.Txt(m, 15, 4))
             If o Is Nothing Then Return c.Refused("Order line not on file")
             Dim it As STRSYS.STORES_ORDR_ITEM = CType(o, STRSYS.STORES_ORDR_ITEM)
-            Dim qty As Double = Part2.Num(m, 25, 2)
-            Dim d As Date = Part2.DateOr(Part2.Dt(m, 67))
-            Dim why As String = Part2.OutsideWindow(it.DiNo, it.WhNo, it.YrNo, 2, d)
+            Dim qty As Double = Transactions.Num(m, 25, 2)
+            Dim d As Date = Transactions.DateOr(Transactions.Dt(m, 67))
+            Dim why As String = Transactions.OutsideWindow(it.DiNo, it.WhNo, it.YrNo, 2, d)
             If why IsNot Nothing Then Return c.Refused(why)
-            Dim remove As Boolean = Part2.Txt(m, 75, 1) = "D"
+            Dim remove As Boolean = Transactions.Txt(m, 75, 1) = "D"
             Dim q As OrderLineQtys = QtysOf(it)
             If qty <= 0 Then Return c.Refused("Adjustment quantity must be greater than zero")
             If remove AndAlso qty > q.OnBackOrder + 0.000001 Then Return c.Refused(String.Format("Adjustment {0:0.00} exceeds the {1:0.00} on back order", qty, q.OnBackOrder))
             If Not remove AndAlso qty > q.OnOrder - q.OnBackOrder + 0.000001 Then Return c.Refused(String.Format("Adjustment {0:0.00} exceeds the {1:0.00} on order and not back-ordered", qty, q.OnOrder - q.OnBackOrder))
             Dim signed As Double = If(remove, -qty, qty)
             WriteLineRecord(it, KindBOAdjust, signed, 0, d)
-            Dim skObj As Object = Part2.FindStock(it.DiNo, it.WhNo, it.YrNo, it.SkNo)
+            Dim skObj As Object = Transactions.FindStock(it.DiNo, it.WhNo, it.YrNo, it.SkNo)
             If skObj IsNot Nothing Then
                 Dim sk As STRSYS.STOCK = CType(skObj, STRSYS.STOCK)
                 sk.OnBorder += signed
-                Part2.SaveStock(sk)
+                Transactions.SaveStock(sk)
             End If
             Return c.Done()
         End Function

@@ -24,16 +24,16 @@ Namespace StandIns.Server
 
         Public Shared ReadOnly Property PLItems As RecordTable
             Get
-                Part2.EnsureTables()
+                Transactions.EnsureTables()
                 Return Tables.Open("PL_ITEM")
             End Get
         End Property
 
         ''' <summary>The pick-list line of (dist, wh, FY, PL, issue, line), or Nothing.</summary>
         Private Shared Function FindLine(ByVal m As String) As Object
-            Dim pl As String = Part2.Txt(m, 9, 6), iss As String = Part2.Txt(m, 15, 6), line As String = Part2.Txt(m, 21, 4)
+            Dim pl As String = Transactions.Txt(m, 9, 6), iss As String = Transactions.Txt(m, 15, 6), line As String = Transactions.Txt(m, 21, 4)
             If ServerText.ToInt(pl) = 0 OrElse ServerText.ToInt(iss) = 0 OrElse ServerText.ToInt(line) = 0 Then Return Nothing
-            Return PLItems.FindParts(New String() {Part2.Txt(m, 0, 3), Part2.Txt(m, 3, 2), Part2.Txt(m, 5, 4), pl, iss, line})
+            Return PLItems.FindParts(New String() {Transactions.Txt(m, 0, 3), Transactions.Txt(m, 3, 2), Transactions.Txt(m, 5, 4), pl, iss, line})
         End Function
 
         ''' <summary>
@@ -42,10 +42,10 @@ Namespace StandIns.Server
         ''' </summary>
         Private Shared Function GetPLItems(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = ServerText.L(c.Message, 34)
-            Dim dist As String = Part2.Txt(m, 0, 3), wh As String = Part2.Txt(m, 3, 2), fy As String = Part2.Txt(m, 5, 4)
-            Dim pl As String = Part2.Txt(m, 9, 6).Trim(), iss As String = Part2.Txt(m, 15, 6).Trim(), line As String = Part2.Txt(m, 21, 4).Trim()
-            Dim stock As String = Part2.Txt(m, 25, 6).Trim()
-            Dim onLine As Boolean = Part2.Txt(m, 32, 1) = "Y"
+            Dim dist As String = Transactions.Txt(m, 0, 3), wh As String = Transactions.Txt(m, 3, 2), fy As String = Transactions.Txt(m, 5, 4)
+            Dim pl As String = Transactions.Txt(m, 9, 6).Trim(), iss As String = Transactions.Txt(m, 15, 6).Trim(), line As String = Transactions.Txt(m, 21, 4).Trim()
+            Dim stock As String = Transactions.Txt(m, 25, 6).Trim()
+            Dim onLine As Boolean = Transactions.Txt(m, 32, 1) = "Y"
             Dim t As RecordTable = PLItems
             Dim texts As New List(Of String)
             For Each o As Object In t.Where(Function(x) t.Matches(x, New String() {dist, wh, fy, If(ServerText.ToInt(pl) = 0, "", pl), If(ServerText.ToInt(iss) = 0, "", iss), If(onLine AndAlso ServerText.ToInt(line) <> 0, line, "")}))
@@ -53,7 +53,7 @@ Namespace StandIns.Server
                 If ServerText.ToInt(stock) <> 0 AndAlso ServerText.ToInt(p.SkNo) <> ServerText.ToInt(stock) Then Continue For
                 Dim issObj As Object = FastIss.FindIssue(dist, wh, fy, p.IsNo)
                 Dim itObj As Object = FastIss.FindItem(dist, wh, fy, p.IsNo, p.LineNo)
-                Dim skObj As Object = Part2.FindStock(dist, wh, fy, p.SkNo)
+                Dim skObj As Object = Transactions.FindStock(dist, wh, fy, p.SkNo)
                 If issObj Is Nothing OrElse itObj Is Nothing OrElse skObj Is Nothing Then Continue For
                 texts.Add(c.Text(p) & c.Text(issObj) & c.Text(itObj) & c.Text(skObj))
             Next
@@ -72,7 +72,7 @@ Namespace StandIns.Server
             Dim o As Object = FindLine(m)
             If o Is Nothing Then Return c.Refused("Pick-list item not on file")
             Dim p As STRSYS.PL_ITEM = CType(o, STRSYS.PL_ITEM)
-            Dim fill As Double = Part2.Num(m, 31, 2), canc As Double = Part2.Num(m, 43, 2), biss As Double = Part2.Num(m, 55, 2)
+            Dim fill As Double = Transactions.Num(m, 31, 2), canc As Double = Transactions.Num(m, 43, 2), biss As Double = Transactions.Num(m, 55, 2)
             If fill < 0 OrElse canc < 0 OrElse biss < 0 Then Return c.Refused("Amounts cannot be negative")
             If fill + canc > p.Qty + 0.000001 Then Return c.Refused(String.Format("Filled and cancelled {0:0.00} are more than the {1:0.00} on the pick list", fill + canc, p.Qty))
             If biss > canc + 0.000001 Then Return c.Refused("The back-issue amount is part of the cancelled amount and cannot be more than it")
@@ -90,7 +90,7 @@ Namespace StandIns.Server
             If moreBiss > 0 Then
                 If moreBiss > FastIss.NetIssued(it) + 0.000001 Then Return c.Refused("Back-issue amount is more than the quantity issued")
                 it.OrderAmt -= moreBiss
-                it.OprIdChg = Part2.User() : it.DateChged = Date.Today : it.TimeStamp = Part2.NowTime()
+                it.OprIdChg = Transactions.User() : it.DateChged = Date.Today : it.TimeStamp = Transactions.NowTime()
                 FastIss.Items.Change(it)
                 Dim bt As RecordTable = FastIss.BackIssues
                 Dim bo As Object = FastIss.FindBackIssue(it)
@@ -102,21 +102,21 @@ Namespace StandIns.Server
                 Else
                     b = CType(bo, STRSYS.BACK_ISSUE)
                 End If
-                b.PlNo = p.No : b.OrderAmt += moreBiss : b.DateStamp = Date.Today : b.DateChged = Date.Today : b.TimeStamp = Part2.NowTime()
+                b.PlNo = p.No : b.OrderAmt += moreBiss : b.DateStamp = Date.Today : b.DateChged = Date.Today : b.TimeStamp = Transactions.NowTime()
                 bt.Put(b)
                 Dim skObj As Object = FastIss.StockOf(it)
                 If skObj IsNot Nothing Then
                     Dim sk As STRSYS.STOCK = CType(skObj, STRSYS.STOCK)
                     sk.Issued -= moreBiss
                     sk.EncBissues += moreBiss
-                    Part2.SaveStock(sk)
+                    Transactions.SaveStock(sk)
                 End If
             End If
             p.FillAmt = fill : p.CancAmt = canc : p.BissAmt = biss
             p.Cost = Math.Round(fill * it.UnitPrice, 2)
-            p.DsMsg = Part2.Txt(m, 67, 30).TrimEnd()
-            If fill > 0 Then p.DateFilled = Date.Today : p.TimeFilled = Part2.NowTime()
-            p.TimeStamp = Part2.NowTime()
+            p.DsMsg = Transactions.Txt(m, 67, 30).TrimEnd()
+            If fill > 0 Then p.DateFilled = Date.Today : p.TimeFilled = Transactions.NowTime()
+            p.TimeStamp = Transactions.NowTime()
             PLItems.Change(p)
             Return New List(Of ServerReply) From {c.Reply("03", c.Text(p), 1, c.Size(PLItems))}
         End Function
@@ -149,47 +149,47 @@ Namespace StandIns.Server
         ''' becomes a line of pick list pl (filled at once with fill now). Returns the lines made.
         ''' </summary>
         Public Shared Function GeneratePickList(ByVal m As String, ByVal pl As String) As Integer
-            Part2.EnsureTables()
+            Transactions.EnsureTables()
             m = ServerText.L(m, 248)
-            Dim dist As String = Part2.Txt(m, 0, 3), wh As String = Part2.Txt(m, 3, 2), fy As String = Part2.Txt(m, 5, 4)
-            pl = Part2.K(pl, 6)
-            Dim fromD As Date = Part2.Dt(m, 17), toD As Date = Part2.Dt(m, 25)
-            Dim isFrom As String = Part2.Txt(m, 33, 6).Trim(), isTo As String = Part2.Txt(m, 39, 6).Trim()
-            Dim classFlag As String = Part2.Txt(m, 85, 1), siteFlag As String = Part2.Txt(m, 166, 1)
+            Dim dist As String = Transactions.Txt(m, 0, 3), wh As String = Transactions.Txt(m, 3, 2), fy As String = Transactions.Txt(m, 5, 4)
+            pl = Transactions.K(pl, 6)
+            Dim fromD As Date = Transactions.Dt(m, 17), toD As Date = Transactions.Dt(m, 25)
+            Dim isFrom As String = Transactions.Txt(m, 33, 6).Trim(), isTo As String = Transactions.Txt(m, 39, 6).Trim()
+            Dim classFlag As String = Transactions.Txt(m, 85, 1), siteFlag As String = Transactions.Txt(m, 166, 1)
             Dim classes As New List(Of String), stocks As New List(Of String), sites As New List(Of String)
             For i As Integer = 0 To 9
-                Dim sc As String = Part2.Txt(m, 86 + i * 2, 2).Trim()
-                If sc.Length > 0 Then classes.Add(Part2.K(sc, 2))
-                Dim sk As String = Part2.Txt(m, 106 + i * 6, 6).Trim()
-                If sk.Length > 0 AndAlso ServerText.ToInt(sk) <> 0 Then stocks.Add(Part2.K(sk, 6))
-                Dim si As String = Part2.Txt(m, 167 + i * 4, 4).Trim()
-                If si.Length > 0 AndAlso ServerText.ToInt(si) <> 0 Then sites.Add(Part2.K(si, 4))
+                Dim sc As String = Transactions.Txt(m, 86 + i * 2, 2).Trim()
+                If sc.Length > 0 Then classes.Add(Transactions.K(sc, 2))
+                Dim sk As String = Transactions.Txt(m, 106 + i * 6, 6).Trim()
+                If sk.Length > 0 AndAlso ServerText.ToInt(sk) <> 0 Then stocks.Add(Transactions.K(sk, 6))
+                Dim si As String = Transactions.Txt(m, 167 + i * 4, 4).Trim()
+                If si.Length > 0 AndAlso ServerText.ToInt(si) <> 0 Then sites.Add(Transactions.K(si, 4))
             Next
-            Dim fillNow As Boolean = Part2.Txt(m, 246, 1) = "Y"
+            Dim fillNow As Boolean = Transactions.Txt(m, 246, 1) = "Y"
             Dim it As RecordTable = FastIss.Items
             Dim made As Integer = 0
             For Each o As Object In it.Where(Function(x) it.Matches(x, New String() {dist, wh, fy, "", ""})).ToList()
                 Dim item As STRSYS.ISSUE_ITEM = CType(o, STRSYS.ISSUE_ITEM)
                 If ServerText.ToInt(item.PlNo) <> 0 OrElse FastIss.NetIssued(item) <= 0 Then Continue For
-                If Not FastCm.InRange(Part2.K(item.IsNo, 6), If(isFrom.Length > 0, Part2.K(isFrom, 6), ""), If(isTo.Length > 0, Part2.K(isTo, 6), "")) Then Continue For
-                If stocks.Count > 0 AndAlso Not stocks.Contains(Part2.K(item.SkNo, 6)) Then Continue For
-                If sites.Count > 0 AndAlso sites.Contains(Part2.K(item.SiteNo, 4)) = (siteFlag = "E") Then Continue For
+                If Not FastCm.InRange(Transactions.K(item.IsNo, 6), If(isFrom.Length > 0, Transactions.K(isFrom, 6), ""), If(isTo.Length > 0, Transactions.K(isTo, 6), "")) Then Continue For
+                If stocks.Count > 0 AndAlso Not stocks.Contains(Transactions.K(item.SkNo, 6)) Then Continue For
+                If sites.Count > 0 AndAlso sites.Contains(Transactions.K(item.SiteNo, 4)) = (siteFlag = "E") Then Continue For
                 Dim issObj As Object = FastIss.FindIssue(dist, wh, fy, item.IsNo)
                 Dim skObj As Object = FastIss.StockOf(item)
                 If issObj Is Nothing OrElse skObj Is Nothing Then Continue For
                 Dim iss As STRSYS.ISSUE = CType(issObj, STRSYS.ISSUE)
                 If fromD.Year > 1900 AndAlso iss.DateStamp < fromD Then Continue For
                 If toD.Year > 1900 AndAlso iss.DateStamp > toD Then Continue For
-                If classes.Count > 0 AndAlso classes.Contains(Part2.K(CType(skObj, STRSYS.STOCK).ScNo, 2)) = (classFlag = "E") Then Continue For
+                If classes.Count > 0 AndAlso classes.Contains(Transactions.K(CType(skObj, STRSYS.STOCK).ScNo, 2)) = (classFlag = "E") Then Continue For
                 Dim p As New STRSYS.PL_ITEM(Rec.FileDataType)
-                p.DiNo = Part2.K(dist, 3) : p.WhNo = Part2.K(wh, 2) : p.YrNo = Part2.Yr2(fy) : p.No = pl
-                p.IsNo = Part2.K(item.IsNo, 6) : p.LineNo = Part2.K(item.LineNo, 4) : p.SkNo = Part2.K(item.SkNo, 6)
-                p.SiteNo = Part2.K(item.SiteNo, 4) : p.Acctclass = item.Acctclass
+                p.DiNo = Transactions.K(dist, 3) : p.WhNo = Transactions.K(wh, 2) : p.YrNo = Transactions.Yr2(fy) : p.No = pl
+                p.IsNo = Transactions.K(item.IsNo, 6) : p.LineNo = Transactions.K(item.LineNo, 4) : p.SkNo = Transactions.K(item.SkNo, 6)
+                p.SiteNo = Transactions.K(item.SiteNo, 4) : p.Acctclass = item.Acctclass
                 p.Qty = FastIss.NetIssued(item)
                 If fillNow Then
-                    p.FillAmt = p.Qty : p.Cost = Math.Round(p.Qty * item.UnitPrice, 2) : p.DateFilled = Date.Today : p.TimeFilled = Part2.NowTime()
+                    p.FillAmt = p.Qty : p.Cost = Math.Round(p.Qty * item.UnitPrice, 2) : p.DateFilled = Date.Today : p.TimeFilled = Transactions.NowTime()
                 End If
-                p.DateAdded = Date.Today : p.TimeStamp = Part2.NowTime()
+                p.DateAdded = Date.Today : p.TimeStamp = Transactions.NowTime()
                 If Not PLItems.Add(p) Then Continue For
                 item.PlNo = pl
                 it.Change(item)
@@ -204,13 +204,13 @@ Namespace StandIns.Server
         ''' its quantity. Returns the lines filled.
         ''' </summary>
         Public Shared Function AutofillPickList(ByVal m As String) As Integer
-            Part2.EnsureTables()
+            Transactions.EnsureTables()
             m = ServerText.L(m, 208)
-            Dim dist As String = Part2.Txt(m, 0, 3), wh As String = Part2.Txt(m, 3, 2), fy As String = Part2.Txt(m, 5, 4)
+            Dim dist As String = Transactions.Txt(m, 0, 3), wh As String = Transactions.Txt(m, 3, 2), fy As String = Transactions.Txt(m, 5, 4)
             Dim t As RecordTable = PLItems
             Dim filled As Integer = 0
             For i As Integer = 0 To 27
-                Dim pl As String = Part2.Txt(m, 9 + i * 6, 6).Trim()
+                Dim pl As String = Transactions.Txt(m, 9 + i * 6, 6).Trim()
                 If ServerText.ToInt(pl) = 0 Then Continue For
                 For Each o As Object In t.Where(Function(x) t.Matches(x, New String() {dist, wh, fy, pl, "", ""})).ToList()
                     Dim p As STRSYS.PL_ITEM = CType(o, STRSYS.PL_ITEM)
@@ -219,7 +219,7 @@ Namespace StandIns.Server
                     If left <= 0 Then Continue For
                     Dim itObj As Object = FastIss.FindItem(p.DiNo, p.WhNo, p.YrNo, p.IsNo, p.LineNo)
                     Dim price As Double = If(itObj Is Nothing, 0, CType(itObj, STRSYS.ISSUE_ITEM).UnitPrice)
-                    p.FillAmt = left : p.Cost = Math.Round(left * price, 2) : p.DateFilled = Date.Today : p.TimeFilled = Part2.NowTime() : p.TimeStamp = Part2.NowTime()
+                    p.FillAmt = left : p.Cost = Math.Round(left * price, 2) : p.DateFilled = Date.Today : p.TimeFilled = Transactions.NowTime() : p.TimeStamp = Transactions.NowTime()
                     t.Change(p)
                     filled += 1
                 Next
@@ -232,16 +232,16 @@ Namespace StandIns.Server
         ''' <summary>dist, wh, YYYY, PL (15): 03 when the pick-list number is on file, 04 when it is free.</summary>
         Private Shared Function DuplicateCheck(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = ServerText.L(c.Message, 15)
-            Dim pl As String = Part2.Txt(m, 9, 6)
+            Dim pl As String = Transactions.Txt(m, 9, 6)
             If ServerText.ToInt(pl) = 0 Then Return c.Refused("No pick-list number")
             Dim t As RecordTable = PLItems
-            Dim onFile As Boolean = t.Records.Any(Function(x) t.Matches(x, New String() {Part2.Txt(m, 0, 3), Part2.Txt(m, 3, 2), Part2.Txt(m, 5, 4), pl, "", ""}))
+            Dim onFile As Boolean = t.Records.Any(Function(x) t.Matches(x, New String() {Transactions.Txt(m, 0, 3), Transactions.Txt(m, 3, 2), Transactions.Txt(m, 5, 4), pl, "", ""}))
             If Not onFile Then
                 Dim it As RecordTable = FastIss.Items
-                onFile = it.Records.Any(Function(x) it.Matches(x, New String() {Part2.Txt(m, 0, 3), Part2.Txt(m, 3, 2), Part2.Txt(m, 5, 4), "", ""}) AndAlso ServerText.ToInt(CType(x, STRSYS.ISSUE_ITEM).PlNo) = ServerText.ToInt(pl))
+                onFile = it.Records.Any(Function(x) it.Matches(x, New String() {Transactions.Txt(m, 0, 3), Transactions.Txt(m, 3, 2), Transactions.Txt(m, 5, 4), "", ""}) AndAlso ServerText.ToInt(CType(x, STRSYS.ISSUE_ITEM).PlNo) = ServerText.ToInt(pl))
             End If
-            If onFile Then Return c.Done("Pick list " & Part2.K(pl, 6) & " is already on file")
-            Return c.Refused("Pick list " & Part2.K(pl, 6) & " is not on file")
+            If onFile Then Return c.Done("Pick list " & Transactions.K(pl, 6) & " is already on file")
+            Return c.Refused("Pick list " & Transactions.K(pl, 6) & " is not on file")
         End Function
 
     End Class

@@ -31,11 +31,11 @@ Namespace StandIns.Server
 
         ''' <summary>The order line of a key (dist, wh, YYYY, order, line at 0); Nothing when not on file.</summary>
         Private Shared Function LineOf(ByVal m As String) As Object
-            Return FastOrd.FindItem(Part2.Txt(m, 0, 3), Part2.Txt(m, 3, 2), Part2.Txt(m, 5, 4), Part2.Txt(m, 9, 6), Part2.Txt(m, 15, 4))
+            Return FastOrd.FindItem(Transactions.Txt(m, 0, 3), Transactions.Txt(m, 3, 2), Transactions.Txt(m, 5, 4), Transactions.Txt(m, 9, 6), Transactions.Txt(m, 15, 4))
         End Function
 
         Private Shared Function StockOfKey(ByVal m As String) As Object
-            Return Part2.FindStock(Part2.Txt(m, 0, 3), Part2.Txt(m, 3, 2), Part2.Txt(m, 5, 4), Part2.Txt(m, 19, 6))
+            Return Transactions.FindStock(Transactions.Txt(m, 0, 3), Transactions.Txt(m, 3, 2), Transactions.Txt(m, 5, 4), Transactions.Txt(m, 19, 6))
         End Function
 
 #Region "Get"
@@ -51,11 +51,11 @@ Namespace StandIns.Server
         ''' <summary>One receipt as ReceiptDetailsInfo (165).</summary>
         Private Shared Function DetailText(ByVal it As STRSYS.STORES_ORDR_ITEM, ByVal r As STRSYS.STORES_RECEIPT, ByVal sk As STRSYS.STOCK) As String
             Dim sb As New Text.StringBuilder
-            sb.Append(Part2.K(it.DiNo, 3)).Append(Part2.K(it.WhNo, 2)).Append(ServerText.Year4(Part2.Yr2(it.YrNo))).Append(Part2.K(it.SoNo, 6)).Append(Part2.K(it.LineNo, 4)).Append(Part2.K(it.SkNo, 6))
+            sb.Append(Transactions.K(it.DiNo, 3)).Append(Transactions.K(it.WhNo, 2)).Append(ServerText.Year4(Transactions.Yr2(it.YrNo))).Append(Transactions.K(it.SoNo, 6)).Append(Transactions.K(it.LineNo, 4)).Append(Transactions.K(it.SkNo, 6))
             Dim k As String = FastOrd.Kind(r)
-            sb.Append(Part2.N2(If(k = FastOrd.KindBackOrder, r.ReceiptAmt, 0)))
-            sb.Append(Part2.N2(If(k = FastOrd.KindBackOrder, 0, r.ReceiptAmt)))
-            sb.Append(Part2.N2(r.Value)).Append(Part2.N2(sk.RatioUoo)).Append(Part2.N2(sk.RatioUoi))
+            sb.Append(Transactions.N2(If(k = FastOrd.KindBackOrder, r.ReceiptAmt, 0)))
+            sb.Append(Transactions.N2(If(k = FastOrd.KindBackOrder, 0, r.ReceiptAmt)))
+            sb.Append(Transactions.N2(r.Value)).Append(Transactions.N2(sk.RatioUoo)).Append(Transactions.N2(sk.RatioUoi))
             sb.Append(ServerText.L(DetailFlag(k), 2)).Append(Space(30))
             sb.Append(ServerText.D8(r.DateStamp)).Append(ServerText.D8(r.DateAdded)).Append(ServerText.D8(r.DateChged))
             sb.Append(ServerText.L(r.OprIdAdd, 8)).Append(ServerText.L(r.OprIdChg, 8)).Append(ServerText.R0(r.TimeStamp, 8))
@@ -76,7 +76,7 @@ Namespace StandIns.Server
             Dim o As Object = LineOf(c.Message)
             If o Is Nothing Then Return c.Refused("Order line not on file")
             Dim it As STRSYS.STORES_ORDR_ITEM = CType(o, STRSYS.STORES_ORDR_ITEM)
-            Dim skObj As Object = Part2.FindStock(it.DiNo, it.WhNo, it.YrNo, it.SkNo)
+            Dim skObj As Object = Transactions.FindStock(it.DiNo, it.WhNo, it.YrNo, it.SkNo)
             Dim sk As STRSYS.STOCK = If(skObj Is Nothing, New STRSYS.STOCK(Rec.FileDataType), CType(skObj, STRSYS.STOCK))
             Dim list As List(Of STRSYS.STORES_RECEIPT) = FastOrd.ReceiptsOf(it).Where(Function(r) "RDB".Contains(FastOrd.Kind(r))).ToList()
             Return c.DoneRecords(list.Select(Function(r) DetailText(it, r, sk)).ToList(), 165, "No receipts on file")
@@ -94,12 +94,12 @@ Namespace StandIns.Server
         ''' </summary>
         Public Shared Function Amounts(ByVal m As String) As String
             m = ServerText.L(m, 115)
-            Dim qtyOrd As Double = Part2.Num(m, 25, 2), qtyRcv As Double = Part2.Num(m, 37, 2), price As Double = Part2.Num(m, 49, 4)
-            Dim handling As Double = Part2.Num(m, 61, 2), tax As Double = Part2.Num(m, 73, 2)
-            Dim uoo As Double = Part2.Num(m, 85, 2), uoi As Double = Part2.Num(m, 97, 2)
-            Dim calcTax As Boolean = Part2.Txt(m, 109, 1) = "Y", calcBO As Boolean = Part2.Txt(m, 110, 1) = "Y", calcSum As Boolean = Part2.Txt(m, 111, 1) = "Y"
-            Dim calcHnd As Boolean = Part2.Txt(m, 112, 1) = "Y", useTax As Boolean = Part2.Txt(m, 113, 1) = "Y", useHnd As Boolean = Part2.Txt(m, 114, 1) = "Y"
-            Dim so As Object = FastOrd.FindOrder(Part2.Txt(m, 0, 3), Part2.Txt(m, 3, 2), Part2.Txt(m, 5, 4), Part2.Txt(m, 9, 6))
+            Dim qtyOrd As Double = Transactions.Num(m, 25, 2), qtyRcv As Double = Transactions.Num(m, 37, 2), price As Double = Transactions.Num(m, 49, 4)
+            Dim handling As Double = Transactions.Num(m, 61, 2), tax As Double = Transactions.Num(m, 73, 2)
+            Dim uoo As Double = Transactions.Num(m, 85, 2), uoi As Double = Transactions.Num(m, 97, 2)
+            Dim calcTax As Boolean = Transactions.Txt(m, 109, 1) = "Y", calcBO As Boolean = Transactions.Txt(m, 110, 1) = "Y", calcSum As Boolean = Transactions.Txt(m, 111, 1) = "Y"
+            Dim calcHnd As Boolean = Transactions.Txt(m, 112, 1) = "Y", useTax As Boolean = Transactions.Txt(m, 113, 1) = "Y", useHnd As Boolean = Transactions.Txt(m, 114, 1) = "Y"
+            Dim so As Object = FastOrd.FindOrder(Transactions.Txt(m, 0, 3), Transactions.Txt(m, 3, 2), Transactions.Txt(m, 5, 4), Transactions.Txt(m, 9, 6))
             Dim lineObj As Object = LineOf(m)
             Dim ext As Double = Math.Round(qtyRcv * price, 2)
             Dim cTax As Double = tax, cHnd As Double = handling
@@ -122,14 +122,14 @@ Namespace StandIns.Server
                     bo = Math.Max(0, qtyOrd - qtyRcv)
                 End If
             End If
-            Dim toIssue As Double = Math.Round(qtyRcv * Part2.IssueUnits(uoo, uoi), 2)
-            Return Part2.N2(ext) & Part2.N2(net) & Part2.N2(cTax) & Part2.N2(cHnd) & Part2.N2(bo) & Part2.N2(toIssue) &
+            Dim toIssue As Double = Math.Round(qtyRcv * Transactions.IssueUnits(uoo, uoi), 2)
+            Return Transactions.N2(ext) & Transactions.N2(net) & Transactions.N2(cTax) & Transactions.N2(cHnd) & Transactions.N2(bo) & Transactions.N2(toIssue) &
                    ServerText.YN(calcTax) & ServerText.YN(calcBO) & ServerText.YN(calcSum) & ServerText.YN(calcHnd)
         End Function
 
         ''' <summary>The 84 characters of ReceiptQtysInfo of an order line: ordered, on order, back-ordered, BO received, received, damaged, cancelled.</summary>
         Private Shared Function QtysText(ByVal q As OrderLineQtys) As String
-            Return Part2.N2(q.Ordered) & Part2.N2(q.OnOrder) & Part2.N2(q.OnBackOrder) & Part2.N2(q.BackOrderReceived) & Part2.N2(q.Received) & Part2.N2(q.Damaged) & Part2.N2(q.Cancelled)
+            Return Transactions.N2(q.Ordered) & Transactions.N2(q.OnOrder) & Transactions.N2(q.OnBackOrder) & Transactions.N2(q.BackOrderReceived) & Transactions.N2(q.Received) & Transactions.N2(q.Damaged) & Transactions.N2(q.Cancelled)
         End Function
 
         ''' <summary>dist, wh, YYYY, order, line, stock (25): ReceiptQtysInfo (84).</summary>
@@ -144,16 +144,16 @@ Namespace StandIns.Server
             Dim total As Double = Math.Round(value + net, 2)
             Dim newQoh As Double = qoh + toIssue
             Dim aup As Double = If(newQoh > 0, Math.Round(total / newQoh, 4), sk.AvgUnitPrice)
-            Dim cup As Double = If(If(sk.CalcCup, "").Trim() = "N", sk.ChgUnitPrice, Part2.CupOf(sk, aup))
-            Return Part2.N2(total) & Part2.N4(aup) & Part2.N4(cup) & Part2.N2(newQoh)
+            Dim cup As Double = If(If(sk.CalcCup, "").Trim() = "N", sk.ChgUnitPrice, Transactions.CupOf(sk, aup))
+            Return Transactions.N2(total) & Transactions.N4(aup) & Transactions.N4(cup) & Transactions.N2(newQoh)
         End Function
 
         ''' <summary>dist, wh, YYYY, stock, qty on hand, qty received to issue, value on hand, net value received (63): 48.</summary>
         Private Shared Function GetNewValueAUPCUP(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = ServerText.L(c.Message, 63)
-            Dim skObj As Object = Part2.FindStock(Part2.Txt(m, 0, 3), Part2.Txt(m, 3, 2), Part2.Txt(m, 5, 4), Part2.Txt(m, 9, 6))
-            If skObj Is Nothing Then Return c.Refused("Stock item " & Part2.Txt(m, 9, 6) & " not on file")
-            Return c.Done(NewValue(CType(skObj, STRSYS.STOCK), Part2.Num(m, 15, 2), Part2.Num(m, 27, 2), Part2.Num(m, 39, 2), Part2.Num(m, 51, 2)))
+            Dim skObj As Object = Transactions.FindStock(Transactions.Txt(m, 0, 3), Transactions.Txt(m, 3, 2), Transactions.Txt(m, 5, 4), Transactions.Txt(m, 9, 6))
+            If skObj Is Nothing Then Return c.Refused("Stock item " & Transactions.Txt(m, 9, 6) & " not on file")
+            Return c.Done(NewValue(CType(skObj, STRSYS.STOCK), Transactions.Num(m, 15, 2), Transactions.Num(m, 27, 2), Transactions.Num(m, 39, 2), Transactions.Num(m, 51, 2)))
         End Function
 
         ''' <summary>
@@ -167,18 +167,18 @@ Namespace StandIns.Server
                 Dim m As String = If(p.Message, "")
                 For start As Integer = 0 To m.Length - 166 Step 166
                     Dim s As String = m.Substring(start, 166)
-                    Dim calcAmounts As Boolean = Part2.Txt(s, 115, 1) <> "N", calcQtys As Boolean = Part2.Txt(s, 116, 1) <> "N", calcValue As Boolean = Part2.Txt(s, 117, 1) <> "N"
-                    Dim amt As String = If(calcAmounts, Amounts(s.Substring(0, 109) & s.Substring(109, 6)), Part2.N2(0) & Part2.N2(0) & Part2.N2(0) & Part2.N2(0) & Part2.N2(0) & Part2.N2(0) & "NNNN")
+                    Dim calcAmounts As Boolean = Transactions.Txt(s, 115, 1) <> "N", calcQtys As Boolean = Transactions.Txt(s, 116, 1) <> "N", calcValue As Boolean = Transactions.Txt(s, 117, 1) <> "N"
+                    Dim amt As String = If(calcAmounts, Amounts(s.Substring(0, 109) & s.Substring(109, 6)), Transactions.N2(0) & Transactions.N2(0) & Transactions.N2(0) & Transactions.N2(0) & Transactions.N2(0) & Transactions.N2(0) & "NNNN")
                     Dim lineObj As Object = LineOf(s)
-                    Dim qty As String = If(calcQtys AndAlso lineObj IsNot Nothing, QtysText(FastOrd.QtysOf(CType(lineObj, STRSYS.STORES_ORDR_ITEM))), String.Concat(Enumerable.Repeat(Part2.N2(0), 7)))
+                    Dim qty As String = If(calcQtys AndAlso lineObj IsNot Nothing, QtysText(FastOrd.QtysOf(CType(lineObj, STRSYS.STORES_ORDR_ITEM))), String.Concat(Enumerable.Repeat(Transactions.N2(0), 7)))
                     Dim skObj As Object = StockOfKey(s)
                     Dim nv As String
                     If calcValue AndAlso skObj IsNot Nothing Then
-                        Dim toIssue As Double = Part2.Num(s, 130, 2), net As Double = Part2.Num(s, 154, 2)
-                        If calcAmounts Then toIssue = Part2.Num(amt, 60, 2) : net = Part2.Num(amt, 12, 2)
-                        nv = NewValue(CType(skObj, STRSYS.STOCK), Part2.Num(s, 118, 2), toIssue, Part2.Num(s, 142, 2), net)
+                        Dim toIssue As Double = Transactions.Num(s, 130, 2), net As Double = Transactions.Num(s, 154, 2)
+                        If calcAmounts Then toIssue = Transactions.Num(amt, 60, 2) : net = Transactions.Num(amt, 12, 2)
+                        nv = NewValue(CType(skObj, STRSYS.STOCK), Transactions.Num(s, 118, 2), toIssue, Transactions.Num(s, 142, 2), net)
                     Else
-                        nv = Part2.N2(0) & Part2.N4(0) & Part2.N4(0) & Part2.N2(0)
+                        nv = Transactions.N2(0) & Transactions.N4(0) & Transactions.N4(0) & Transactions.N2(0)
                     End If
                     texts.Add(s.Substring(0, 25) & amt & qty & nv)
                 Next
@@ -200,17 +200,17 @@ Namespace StandIns.Server
         Public Shared Function ReceiveLine(ByVal m As String, ByRef result As String) As String
             m = ServerText.L(m, 197)
             Dim o As Object = LineOf(m)
-            If o Is Nothing Then Return "Order line " & Part2.Txt(m, 9, 6).Trim() & "/" & Part2.Txt(m, 15, 4).Trim() & " not on file"
+            If o Is Nothing Then Return "Order line " & Transactions.Txt(m, 9, 6).Trim() & "/" & Transactions.Txt(m, 15, 4).Trim() & " not on file"
             Dim it As STRSYS.STORES_ORDR_ITEM = CType(o, STRSYS.STORES_ORDR_ITEM)
-            Dim skObj As Object = Part2.FindStock(it.DiNo, it.WhNo, it.YrNo, it.SkNo)
+            Dim skObj As Object = Transactions.FindStock(it.DiNo, it.WhNo, it.YrNo, it.SkNo)
             If skObj Is Nothing Then Return "Stock item " & it.SkNo & " not on file"
             Dim sk As STRSYS.STOCK = CType(skObj, STRSYS.STOCK)
-            Dim qtyRcv As Double = Part2.Num(m, 25, 2), qtyDmg As Double = Part2.Num(m, 37, 2), qtyBO As Double = Part2.Num(m, 49, 2)
-            Dim price As Double = Part2.Num(m, 61, 4), handling As Double = Part2.Num(m, 73, 2), tax As Double = Part2.Num(m, 85, 2)
-            Dim uoo As Double = Part2.Num(m, 97, 2), uoi As Double = Part2.Num(m, 109, 2)
-            Dim d As Date = Part2.DateOr(Part2.Dt(m, 121))
-            Dim cupSent As Double = Part2.Num(m, 141, 4)
-            Dim why As String = Part2.OutsideWindow(it.DiNo, it.WhNo, it.YrNo, 7, d)
+            Dim qtyRcv As Double = Transactions.Num(m, 25, 2), qtyDmg As Double = Transactions.Num(m, 37, 2), qtyBO As Double = Transactions.Num(m, 49, 2)
+            Dim price As Double = Transactions.Num(m, 61, 4), handling As Double = Transactions.Num(m, 73, 2), tax As Double = Transactions.Num(m, 85, 2)
+            Dim uoo As Double = Transactions.Num(m, 97, 2), uoi As Double = Transactions.Num(m, 109, 2)
+            Dim d As Date = Transactions.DateOr(Transactions.Dt(m, 121))
+            Dim cupSent As Double = Transactions.Num(m, 141, 4)
+            Dim why As String = Transactions.OutsideWindow(it.DiNo, it.WhNo, it.YrNo, 7, d)
             If why IsNot Nothing Then Return why
             If qtyRcv < 0 OrElse qtyDmg < 0 OrElse qtyBO < 0 Then Return "Quantities cannot be negative"
             If qtyRcv = 0 AndAlso qtyDmg = 0 AndAlso qtyBO = 0 Then Return "Nothing to receive"
@@ -218,9 +218,9 @@ Namespace StandIns.Server
             If qtyRcv > q.OnOrder + 0.000001 Then Return String.Format("Quantity received {0:0.00} is more than the {1:0.00} on order", qtyRcv, q.OnOrder)
 
             Dim net As Double = Math.Round(qtyRcv * price + handling + tax, 2)
-            Dim toIssue As Double = Math.Round(qtyRcv * Part2.IssueUnits(uoo, uoi), 2)
+            Dim toIssue As Double = Math.Round(qtyRcv * Transactions.IssueUnits(uoo, uoi), 2)
             If qtyRcv > 0 Then
-                Dim qoh As Double = Part2.OnHand(sk), value As Double = Part2.ValueOnHand(sk)
+                Dim qoh As Double = Transactions.OnHand(sk), value As Double = Transactions.ValueOnHand(sk)
                 Dim newQoh As Double = qoh + toIssue
                 If newQoh > 0 Then sk.AvgUnitPrice = Math.Round((value + net) / newQoh, 4)
                 If cupSent > 0 Then sk.ChgUnitPrice = cupSent
@@ -237,11 +237,11 @@ Namespace StandIns.Server
                 FastOrd.WriteLineRecord(it, FastOrd.KindBackOrder, qtyBO, 0, d)
                 sk.OnBorder += qtyBO
             End If
-            Part2.SaveStock(sk)
+            Transactions.SaveStock(sk)
             FastOrd.UpdateHeaderTotals(it.DiNo, it.WhNo, it.YrNo, it.SoNo)
             Dim so As STRSYS.STORES_ORDER = CType(FastOrd.FindOrder(it.DiNo, it.WhNo, it.YrNo, it.SoNo), STRSYS.STORES_ORDER)
             Dim pending As Double = PendingBackIssues(sk)
-            result = Part2.N2(so.OrderRcv) & Part2.N2(pending) & Part2.N2(0)
+            result = Transactions.N2(so.OrderRcv) & Transactions.N2(pending) & Transactions.N2(0)
             Return Nothing
         End Function
 
@@ -252,7 +252,7 @@ Namespace StandIns.Server
             For Each o As Object In bt.Where(Function(x) bt.Matches(x, New String() {sk.WhNo, sk.YrNo, "", ""}))
                 Dim b As STRSYS.BACK_ISSUE = CType(o, STRSYS.BACK_ISSUE)
                 Dim itObj As Object = FastIss.FindItem(sk.DiNo, b.WhNo, b.YrNo, b.IsNo, b.LineNo)
-                If itObj Is Nothing OrElse Part2.K(CType(itObj, STRSYS.ISSUE_ITEM).SkNo, 6) <> Part2.K(sk.SkNo, 6) Then Continue For
+                If itObj Is Nothing OrElse Transactions.K(CType(itObj, STRSYS.ISSUE_ITEM).SkNo, 6) <> Transactions.K(sk.SkNo, 6) Then Continue For
                 total += Math.Max(0, b.OrderAmt - b.OrderRcv - b.CancelAmt)
             Next
             Return total
@@ -289,10 +289,10 @@ Namespace StandIns.Server
             Dim o As Object = LineOf(m)
             If o Is Nothing Then Return c.Refused("Order line not on file")
             Dim it As STRSYS.STORES_ORDR_ITEM = CType(o, STRSYS.STORES_ORDR_ITEM)
-            Dim parms As Object = Part2.WhParms(it.DiNo, it.WhNo, it.YrNo)
+            Dim parms As Object = Transactions.WhParms(it.DiNo, it.WhNo, it.YrNo)
             If parms Is Nothing Then Return c.Refused("No warehouse parameters for warehouse " & it.WhNo)
-            Dim amount As Double = Part2.Num(m, 19, 2)
-            Part2.Journal("RECEIPT", it.DiNo, it.WhNo, it.YrNo, Part2.K(it.SoNo, 6) & "/" & Part2.K(it.LineNo, 4), "RecObject", amount)
+            Dim amount As Double = Transactions.Num(m, 19, 2)
+            Transactions.Journal("RECEIPT", it.DiNo, it.WhNo, it.YrNo, Transactions.K(it.SoNo, 6) & "/" & Transactions.K(it.LineNo, 4), "RecObject", amount)
             Return c.Done()
         End Function
 
@@ -310,8 +310,8 @@ Namespace StandIns.Server
         End Class
 
         Private Shared Function ParseDetail(ByVal s As String) As DeleteDetail
-            Return New DeleteDetail With {.Qty = Part2.Num(s, 0, 2), .Value = Part2.Num(s, 12, 2), .Kind = Part2.Txt(s, 48, 2).Trim(),
-                                          .ReceiptDate = Part2.Dt(s, 50), .AuditTime = ServerText.ToInt(Part2.Txt(s, 90, 8))}
+            Return New DeleteDetail With {.Qty = Transactions.Num(s, 0, 2), .Value = Transactions.Num(s, 12, 2), .Kind = Transactions.Txt(s, 48, 2).Trim(),
+                                          .ReceiptDate = Transactions.Dt(s, 50), .AuditTime = ServerText.ToInt(Transactions.Txt(s, 90, 8))}
         End Function
 
         ''' <summary>The record of the line that a detail names (same kind, date and audit time; else same kind, date and quantity).</summary>
@@ -331,8 +331,8 @@ Namespace StandIns.Server
 
         ''' <summary>The quantities and values after deleting the received units (qty in issue units, value).</summary>
         Private Shared Sub AfterDelete(ByVal sk As STRSYS.STOCK, ByVal units As Double, ByVal value As Double, ByRef newQoh As Double, ByRef newValue As Double, ByRef newAup As Double)
-            newQoh = Part2.OnHand(sk) - units
-            newValue = Math.Round(Part2.ValueOnHand(sk) - value, 2)
+            newQoh = Transactions.OnHand(sk) - units
+            newValue = Math.Round(Transactions.ValueOnHand(sk) - value, 2)
             newAup = If(newQoh > 0, Math.Round(newValue / newQoh, 4), sk.AvgUnitPrice)
         End Sub
 
@@ -345,31 +345,31 @@ Namespace StandIns.Server
         Private Shared Function GetDeleteAUPCUP(ByVal c As ServerCall) As List(Of ServerReply)
             Dim h As String = ServerText.L(c.First.Message, 25)
             Dim skObj As Object = StockOfKey(h)
-            If skObj Is Nothing Then Return c.Refused("Stock item " & Part2.Txt(h, 19, 6) & " not on file")
+            If skObj Is Nothing Then Return c.Refused("Stock item " & Transactions.Txt(h, 19, 6) & " not on file")
             Dim sk As STRSYS.STOCK = CType(skObj, STRSYS.STOCK)
             Dim lineObj As Object = LineOf(h)
-            Dim ratio As Double = Part2.IssueUnits(sk.RatioUoo, sk.RatioUoi)
+            Dim ratio As Double = Transactions.IssueUnits(sk.RatioUoo, sk.RatioUoi)
             Dim rcvQty As Double = 0, dmgQty As Double = 0, boQty As Double = 0, value As Double = 0
             For Each p As ServerRequest In c.DataParts
                 Dim m As String = If(p.Message, "")
                 For start As Integer = 0 To m.Length - 25 Step 25
                     Dim s As String = m.Substring(start, 25)
-                    Select Case Part2.Txt(s, 24, 1)
-                        Case "D" : dmgQty += Part2.Num(s, 0, 2)
-                        Case "B" : boQty += Part2.Num(s, 0, 2)
-                        Case Else : rcvQty += Part2.Num(s, 0, 2) : value += Part2.Num(s, 12, 2)
+                    Select Case Transactions.Txt(s, 24, 1)
+                        Case "D" : dmgQty += Transactions.Num(s, 0, 2)
+                        Case "B" : boQty += Transactions.Num(s, 0, 2)
+                        Case Else : rcvQty += Transactions.Num(s, 0, 2) : value += Transactions.Num(s, 12, 2)
                     End Select
                 Next
             Next
             Dim newQoh, newValue, newAup As Double
             AfterDelete(sk, rcvQty * ratio, value, newQoh, newValue, newAup)
-            Dim newCup As Double = If(If(sk.CalcCup, "").Trim() = "N", sk.ChgUnitPrice, Part2.CupOf(sk, newAup))
+            Dim newCup As Double = If(If(sk.CalcCup, "").Trim() = "N", sk.ChgUnitPrice, Transactions.CupOf(sk, newAup))
             Dim sb As New Text.StringBuilder(h)
             sb.Append(ServerText.L(sk.Desc, 40))
-            sb.Append(Part2.N2(rcvQty * ratio)).Append(Part2.N2(value))
-            sb.Append(Part2.N2(Part2.OnHand(sk))).Append(Part2.N2(Part2.ValueOnHand(sk))).Append(Part2.N4(sk.AvgUnitPrice)).Append(Part2.N4(sk.ChgUnitPrice))
-            sb.Append(Part2.N2(newQoh)).Append(Part2.N2(newValue)).Append(Part2.N4(newAup)).Append(Part2.N4(newCup))
-            sb.Append(Part2.N2(rcvQty)).Append(Part2.N2(dmgQty)).Append(Part2.N2(boQty))
+            sb.Append(Transactions.N2(rcvQty * ratio)).Append(Transactions.N2(value))
+            sb.Append(Transactions.N2(Transactions.OnHand(sk))).Append(Transactions.N2(Transactions.ValueOnHand(sk))).Append(Transactions.N4(sk.AvgUnitPrice)).Append(Transactions.N4(sk.ChgUnitPrice))
+            sb.Append(Transactions.N2(newQoh)).Append(Transactions.N2(newValue)).Append(Transactions.N4(newAup)).Append(Transactions.N4(newCup))
+            sb.Append(Transactions.N2(rcvQty)).Append(Transactions.N2(dmgQty)).Append(Transactions.N2(boQty))
             Return c.Done(sb.ToString())
         End Function
 
@@ -384,13 +384,13 @@ Namespace StandIns.Server
             Dim lineObj As Object = LineOf(h)
             If lineObj Is Nothing Then Return c.Refused("Order line not on file")
             Dim it As STRSYS.STORES_ORDR_ITEM = CType(lineObj, STRSYS.STORES_ORDR_ITEM)
-            Dim skObj As Object = Part2.FindStock(it.DiNo, it.WhNo, it.YrNo, it.SkNo)
+            Dim skObj As Object = Transactions.FindStock(it.DiNo, it.WhNo, it.YrNo, it.SkNo)
             If skObj Is Nothing Then Return c.Refused("Stock item " & it.SkNo & " not on file")
             Dim sk As STRSYS.STOCK = CType(skObj, STRSYS.STOCK)
-            Dim newCupSent As Double = Part2.Num(h, 33, 4)
-            Dim cupFlag As String = Part2.Txt(h, 45, 1).Trim()
-            Dim delBO As Boolean = Part2.Txt(h, 46, 1) = "Y"
-            Dim ratio As Double = Part2.IssueUnits(sk.RatioUoo, sk.RatioUoi)
+            Dim newCupSent As Double = Transactions.Num(h, 33, 4)
+            Dim cupFlag As String = Transactions.Txt(h, 45, 1).Trim()
+            Dim delBO As Boolean = Transactions.Txt(h, 46, 1) = "Y"
+            Dim ratio As Double = Transactions.IssueUnits(sk.RatioUoo, sk.RatioUoi)
 
             Dim targets As New List(Of STRSYS.STORES_RECEIPT)
             For Each p As ServerRequest In c.DataParts
@@ -404,8 +404,7 @@ Namespace StandIns.Server
             Next
             If delBO Then
                 For Each r As STRSYS.STORES_RECEIPT In FastOrd.ReceiptsOf(it).Where(Function(x) FastOrd.Kind(x) = FastOrd.KindBackOrder)
-                    Dim rr As STRSYS.STORES_RECEIPT = r
-                    If Not targets.Any(Function(x) x.DateStamp = rr.DateStamp AndAlso x.TimeStamp = rr.TimeStamp) Then targets.Add(rr)
+                    If Not targets.Any(Function(x) x.DateStamp = r.DateStamp AndAlso x.TimeStamp = r.TimeStamp) Then targets.Add(r)
                 Next
             End If
             If targets.Count = 0 Then Return c.Refused("No receipts to delete")
@@ -414,9 +413,9 @@ Namespace StandIns.Server
             Dim value As Double = targets.Where(Function(r) FastOrd.Kind(r) = FastOrd.KindReceived).Sum(Function(r) r.Value)
             Dim boQty As Double = targets.Where(Function(r) FastOrd.Kind(r) = FastOrd.KindBackOrder).Sum(Function(r) r.ReceiptAmt)
             Dim units As Double = Math.Round(rcvQty * ratio, 2)
-            Dim before As Double = Part2.OnHand(sk)
+            Dim before As Double = Transactions.OnHand(sk)
             If before - units < -0.000001 Then
-                Return c.Refused("SOH " & Part2.N2(before) & Part2.N2(units) & Part2.N2(before - units))
+                Return c.Refused("SOH " & Transactions.N2(before) & Transactions.N2(units) & Transactions.N2(before - units))
             End If
             Dim newQoh, newValue, newAup As Double
             AfterDelete(sk, units, value, newQoh, newValue, newAup)
@@ -433,9 +432,9 @@ Namespace StandIns.Server
             sk.AvgUnitPrice = newAup
             Select Case cupFlag
                 Case "Y", "C", "1" : If newCupSent > 0 Then sk.ChgUnitPrice = newCupSent
-                Case Else : If If(sk.CalcCup, "").Trim() <> "N" Then sk.ChgUnitPrice = Part2.CupOf(sk, newAup)
+                Case Else : If If(sk.CalcCup, "").Trim() <> "N" Then sk.ChgUnitPrice = Transactions.CupOf(sk, newAup)
             End Select
-            Part2.SaveStock(sk)
+            Transactions.SaveStock(sk)
             FastOrd.UpdateHeaderTotals(it.DiNo, it.WhNo, it.YrNo, it.SoNo)
             Return c.Done()
         End Function

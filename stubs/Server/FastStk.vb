@@ -58,7 +58,7 @@ Namespace StandIns.Server
                 Dim begAup As Double = Rec.Dbl(o, "InitAup")
                 If begAup = 0 AndAlso Rec.Dbl(o, "InitInventory") <> 0 Then begAup = Math.Round(Rec.Dbl(o, "InitValue") / Rec.Dbl(o, "InitInventory"), 4)
                 If Rec.Dbl(o, "AvgUnitPrice") = 0 Then Rec.SetVal(o, "AvgUnitPrice", begAup)
-                If Rec.Dbl(o, "ChgUnitPrice") = 0 Then Rec.SetVal(o, "ChgUnitPrice", Math.Round(Part2.CupOf(CType(o, TELTANORSystem.Databases.STRSYS.STOCK), Rec.Dbl(o, "AvgUnitPrice")), 4))
+                If Rec.Dbl(o, "ChgUnitPrice") = 0 Then Rec.SetVal(o, "ChgUnitPrice", Math.Round(Transactions.CupOf(CType(o, TELTANORSystem.Databases.STRSYS.STOCK), Rec.Dbl(o, "AvgUnitPrice")), 4))
                 ServerCall.Stamp(o, True)
                 If Not t.Add(o) Then Return c.Refused("Stock item " & Rec.Str(o, "SkNo") & " already on file")
             Else

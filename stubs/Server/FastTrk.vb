@@ -42,7 +42,7 @@ Namespace StandIns.Server
         End Class
 
         Public Shared Function Handle(ByVal c As ServerCall) As List(Of ServerReply)
-            Part2.EnsureTables()
+            Transactions.EnsureTables()
             Select Case c.Code.Name
                 Case "GetStockTrackingInfo" : Return TrackingPage(c)
                 Case "GetTransactionDetailInfo", "GetTransactionDetailInfoForGridOutput"
@@ -66,26 +66,26 @@ Namespace StandIns.Server
         ''' </summary>
         Private Shared Function TrackingPage(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = ServerText.L(c.Message, 662)
-            Dim dist As String = Part2.Txt(m, 0, 3), wh As String = Part2.Txt(m, 3, 2)
-            Dim fy As String = ServerText.Year4(Part2.Txt(m, 5, 4).Trim()), stock As String = Part2.K(Part2.Txt(m, 9, 6), 6)
+            Dim dist As String = Transactions.Txt(m, 0, 3), wh As String = Transactions.Txt(m, 3, 2)
+            Dim fy As String = ServerText.Year4(Transactions.Txt(m, 5, 4).Trim()), stock As String = Transactions.K(Transactions.Txt(m, 9, 6), 6)
             Dim skObj As Object = FastStk.FindStock(dist, wh, fy, stock)
             If skObj Is Nothing Then Return c.Refused("Stock item " & stock & " not on file")
             Dim sk As STRSYS.STOCK = CType(skObj, STRSYS.STOCK)
-            Dim sortFlag As String = Part2.Txt(m, 16, 1), siteFlag As String = Part2.Txt(m, 17, 1)
+            Dim sortFlag As String = Transactions.Txt(m, 16, 1), siteFlag As String = Transactions.Txt(m, 17, 1)
             Dim sites As New List(Of String)
             For i As Integer = 0 To 9
-                Dim s As String = Part2.Txt(m, 18 + i * 4, 4).Trim()
-                If ServerText.ToInt(s) <> 0 Then sites.Add(Part2.K(s, 4))
+                Dim s As String = Transactions.Txt(m, 18 + i * 4, 4).Trim()
+                If ServerText.ToInt(s) <> 0 Then sites.Add(Transactions.K(s, 4))
             Next
             Dim panels As New List(Of String)
             For i As Integer = 0 To 19
-                Dim p As String = Part2.Txt(m, 58 + i * 30, 30)
+                Dim p As String = Transactions.Txt(m, 58 + i * 30, 30)
                 If p.Substring(0, 2).Trim().Length > 0 Then panels.Add(p)
             Next
-            Dim pageSize As Integer = ServerText.ToInt(Part2.Txt(m, 658, 4))
+            Dim pageSize As Integer = ServerText.ToInt(Transactions.Txt(m, 658, 4))
 
             Dim years As New List(Of String) From {fy}
-            If Part2.Txt(m, 15, 1) = "2" Then
+            If Transactions.Txt(m, 15, 1) = "2" Then
                 Dim fyc As RecordTable = Tables.Open("FY_CONTROL")
                 For Each o As Object In fyc.Where(Function(x) fyc.Matches(x, New String() {dist, wh, ""}) AndAlso Rec.Str(x, "Status") = "O")
                     Dim y As String = ServerText.Year4(Rec.Str(o, "YrNo"))
@@ -130,11 +130,11 @@ Namespace StandIns.Server
         Private Shared Function Collect(ByVal dist As String, ByVal wh As String, ByVal fy As String, ByVal stock As String) As List(Of Trx)
             Dim list As New List(Of Trx)
             Dim it As RecordTable = FastIss.Items
-            For Each o As Object In it.Where(Function(x) it.Matches(x, New String() {dist, wh, fy, "", ""}) AndAlso Part2.K(CType(x, STRSYS.ISSUE_ITEM).SkNo, 6) = stock)
+            For Each o As Object In it.Where(Function(x) it.Matches(x, New String() {dist, wh, fy, "", ""}) AndAlso Transactions.K(CType(x, STRSYS.ISSUE_ITEM).SkNo, 6) = stock)
                 Dim item As STRSYS.ISSUE_ITEM = CType(o, STRSYS.ISSUE_ITEM)
                 Dim issObj As Object = FastIss.FindIssue(dist, wh, fy, item.IsNo)
                 Dim iss As STRSYS.ISSUE = If(issObj Is Nothing, New STRSYS.ISSUE(Rec.FileDataType), CType(issObj, STRSYS.ISSUE))
-                Dim site As String = Part2.K(item.SiteNo, 4)
+                Dim site As String = Transactions.K(item.SiteNo, 4)
                 list.Add(NewTrx("IS", fy, item.IsNo, item.LineNo, site, iss.DateStamp, item.OrderAmt, item.UnitPrice, iss.Desc))
                 If item.CancelAmt > 0 Then list.Add(NewTrx("CA", fy, item.IsNo, item.LineNo, site, If(item.DateChged.Year > 1900, item.DateChged, iss.DateStamp), item.CancelAmt, item.UnitPrice, iss.Desc))
                 Dim cr As RecordTable = FastCr.Credits
@@ -149,7 +149,7 @@ Namespace StandIns.Server
                 End If
             Next
             Dim oi As RecordTable = FastOrd.Items
-            For Each o As Object In oi.Where(Function(x) oi.Matches(x, New String() {dist, wh, fy, "", ""}) AndAlso Part2.K(CType(x, STRSYS.STORES_ORDR_ITEM).SkNo, 6) = stock)
+            For Each o As Object In oi.Where(Function(x) oi.Matches(x, New String() {dist, wh, fy, "", ""}) AndAlso Transactions.K(CType(x, STRSYS.STORES_ORDR_ITEM).SkNo, 6) = stock)
                 Dim item As STRSYS.STORES_ORDR_ITEM = CType(o, STRSYS.STORES_ORDR_ITEM)
                 Dim soObj As Object = FastOrd.FindOrder(dist, wh, fy, item.SoNo)
                 Dim so As STRSYS.STORES_ORDER = If(soObj Is Nothing, New STRSYS.STORES_ORDER(Rec.FileDataType), CType(soObj, STRSYS.STORES_ORDER))
@@ -182,7 +182,7 @@ Namespace StandIns.Server
         End Function
 
         Private Shared Function NewTrx(ByVal code As String, ByVal fy As String, ByVal no As String, ByVal line As String, ByVal site As String, ByVal d As Date, ByVal qty As Double, ByVal price As Double, ByVal desc As String) As Trx
-            Return New Trx With {.Code = code, .Fy = ServerText.Year4(fy), .No = Part2.K(no, 6), .Line = Part2.K(line, 4), .Site = site, .Dt = d,
+            Return New Trx With {.Code = code, .Fy = ServerText.Year4(fy), .No = Transactions.K(no, 6), .Line = Transactions.K(line, 4), .Site = site, .Dt = d,
                                  .Qty = qty, .Price = price, .Amount = Math.Round(qty * price, 2), .Desc = If(desc, "").Trim()}
         End Function
 
@@ -192,7 +192,7 @@ Namespace StandIns.Server
             For Each p As String In panels
                 If p.Substring(0, 2).Trim().ToUpperInvariant() <> t.Code Then Continue For
                 Dim fromNo As String = p.Substring(2, 6).Trim(), toNo As String = p.Substring(8, 6).Trim()
-                If t.Code <> "AD" AndAlso Not FastCm.InRange(t.No, If(fromNo.Length > 0, Part2.K(fromNo, 6), ""), If(toNo.Length > 0, Part2.K(toNo, 6), "")) Then Continue For
+                If t.Code <> "AD" AndAlso Not FastCm.InRange(t.No, If(fromNo.Length > 0, Transactions.K(fromNo, 6), ""), If(toNo.Length > 0, Transactions.K(toNo, 6), "")) Then Continue For
                 Dim fromD As Date = ServerText.ToDate(p.Substring(14, 8)), toD As Date = ServerText.ToDate(p.Substring(22, 8))
                 If fromD.Year > 1900 AndAlso t.Dt < fromD Then Continue For
                 If toD.Year > 1900 AndAlso t.Dt > toD Then Continue For
@@ -227,7 +227,7 @@ Namespace StandIns.Server
 
         ''' <summary>The link of a transaction, as StockTrackingTransactionDetailsSearchParms.ParseHyperlink reads it: category 3, type 2, -, dist 3, wh 2, YYYY, --, number 6, line 4.</summary>
         Private Shared Function LinkKey(ByVal t As Trx, ByVal dist As String, ByVal wh As String) As String
-            Return LinkCategory & t.Code & "-" & Part2.K(dist, 3) & Part2.K(wh, 2) & t.Fy & "--" & t.No & t.Line
+            Return LinkCategory & t.Code & "-" & Transactions.K(dist, 3) & Transactions.K(wh, 2) & t.Fy & "--" & t.No & t.Line
         End Function
 
 #End Region
@@ -242,9 +242,9 @@ Namespace StandIns.Server
         ''' </summary>
         Private Shared Function Detail(ByVal m As String) As DetailInfo
             m = ServerText.L(m, 24)
-            Dim code As String = Part2.Txt(m, 3, 2).Trim().ToUpperInvariant()
-            Dim dist As String = Part2.Txt(m, 5, 3), wh As String = Part2.Txt(m, 8, 2), fy As String = ServerText.Year4(Part2.Txt(m, 10, 4).Trim())
-            Dim no As String = Part2.K(Part2.Txt(m, 14, 6), 6), line As String = Part2.K(Part2.Txt(m, 20, 4), 4)
+            Dim code As String = Transactions.Txt(m, 3, 2).Trim().ToUpperInvariant()
+            Dim dist As String = Transactions.Txt(m, 5, 3), wh As String = Transactions.Txt(m, 8, 2), fy As String = ServerText.Year4(Transactions.Txt(m, 10, 4).Trim())
+            Dim no As String = Transactions.K(Transactions.Txt(m, 14, 6), 6), line As String = Transactions.K(Transactions.Txt(m, 20, 4), 4)
             Dim d As New DetailInfo
             Select Case code
                 Case "IS", "CA", "CR", "BI"
@@ -254,13 +254,13 @@ Namespace StandIns.Server
                     d.Title = "Issue " & no
                     d.Facts.Add({"Issue", no})
                     d.Facts.Add({"Date", DateText(iss.DateStamp)})
-                    d.Facts.Add({"Site", Part2.K(iss.SiteNo, 4)})
+                    d.Facts.Add({"Site", Transactions.K(iss.SiteNo, 4)})
                     d.Facts.Add({"Description", iss.Desc.Trim()})
                     If code = "IS" OrElse code = "CA" Then
                         d.Columns = {"Line", "Stock", "Description", "Site", "Issued", "Cancelled", "Credited", "Unit price", "Amount", "Pick list"}
                         For Each it As STRSYS.ISSUE_ITEM In FastIss.ItemsOf(dist, wh, fy, no)
-                            d.Rows.Add({Part2.K(it.LineNo, 4), Part2.K(it.SkNo, 6), StockDesc(dist, wh, fy, it.SkNo), Part2.K(it.SiteNo, 4), Q(it.OrderAmt), Q(it.CancelAmt), Q(it.CreditAmt),
-                                        P(it.UnitPrice), Q(Math.Round(FastIss.NetIssued(it) * it.UnitPrice, 2)), If(ServerText.ToInt(it.PlNo) = 0, "", Part2.K(it.PlNo, 6))})
+                            d.Rows.Add({Transactions.K(it.LineNo, 4), Transactions.K(it.SkNo, 6), StockDesc(dist, wh, fy, it.SkNo), Transactions.K(it.SiteNo, 4), Q(it.OrderAmt), Q(it.CancelAmt), Q(it.CreditAmt),
+                                        P(it.UnitPrice), Q(Math.Round(FastIss.NetIssued(it) * it.UnitPrice, 2)), If(ServerText.ToInt(it.PlNo) = 0, "", Transactions.K(it.PlNo, 6))})
                         Next
                         Return d
                     End If
@@ -268,7 +268,7 @@ Namespace StandIns.Server
                     If itObj Is Nothing Then Return Nothing
                     Dim item As STRSYS.ISSUE_ITEM = CType(itObj, STRSYS.ISSUE_ITEM)
                     d.Facts.Add({"Line", line})
-                    d.Facts.Add({"Stock", Part2.K(item.SkNo, 6) & " " & StockDesc(dist, wh, fy, item.SkNo)})
+                    d.Facts.Add({"Stock", Transactions.K(item.SkNo, 6) & " " & StockDesc(dist, wh, fy, item.SkNo)})
                     d.Facts.Add({"Issued", Q(item.OrderAmt)})
                     If code = "CR" Then
                         d.Title = "Credits of issue " & no & " line " & line
@@ -294,14 +294,14 @@ Namespace StandIns.Server
                     d.Title = "Stores order " & no
                     d.Facts.Add({"Order", no})
                     d.Facts.Add({"Date", DateText(so.DateStamp)})
-                    d.Facts.Add({"PO", Part2.K(so.PoNo, 6)})
-                    d.Facts.Add({"Vendor", Part2.K(so.VeNo, 6) & " " & VendorName(so.VeNo)})
+                    d.Facts.Add({"PO", Transactions.K(so.PoNo, 6)})
+                    d.Facts.Add({"Vendor", Transactions.K(so.VeNo, 6) & " " & VendorName(so.VeNo)})
                     d.Facts.Add({"Description", so.Desc.Trim()})
                     If code = "OR" Then
                         d.Columns = {"Line", "Stock", "Description", "Ordered", "Received", "Cancelled", "On order", "Unit price", "Amount"}
                         For Each it As STRSYS.STORES_ORDR_ITEM In FastOrd.ItemsOf(dist, wh, fy, no)
                             Dim lq As OrderLineQtys = FastOrd.QtysOf(it)
-                            d.Rows.Add({Part2.K(it.LineNo, 4), Part2.K(it.SkNo, 6), StockDesc(dist, wh, fy, it.SkNo), Q(it.OrderAmt), Q(lq.Received), Q(lq.Cancelled), Q(lq.OnOrder), P(it.UnitPrice), Q(Math.Round(it.OrderAmt * it.UnitPrice, 2))})
+                            d.Rows.Add({Transactions.K(it.LineNo, 4), Transactions.K(it.SkNo, 6), StockDesc(dist, wh, fy, it.SkNo), Q(it.OrderAmt), Q(lq.Received), Q(lq.Cancelled), Q(lq.OnOrder), P(it.UnitPrice), Q(Math.Round(it.OrderAmt * it.UnitPrice, 2))})
                         Next
                         Return d
                     End If
@@ -310,7 +310,7 @@ Namespace StandIns.Server
                     Dim item As STRSYS.STORES_ORDR_ITEM = CType(oiObj, STRSYS.STORES_ORDR_ITEM)
                     d.Title = If(code = "RE", "Receipts", "Back orders") & " of order " & no & " line " & line
                     d.Facts.Add({"Line", line})
-                    d.Facts.Add({"Stock", Part2.K(item.SkNo, 6) & " " & StockDesc(dist, wh, fy, item.SkNo)})
+                    d.Facts.Add({"Stock", Transactions.K(item.SkNo, 6) & " " & StockDesc(dist, wh, fy, item.SkNo)})
                     d.Facts.Add({"Ordered", Q(item.OrderAmt)})
                     d.Columns = {"Date", "Kind", "Quantity", "Value"}
                     For Each r As STRSYS.STORES_RECEIPT In FastOrd.ReceiptsOf(item)

@@ -36,9 +36,9 @@ Namespace StandIns.Server
         ''' </summary>
         Private Shared Function PostReceiptToPurchasing(ByVal c As ServerCall) As List(Of ServerReply)
             Dim m As String = c.Message
-            Dim dist As String = Part2.Txt(m, 0, 3), fy As String = Part2.Txt(m, 3, 4), po As String = Part2.Txt(m, 7, 6)
-            Dim n As Integer = ServerText.ToInt(Part2.Txt(m, 13, 2))
-            Dim commit As Boolean = Part2.Txt(m, 15, 1) = "Y"
+            Dim dist As String = Transactions.Txt(m, 0, 3), fy As String = Transactions.Txt(m, 3, 4), po As String = Transactions.Txt(m, 7, 6)
+            Dim n As Integer = ServerText.ToInt(Transactions.Txt(m, 13, 2))
+            Dim commit As Boolean = Transactions.Txt(m, 15, 1) = "Y"
             If ServerText.ToInt(po) = 0 Then Return c.Refused("No purchase order number")
             If n <= 0 Then Return c.Refused("No receipts to post")
             Dim ot As RecordTable = FastOrd.Orders
@@ -46,16 +46,16 @@ Namespace StandIns.Server
             If orders.Count = 0 Then Return c.Refused("Purchase order " & po & " is not the PO of a stores order of FY " & fy)
             Dim lines As New List(Of String)
             For i As Integer = 0 To n - 1
-                Dim r As String = Part2.Txt(m, 36 + i * 60, 60)
-                Dim item As Integer = ServerText.ToInt(Part2.Txt(r, 0, 4))
-                Dim qtyText As String = Part2.Txt(r, 14, 10).Trim()
+                Dim r As String = Transactions.Txt(m, 36 + i * 60, 60)
+                Dim item As Integer = ServerText.ToInt(Transactions.Txt(r, 0, 4))
+                Dim qtyText As String = Transactions.Txt(r, 14, 10).Trim()
                 Dim qty As Double
                 If Not Double.TryParse(qtyText, Globalization.NumberStyles.Any, Globalization.CultureInfo.InvariantCulture, qty) Then Return c.Refused("Receipt " & (i + 1) & ": quantity " & qtyText & " is not a number")
                 Dim onPO As Boolean = orders.Any(Function(so) FastOrd.FindItem(so.DiNo, so.WhNo, so.YrNo, so.No, item.ToString()) IsNot Nothing)
                 If Not onPO Then Return c.Refused("Receipt " & (i + 1) & ": item " & item & " is not on purchase order " & po)
-                lines.Add(String.Join("|", New String() {Date.Now.ToString("yyyy-MM-dd HH:mm:ss"), Part2.K(dist, 3), ServerText.Year4(fy), Part2.K(po, 6), ServerText.R0(item, 4),
-                                                         Part2.Txt(r, 4, 10).Trim(), qty.ToString("0.00", Globalization.CultureInfo.InvariantCulture), Part2.Txt(r, 24, 4).Trim(), Part2.Txt(r, 28, 6).Trim(),
-                                                         Part2.Txt(r, 34, 1), Part2.Txt(r, 35, 1), Part2.Txt(r, 36, 1), Part2.Txt(r, 37, 4), Part2.User()}))
+                lines.Add(String.Join("|", New String() {Date.Now.ToString("yyyy-MM-dd HH:mm:ss"), Transactions.K(dist, 3), ServerText.Year4(fy), Transactions.K(po, 6), ServerText.R0(item, 4),
+                                                         Transactions.Txt(r, 4, 10).Trim(), qty.ToString("0.00", Globalization.CultureInfo.InvariantCulture), Transactions.Txt(r, 24, 4).Trim(), Transactions.Txt(r, 28, 6).Trim(),
+                                                         Transactions.Txt(r, 34, 1), Transactions.Txt(r, 35, 1), Transactions.Txt(r, 36, 1), Transactions.Txt(r, 37, 4), Transactions.User()}))
             Next
             If commit Then File.AppendAllText(ReceiptsFile, String.Join(Environment.NewLine, lines) & Environment.NewLine)
             Return c.Done(If(commit, "Receipts posted to purchase order " & po, "Receipts valid for purchase order " & po))
@@ -67,8 +67,8 @@ Namespace StandIns.Server
             Dim fc As RecordTable = Tables.Open("FY_CONTROL")
             Dim texts As New List(Of String)
             For Each d As Object In dt.Records
-                Dim dist As String = Part2.K(Rec.Str(d, "No"), 3)
-                Dim years As List(Of String) = fc.Records.Where(Function(o) fc.Matches(o, New String() {dist, "", ""})).Select(Function(o) ServerText.Year4(Part2.Yr2(Rec.Str(o, "YrNo")))).Distinct().OrderBy(Function(y) y).ToList()
+                Dim dist As String = Transactions.K(Rec.Str(d, "No"), 3)
+                Dim years As List(Of String) = fc.Records.Where(Function(o) fc.Matches(o, New String() {dist, "", ""})).Select(Function(o) ServerText.Year4(Transactions.Yr2(Rec.Str(o, "YrNo")))).Distinct().OrderBy(Function(y) y).ToList()
                 For Each y As String In years
                     texts.Add(dist & y & c.Text(d))
                 Next

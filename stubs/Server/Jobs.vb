@@ -6,7 +6,7 @@ Imports System.IO
 
 Namespace StandIns.Server
 
-    ''' <summary>Job requests: 01 received, 02 the job script, 03 the job number (server.md 6.1).</summary>
+    ''' <summary>Job requests: 01 received, 02 the job script, 03 the job number.</summary>
     Public NotInheritable Class Jobs
 
         Private Sub New()

@@ -1,6 +1,6 @@
 ' Stand-in for the stores server: the one table of request codes (task module + CMD/OPT) the
 ' server answers. The codes of the MasterfileBroker requests whose senders were missing are the
-' ones written down in /work/REQUESTCODES.md; the rest are read off the client (server.md).
+' ones its comments list; the rest are read off the client.
 Namespace StandIns.Server
 
     ''' <summary>One request the server knows: where it is sent, what it is called, how it travels.</summary>
@@ -15,8 +15,8 @@ Namespace StandIns.Server
         Public Form As String
         ''' <summary>True for a batch job (answered with the next job number, kept in the job log).</summary>
         Public IsJob As Boolean
-        ''' <summary>True for the requests of part 2 of the stand-in.</summary>
-        Public Part2 As Boolean
+        ''' <summary>True for the requests of the transaction modules.</summary>
+        Public IsTransaction As Boolean
     End Class
 
     Public NotInheritable Class RequestCodes
@@ -26,19 +26,19 @@ Namespace StandIns.Server
 
         Private Shared ReadOnly _codes As New List(Of RequestCode)
 
-        Private Shared Sub C(ByVal moduleName As String, ByVal cmd As String, ByVal opt As String, ByVal name As String, Optional ByVal form As String = "S", Optional ByVal isJob As Boolean = False, Optional ByVal part2 As Boolean = False)
-            _codes.Add(New RequestCode With {.ModuleName = moduleName, .Cmd = cmd, .Opt = opt, .Name = name, .Form = form, .IsJob = isJob, .Part2 = part2})
+        Private Shared Sub C(ByVal moduleName As String, ByVal cmd As String, ByVal opt As String, ByVal name As String, Optional ByVal form As String = "S", Optional ByVal isJob As Boolean = False, Optional ByVal isTransaction As Boolean = False)
+            _codes.Add(New RequestCode With {.ModuleName = moduleName, .Cmd = cmd, .Opt = opt, .Name = name, .Form = form, .IsJob = isJob, .IsTransaction = isTransaction})
         End Sub
 
         Shared Sub New()
-            ' FASTINIT (server.md 3.1)
+            ' FASTINIT
             C("FASTINIT", "03", "01", "GetAccessibleWarehouses")
             C("FASTINIT", "03", "02", "GetAccessibleFY")
             C("FASTINIT", "03", "03", "GetAccessibleSites")
             C("FASTINIT", "03", "04", "GetUsersecValidationInfo")
             C("FASTINIT", "03", "05", "GetSoftwareDate")
             C("FASTINIT", "10", "01", "LinkNode.RetrieveAll")
-            ' FASTAC (server.md 3.2)
+            ' FASTAC
             C("FASTAC", "18", "02", "ValidateAccountClassNumber")
             C("FASTAC", "18", "03", "ValidateAccountClassPseudoCode")
             C("FASTAC", "10", "06", "GetAdditionalAcctClassValidationInfo")
@@ -48,7 +48,7 @@ Namespace StandIns.Server
             C("FASTAC", "03", "03", "GetBalanceCheckResult")
             C("FASTAC", "02", "01", "ValidateGLOffsetObject")
             C("FASTAC", "02", "02", "ValidateWHParmsInfo")
-            ' FASTCM (server.md 3.3 and REQUESTCODES.md)
+            ' FASTCM
             C("FASTCM", "05", "01", "GetGLDSYSDistrict")
             C("FASTCM", "02", "02", "AddChangeOdometerRecord")
             C("FASTCM", "03", "02", "AddChangeProgOptionRecord")
@@ -62,7 +62,7 @@ Namespace StandIns.Server
             C("FASTCM", "01", "05", "DeleteMasterfileRecord")
             C("FASTCM", "02", "01", "GetAllOdometers")
             C("FASTCM", "03", "01", "GetAllProgOptions")
-            ' FASTSTK (server.md 3.4 and REQUESTCODES.md)
+            ' FASTSTK
             C("FASTSTK", "04", "12", "ValidateStockSecurity")
             C("FASTSTK", "04", "02", "AddStockRecord", "M")
             C("FASTSTK", "04", "03", "ChangeStockRecord", "M")
@@ -80,16 +80,16 @@ Namespace StandIns.Server
             C("FASTSTK", "08", "01", "GetStockTrackingInfo", "S", False, True)
             C("FASTSTK", "08", "02", "GetTransactionDetailInfo", "S", False, True)
             C("FASTSTK", "08", "03", "GetTransactionDetailInfoForGridOutput", "S", False, True)
-            ' PROSET (server.md 3.14)
+            ' PROSET
             C("PROSET", "08", "01", "RetrieveSerializedObject", "1")
             C("PROSET", "08", "02", "SaveSerializedObject", "M")
-            ' Jobs (server.md 6.2)
+            ' Jobs
             C("FASTRPT", "02", "01", "RequestReport", "S", True)
             C("FASTPL", "03", "01", "GeneratePickList", "S", True)
             C("FASTPL", "06", "01", "AutofillPickList", "S", True)
             C("FASTISS", "12", "01", "AutoPostBI", "S", True)
             C("FASTISS", "12", "02", "GlobalDeleteIssue", "S", True)
-            ' Part 2 (server.md 3.5-3.12, REQUESTCODES.md): the single-message oddities are listed
+            ' Transaction modules: the single-message oddities are listed
             ' here so that the dispatcher answers them at once.
             C("FASTISS", "14", "01", "GetIssueBackIssueCountsInfo", "1", False, True)
             C("FASTCR", "03", "01", "AddCreditRecord", "1", False, True)
@@ -104,7 +104,7 @@ Namespace StandIns.Server
             Return Nothing
         End Function
 
-        ''' <summary>Adds a code (for a part-2 module file that registers its own requests).</summary>
+        ''' <summary>Adds a code (for a transaction module file that registers its own requests).</summary>
         Public Shared Sub Add(ByVal rc As RequestCode)
             _codes.RemoveAll(Function(x) x.ModuleName = rc.ModuleName AndAlso x.Cmd = rc.Cmd AndAlso x.Opt = rc.Opt)
             _codes.Add(rc)

@@ -7,7 +7,7 @@ Namespace StandIns.Server
     ''' The stores server stand-in. Handle collects the parts of a multi-part upload (01, 02...) per
     ''' socket and request until its 03 message, then hands the whole request to the handler of its
     ''' task module (one class per module: FastInit, FastAc, FastCm, FastStk, Proset, Jobs; the
-    ''' part-2 modules through Part2.Handle).
+    ''' transaction modules through Transactions.Handle).
     ''' </summary>
     Public Class StoresServer
 
@@ -56,7 +56,7 @@ Namespace StandIns.Server
             End Try
         End Function
 
-        ''' <summary>The task module; DeleteStockDescRecord sends with an empty task (server.md 1.1).</summary>
+        ''' <summary>The task module; DeleteStockDescRecord sends with an empty task.</summary>
         Private Shared Function ModuleOf(ByVal req As ServerRequest) As String
             Dim m As String = If(req.ModuleName, "").Trim().ToUpperInvariant()
             If m.Length = 0 AndAlso req.Cmd = "06" AndAlso req.Opt = "04" Then Return "FASTSTK"
@@ -65,12 +65,12 @@ Namespace StandIns.Server
 
         ''' <summary>Hands the whole request to its module's handler.</summary>
         Private Shared Function Dispatch(ByVal c As ServerCall) As List(Of ServerReply)
-            Part2.EnsureTables()   ' the part-2 tables (ISSUE, STORES_ORDER ...) are known to every module and job
+            Transactions.EnsureTables()   ' the transaction tables (ISSUE, STORES_ORDER ...) are known to every module and job
             If c.Code IsNot Nothing AndAlso c.Code.IsJob Then Return Jobs.Handle(c)
             Select Case c.ModuleName
                 Case "FASTISS", "FASTORD", "FASTRCT", "FASTCR", "FASTPL", "FASTADJ", "PORCV", "WARR"
-                    ' Part 2 of the stand-in (Part2.vb and its module files).
-                    Return Part2.Handle(c)
+                    ' The transaction modules (Transactions.vb and its module files).
+                    Return Transactions.Handle(c)
             End Select
             If c.Code Is Nothing Then Return c.Refused(String.Format("Request {0} {1}/{2} not known to the server", c.ModuleName, c.Cmd, c.Opt))
             Select Case c.ModuleName

@@ -384,7 +384,7 @@ Namespace StandIns.Server
             Return Nothing
         End Function
 
-        ''' <summary>Adds the definition of a table (for the part-2 modules' own tables).</summary>
+        ''' <summary>Adds the definition of a table (for the transaction modules' own tables).</summary>
         Public Shared Sub AddDef(ByVal d As TableDef)
             Define(d)
         End Sub

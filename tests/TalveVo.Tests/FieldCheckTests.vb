@@ -1,5 +1,5 @@
 ''' <summary>
-''' The chains of field checks the info screens run as the user leaves a field (issue 11). A
+''' The chains of field checks the info screens run as the user leaves a field. A
 ''' receipt's quantities recomputing its amounts is covered by
 ''' OrderTests.ReceiptTakesItsShareOfTheOrdersTaxAndHandling.
 ''' </summary>

@@ -1,12 +1,12 @@
-' Stand-in for the stores server, part 2: hands the requests of FASTISS, FASTORD, FASTRCT, FASTCR,
+' Stand-in for the stores server's transaction modules: hands the requests of FASTISS, FASTORD, FASTRCT, FASTCR,
 ' FASTPL, FASTADJ and the finance server's GLD (PORCV, WARR) to their modules, keeps the definitions
 ' of their tables and the helpers they share (payload fields, stock on hand, audit stamps).
 Imports TELTANORSystem.Databases
 
 Namespace StandIns.Server
 
-    ''' <summary>The part-2 dispatcher and the helpers of the part-2 modules.</summary>
-    Public NotInheritable Class Part2
+    ''' <summary>The dispatcher and the helpers of the transaction modules.</summary>
+    Public NotInheritable Class Transactions
 
         Private Sub New()
         End Sub
@@ -23,11 +23,11 @@ Namespace StandIns.Server
             Tables.AddDef(New TableDef("STRSYS", "ADJUSTMENT", "SkNo", "", New KeyPart("DiNo", 3, "N"), New KeyPart("WhNo", 2, "N"), New KeyPart("YrNo", 4, "Y"), New KeyPart("SkNo", 6, "N"), New KeyPart("DateStamp", 8, "T"), New KeyPart("TimeStamp", 8, "N")))
         End Sub
 
-        ''' <summary>Makes sure the part-2 tables are defined (the shared constructor does it).</summary>
+        ''' <summary>Makes sure the transaction tables are defined (the shared constructor does it).</summary>
         Public Shared Sub EnsureTables()
         End Sub
 
-        ''' <summary>Hands the whole request to its part-2 module.</summary>
+        ''' <summary>Hands the whole request to its transaction module.</summary>
         Public Shared Function Handle(ByVal c As ServerCall) As List(Of ServerReply)
             EnsureTables()
             Select Case c.ModuleName
