@@ -234,10 +234,10 @@ Module EntryPoint
         Dim pModule As String = "GLPXCM"
         Dim pTask As String = "GENERAL"
 
-        Dim strTaskInfo As New ConstantsAndStructures.TELTANORDataStructures.ServerTaskInfo(pApp, pModule, pTask)
+        Dim glTaskInfo As New ConstantsAndStructures.TELTANORDataStructures.ServerTaskInfo(pApp, pModule, pTask)
 
         Try
-            _GLSocketProxy = TELTANORSocketProxy.GetAdditionalSocket("STORESGLSOCKET", strTaskInfo, strServer, strPort, _GLSCB)
+            _GLSocketProxy = TELTANORSocketProxy.GetAdditionalSocket("STORESGLSOCKET", glTaskInfo, strServer, strPort, _GLSCB)
             ' A separate instance with the same values as the one passed to GetAdditionalSocket.
             _GLTaskInformation = New ConstantsAndStructures.TELTANORDataStructures.ServerTaskInfo(pApp, pModule, pTask)
             _GLSocketProxy.TaskInfo = _GLTaskInformation

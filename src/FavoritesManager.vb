@@ -100,8 +100,7 @@ Public Class FavoritesManager
             Dim sLO As New SerializedObjectSaver(EntryPoint._MySocketProxy)
             sLO.SaveSerializedObject("FAVMAN", sfavString)
             If fileBytes IsNot Nothing Then
-                Dim sNoOfBytes As String = fileBytes.Length.ToString
-                QSSXDSProxy.AddSettingsUpdate("GENERAL", "FAVMANLENGTH", sNoOfBytes, "No of bytes in the serialized file", False)
+                QSSXDSProxy.AddSettingsUpdate("GENERAL", "FAVMANLENGTH", fileBytes.Length.ToString, "No of bytes in the serialized file", False)
 
             End If
             QSSXDSProxy.UpdateSettings()

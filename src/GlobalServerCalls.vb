@@ -659,7 +659,6 @@ Public NotInheritable Class GlobalServerCalls
     End If
   End Sub
 
-  ' STR-277
   Public Shared Function GetBalanceCheckResult(ByRef SearchSocket As TELTANORSocketProxy, ByVal Spec As BalanceCheckRequestBuffer) As BalanceCheckResultInfo
     While _IsProcessing : System.Windows.Forms.Application.DoEvents() : End While
     _IsProcessing = True
@@ -764,8 +763,7 @@ Public NotInheritable Class GlobalServerCalls
     ' Reached when no filled range admitted the object, or when an exception ended the loop. An
     ' exception before any filled range was seen returns True.
     If whSiteRecObjectActive Then
-      Dim msgError As String = "The object component of the account (" & acctObj & ") is beyond the permitted ranges specified in warehouse-site record"
-      opErrMessage = msgError : Return False
+      opErrMessage = "The object component of the account (" & acctObj & ") is beyond the permitted ranges specified in warehouse-site record" : Return False
     End If
 
     Return True
@@ -1723,13 +1721,13 @@ Public NotInheritable Class GlobalServerCalls
       Try
         Select Case MH.strStatus
           Case STR_03     ' Found
-            Dim prevFlagsString As String = strInfo
+            Dim flags As String = strInfo
             _getUsersecValidationInfoResult = New UsersecValidationInfo
             ' The reply holds one Y/N flag per validation item, in InitItems order: flag 1 is
             ' item 0 and flag 13 is item 12. A reply shorter than 13 characters stops at the
             ' first missing flag and leaves the rest False.
             For ctr As Integer = 0 To 12
-              _getUsersecValidationInfoResult.Items(ctr).ErrorOccurred = HPYesNoToBoolean(prevFlagsString.Substring(ctr, 1))
+              _getUsersecValidationInfoResult.Items(ctr).ErrorOccurred = HPYesNoToBoolean(flags.Substring(ctr, 1))
             Next
         End Select
       Catch ex As Exception
@@ -2323,14 +2321,12 @@ Public NotInheritable Class GlobalServerCalls
     ''' </summary>
     Public Sub New(ByVal ip2digitYear As String, ByVal ip2charDist As String, ByVal ipUnformattedAcctNumber As String, ByVal ipPaymentAmount As Double, ByVal ipBudgetTypeFlag As String, ByVal ipProgramName As String, ByVal hardOrSoftErrorFlag As String)
       Dim distNumber As Integer = 0
-      Dim formattedDist As String = Nothing
       If Not IsNumeric(ip2digitYear) Then
         ip2digitYear = UserYear
       End If
       _year = GetFullYear(ip2digitYear)
       Integer.TryParse(ip2charDist, distNumber)
-      formattedDist = Format(distNumber, "000")
-      _dist = formattedDist
+      _dist = Format(distNumber, "000")
       _unformattedAcctNumber = CoreRoutines.GetFixedLengthString(ipUnformattedAcctNumber, 50, " "c, True)
       PaymentAmount = ipPaymentAmount
       _budgetTypeFlag = CoreRoutines.GetFixedLengthString(ipBudgetTypeFlag, 1, " "c, True)
@@ -2862,9 +2858,9 @@ Public NotInheritable Class GlobalServerCalls
     Public Property SiteNo As String
     Public Property CallingContext As String
 
-    Public Sub New(ByVal dist As String, ByVal who As String, ByVal year As String, ByVal skNo As String, ByVal siteNo As String, ByVal callingContext As String)
+    Public Sub New(ByVal dist As String, ByVal wh As String, ByVal year As String, ByVal skNo As String, ByVal siteNo As String, ByVal callingContext As String)
       District = dist
-      WH = who
+      Me.WH = wh
       Me.Year = GetFullYear(year)
       Me.SkNo = skNo
       Me.SiteNo = siteNo

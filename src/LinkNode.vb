@@ -352,17 +352,17 @@ Public Class LinkNode
         Dim EmbeddedRecordArray() As String = Nothing
         Dim InstanceCount As Integer = 0
         Dim StartPos As Integer
-        Dim EndPos As Integer
+        Dim bufferIdx As Integer
 
-        For EndPos = LBound(RecordBuffers) To UBound(RecordBuffers)
+        For bufferIdx = LBound(RecordBuffers) To UBound(RecordBuffers)
             StartPos = 1
             ' Integer division drops a partial slot at the end of a buffer. With RecordLen 160,
             ' 400 characters give 2 slots and 560 characters give 3 slots.
-            For i As Integer = 0 To RecordBuffers(EndPos).Length \ RecordLen - 1
-                If Mid$(RecordBuffers(EndPos), StartPos, 1) <> " " AndAlso Mid$(RecordBuffers(EndPos), StartPos, 1) <> "0" Then
+            For i As Integer = 0 To RecordBuffers(bufferIdx).Length \ RecordLen - 1
+                If Mid$(RecordBuffers(bufferIdx), StartPos, 1) <> " " AndAlso Mid$(RecordBuffers(bufferIdx), StartPos, 1) <> "0" Then
                     InstanceCount += 1
                     ReDim Preserve EmbeddedRecordArray(InstanceCount - 1)
-                    EmbeddedRecordArray(InstanceCount - 1) = Mid$(RecordBuffers(EndPos), StartPos, RecordLen)
+                    EmbeddedRecordArray(InstanceCount - 1) = Mid$(RecordBuffers(bufferIdx), StartPos, RecordLen)
                 End If
                 StartPos += RecordLen
             Next

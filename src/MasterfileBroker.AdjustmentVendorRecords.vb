@@ -187,8 +187,8 @@ Partial Public Class MasterfileBroker
             MyBase.New(New TELTANORSystem.Databases.STRSYS.ADJUSTMENT(Nothing))
         End Sub
 
-        Public Sub New(ByVal wh As TELTANORSystem.Databases.STRSYS.ADJUSTMENT)
-            MyBase.new(wh)
+        Public Sub New(ByVal val As TELTANORSystem.Databases.STRSYS.ADJUSTMENT)
+            MyBase.new(val)
         End Sub
 
         Public Sub New(ByVal imfr As TELTANORSystem.TELTANORNetBase.IMasterfileRetriever)
@@ -424,8 +424,8 @@ Partial Public Class MasterfileBroker
             MyBase.New(New TELTANORSystem.Databases.GLDSYS.VENDOR(Nothing))
         End Sub
 
-        Public Sub New(ByVal wh As TELTANORSystem.Databases.GLDSYS.VENDOR)
-            MyBase.new(wh)
+        Public Sub New(ByVal val As TELTANORSystem.Databases.GLDSYS.VENDOR)
+            MyBase.new(val)
         End Sub
 
         Public Sub New(ByVal imfr As TELTANORSystem.TELTANORNetBase.IMasterfileRetriever)

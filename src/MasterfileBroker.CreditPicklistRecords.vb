@@ -666,11 +666,11 @@ Partial Public Class MasterfileBroker
 
                 Try
 
-                    Dim theItemPackingListRec As PL_ITEM = Me.Value
+                    Dim thePLItemRec As PL_ITEM = Me.Value
                     ' The year is expanded through getFullYear. The parts are joined without
                     ' padding or separators, so the key's layout depends on the stored field
                     ' widths. Returns Nothing if the record can't be read.
-                    strKey = getFullYear(theItemPackingListRec.YrNo) + theItemPackingListRec.WhNo + theItemPackingListRec.No + theItemPackingListRec.IsNo + theItemPackingListRec.LineNo + theItemPackingListRec.SkNo
+                    strKey = getFullYear(thePLItemRec.YrNo) + thePLItemRec.WhNo + thePLItemRec.No + thePLItemRec.IsNo + thePLItemRec.LineNo + thePLItemRec.SkNo
 
                 Catch ex As Exception
 
@@ -682,15 +682,15 @@ Partial Public Class MasterfileBroker
         End Property
 
         ''' <summary>
-        ''' The packing-list number alone. Returns Nothing if the record can't be read.
+        ''' The pick-list number alone. Returns Nothing if the record can't be read.
         ''' </summary>
         Public Overrides ReadOnly Property DisplayDesc() As String
             Get
                 Dim strDisplayString As String = Nothing
                 Try
 
-                    Dim theItemPackingListRec As PL_ITEM = Me.Value
-                    strDisplayString = theItemPackingListRec.No
+                    Dim thePLItemRec As PL_ITEM = Me.Value
+                    strDisplayString = thePLItemRec.No
 
                 Catch ex As Exception
 

@@ -16,8 +16,7 @@ Partial Public Class MasterfileBroker
             ' later request that uses the same callback object.
             RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessCancelIssueItemRecord
             RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
-            Dim Status As String = MH.strStatus
-            Select Case Status
+            Select Case MH.strStatus
                 Case STR_03
                     _addChangeDeleteMasterfileRecord = New MasterfileAddChangeDeleteResult(True, Nothing, Nothing)
                     _IsProcessing = False
@@ -104,8 +103,7 @@ Partial Public Class MasterfileBroker
         Try
             RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessGetCreditRecords
             RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
-            Dim Status As String = MH.strStatus
-            Select Case Status
+            Select Case MH.strStatus
                 ' Status 03 or 04 clears the busy flag here. Any other status also clears it and
                 ' returns no records.
                 Case STR_03
@@ -134,8 +132,8 @@ Partial Public Class MasterfileBroker
                                     ' records give indexes 0 to 2.
                                     ReDim _GetCreditRecords(RecsFound.Length - 1)
                                     Dim CNT As Integer = 0
-                                    For Each SalesJournalEntry As CREDITRecord In RecsFound
-                                        _GetCreditRecords(CNT) = SalesJournalEntry
+                                    For Each creditRec As CREDITRecord In RecsFound
+                                        _GetCreditRecords(CNT) = creditRec
                                         CNT += 1
                                     Next
                                     _IsProcessing = False
@@ -281,25 +279,24 @@ Partial Public Class MasterfileBroker
         Try
             RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessAddChangeCreditRecord
             RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
-            Dim Status As String = MH.strStatus
-            Select Case Status
+            Select Case MH.strStatus
                 Case STR_03
-                    Dim caller As AddCreditResult = _addCreditRecordResult
+                    Dim result As AddCreditResult = _addCreditRecordResult
                     Try
                         ' Exit Sub inside the Try still runs the Finally block, so the busy flag
                         ' is cleared even when no records come back. The result then stays the
                         ' initial failure.
-                        Dim backOrders() As String = _SCB.Records
-                        If backOrders Is Nothing Then
+                        Dim records() As String = _SCB.Records
+                        If records Is Nothing Then
                             _IsProcessing = False
                             Exit Sub
                         End If
-                        With caller.SaveResult
+                        With result.SaveResult
                             ' IsSuccessful is set before parsing. If parsing or the count fields
                             ' throw, the inner Catch leaves the result marked successful with
                             ' whatever was assigned so far.
                             .IsSuccessful = True
-                            .UpdatedOrAddedOrDeletedRecords = .UpdatedOrAddedOrDeletedRecord.ParseMultipleCreditRecords(backOrders)
+                            .UpdatedOrAddedOrDeletedRecords = .UpdatedOrAddedOrDeletedRecord.ParseMultipleCreditRecords(records)
                             .ContainsMultipleRecords = True
 
                             ' strInfo holds two 12-character signed numbers: characters 0-11 give
@@ -307,15 +304,15 @@ Partial Public Class MasterfileBroker
                             ' both read with 2 decimal places. A shorter strInfo throws and is
                             ' caught by the inner Try.
                             Dim num As String = Trim(strInfo.Substring(0, 12))
-                            caller.BackIssuesPending = QSSHPNET.QDBISignedNumToVar(num, 2)
+                            result.BackIssuesPending = QSSHPNET.QDBISignedNumToVar(num, 2)
                             num = Trim(strInfo.Substring(12, 12))
-                            caller.BackIssuesResolved = QSSHPNET.QDBISignedNumToVar(num, 2)
+                            result.BackIssuesResolved = QSSHPNET.QDBISignedNumToVar(num, 2)
                         End With
 
                     Catch ex As Exception
 
                     End Try
-                    caller = Nothing
+                    result = Nothing
                 Case Else
                     ' On any status other than 03, the wrapper is replaced by a failure carrying
                     ' strInfo.
@@ -394,8 +391,7 @@ Partial Public Class MasterfileBroker
         Try
             RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessGetCreditRestockingFeeInfo
             RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
-            Dim Status As String = MH.strStatus
-            Select Case Status
+            Select Case MH.strStatus
                 Case STR_03
                     _GetCreditRestockingFeeInfo = New CreditRestockingFeeInfo().Parse(strInfo)
                     _IsProcessing = False
@@ -449,8 +445,7 @@ Partial Public Class MasterfileBroker
         Try
             RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessGetPLItemRecords
             RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
-            Dim Status As String = MH.strStatus
-            Select Case Status
+            Select Case MH.strStatus
                 Case STR_03
                     Dim Records() As String = _SCB.Records
                     If Records Is Nothing Then
@@ -474,8 +469,8 @@ Partial Public Class MasterfileBroker
                                 Else
                                     ReDim _GetPLItemRecords(RecsFound.Length - 1)
                                     Dim CNT As Integer = 0
-                                    For Each SalesJournalEntry As PL_ITEMRecord In RecsFound
-                                        _GetPLItemRecords(CNT) = SalesJournalEntry
+                                    For Each plItemRec As PL_ITEMRecord In RecsFound
+                                        _GetPLItemRecords(CNT) = plItemRec
                                         CNT += 1
                                     Next
                                     _IsProcessing = False
@@ -530,8 +525,7 @@ Partial Public Class MasterfileBroker
         Try
             RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessDeletePicklistItem
             RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
-            Dim Status As String = MH.strStatus
-            Select Case Status
+            Select Case MH.strStatus
                 Case STR_03
                     _addChangeDeleteMasterfileRecord = New MasterfileAddChangeDeleteResult(True, Nothing, Nothing)
                     _IsProcessing = False

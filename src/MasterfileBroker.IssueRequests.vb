@@ -135,8 +135,7 @@ Partial Public Class MasterfileBroker
                     ReDim _GetBackIssueItemRecords((ReturnedRecords.Length - 1))
                     Dim i As Integer = 0
                     For Each thisMasterfileRecordBase As MasterfileRecordBase In ReturnedRecords
-                        Dim assertedOutput As BACK_ISSUERecord = CType(thisMasterfileRecordBase, BACK_ISSUERecord)
-                        _GetBackIssueItemRecords(i) = assertedOutput
+                        _GetBackIssueItemRecords(i) = CType(thisMasterfileRecordBase, BACK_ISSUERecord)
                         i += 1
                     Next
 
@@ -714,7 +713,7 @@ Partial Public Class MasterfileBroker
                                                       STR_00, "Y", "")
         ' RecordSize is a fixed value here rather than RequestBuffer.Length as in PostIssueBack.
         ' The request goes in Message, not through the constructor.
-        ThisServerCommandInfo.RecordSize = GetFormattedNumericValue(39, 0, 4, False)
+        ThisServerCommandInfo.RecordSize = GetFormattedNumericValue(CancelIssueItemRequestParms.SIZE, 0, 4, False)
         ThisServerCommandInfo.NumberOfRecords = GetFormattedNumericValue(1.ToString(), 0, 4, False)
         ThisServerCommandInfo.Message = RequestBuffer
 

@@ -102,9 +102,8 @@ Partial Public Class MasterfileBroker
             RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessAddOrderHeaderRecord
             RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
 
-            Dim msgStatus As String = MH.strStatus
             'get record info
-            Select Case msgStatus
+            Select Case MH.strStatus
                 ' Status "03" is success: the reply text is parsed into a new record of the same
                 ' type as the sample. Any other status is failure, and the reply text becomes the
                 ' error message.
@@ -207,9 +206,8 @@ Partial Public Class MasterfileBroker
             RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessAddChangeOrderItemRecord
             RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
 
-            Dim msgStatus As String = MH.strStatus
             'get record info
-            Select Case msgStatus
+            Select Case MH.strStatus
                 Case STR_03
                     _addChangeDeleteMasterfileRecord = New MasterfileAddChangeDeleteResult(True, Nothing,
                                                           _addChangeDeleteMasterfileRecord.UpdatedOrAddedOrDeletedRecord.Parse(strInfo))
@@ -258,7 +256,7 @@ Partial Public Class MasterfileBroker
             .CMD = STR_03
             .OPT = STR_04
             .Status = STR_02
-            .RecordSize = GetFormattedNumericValue(50, 0, 4, False)
+            .RecordSize = GetFormattedNumericValue(CancelOrderItemRequestParms.SIZE, 0, 4, False)
             .NumberOfRecords = GetFormattedNumericValue(1.ToString, 0, 4, False)
             .Message = CancelOrderItemRequest
         End With
@@ -294,9 +292,8 @@ Partial Public Class MasterfileBroker
             RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessCancelOrderItemRecord
             RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
 
-            Dim msgStatus As String = MH.strStatus
             'get record info
-            Select Case msgStatus
+            Select Case MH.strStatus
                 ' This handler and the adjust and delete handlers clear the flag inside each case,
                 ' not in a Finally block. They return no record: success gives Nothing, failure
                 ' gives the reply text.
@@ -342,7 +339,7 @@ Partial Public Class MasterfileBroker
                                                     AdjustOrderItemBackOrderRequest)
 
         With o
-            .RecordSize = GetFormattedNumericValue(76, 0, 4, False)
+            .RecordSize = GetFormattedNumericValue(AdjustOrderItemBackOrderRequestParms.SIZE, 0, 4, False)
             .NumberOfRecords = GetFormattedNumericValue(1.ToString, 0, 4, False)
         End With
 
@@ -368,9 +365,8 @@ Partial Public Class MasterfileBroker
             RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessAdjustOrderItemBackOrderRecord
             RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
 
-            Dim msgStatus As String = MH.strStatus
             'get record info
-            Select Case msgStatus
+            Select Case MH.strStatus
                 Case STR_03
                     _addChangeDeleteMasterfileRecord = New MasterfileAddChangeDeleteResult(True, Nothing,
                                                                                            Nothing)
@@ -435,9 +431,8 @@ Partial Public Class MasterfileBroker
             RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessDeleteOrderRecord
             RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
 
-            Dim msgStatus As String = MH.strStatus
             'get record info
-            Select Case msgStatus
+            Select Case MH.strStatus
                 Case STR_03
                     _addChangeDeleteMasterfileRecord = New MasterfileAddChangeDeleteResult(True, Nothing,
                                                                                            Nothing)
@@ -539,18 +534,18 @@ Partial Public Class MasterfileBroker
 
                     ' The parse runs on the placeholder record, before the array it sits in is
                     ' replaced below.
-                    Dim g() As MasterfileRecordBase = _GetIssueHeaderRecords(0).ParseMultipleIssueHeaderRecords(records)
-                    If (g Is Nothing) Then _GetIssueHeaderRecords = Nothing : _IsProcessing = False : Exit Sub
-                    If (g(LBound(g)) Is Nothing) Then _GetIssueHeaderRecords = Nothing : _IsProcessing = False : Exit Sub
+                    Dim parsed() As MasterfileRecordBase = _GetIssueHeaderRecords(0).ParseMultipleIssueHeaderRecords(records)
+                    If (parsed Is Nothing) Then _GetIssueHeaderRecords = Nothing : _IsProcessing = False : Exit Sub
+                    If (parsed(LBound(parsed)) Is Nothing) Then _GetIssueHeaderRecords = Nothing : _IsProcessing = False : Exit Sub
                     ' The array is rebuilt at the parsed length. For example, three parsed records
                     ' give ReDim (2), which means indexes 0 to 2.
-                    ReDim _GetIssueHeaderRecords(g.Length - 1)
+                    ReDim _GetIssueHeaderRecords(parsed.Length - 1)
 
                     Dim iIndex As Int32 = 0
 
                     ' For Each casts each element to ISSUERecord, so the parser must return only
                     ' that type here.
-                    For Each obj As ISSUERecord In g
+                    For Each obj As ISSUERecord In parsed
                         _GetIssueHeaderRecords(iIndex) = obj
                         iIndex += 1
                     Next
@@ -645,16 +640,16 @@ Partial Public Class MasterfileBroker
 
                     ' The parse runs on the placeholder record, before the array it sits in is
                     ' replaced below.
-                    Dim g() As MasterfileRecordBase = _GetIssueItemRecords(0).ParseMultipleIssueItemRecords(records)
-                    If (g Is Nothing) Then _GetIssueItemRecords = Nothing : _IsProcessing = False : Exit Sub
-                    If (g(LBound(g)) Is Nothing) Then _GetIssueItemRecords = Nothing : _IsProcessing = False : Exit Sub
-                    ReDim _GetIssueItemRecords(g.Length - 1)
+                    Dim parsed() As MasterfileRecordBase = _GetIssueItemRecords(0).ParseMultipleIssueItemRecords(records)
+                    If (parsed Is Nothing) Then _GetIssueItemRecords = Nothing : _IsProcessing = False : Exit Sub
+                    If (parsed(LBound(parsed)) Is Nothing) Then _GetIssueItemRecords = Nothing : _IsProcessing = False : Exit Sub
+                    ReDim _GetIssueItemRecords(parsed.Length - 1)
 
                     Dim iIndex As Int32 = 0
 
                     ' For Each casts each element to ISSUE_ITEMRecord, so the parser must return
                     ' only that type here.
-                    For Each obj As ISSUE_ITEMRecord In g
+                    For Each obj As ISSUE_ITEMRecord In parsed
                         _GetIssueItemRecords(iIndex) = obj
                         iIndex += 1
                     Next

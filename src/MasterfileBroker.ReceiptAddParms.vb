@@ -583,10 +583,9 @@ Partial Public Class MasterfileBroker
                 .DateChanged = getDateFromCCYYMMDDString(Trim(str.Substring(133, 8)))
                 .AddedBy = str.Substring(141, 8)
                 .ChangedBy = str.Substring(149, 8)
-                Dim tempAuditTime As String = Trim(str.Substring(157, 8))
                 ' A blank or non-numeric audit time leaves AuditTime at 0, because TryParse sets
                 ' its result to 0 when it fails.
-                Integer.TryParse(tempAuditTime, .AuditTime)
+                Integer.TryParse(Trim(str.Substring(157, 8)), .AuditTime)
             End With
             Return c
         End Function

@@ -167,13 +167,13 @@ Partial Public Class MasterfileBroker
 #End Region
 #Region " Shared Methods "
         Public Shared Function ParseMultiple(ByVal str() As String) As ReceiptsAddBatchResult()
-            Dim cc() As ReceiptsAddBatchResult = Nothing
+            Dim parsed() As ReceiptsAddBatchResult = Nothing
             Try
                 ' Nothing comes back when the input is Nothing, when splitting gives Nothing, or
                 ' when any step throws.
-                If str Is Nothing Then : Return cc : End If
+                If str Is Nothing Then : Return parsed : End If
                 Dim recordStrings() As String = EntryPoint.SplitRecords(str, ReceiptsAddBatchResult.SIZE)
-                If recordStrings Is Nothing Then : Return cc : End If
+                If recordStrings Is Nothing Then : Return parsed : End If
                 ' GetUpperBound gives the last index, so the array has exactly one slot per split
                 ' record. For example, 3 records give bound 2 and length 3.
                 Dim results() As ReceiptsAddBatchResult = New ReceiptsAddBatchResult(recordStrings.GetUpperBound(0)) {}
@@ -182,11 +182,11 @@ Partial Public Class MasterfileBroker
                     results(idx) = New ReceiptsAddBatchResult(s)
                     idx = idx + 1
                 Next
-                cc = results
+                parsed = results
             Catch ex As Exception
 
             End Try
-            Return cc
+            Return parsed
         End Function
 #End Region
     End Class

@@ -354,7 +354,7 @@ Leave:
                 Command.Message = nextReceiptDetails.ToDeleteRequestString
                 ' Record size here is fixed at 98, not taken from the message length as in
                 ' AddGLReceiptRecord.
-                Command.RecordSize = GetFormattedNumericValue(98, 0, 4, False)
+                Command.RecordSize = GetFormattedNumericValue(ReceiptDetailsInfo.DELETE_REQ_BUFFER_SIZE, 0, 4, False)
                 Command.NumberOfRecords = GetFormattedNumericValue(1.ToString, 0, 4, False)
                 SearchSocket.SendCommand(tskInfo, Command)
             Next

@@ -138,7 +138,7 @@ Partial Public Class MasterfileBroker
         ''' </summary>
         Public ReadOnly Property CUP() As Double
             Get
-                Return CDbl(CType(Value, STOCK).ChgUnitPrice)
+                Return CType(Value, STOCK).ChgUnitPrice
             End Get
         End Property
 
@@ -147,7 +147,7 @@ Partial Public Class MasterfileBroker
         ''' </summary>
         Public ReadOnly Property AUP() As Double
             Get
-                Return CDbl(CType(Value, STOCK).AvgUnitPrice)
+                Return CType(Value, STOCK).AvgUnitPrice
             End Get
         End Property
 
@@ -174,7 +174,7 @@ Partial Public Class MasterfileBroker
 
         Public ReadOnly Property MaxOnHand() As Double
             Get
-                Return CDbl(CType(Value, STOCK).MaxOnhand)
+                Return CType(Value, STOCK).MaxOnhand
             End Get
         End Property
 
@@ -528,13 +528,13 @@ Partial Public Class MasterfileBroker
         ''' </summary>
         Public ReadOnly Property UseCurrentDateForIssues() As Boolean
             Get
-                Return Trim(CStr(Rec.DateFlag)) = "1"
+                Return Trim(Rec.DateFlag) = "1"
             End Get
         End Property
 
         Public ReadOnly Property UseDateControlForIssues() As Boolean
             Get
-                Return Trim(CStr(Rec.DateFlag)) = "2"
+                Return Trim(Rec.DateFlag) = "2"
             End Get
         End Property
 
@@ -544,7 +544,7 @@ Partial Public Class MasterfileBroker
         Private Function GetCutoffDay(ByVal dt As Date) As Integer
             Dim day As Integer = 0
             Try
-                day = CInt(Rec.DateControl(dt.Month - 1))
+                day = Rec.DateControl(dt.Month - 1)
             Catch ex As Exception
                 day = 0
             End Try

@@ -7,8 +7,8 @@ Imports TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy
 ''' <summary>
 ''' Server requests of the masterfiles in general (get one record, search, add/change/delete),
 ''' stock items, order headers and items, odometers and program options, adjustments and stock
-''' tracking. The request codes are listed in REQUESTCODES (FASTCM 01/xx masterfiles, FASTSTK
-''' 01/01, 05/01, 08/xx, FASTORD 01/xx, FASTADJ 02/01, 03/01, 04/xx).
+''' tracking. Request codes: FASTCM 01/xx masterfiles, FASTSTK 01/01, 05/01, 08/xx, FASTORD
+''' 01/xx, FASTADJ 02/01, 03/01, 04/xx.
 ''' </summary>
 Partial Public Class MasterfileBroker
 
