@@ -36,7 +36,7 @@ Partial Public Class MasterfileBroker
         Public Shared Function DoesStockExist(ByVal wh As String, ByVal fy As String, ByVal skNo As String) As Boolean
             ' Looks the item up in the current global district, whatever district the caller is
             ' working in. True only when a record comes back.
-            Return CType(GetStockRecord(EntryPoint._MySocketProxy, New MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, wh, fy, skNo)), STOCKRecord) IsNot Nothing
+            Return GetStockRecord(EntryPoint._MySocketProxy, New MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, wh, fy, skNo)) IsNot Nothing
         End Function
     End Class
     Public Class STOCK_EXTRecord
@@ -48,8 +48,8 @@ Partial Public Class MasterfileBroker
         Public Sub New()
             MyBase.New(New STOCK_EXT(Nothing))
         End Sub
-        Public Sub New(ByVal wh As STOCK_EXT)
-            MyBase.New(wh)
+        Public Sub New(ByVal val As STOCK_EXT)
+            MyBase.New(val)
         End Sub
         Public Sub New(ByVal imfr As IMasterfileRetriever)
             MyBase.New(imfr)
@@ -94,8 +94,8 @@ Partial Public Class MasterfileBroker
         Public Sub New()
             MyBase.New(New STOCK_DESC(Nothing))
         End Sub
-        Public Sub New(ByVal wh As STOCK_DESC)
-            MyBase.New(wh)
+        Public Sub New(ByVal val As STOCK_DESC)
+            MyBase.New(val)
         End Sub
         Public Sub New(ByVal imfr As IMasterfileRetriever)
             MyBase.New(imfr)
@@ -189,8 +189,8 @@ Partial Public Class MasterfileBroker
         Public Sub New(ByVal fy As String, ByVal type As String)
             Me.New(fy, type, Nothing)
         End Sub
-        Public Sub New(ByVal wh As ODOMETER)
-            MyBase.New(wh)
+        Public Sub New(ByVal val As ODOMETER)
+            MyBase.New(val)
         End Sub
         Public Sub New(ByVal imfr As IMasterfileRetriever)
             MyBase.New(imfr)
@@ -208,10 +208,10 @@ Partial Public Class MasterfileBroker
         End Property
         Public Overrides ReadOnly Property Key() As String
             Get
-                Dim wh As ODOMETER = CType(Value, ODOMETER)
+                Dim odo As ODOMETER = CType(Value, ODOMETER)
                 ' The key is district, two-digit year and counter type run together with no
                 ' separator.
-                Return wh.DiNo & wh.YrNo & wh.Kind
+                Return odo.DiNo & odo.YrNo & odo.Kind
             End Get
         End Property
 
@@ -277,8 +277,8 @@ Partial Public Class MasterfileBroker
             Value = po
         End Sub
 
-        Public Sub New(ByVal wh As PROGRAM_OPTION)
-            MyBase.New(wh)
+        Public Sub New(ByVal val As PROGRAM_OPTION)
+            MyBase.New(val)
         End Sub
 
         Public Sub New(ByVal imfr As IMasterfileRetriever)
@@ -298,8 +298,8 @@ Partial Public Class MasterfileBroker
         End Property
         Public Overrides ReadOnly Property Key() As String
             Get
-                Dim wh As PROGRAM_OPTION = CType(Value, PROGRAM_OPTION)
-                Return wh.DiNo & wh.PgName
+                Dim po As PROGRAM_OPTION = CType(Value, PROGRAM_OPTION)
+                Return po.DiNo & po.PgName
             End Get
         End Property
 

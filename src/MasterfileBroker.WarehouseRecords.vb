@@ -227,8 +227,7 @@ Partial Public Class MasterfileBroker
         ''' from the declarations: STOCK_DESC and STOCK_EXT come before STOCK_CLASS.
         ''' </summary>
         Public Shared Function GetMasterfileNames() As String()
-            Dim strReturn() As String = {FY_CONTROL, SITE, STOCK, STOCK_DESC, STOCK_EXT, STOCK_CLASS, STOCK_SITE, STORES_SYSTEM, WAREHOUSE, WHOUSE_LOCATOR, WHOUSE_SITE, ADJUSTMENT, M_FIELD_MASTER, VENDOR, STORES_ORDER, STORES_ORDR_ITEM, ISSUE, ISSUE_ITEM, CREDIT, PL_ITEM}
-            Return strReturn
+            Return {FY_CONTROL, SITE, STOCK, STOCK_DESC, STOCK_EXT, STOCK_CLASS, STOCK_SITE, STORES_SYSTEM, WAREHOUSE, WHOUSE_LOCATOR, WHOUSE_SITE, ADJUSTMENT, M_FIELD_MASTER, VENDOR, STORES_ORDER, STORES_ORDR_ITEM, ISSUE, ISSUE_ITEM, CREDIT, PL_ITEM}
         End Function
     End Class
 
@@ -499,7 +498,7 @@ Partial Public Class MasterfileBroker
         CMD = New ServerCommandInfo(ST, STR_03, STR_04, STR_01, "Y")
         ' The declared record size 166 matches the length each item message is fitted to below.
         ' Keep the two values in step.
-        CMD.RecordSize = GetFormattedNumericValue(166.ToString, 0, 4)
+        CMD.RecordSize = GetFormattedNumericValue(ReceiptCalculationsParms.SIZE.ToString, 0, 4)
         CMD.NumberOfRecords = GetFormattedNumericValue(1.ToString, 0, 4)
         CMD.Message = GetFixedLengthString(strInfo, 9)
         SearchSocket.SendCommand(ST, CMD)
@@ -512,9 +511,9 @@ Partial Public Class MasterfileBroker
                 CMD.CMD = STR_03
                 CMD.OPT = STR_04
                 CMD.Status = STR_02
-                CMD.RecordSize = GetFormattedNumericValue(166, 0, 4)
+                CMD.RecordSize = GetFormattedNumericValue(ReceiptCalculationsParms.SIZE, 0, 4)
                 CMD.NumberOfRecords = GetFormattedNumericValue(1.ToString, 0, 4)
-                CMD.Message = GetFixedLengthString(item.ToString, 166)
+                CMD.Message = GetFixedLengthString(item.ToString, ReceiptCalculationsParms.SIZE)
                 SearchSocket.SendCommand(ST, CMD)
             Next
         End If
@@ -585,7 +584,7 @@ Partial Public Class MasterfileBroker
         ST = New ServerTaskInfo("FAS", "FASTRCT", "GENERAL")
         CMD = New ServerCommandInfo(ST, STR_02, STR_05, STR_01, "Y")
         ' The record size 198 must match the item length used at 563.
-        CMD.RecordSize = GetFormattedNumericValue(198.ToString, 0, 4)
+        CMD.RecordSize = GetFormattedNumericValue(ReceiptBatchAddParms.SIZE.ToString, 0, 4)
         CMD.NumberOfRecords = GetFormattedNumericValue(1.ToString, 0, 4)
         ' The header message is built from an empty string, so this request sends no parameters in
         ' the header.
@@ -599,9 +598,9 @@ Partial Public Class MasterfileBroker
                 CMD.CMD = STR_02
                 CMD.OPT = STR_05
                 CMD.Status = STR_02
-                CMD.RecordSize = GetFormattedNumericValue(198, 0, 4)
+                CMD.RecordSize = GetFormattedNumericValue(ReceiptBatchAddParms.SIZE, 0, 4)
                 CMD.NumberOfRecords = GetFormattedNumericValue(1.ToString, 0, 4)
-                CMD.Message = GetFixedLengthString(item.ToString, 198)
+                CMD.Message = GetFixedLengthString(item.ToString, ReceiptBatchAddParms.SIZE)
                 SearchSocket.SendCommand(ST, CMD)
             Next
         End If

@@ -511,12 +511,10 @@ Partial Public Class MasterfileBroker
                     ' Resized to the parsed count, which drops the seed record.
                     ReDim _GetIssueHeaderRecords(tmpRecordArr.Length - 1)
                     Dim i As Integer = 0
-                    Dim tmpRecord As MasterfileBroker.ISSUERecord
                     ' The loop variable's type converts each parsed element to ISSUERecord, so the
                     ' parser must return only issue header records.
                     For Each rec As MasterfileBroker.ISSUERecord In tmpRecordArr
-                        tmpRecord = rec
-                        _GetIssueHeaderRecords(i) = tmpRecord
+                        _GetIssueHeaderRecords(i) = rec
                         i += 1
                     Next
 
@@ -570,7 +568,7 @@ Partial Public Class MasterfileBroker
                 ServerCmd.RecordSize = modGlobal.GetFormattedNumericValue(IssueApprovalsUpdateDef.SIZE, 0, 4, False)
                 ' Each item message carries exactly one record of the fixed size
                 ' IssueApprovalsUpdateDef.SIZE.
-                ServerCmd.NumberOfRecords = modGlobal.GetFormattedNumericValue(CType(1, Integer).ToString, 0, 4, False)
+                ServerCmd.NumberOfRecords = modGlobal.GetFormattedNumericValue(1.ToString, 0, 4, False)
                 SearchSocket.SendCommand(ServerTask, ServerCmd)
             Next
         End If

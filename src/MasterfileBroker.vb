@@ -76,7 +76,7 @@ Partial Public Class MasterfileBroker
 		' Both the task and the command are rebuilt here, so the instances created above are only
 		' placeholders.
 		TI = New ServerTaskInfo("FAS", "FASTSTK", "GENERAL")
-		CI = New ServerCommandInfo(TI, "04", Operation, "01", "Y", "")
+		CI = New ServerCommandInfo(TI, STR_04, Operation, STR_01, "Y", "")
 		CI.DatabaseName = sampleObjectInstance.DatabaseName
 		CI.RecordName = sampleObjectInstance.RecordName
 		CI.RecordSize = GetFormattedNumericValue(sampleObjectInstance.Size.ToString, 0, 4, False)
@@ -89,7 +89,7 @@ Partial Public Class MasterfileBroker
 		'''''''''''''''''''''''''''''''''''''''''''''
 		CI.CMD = STR_04
 		CI.OPT = Operation
-		CI.Status = "02"
+		CI.Status = STR_02
 		CI.Message = searchKey
 		SearchSocket.SendCommand(TI, CI)
 		' The handler builds its returned record by calling Parse on this seeded instance, so the
@@ -243,7 +243,7 @@ Partial Public Class MasterfileBroker
 					'--- put results in correct format
 					_GetMasterfileRecordResult = _GetMasterfileRecordResult.Parse(rvals(0))
 					MasterfileBroker._IsProcessing = False
-				Case "04"
+				Case STR_04
 					_GetMasterfileRecordResult = Nothing
 					MasterfileBroker._IsProcessing = False
 				Case Else
@@ -362,7 +362,7 @@ Partial Public Class MasterfileBroker
 					Next
 
 					MasterfileBroker._IsProcessing = False
-				Case "04"
+				Case STR_04
 					_GetStockDescRecords = New STOCK_DESCRecords
 					MasterfileBroker._IsProcessing = False
 			End Select
@@ -412,7 +412,7 @@ Partial Public Class MasterfileBroker
 		End Select
 
 		TI = New ServerTaskInfo("FAS", "FASTSTK", "GENERAL")
-		CI = New ServerCommandInfo(TI, STR_07, Operation, "01", "Y", "")
+		CI = New ServerCommandInfo(TI, STR_07, Operation, STR_01, "Y", "")
 		CI.DatabaseName = sampleObjectInstance.DatabaseName
 		CI.RecordName = sampleObjectInstance.RecordName
 		CI.RecordSize = GetFormattedNumericValue(sampleObjectInstance.Size.ToString, 0, 4, False)
@@ -424,7 +424,7 @@ Partial Public Class MasterfileBroker
 			'''''''''''''''''''''''''''''''''''''''''''''
 			CI.CMD = STR_07
 			CI.OPT = Operation
-			CI.Status = "02"
+			CI.Status = STR_02
 			CI.Message = searchKey
 			SearchSocket.SendCommand(TI, CI)
 		End If
@@ -441,7 +441,7 @@ Partial Public Class MasterfileBroker
 			' Change instead finish with status 03 and an empty Message.
 			CI.CMD = STR_07
 			CI.OPT = Operation
-			CI.Status = "00"
+			CI.Status = STR_00
 			CI.Message = searchKey
 		End If
 
@@ -532,7 +532,7 @@ Partial Public Class MasterfileBroker
 		End Select
 
 		TI = New ServerTaskInfo("FAS", "FASTSTK", "GENERAL")
-		CI = New ServerCommandInfo(TI, STR_06, Operation, "01", "Y", "")
+		CI = New ServerCommandInfo(TI, STR_06, Operation, STR_01, "Y", "")
 		CI.DatabaseName = sampleObjectInstance.DatabaseName
 		CI.RecordName = sampleObjectInstance.RecordName
 		CI.RecordSize = GetFormattedNumericValue(sampleObjectInstance.Size.ToString, 0, 4, False)
@@ -541,7 +541,7 @@ Partial Public Class MasterfileBroker
 		'''''''''''''''''''''''''''''''''''''''''''''
 		CI.CMD = STR_06
 		CI.OPT = Operation
-		CI.Status = "02"
+		CI.Status = STR_02
 		CI.Message = searchKey
 		SearchSocket.SendCommand(TI, CI)
 		_addChangeDeleteMasterfileRecord = New MasterfileAddChangeDeleteResult(False, Nothing, sampleObjectInstance)
@@ -628,11 +628,11 @@ Partial Public Class MasterfileBroker
 		Dim TI As New ServerTaskInfo
 		Dim CI As New ServerCommandInfo
 		'''''''''''''''''''''''''''''''''''''''''''''
-		Dim Operation As String = "04"
+		Dim Operation As String = STR_04
 
 		CI.CMD = STR_06
 		CI.OPT = Operation
-		CI.Status = "00"
+		CI.Status = STR_00
 		CI.Message = searchKey
 		CI.DatabaseName = sampleObjectInstance.DatabaseName
 		CI.RecordName = sampleObjectInstance.RecordName

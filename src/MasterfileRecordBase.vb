@@ -219,7 +219,7 @@ Imports TELTANORSystem.TELTANORNetBase.QSSHPNET
     ' Each incoming stock record is followed by a 204-character quantity block. Chunks are split
     ' at Size + 204, so with a Size of 500 each chunk is 704 characters: the first 500 feed
     ' StringToObject and the last 204 feed StockQuantityInfo.
-    Dim SQITotalSize As Integer = 204
+    Dim SQITotalSize As Integer = MasterfileBroker.StockQuantityInfo.SIZE
     Dim s() As String = EntryPoint.SplitRecords(str, Size + SQITotalSize)
     If s Is Nothing OrElse s.Length <= 0 Then Return Nothing
     Dim sx(s.Length - 1) As MasterfileRecordBase
@@ -229,8 +229,7 @@ Imports TELTANORSystem.TELTANORNetBase.QSSHPNET
       ' characters makes Left throw.
       Dim obj As TELTANORSystem.TELTANORNetBase.IMasterfileRetriever = _value.StringToObject(Left(eachstring, eachstring.Length - SQITotalSize), _MySocketProxy.ServerDataType)
       Dim t As New MasterfileBroker.STOCKRecord(obj)
-      Dim SQIString As String = Right(eachstring, SQITotalSize)
-      t.StockQuantityInfo = New MasterfileBroker.StockQuantityInfo(SQIString)
+      t.StockQuantityInfo = New MasterfileBroker.StockQuantityInfo(Right(eachstring, SQITotalSize))
       sx(scnt) = t
       scnt += 1
     Next
@@ -255,8 +254,7 @@ Imports TELTANORSystem.TELTANORNetBase.QSSHPNET
     For Each eachstring As String In s
       Dim obj As TELTANORSystem.TELTANORNetBase.IMasterfileRetriever = _value.StringToObject(Left(eachstring, eachstring.Length - STOCKDESCTotalSize), _MySocketProxy.ServerDataType)
       Dim t As New MasterfileBroker.ADJUSTMENTRecord(obj)
-      Dim StockDescString As String = Right(eachstring, STOCKDESCTotalSize)
-      t.StockDescription = StockDescString
+      t.StockDescription = Right(eachstring, STOCKDESCTotalSize)
       sx(scnt) = t
       scnt += 1
     Next
@@ -281,8 +279,7 @@ Imports TELTANORSystem.TELTANORNetBase.QSSHPNET
     For Each eachstring As String In s
       Dim obj As TELTANORSystem.TELTANORNetBase.IMasterfileRetriever = _value.StringToObject(Left(eachstring, eachstring.Length - STOCKDESCTotalSize), _MySocketProxy.ServerDataType)
       Dim t As New MasterfileBroker.ADJUSTMENTRecord(obj)
-      Dim StockDescString As String = Right(eachstring, STOCKDESCTotalSize)
-      t.StockDescription = StockDescString
+      t.StockDescription = Right(eachstring, STOCKDESCTotalSize)
       sx(scnt) = t
       scnt += 1
     Next

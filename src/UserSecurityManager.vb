@@ -77,7 +77,7 @@ Public NotInheritable Class UserSecurityManager
 
 #End Region
 
-#Region "SXUPDT Restricted User Access for Stores Transactions without Orders - Design Doc Section 66 (pg 92)"
+#Region "SXUPDT Restricted User Access for Stores Transactions without Orders"
     Public NotInheritable Class USERSEC_SXUPDT
         Private Const ID As String = "SXUPDT"
         Private Sub New()
@@ -2277,7 +2277,7 @@ Public NotInheritable Class UserSecurityManager
             AllowAccess = HPYesNoToBoolean(str.Substring(0, 1), True)
             AllowUserToEnterFY = HPYesNoToBoolean(str.Substring(1, 1), True)
             FY1300Access = HPYesNoToBoolean(str.Substring(2, 1), False)
-            'Enhancement #628 - Replaces the GLACCT,GLREF,RETAINED_EARNINGS_ACCOUNT in StoresSiteDirectory APPS parameters sometime in 2013
+            'Replaces the GLACCT,GLREF,RETAINED_EARNINGS_ACCOUNT in StoresSiteDirectory APPS parameters sometime in 2013
             Dim p As String = str.Substring(3, 1)
             ' Only "1", "2" or "3" change PostDate, mapping to EarliestEncumbranceDate,
             ' LatestEncumbranceDate and UserSpecifiedDate. Anything else keeps Unspecified.
@@ -3207,16 +3207,16 @@ Public NotInheritable Class UserSecurityManager
         ''' False.
         ''' </summary>
         Public Shared Function IsNonLiveMode(ByVal fy As String) As Boolean
-            Dim isLive As Boolean = False
+            Dim isNonLive As Boolean = False
             Try
-                If String.IsNullOrEmpty(fy) Then Return isLive
+                If String.IsNullOrEmpty(fy) Then Return isNonLive
                 ' Drops the first two characters of getFullYear's result, so a four-digit year
                 ' such as 2024 forms the ID "ISYR24".
                 fy = getFullYear(fy).Substring(2)
-                isLive = (ProcessRequestForUSERSEC(ID & fy, 1, 70).Substring(0, 1).ToUpper() = "N")
+                isNonLive = (ProcessRequestForUSERSEC(ID & fy, 1, 70).Substring(0, 1).ToUpper() = "N")
             Catch ex As Exception
             End Try
-            Return isLive
+            Return isNonLive
         End Function
     End Class
 #End Region

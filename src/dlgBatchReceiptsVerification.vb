@@ -701,7 +701,7 @@ Public Class dlgBatchReceiptsVerification
 
             'Order is the same as the drop down list - if skipped lines were enabled
             If (CurrCompositeObject.ChangeCounters.TotalCountsInfo.TotalSkippedChanged = 0) Then
-                currIdx = 0
+                currIdx = SORT_BY_LINE_NO
             End If
 
             If currIdx = SORT_BY_SKIPPED_LINES_FIRST Then

@@ -50,8 +50,7 @@ Public Class dlgChangeCreditDescription
             Dim theIssueRec As ISSUERecord = rec.TheIssueRecord
             Dim theIssueItemRec As ISSUE_ITEMRecord = rec.TheIssueItemRecord
 
-            Dim skDesc As String = rec.SkNo + " - " + theIssueItemRec.StockLongDescription
-            Me.lblStock.Text = skDesc
+            Me.lblStock.Text = rec.SkNo + " - " + theIssueItemRec.StockLongDescription
             Me.lblIssueNo.Text = rec.IssueNo
             Me.lblLineNo.Text = rec.LineNo
 

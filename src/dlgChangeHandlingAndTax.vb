@@ -34,7 +34,7 @@ Public Class dlgChangeHandlingAndTax
 
 
             End If
-            Me.ShowDialog(DirectCast(formSender, IWin32Window))
+            Me.ShowDialog(formSender)
         Else
             Me.ShowDialog()
         End If

@@ -118,13 +118,13 @@ Public Class dlgFYRecordCounts
                 For i As Integer = 0 To dlgFYRecordCounts.HeaderArray.Length - 1
                     .AddRow()
                     ' This is the index of the row just added; all cells of this pass go into it.
-                    Dim removeThis As Integer = .Rows.Count - 1
+                    Dim rowIdx As Integer = .Rows.Count - 1
                     Dim j As Integer = arySort(i)
                     ' Positions 4 to 9 are the six price rows, indented under Stock Item Count.
                     If i <= 3 Then
-                        .SetCellValue(0, removeThis, dlgFYRecordCounts.HeaderArray(j))
+                        .SetCellValue(0, rowIdx, dlgFYRecordCounts.HeaderArray(j))
                     Else
-                        .SetCellValue(0, removeThis, Space(4) + dlgFYRecordCounts.HeaderArray(j))
+                        .SetCellValue(0, rowIdx, Space(4) + dlgFYRecordCounts.HeaderArray(j))
                     End If
                     For k As Integer = 1 To 2
                         If __IsQDBI Then
@@ -132,9 +132,9 @@ Public Class dlgFYRecordCounts
                             ' matching grid columns 1 and 2. j is the HeaderArray index, not the
                             ' display position.
                             strData = GetFormattedNumericValue(aryData(k - 1, j), 2, 12, True)
-                            .SetCellValue(k, removeThis, strData)
+                            .SetCellValue(k, rowIdx, strData)
                         Else
-                            .SetCellValue(k, removeThis, aryData(k - 1, j))
+                            .SetCellValue(k, rowIdx, aryData(k - 1, j))
                         End If
                     Next
                     ' Blank separator rows go after the three parameter rows, after Stock Item

@@ -48,8 +48,7 @@ Partial Public Class dlgStockLookup
             If firstTimeLoading Then
                 'Common form loading chores
                 Try
-                    Dim sForm As Form = Me
-                    SaveCustomSettings.LoadFormSettings(sForm, 1160, 929, "")
+                    SaveCustomSettings.LoadFormSettings(Me, 1160, 929, "")
                     tsbClearScreen.Enabled = True
                     tsbGridOutput.Enabled = True
                     tspExpandCollapse.Visible = True
@@ -273,9 +272,9 @@ Partial Public Class dlgStockLookup
 
                 If info.RowIndex >= 0 Then
                     'Get the appropriate item here
-                    Dim vendorRec As MasterfileBroker.STOCKRecord = TryCast(grdSearchResults.Rows(info.RowIndex).Tag, MasterfileBroker.STOCKRecord)
-                    If Not vendorRec Is Nothing Then
-                        grdSearchResults.DoDragDrop(vendorRec, DragDropEffects.Copy)
+                    Dim stockRec As MasterfileBroker.STOCKRecord = TryCast(grdSearchResults.Rows(info.RowIndex).Tag, MasterfileBroker.STOCKRecord)
+                    If Not stockRec Is Nothing Then
+                        grdSearchResults.DoDragDrop(stockRec, DragDropEffects.Copy)
                     End If
                 End If
             ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
@@ -446,8 +445,7 @@ Partial Public Class dlgStockLookup
         Try
             RemoveHandler DirectCast(sender, Form).FormClosed, AddressOf CallerForm_FormClosed
             If sender IsNot CallingForm Then Return
-            Dim sForm As Form = Me
-            SaveCustomSettings.SaveFormSettings(sForm, "")
+            SaveCustomSettings.SaveFormSettings(Me, "")
             ' This Close goes through FormClosing, which only hides the form. Settings are saved
             ' first because the form stays alive.
             Me.Close()

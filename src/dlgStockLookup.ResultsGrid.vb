@@ -47,7 +47,7 @@ Partial Public Class dlgStockLookup
         End If
 
         'cache to handle duplicate lookup
-        Dim currentClassString = CStr(Nothing)
+        Dim currentWHString = CStr(Nothing)
         ' These caches are rebuilt on every call and only one row is refreshed, so at most one
         ' class lookup and one vendor lookup are made.
         Dim classDescDict As Dictionary(Of String, String) = New Dictionary(Of String, String)
@@ -59,28 +59,28 @@ Partial Public Class dlgStockLookup
         Dim currentVendorDesc As String = Nothing
 
         For i = 0 To grdSearchResults.RowCount - 1
-            Dim exampleRec = TryCast(grdSearchResults.Rows(i).Tag, MasterfileRecordBase)
+            Dim rowRec = TryCast(grdSearchResults.Rows(i).Tag, MasterfileRecordBase)
             ' An untagged row or a Tag that is not a MasterfileRecordBase ends the whole search,
             ' so rows after it are never checked.
-            If exampleRec Is Nothing Then
+            If rowRec Is Nothing Then
                 Exit Sub
-            ElseIf Not rec <> exampleRec Then
+            ElseIf Not rec <> rowRec Then
 
                 ' The row gets a new STOCKRecord built from rec.Value, so rec itself is never
                 ' stored in the grid. StockQuantityInfo is not carried into this new record.
-                Dim oldRec = New MasterfileBroker.STOCKRecord(rec.Value)
-                If oldRec Is Nothing Then
+                Dim newRec = New MasterfileBroker.STOCKRecord(rec.Value)
+                If newRec Is Nothing Then
                     Exit Sub
                 End If
-                Dim stockRecToReplace As STRSYS.STOCK = CType(oldRec.Value, STRSYS.STOCK)
+                Dim stockRecToReplace As STRSYS.STOCK = CType(newRec.Value, STRSYS.STOCK)
 
 
                 With grdSearchResults
                     '-----------
-                    currentClassString = GetFormattedNumericValue(stockRecToReplace.WhNo, 0, 2, False)
+                    currentWHString = GetFormattedNumericValue(stockRecToReplace.WhNo, 0, 2, False)
                     currentClassKey = GetFormattedNumericValue(stockRecToReplace.ScNo.ToString, 0, 2, False)
                     If Not classDescDict.ContainsKey(currentClassKey) Then
-                        Dim classRec = CType(MasterfileBroker.GetMasterfileRecord(_MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCK_CLASSGetParms(__GlobalDistrict.DistNo, currentClassString, currentClassKey)), MasterfileBroker.STOCK_CLASSRecord)
+                        Dim classRec = CType(MasterfileBroker.GetMasterfileRecord(_MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCK_CLASSGetParms(__GlobalDistrict.DistNo, currentWHString, currentClassKey)), MasterfileBroker.STOCK_CLASSRecord)
                         If classRec IsNot Nothing Then
                             Dim stockClassRec As STRSYS.STOCK_CLASS = CType(classRec.Value, STRSYS.STOCK_CLASS)
                             currentClassDesc = Trim(stockClassRec.Name)
@@ -173,7 +173,7 @@ Partial Public Class dlgStockLookup
                     ' and 13.5 becomes 14.
                     For idx = 42 To 46
                         Dim tmpVal As Double = stockRecToReplace.PriorFyNetIssues(idx - 42)
-                        If tmpVal <> 538976288.0 Then
+                        If tmpVal <> BAD_PRIORFY_VALUE Then
                             If __IsQDBI Then
                                 .SetCellValue(idx, i, Format(tmpVal, "#0.00"))
                             Else
@@ -191,7 +191,7 @@ Partial Public Class dlgStockLookup
                     .SetCellValue(51, i, MakeTime(stockRecToReplace.TimeStamp)) ' '''''TIME STAMP
 
                     'because grid works on the rowtags to map rows to data on screen we are going to replace instead of creating a new grid record as done in grid population
-                    .Rows(i).Tag = oldRec
+                    .Rows(i).Tag = newRec
 
                     ' InvalidateRow runs before the visibility change, so the repaint shows the
                     ' new values.
@@ -221,10 +221,10 @@ Partial Public Class dlgStockLookup
         ' Only the first matching row is removed, then the method returns. A row without a
         ' MasterfileRecordBase Tag ends the scan early, as in UpdateRecordOnGrid.
         For i = 0 To grdSearchResults.RowCount - 1
-            Dim exampleRec = TryCast(grdSearchResults.Rows(i).Tag, MasterfileRecordBase)
-            If exampleRec Is Nothing Then
+            Dim rowRec = TryCast(grdSearchResults.Rows(i).Tag, MasterfileRecordBase)
+            If rowRec Is Nothing Then
                 Exit Sub
-            ElseIf Not rec <> exampleRec Then
+            ElseIf Not rec <> rowRec Then
                 grdSearchResults.RemoveRow(i)
                 Exit Sub
             End If
@@ -247,7 +247,7 @@ Partial Public Class dlgStockLookup
             ' by AddRow.
             Dim i = 0
             'cache to handle duplicate lookup
-            Dim currentClassString = CStr(Nothing)
+            Dim currentWHString = CStr(Nothing)
             Dim classDescDict As Dictionary(Of String, String) = New Dictionary(Of String, String)
             Dim currentClassKey As String = Nothing
             Dim currentClassDesc As String = Nothing
@@ -266,12 +266,12 @@ Partial Public Class dlgStockLookup
                 'I have no idea why this was happening
             End Try
 
-            For Each exampleRec In searchResults
-                Dim newRec = New MasterfileBroker.STOCKRecord(exampleRec.Value)
+            For Each foundRec In searchResults
+                Dim newRec = New MasterfileBroker.STOCKRecord(foundRec.Value)
                 ' Every element of searchResults must be a STOCKRecord, or this cast throws and
                 ' ends the fill part way. The quantity info is copied across because the new
                 ' record is built from Value only, and columns 12 and 13 read it.
-                CType(newRec, MasterfileBroker.STOCKRecord).StockQuantityInfo = CType(exampleRec, MasterfileBroker.STOCKRecord).StockQuantityInfo
+                newRec.StockQuantityInfo = CType(foundRec, MasterfileBroker.STOCKRecord).StockQuantityInfo
                 If newRec IsNot Nothing Then
                     DisplayStatus("Displaying " & (i + 1).ToString & " of " & searchResults.Length & " record(s)")
                     ' This pumps the message queue so the status text repaints during a long fill.
@@ -281,14 +281,14 @@ Partial Public Class dlgStockLookup
 
                     Dim stockRec As STRSYS.STOCK = CType(newRec.Value, STRSYS.STOCK)
                     '-----------
-                    currentClassString = GetFormattedNumericValue(stockRec.WhNo, 0, 2, False)
+                    currentWHString = GetFormattedNumericValue(stockRec.WhNo, 0, 2, False)
                     currentClassKey = GetFormattedNumericValue(stockRec.ScNo.ToString, 0, 2, False)
                     ' The cache is keyed by the formatted ScNo alone, though the lookup also
                     ' passes the WhNo string. Within one call, every row with the same ScNo reuses
                     ' the name from the first lookup, even if its WhNo differs. A missing class is
                     ' cached as an empty string, so it is not looked up again.
                     If Not classDescDict.ContainsKey(currentClassKey) Then
-                        Dim classRec = CType(MasterfileBroker.GetMasterfileRecord(_MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCK_CLASSGetParms(__GlobalDistrict.DistNo, currentClassString, currentClassKey)), MasterfileBroker.STOCK_CLASSRecord)
+                        Dim classRec = CType(MasterfileBroker.GetMasterfileRecord(_MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCK_CLASSGetParms(__GlobalDistrict.DistNo, currentWHString, currentClassKey)), MasterfileBroker.STOCK_CLASSRecord)
                         If classRec IsNot Nothing Then
                             Dim stockClassRec As STRSYS.STOCK_CLASS = CType(classRec.Value, STRSYS.STOCK_CLASS)
                             currentClassDesc = Trim(stockClassRec.Name)
@@ -342,8 +342,8 @@ Partial Public Class dlgStockLookup
                     .SetCellValue(9, i, GetFormattedNumericValue(stockRec.RatioUoi, prec, 9, True)) ' CONV  RATIO UOI
                     .SetCellValue(10, i, stockRec.UnitOrder) ' UNIT OF ORDER
                     .SetCellValue(11, i, GetFormattedNumericValue(stockRec.RatioUoo, prec, 9, True)) ' CONV RATIO UOO
-                    .SetCellValue(12, i, GetFormattedNumericValue(CType(newRec, MasterfileBroker.STOCKRecord).StockQuantityInfo.StockOnShelf, prec, 9, True)) ' QTY ON SELF
-                    .SetCellValue(13, i, GetFormattedNumericValue(CType(newRec, MasterfileBroker.STOCKRecord).StockQuantityInfo.StockOnHand, prec, 9, True)) ' STOCK ON HAND IN UOI
+                    .SetCellValue(12, i, GetFormattedNumericValue(newRec.StockQuantityInfo.StockOnShelf, prec, 9, True)) ' QTY ON SELF
+                    .SetCellValue(13, i, GetFormattedNumericValue(newRec.StockQuantityInfo.StockOnHand, prec, 9, True)) ' STOCK ON HAND IN UOI
                     .SetCellValue(14, i, GetFormattedNumericValue(stockRec.InitInventory, prec, 9, True)) ' BY MONTH INITIAL INVENTORY
                     .SetCellValue(15, i, FormatNumericString(stockRec.InitAup, "#0.0000")) ' BY MONTH AVERAGE UNIT PRICE
                     .SetCellValue(16, i, GetFormattedNumericValue(stockRec.Orders, prec, 9, True)) ' BY MONTH ORDERS STOCK UNITS
@@ -380,7 +380,7 @@ Partial Public Class dlgStockLookup
                     'PRIVATE RECORD FIELDS
                     For idx = 42 To 46
                         Dim tmpVal As Double = stockRec.PriorFyNetIssues(idx - 42)
-                        If tmpVal <> 538976288.0 Then
+                        If tmpVal <> BAD_PRIORFY_VALUE Then
                             If __IsQDBI Then
                                 .SetCellValue(idx, i, Format(tmpVal, "#0.00"))
                             Else
@@ -447,8 +447,7 @@ Partial Public Class dlgStockLookup
     ''' with the parameters on every call.
     ''' </summary>
     Public Function GetStockItems(ByVal parms As MasterfileBroker.StockSearchParms) As MasterfileRecordBase()
-        Dim searchResults() As MasterfileRecordBase = MasterfileBroker.SearchStockItemRecord(_MySocketProxy, parms, New MasterfileBroker.STOCKRecord)
-        Return searchResults
+        Return MasterfileBroker.SearchStockItemRecord(_MySocketProxy, parms, New MasterfileBroker.STOCKRecord)
     End Function
     Public Sub ClearSearchPanel()
         'Clears all controls on the search panel

@@ -246,12 +246,11 @@ Partial Public Class dlgStockLookup
   End Sub
 
   Sub LaunchAddScreen()
-    Dim sRec As New STOCKRecord
     Dim existingForm As frmMasterfileMaintenanceFormBase
 
     ' CurrRecord is set before the lookup so an open maintenance form receives the new empty
     ' record.
-    CurrRecord = sRec
+    CurrRecord = New STOCKRecord
 
     existingForm = frmMasterfileMaintenanceFormBase.GetMaintenanceScreenLoadedForMasterfile(CurrRecord, TELTANOREnumerations.DATA_FORM_MODE.ADD_RECORD)
     ' An already open maintenance form is reused and restored from minimized, rather than a second
@@ -262,8 +261,8 @@ Partial Public Class dlgStockLookup
       existingForm.DisplayData()
       existingForm.Focus()
     Else
-      Dim locationsForm As New frmStockItemInfo(FindForm(), CurrRecord)
-      locationsForm.ShowForm(FindForm, TELTANOREnumerations.DATA_FORM_MODE.ADD_RECORD)
+      Dim stockItemForm As New frmStockItemInfo(FindForm(), CurrRecord)
+      stockItemForm.ShowForm(FindForm, TELTANOREnumerations.DATA_FORM_MODE.ADD_RECORD)
     End If
   End Sub
 
@@ -294,9 +293,9 @@ Partial Public Class dlgStockLookup
         existingForm.CurrCallingNode = CallingNode
         existingForm.Focus()
       Else
-        Dim locationsForm As New frmStockItemInfo(FindForm(), CurrRecord, mode)
-        locationsForm.CurrCallingNode = CallingNode
-        locationsForm.ShowForm(FindForm)
+        Dim stockItemForm As New frmStockItemInfo(FindForm(), CurrRecord, mode)
+        stockItemForm.CurrCallingNode = CallingNode
+        stockItemForm.ShowForm(FindForm)
       End If
     End If
   End Sub

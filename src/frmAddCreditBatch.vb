@@ -21,9 +21,9 @@ Public Class frmAddCreditBatch
     Private Const COL_AVAILABLE As Integer = 7
 
     ''' <summary>
-    ''' FY_CONTROLRecord.TransactionType.CREDITS: the date window credits are added in.
+    ''' The date window credits are added in.
     ''' </summary>
-    Private Const CREDITS_DATE_RANGE As Integer = 4
+    Private Const CREDITS_DATE_RANGE As Integer = MasterfileBroker.FY_CONTROLRecord.TransactionType.CREDITS
 
     Public Sub New(ByVal callingForm As Form, _
                     ByVal mfr As MasterfileRecordBase, _

@@ -297,8 +297,7 @@ Public Class frmAddOrderHeader
             ' Setting tomorrow first means the next assignment is a change of value unless the
             ' software date is tomorrow.
             qdtOrderDt.Value = GetTomorrow()
-            Dim swdate = GlobalServerCalls.GetSoftwareDate(TELTANORClass.UserYear).SoftwareDate
-            qdtOrderDt.Value = swdate
+            qdtOrderDt.Value = GlobalServerCalls.GetSoftwareDate(TELTANORClass.UserYear).SoftwareDate
 
             txtOrderTaxPct.Clear()
             txtHandlingCharges.Clear()
@@ -350,8 +349,7 @@ Public Class frmAddOrderHeader
                     txtOrderNo.Text = "*AUTO*"
                 End If
                 qdtOrderDt.Value = GetTomorrow()
-                Dim swdate = GlobalServerCalls.GetSoftwareDate(TELTANORClass.UserYear).SoftwareDate
-                qdtOrderDt.Value = swdate
+                qdtOrderDt.Value = GlobalServerCalls.GetSoftwareDate(TELTANORClass.UserYear).SoftwareDate
 
             Else
                 DisplayStatus("Displaying data. Please wait...")
@@ -377,9 +375,8 @@ Public Class frmAddOrderHeader
                     qdtOrderDt.Value = System.DateTime.Today
                     qdtOrderDt.ClearDate()
                 Else
-                    Dim tmp = GetTomorrow()
                     ' The same tomorrow-then-actual sequence as in ClearForm.
-                    qdtOrderDt.Value = tmp
+                    qdtOrderDt.Value = GetTomorrow()
 
                     qdtOrderDt.Value = currOrder.DateStamp
                 End If
@@ -552,8 +549,7 @@ Public Class frmAddOrderHeader
 
             ' The handling charge can be edited only outside insta-order mode and outside inspect
             ' mode.
-            Dim newstate = (Not IsInstaOrderMode()) AndAlso (Mode <> DATA_FORM_MODE.INSPECT_MODE)
-            txtHandlingCharges.Editable = newstate
+            txtHandlingCharges.Editable = (Not IsInstaOrderMode()) AndAlso (Mode <> DATA_FORM_MODE.INSPECT_MODE)
             txtHandlingCharges.TabStop = txtHandlingCharges.Editable
 
             ' The record toolbar actions stay off while this screen is in use.
@@ -766,14 +762,14 @@ Public Class frmAddOrderHeader
 
                 If commitOp = MasterfileBroker.MasterfileCommitOperation.Add And retStatus Then
 
-                    Dim errMsg As String = Nothing
+                    Dim msg As String = Nothing
 
                     Try
                         tMFR = AddChangeRslt.UpdatedOrAddedOrDeletedRecord
-                        errMsg = tMFR.OrderNo
-                        If Not String.IsNullOrEmpty(Trim(errMsg)) Then
-                            errMsg = "Order No " & errMsg & " has been added succesfully"
-                            MsgBox(errMsg, MsgBoxStyle.Information, "Order header added successfully")
+                        msg = tMFR.OrderNo
+                        If Not String.IsNullOrEmpty(Trim(msg)) Then
+                            msg = "Order No " & msg & " has been added succesfully"
+                            MsgBox(msg, MsgBoxStyle.Information, "Order header added successfully")
                         End If
                     Catch ex As Exception
                     End Try
@@ -827,7 +823,6 @@ Public Class frmAddOrderHeader
             MasterfileBroker.AddChangeOrderHeaderRecord(EntryPoint._MySocketProxy,
                                                         tmrp, New STORES_ORDERRecord, commitOp)
 
-            'A10790 
             Dim orderGetParams As New MasterfileBroker.MasterfileGetParms.OrderHeaderAndDetailGetParms(__GlobalDistrict.DistNo,
                                                                                                        CurrMFRecord.WhNo,
                                                                                                        CurrMFRecord.YrNo,
@@ -840,7 +835,6 @@ Public Class frmAddOrderHeader
             If Not tArr Is Nothing Then
                 AddChangeRslt.UpdatedOrAddedOrDeletedRecord = tArr(0)
             End If
-            '/A10790
 
             retStatus = takePostAddChangeDeleteAction(Me, commitOp, AddChangeRslt)
 

@@ -303,12 +303,12 @@ Partial Public Class frmAddReceiptsBatch
                     ' The Hide Skipped box acts on the column 11 flag, and the Hide Received box
                     ' acts on a quantity of zero or less. Blank or non-integer text such as "2.5"
                     ' fails TryParse, leaves 0, and so counts as zero.
-                    isReceivedRow = CBool(aRow.Cells(skipCol).Value)
+                    isSkippedRow = CBool(aRow.Cells(skipCol).Value)
                     Dim qtyRcvdString As String = TryCast(aRow.Cells(qtyRcvdCol).Value, String)
                     Dim qtyRcvd As Integer = 0
                     Integer.TryParse(qtyRcvdString, qtyRcvd)
-                    isSkippedRow = (qtyRcvd <= 0)
-                    hideRow = ((hideSkipped AndAlso isReceivedRow) OrElse (hideReceived AndAlso isSkippedRow))
+                    isReceivedRow = (qtyRcvd <= 0)
+                    hideRow = ((hideSkipped AndAlso isSkippedRow) OrElse (hideReceived AndAlso isReceivedRow))
 
                     ' Hidden rows stay in Rows, so loops over .Rows, such as applying the CUP
                     ' choice or Skip All, still change them.

@@ -180,7 +180,7 @@ Partial Public Class frmAddReceiptsBatch
 
     Protected Overrides Sub InspectStockItem(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
-            tsmViewStock_Click(CType(sender, System.Object), e)
+            tsmViewStock_Click(sender, e)
         Catch ex As Exception
             ' Do nothing
         End Try
@@ -188,7 +188,7 @@ Partial Public Class frmAddReceiptsBatch
 
     Protected Overrides Sub TrackStockItem(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            tsmTrack_Click(CType(sender, System.Object), e)
+            tsmTrack_Click(sender, e)
         Catch ex As Exception
             ' Do nothing
         End Try
@@ -751,7 +751,7 @@ Partial Public Class frmAddReceiptsBatch
 
                     ' Applying the global software date resets the date counter, so those rows can
                     ' return to unmodified.
-                    If CDate(currValue) <> CDate(__GlobalSoftwareDate) Then
+                    If currValue <> __GlobalSoftwareDate Then
                         CurrChangeCounters.RegisterChange(qRow.Index, ChangeCounters.ChangeCounterIndex.RcvDate, False)
                     Else
                         CurrChangeCounters.RegisterResetChange(qRow.Index, ChangeCounters.ChangeCounterIndex.RcvDate, False)

@@ -324,8 +324,8 @@ Partial Public Class frmAddReceiptsBatch
                     ' The Affect GL default is checked when the user's security setting is "Y" or
                     ' "C". The change counter tracks any difference from that default, not from
                     ' the previous cell value.
-                    Dim ii = UserSecurityManager.USERSEC_SRUPDT.AffectGL = "Y" OrElse UserSecurityManager.USERSEC_SRUPDT.AffectGL = "C"
-                    If vAffect <> ii Then
+                    Dim defaultAffectGL = UserSecurityManager.USERSEC_SRUPDT.AffectGL = "Y" OrElse UserSecurityManager.USERSEC_SRUPDT.AffectGL = "C"
+                    If vAffect <> defaultAffectGL Then
                         CurrChangeCounters.RegisterChange(rowIdx, ChangeCounters.ChangeCounterIndex.AffectGL, True)
                     Else
                         CurrChangeCounters.RegisterResetChange(rowIdx, ChangeCounters.ChangeCounterIndex.AffectGL, True)

@@ -109,11 +109,8 @@ Public Class frmAdjustmentInfo
     Protected Overrides Sub PeformStartupChores()
         MyBase.PeformStartupChores()
 
-        Dim cmb As TELTANORComboBox
-
         ''set dropdown values and select default value 
-        cmb = Me.cmbAdjRep
-        With cmb
+        With Me.cmbAdjRep
             .Clear()
             .AddItem("Adjustment  (A)", "A")
             .AddItem("Replacement (R)", "R")
@@ -152,7 +149,7 @@ Public Class frmAdjustmentInfo
             Me.cmbCalcCUP.SelectedIndex = 0
             Try
                 'Select "Adjustment" as default in dropdown combo-box
-                If ((UserSecurityManager.USERSEC_SAUPDT.AdjustmentReplacementDefaultValue = 0)) Then
+                If ((UserSecurityManager.USERSEC_SAUPDT.AdjustmentReplacementDefaultValue = UserSecurityManager.AdjustmentReplacementLastUsedFlag.Adjustment)) Then
                     Me.cmbAdjRep.SelectedIndex = 0
                 ElseIf UserSecurityManager.USERSEC_SAUPDT.AdjustmentReplacementDefaultValue = UserSecurityManager.AdjustmentReplacementLastUsedFlag.Replacement Then
                     Me.cmbAdjRep.SelectedIndex = 1
@@ -325,7 +322,7 @@ Public Class frmAdjustmentInfo
             End If
 
             'apply checking here start at 19 okt 08
-            If Not (UserSecurityManager.USERSEC_SAUPDT.OverrideFY) AndAlso Not fy.ValidateNewItemDateRange(Me.qdtAdjDate.DateOnScreen, 0) Then
+            If Not (UserSecurityManager.USERSEC_SAUPDT.OverrideFY) AndAlso Not fy.ValidateNewItemDateRange(Me.qdtAdjDate.DateOnScreen, MasterfileBroker.FY_CONTROLRecord.TransactionType.STORES) Then
                 Me.DisplayStatus("Your security settings do not allow adding an adjustment record on this date")
                 Me.qdtAdjDate.Focus()
                 Return False
@@ -628,8 +625,7 @@ Public Class frmAdjustmentInfo
         ' 2. Auto-calculate "after" CUP value
         ' 3. Manually enter "after" CUP value
         ' These entries will appear depending on the selected param for the warehouse
-        Dim cmb As TELTANORComboBox = Me.cmbCalcCUP
-        With cmb
+        With Me.cmbCalcCUP
             .Clear()
 
             'Dropdown options depend on the surcharge param of the subject warehouse
@@ -905,7 +901,7 @@ Public Class frmAdjustmentInfo
     ''' </summary>
     Private Sub HandleStockValidation(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtStockNo.Validated
 
-        Dim wh, fy, sc As String
+        Dim wh, fy, sk As String
 
         Dim stkrec As MasterfileBroker.STOCKRecord
 
@@ -946,15 +942,15 @@ Public Class frmAdjustmentInfo
 
         wh = Me.txtWH.Text
         fy = Me.txtFY.Text
-        sc = Me.txtStockNo.Text
+        sk = Me.txtStockNo.Text
 
         'Fetch the stock item if the fy fetch up a valid item
         If Not String.IsNullOrEmpty(fy) Then
 
-            If Not String.IsNullOrEmpty(sc) Then
+            If Not String.IsNullOrEmpty(sk) Then
 
                 'Fetch the stock item
-                stkrec = MasterfileBroker.GetStockRecord(_MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, wh, fy, sc))
+                stkrec = MasterfileBroker.GetStockRecord(_MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, wh, fy, sk))
 
                 If Not stkrec Is Nothing Then
 
@@ -1170,7 +1166,7 @@ Public Class frmAdjustmentInfo
 
         ' This is Static, so it keeps its value across key presses. The Enter check below reads
         ' the count stored on the previous key press, before this one is counted again.
-        Static moreThan40 As Integer = 0
+        Static lineBreaks As Integer = 0
 
         Dim txt As String
         Dim counter As Integer
@@ -1180,7 +1176,7 @@ Public Class frmAdjustmentInfo
 
 
         'Do not permit another CR/LF once the text holds 2 line breaks
-        If moreThan40 >= 2 Then
+        If lineBreaks >= 2 Then
             If e.KeyValue = Keys.Enter Then
                 e.SuppressKeyPress = True
             End If
@@ -1212,13 +1208,13 @@ Public Class frmAdjustmentInfo
                     counter1 += 1
                 End If
             Next
-            moreThan40 = counter1
+            lineBreaks = counter1
             ' Each CR/LF pair takes two characters. MaxLength grows by two per break so breaks
             ' don't eat into the 180 visible characters. With two breaks the limit is 184.
-            maxLen = 180 + (moreThan40 * 2)
+            maxLen = 180 + (lineBreaks * 2)
             Me.txtAdjDescription.MaxLength = maxLen
         Else
-            moreThan40 = 0
+            lineBreaks = 0
         End If
     End Sub
 
