@@ -815,7 +815,7 @@ Handles tsbSaveReportPreset.EnabledChanged, tsbUndoChanges.EnabledChanged, tsbRe
         Dim tsb As ToolStripButton = CType(sender, ToolStripButton)
         ' The menu item name is derived by swapping the "tsb" prefix for "tsm", e.g. tsbSubmitJob
         ' becomes tsmSubmitJob. A button without a same-suffix menu item is not mirrored.
-        Dim tsmName As String = CStr("tsm" & CType(tsb.Name, String).Substring(3))
+        Dim tsmName As String = "tsm" & tsb.Name.Substring(3)
 
         Dim tsItem As ToolStripMenuItem = Nothing
         For ndx As Integer = 0 To Me.MenuStrip1.Items.Count - 1

@@ -1023,56 +1023,54 @@ Partial Public Class frmBI1101
             ' dates. The fields then total 89 characters (3+4+4+30+2+2+30+12+1+1), and the
             ' 3911-space filler brings the record to 4000, the SIZE given to the builder.
             Dim sb As New System.Text.StringBuilder(SIZE)
-            Dim s As System.Text.StringBuilder
 
             With sb
-                s = sb
-                s.Append(GetFixedLengthString(Me.Dist, 3, "0"c, False))
+                .Append(GetFixedLengthString(Me.Dist, 3, "0"c, False))
 
                 ' The full year is written twice: here as returned, and again after the title as
                 ' its last two characters. Substring(2, 2) needs it to be at least four characters
                 ' long.
-                s.Append(getFullYear(Me.FY))
+                .Append(getFullYear(Me.FY))
 
                 'Site number
-                s.Append(Me.SiteNumber)
+                .Append(Me.SiteNumber)
 
                 'Stream file name
-                s.Append(GetFixedLengthString(Me.StreamFile, 30, " "c, True))
+                .Append(GetFixedLengthString(Me.StreamFile, 30, " "c, True))
 
 
                 'Warehouse
-                s.Append(GetFixedLengthString(Me.WareHouse, 2, " "c, True))
+                .Append(GetFixedLengthString(Me.WareHouse, 2, " "c, True))
 
                 'FY
-                s.Append(getFullYear(Me.FY).Substring(2, 2))
+                .Append(getFullYear(Me.FY).Substring(2, 2))
 
                 'Report title
-                s.Append(GetFixedLengthString(Me.ReportTitle, 30, " "c, True))
+                .Append(GetFixedLengthString(Me.ReportTitle, 30, " "c, True))
 
                 'depending on the report type, either issue number or date is selected
                 If Me.ReportType = "1" Then
                     ' Only one pair is written, chosen by report type. Both pairs must keep the
                     ' same total width (12 characters when each date is six) so that the report
                     ' type and sort code stay at the same offsets.
-                    s.Append(getMMDDYYDateFromDate(Me.StartDate))
-                    s.Append(getMMDDYYDateFromDate(Me.EndDate))
+                    .Append(getMMDDYYDateFromDate(Me.StartDate))
+                    .Append(getMMDDYYDateFromDate(Me.EndDate))
                 Else
                     ' Issue numbers are padded to six, matching the MaxLength of both boxes and
                     ' the width passed to ValidateNumericValues.
-                    s.Append(GetFixedLengthString(Me.OrderNoFrom, 6, " "c, True))
-                    s.Append(GetFixedLengthString(Me.OrderNoTo, 6, " "c, True))
+                    .Append(GetFixedLengthString(Me.OrderNoFrom, 6, " "c, True))
+                    .Append(GetFixedLengthString(Me.OrderNoTo, 6, " "c, True))
                 End If
 
 
                 'Report type
-                s.Append(GetFixedLengthString(Me.ReportType, 1, " "c, True))
+                .Append(GetFixedLengthString(Me.ReportType, 1, " "c, True))
 
                 'Sort by
-                s.Append(GetFixedLengthString(Me.SortBy, 1, " "c, True))
+                .Append(GetFixedLengthString(Me.SortBy, 1, " "c, True))
 
                 'rfu
-                s.Append(Me._rfu)
+                .Append(Me._rfu)
 
             End With
 

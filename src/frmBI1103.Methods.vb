@@ -89,7 +89,6 @@ Partial Public Class frmBI1103
         ' Dist comes from the user's district number. SiteNumber keeps its default of "0000".
         CurrReportReqParms = New BI1103RequestParms(TELTANORClass.UserDiNo, CurrWarehouse, CurrFY, CurrReportTitle, CurrStartDate, CurrEndDate, CurrOrderNoFrom, CurrOrderNoTo, CurrReportType, CurrSortBy)
 
-        Dim p = CurrReportReqParms
     End Sub
     Public Overloads Overrides Sub GetData(ByVal parms As Object)
         GetData()
@@ -219,7 +218,7 @@ Partial Public Class frmBI1103
     ''' An index of −1 (no selection) changes nothing.
     ''' </summary>
     Private Sub cmbReportType_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbReportType.SelectedIndexChanged
-        ' In order to handle difference business cases for task #52899 and other new business logic,
+        ' In order to handle difference business cases and other new business logic,
         ' I must make this part of the report more flexible
 
         With cmbReportType
@@ -233,14 +232,14 @@ Partial Public Class frmBI1103
                     qdtEndDate.Visible = True
                     qdtStartDate.Style = TELTANOREnumerations.TELTANORDatePickerStyle.TextBox
                     qdtEndDate.Style = TELTANOREnumerations.TELTANORDatePickerStyle.TextBox
-                    ClearDatesOnForm(CType(Me, Windows.Forms.Form))
+                    ClearDatesOnForm(Me)
                     Label2.Text = "Date from:"
                 Else
                     txtOrderNoFrom.Clear()
                     txtOrderNoFrom.Visible = True
                     txtOrderNoTo.Clear()
                     txtOrderNoTo.Visible = True
-                    ClearDatesOnForm(CType(Me, Windows.Forms.Form))
+                    ClearDatesOnForm(Me)
                     qdtStartDate.Visible = False
                     qdtEndDate.Visible = False
                     Label2.Text = "Issue no from:"

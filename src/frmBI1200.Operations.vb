@@ -304,8 +304,8 @@ Partial Public Class frmBI1200
         ' never carried over.
         CurrReportReqParms = New BI1200RequestParms(QSSClass.UserDiNo, __GlobalWarehouse.WhNo, QSSClass.UserYear, CurrWarehouse)
         With CurrReportReqParms
-            .FromDate = CDate(qdtStartDate.DateOnScreen)
-            .ToDate = CDate(qdtEndDate.DateOnScreen)
+            .FromDate = qdtStartDate.DateOnScreen
+            .ToDate = qdtEndDate.DateOnScreen
             .FYToProcess = txtFY.Text
             .IssueNoFrom = txtIssueNoFrom.Text
             .IssueNoTo = txtIssueNoTo.Text
@@ -439,19 +439,19 @@ Partial Public Class frmBI1200
             Return False
         End If
 
-        Dim isInv As String = Trim(txtIssueNoFrom.Text)
-        Dim itrInv As String = Trim(txtIssueNoTo.Text)
-        Dim isIntInv As Integer = 0
-        Dim itrIntInv As Integer = 0
+        Dim issueNoFromAsString As String = Trim(txtIssueNoFrom.Text)
+        Dim issueNoToAsString As String = Trim(txtIssueNoTo.Text)
+        Dim issueNoFrom As Integer = 0
+        Dim issueNoTo As Integer = 0
         ' Text that fails to parse counts as 0. If only From is filled in, To is 0, so for example
         ' From 5 with To blank is rejected here.
-        Integer.TryParse(isInv, isIntInv)
-        Integer.TryParse(itrInv, itrIntInv)
+        Integer.TryParse(issueNoFromAsString, issueNoFrom)
+        Integer.TryParse(issueNoToAsString, issueNoTo)
 
         ' The range check runs only when at least one issue number is set. Both blank, or both
         ' zero, means no issue-number filter.
-        If isIntInv <> 0 OrElse itrIntInv <> 0 Then
-            If isIntInv > itrIntInv Then
+        If issueNoFrom <> 0 OrElse issueNoTo <> 0 Then
+            If issueNoFrom > issueNoTo Then
                 DisplayStatus("'Issue No From' should not be greater than 'Issue No To'")
                 txtIssueNoFrom.Focus()
                 Return False
@@ -527,7 +527,7 @@ Partial Public Class frmBI1200
 
 #End Region
 
-#Region "Country quaint handlers"
+#Region "Control event handlers"
 
     Private Sub HandleWarehouseValidation(sender As System.Object, e As System.EventArgs) Handles txtWarehouse.Validated, txtFY.Validated
         ' The FY field shares this handler but has no lookup of its own. Without this exit it
@@ -676,13 +676,13 @@ Partial Public Class frmBI1200
         ' The menu item name is derived from the button name. For example, "tsbSubmitJob" maps to
         ' "tsmSubmitJob", so the two prefixes must stay three characters and the suffixes must
         ' match.
-        Dim tsbName As String = "tsm" & tsb.Name.Substring(3)
+        Dim tsmName As String = "tsm" & tsb.Name.Substring(3)
         Dim tsmItem As ToolStripMenuItem = Nothing
         For I As Integer = 0 To MenuStrip1.Items.Count - 1
             Try
                 ' Top-level items that are not ToolStripMenuItem fail the cast and are skipped. A
                 ' menu with no item of that name yields Nothing.
-                tsmItem = CType(CType(MenuStrip1.Items(I), ToolStripMenuItem).DropDownItems(tsbName), ToolStripMenuItem)
+                tsmItem = CType(CType(MenuStrip1.Items(I), ToolStripMenuItem).DropDownItems(tsmName), ToolStripMenuItem)
             Catch ex As Exception
                 Continue For
             End Try
@@ -702,8 +702,7 @@ Partial Public Class frmBI1200
             End If
             ' The site boxes are usable only when the option is not index 2, and they are cleared
             ' through ClearTextBoxesInGroupBox.
-            Dim truth As Boolean = cmb.SelectedIndex <> 2
-            ClearTextBoxesInGroupBox(sender, e, grpSite, truth)
+            ClearTextBoxesInGroupBox(sender, e, grpSite, cmb.SelectedIndex <> 2)
         Catch ex As Exception
 
         End Try
@@ -730,7 +729,7 @@ Partial Public Class frmBI1200
 
             ' This is an exact type test, so a control of a derived type falls into the whole-form
             ' branch below.
-            If CType(sender.GetType(), Object) Is GetType(QSSTextBox) Then
+            If sender.GetType() Is GetType(QSSTextBox) Then
                 Dim cntrl As QSSTextBox = CType(sender, QSSTextBox)
                 If Not cntrl.Editable Then
                     Return

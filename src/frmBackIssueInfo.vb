@@ -494,7 +494,7 @@ Public Class frmBackIssueInfo
 
                         Try
                             If candidate.TheStockRecord Is Nothing Then
-                                resolvedStockItem = DirectCast(GetStockRecord(_MySocketProxy, New MasterfileGetParms.STOCKGetParms(candidate.DiNo, candidate.WHNo, candidate.YrNo, candidate.SkNo)), STOCKRecord)
+                                resolvedStockItem = GetStockRecord(_MySocketProxy, New MasterfileGetParms.STOCKGetParms(candidate.DiNo, candidate.WHNo, candidate.YrNo, candidate.SkNo))
 
                                 ' Quantity info is fetched only when the stock record itself had
                                 ' to be fetched. It feeds the stock-on-hand label and the negative
@@ -623,9 +623,7 @@ Public Class frmBackIssueInfo
 
             ' The final date is the software date for UserYear. If this call throws, the catch
             ' leaves tomorrow's date in place and no control gets focus.
-            Dim retDate As Date = GlobalServerCalls.GetSoftwareDate(UserYear).SoftwareDate
-
-            qdtDate.Value = retDate
+            qdtDate.Value = GlobalServerCalls.GetSoftwareDate(UserYear).SoftwareDate
 
             If txtIssueBack.Editable = False Then
                 qdtDate.MaskedTB.Focus()
@@ -690,28 +688,28 @@ Public Class frmBackIssueInfo
             lblSiteName.Text = lblSiteName.Tag + site.Name
         End If
 
-        Dim tempVar As ISSUE_ITEMRecord = CurrMFRecord.TheIssueItemRecord
-        If tempVar IsNot Nothing Then
-            lblBIDescription.Text = Trim(tempVar.BIDescription)
-            lblLineNo.Text = tempVar.LineNo
-            lblSkNo.Text = tempVar.SkNo
-            lblIssueQty.Text = GetFormattedNumericValue(tempVar.OrderAmt, __DecPrec, 9, True)
-            lblIssuePrice.Text = GetFormattedNumericValue(tempVar.UnitPrice, 4, 9, True)
-            lblCost.Text = GetFormattedNumericValue(tempVar.TotalCost, 2, 9, True)
-            lblUOI.Text = tempVar.UnitOfIssue
+        Dim issueItem As ISSUE_ITEMRecord = CurrMFRecord.TheIssueItemRecord
+        If issueItem IsNot Nothing Then
+            lblBIDescription.Text = Trim(issueItem.BIDescription)
+            lblLineNo.Text = issueItem.LineNo
+            lblSkNo.Text = issueItem.SkNo
+            lblIssueQty.Text = GetFormattedNumericValue(issueItem.OrderAmt, __DecPrec, 9, True)
+            lblIssuePrice.Text = GetFormattedNumericValue(issueItem.UnitPrice, 4, 9, True)
+            lblCost.Text = GetFormattedNumericValue(issueItem.TotalCost, 2, 9, True)
+            lblUOI.Text = issueItem.UnitOfIssue
 
             '06/18/2012
-            lblStatus.Text = GetStatusDescription(tempVar.Status)
-            lblAcctClass.Text = _acctDummy.FormatAcct(tempVar.AcctClass)
-            lblBackIssued.Text = lblBackIssued.Tag + GetFormattedNumericValue(tempVar.QtyBackIssued, __DecPrec, 9, True)
-            lblBIRcv.Text = lblBIRcv.Tag + GetFormattedNumericValue(tempVar.QtyBIRecvd, __DecPrec, 9, True)
-            lblCancels.Text = lblCancels.Tag + GetFormattedNumericValue(tempVar.CancelledIssues, __DecPrec, 9, True)
-            lblCredits.Text = lblCredits.Tag + GetFormattedNumericValue(tempVar.IssueCredits, __DecPrec, 9, True)
-            lblNetIssued.Text = lblNetIssued.Tag + GetFormattedNumericValue(tempVar.NetQtyIssued, __DecPrec, 9, True)
+            lblStatus.Text = GetStatusDescription(issueItem.Status)
+            lblAcctClass.Text = _acctDummy.FormatAcct(issueItem.AcctClass)
+            lblBackIssued.Text = lblBackIssued.Tag + GetFormattedNumericValue(issueItem.QtyBackIssued, __DecPrec, 9, True)
+            lblBIRcv.Text = lblBIRcv.Tag + GetFormattedNumericValue(issueItem.QtyBIRecvd, __DecPrec, 9, True)
+            lblCancels.Text = lblCancels.Tag + GetFormattedNumericValue(issueItem.CancelledIssues, __DecPrec, 9, True)
+            lblCredits.Text = lblCredits.Tag + GetFormattedNumericValue(issueItem.IssueCredits, __DecPrec, 9, True)
+            lblNetIssued.Text = lblNetIssued.Tag + GetFormattedNumericValue(issueItem.NetQtyIssued, __DecPrec, 9, True)
             ' lblRemainingBI has an empty Tag, so its Text is only the formatted number.
             ' ValidateData parses it back with Double.TryParse, so no caption may be added here.
             ' The default TryParse style accepts thousands separators.
-            lblRemainingBI.Text = lblRemainingBI.Tag + GetFormattedNumericValue(tempVar.QtyAvailableForCancel, __DecPrec, 9, True)
+            lblRemainingBI.Text = lblRemainingBI.Tag + GetFormattedNumericValue(issueItem.QtyAvailableForCancel, __DecPrec, 9, True)
         End If
 
         Dim stockItem As STOCKRecord = CurrMFRecord.TheStockRecord
@@ -727,7 +725,7 @@ Public Class frmBackIssueInfo
 
         ' lblBIPrice is parsed by UpdateBICost as the unit price. It keeps 4 decimals so the cost
         ' is not rounded before the multiplication.
-        If tempVar IsNot Nothing Then lblBIPrice.Text = GetFormattedNumericValue(tempVar.UnitPrice, 4, 9, True)
+        If issueItem IsNot Nothing Then lblBIPrice.Text = GetFormattedNumericValue(issueItem.UnitPrice, 4, 9, True)
 
         UpdateBICost(Me, System.EventArgs.Empty)
 
@@ -792,7 +790,7 @@ Public Class frmBackIssueInfo
         End Try
     End Sub
 
-    Protected Overrides Sub BringFocusToControlAccordingToMode() '05/20/2008 Added for PETX 3242
+    Protected Overrides Sub BringFocusToControlAccordingToMode() '05/20/2008
         Try
             If txtIssueBack.Editable = False Then
                 qdtDate.Focus()
@@ -881,8 +879,8 @@ Public Class frmBackIssueInfo
             ' This validates Today, not the date entered in qdtDate, against the FY control
             ' transaction range. The entered date was already checked against the fiscal year
             ' above.
-            If Not CurrFYControlRecord.ValidateDateForTransaction(Today, 1) Then '09/01/2009
-                Dim dateRangeForTrans As String = CurrFYControlRecord.GetDateRangeStringForTransaction(1)
+            If Not CurrFYControlRecord.ValidateDateForTransaction(Today, FY_CONTROLRecord.TransactionType.ISSUES) Then '09/01/2009
+                Dim dateRangeForTrans As String = CurrFYControlRecord.GetDateRangeStringForTransaction(FY_CONTROLRecord.TransactionType.ISSUES)
                 DisplayStatus("Back-Issues can't be posted beyond the transaction date range defined in the FY control record. (" & dateRangeForTrans & ")")
                 qdtDate.MaskedTB.Focus()
                 Return False
@@ -1041,7 +1039,6 @@ Public Class frmBackIssueInfo
     ''' into the posting parameters.
     ''' </summary>
     Public Overrides Sub GetData()
-        Dim x As MasterfileRecordBase = CurrClonedMasterfileRecord
     End Sub
 
     Protected Overrides Sub InspectStockItem(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -1051,18 +1048,17 @@ Public Class frmBackIssueInfo
         If CurrMFRecord.TheStockRecord Is Nothing Then
             ' The stock record is fetched once and kept on the record. Unlike DoNavigation, this
             ' does not fetch quantity info.
-            CurrMFRecord.TheStockRecord = DirectCast(GetStockRecord(_MySocketProxy, New MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, CurrMFRecord.WHNo, CurrMFRecord.YrNo, CurrMFRecord.SkNo)), STOCKRecord)
+            CurrMFRecord.TheStockRecord = GetStockRecord(_MySocketProxy, New MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, CurrMFRecord.WHNo, CurrMFRecord.YrNo, CurrMFRecord.SkNo))
         End If
 
-        Dim stockRecord As STOCKRecord = CurrMFRecord.TheStockRecord
-        GlobalServerCalls.LaunchStockInspect(sender, stockRecord)
+        GlobalServerCalls.LaunchStockInspect(sender, CurrMFRecord.TheStockRecord)
     End Sub
 
     Protected Overrides Sub TrackStockItem(ByVal sender As Object, ByVal e As System.EventArgs)
         If (CurrMFRecord Is Nothing) Then Exit Sub
 
         If CurrMFRecord.TheStockRecord Is Nothing Then
-            CurrMFRecord.TheStockRecord = DirectCast(GetStockRecord(_MySocketProxy, New MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, CurrMFRecord.WHNo, CurrMFRecord.YrNo, CurrMFRecord.SkNo)), STOCKRecord)
+            CurrMFRecord.TheStockRecord = GetStockRecord(_MySocketProxy, New MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, CurrMFRecord.WHNo, CurrMFRecord.YrNo, CurrMFRecord.SkNo))
         End If
 
         GlobalServerCalls.LaunchStockTracking(CurrMFRecord.TheStockRecord)

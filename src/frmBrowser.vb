@@ -117,9 +117,7 @@ Public Class frmBrowser
         Get
             ' CurrFontIdx must lie between 0 and FontStyles.Length - 1 or this throws. For
             ' example, index 3 gives "font-size: medium;".
-            Dim fntStyle As String = FontStyles(CurrFontIdx)
-            Dim ret As String = "font-size: " & fntStyle
-            Return ret
+            Return "font-size: " & FontStyles(CurrFontIdx)
         End Get
     End Property
 #End Region
@@ -229,8 +227,7 @@ Public Class frmBrowser
     Private Sub UpdatePageDisplayInfoLabel()
         Try
             ' DisplayIndex is zero-based. DisplayIndex 2 with PageCount 5 shows "3 of 5".
-            Dim dispInfo As String = CStr(MyHistory.DisplayIndex + 1) & " of " & CStr(MyHistory.PageCount)
-            tslDisplayIndexInfo.Text = dispInfo
+            tslDisplayIndexInfo.Text = CStr(MyHistory.DisplayIndex + 1) & " of " & CStr(MyHistory.PageCount)
         Catch ex As Exception
             tslDisplayIndexInfo.Text = String.Empty
         End Try
@@ -357,9 +354,9 @@ Public Class frmBrowser
             Return
         End If
         Try
-            Dim piousPage As HTMLPage = MyHistory.RemoveCurrentPageFromStackAndGetPageToDisplay(CurrHTMLPage)
+            Dim pageToDisplay As HTMLPage = MyHistory.RemoveCurrentPageFromStackAndGetPageToDisplay(CurrHTMLPage)
             ' If the history returns no page to fall back to, the window closes.
-            If piousPage Is Nothing Then
+            If pageToDisplay Is Nothing Then
                 Me.Close()
                 Return
             End If
@@ -367,8 +364,8 @@ Public Class frmBrowser
 
             'Update window attributes
             MyHistory.DontResetDisplayIndex = True
-            CurrHTMLPage = piousPage
-            CurrStockItem = TryCast(piousPage.Tag, STOCKRecord)
+            CurrHTMLPage = pageToDisplay
+            CurrStockItem = TryCast(pageToDisplay.Tag, STOCKRecord)
             With wbBrowser1
                 If .IsBusy Then
                     Try
@@ -736,7 +733,7 @@ Public Class frmBrowser
             locked = True
             Try
                 Dim s As String = e.Url.AbsoluteUri
-                Dim fname1 As New Uri("about:blank")
+                Dim blank As New Uri("about:blank")
                 Dim inspect As New Uri("about:inspect")
                 Dim back As New Uri("about:back")
                 ' Generated pages link to about:inspect and about:back as commands. Navigation to
@@ -753,7 +750,7 @@ Public Class frmBrowser
                     e.Cancel = True
                     locked = False
                     Exit Sub
-                ElseIf s = fname1.AbsoluteUri Then
+                ElseIf s = blank.AbsoluteUri Then
                     locked = False
                     Exit Sub
                 Else

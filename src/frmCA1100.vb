@@ -524,19 +524,18 @@ Public Class frmCA1100
 
         Public Sub New(ByVal dist As String, ByVal wareHouse As String, ByVal fy As String, _
                                           ByVal reptTitle As String, ByVal startDate As Date, ByVal endDate As Date, _
-                                          ByVal orderNoFrom As String, ByVal orderNoTo As String, _
+                                          ByVal issueNoFrom As String, ByVal issueNoTo As String, _
                                           ByVal reportType As String, ByVal sortBy As String, Optional ByVal siteNumber As String = "0000")
 
-            ' Issue-number arguments are named orderNo but fill IssueNoFrom and IssueNoTo. The
-            ' site number defaults to "0000".
+            ' The site number defaults to "0000".
             Me.Dist = dist
             Me.WareHouse = wareHouse
             Me.FY = fy
             Me.ReportTitle = reptTitle
             Me.StartDate = startDate
             Me.EndDate = endDate
-            Me.IssueNoFrom = orderNoFrom
-            Me.IssueNoTo = orderNoTo
+            Me.IssueNoFrom = issueNoFrom
+            Me.IssueNoTo = issueNoTo
             Me.ReportType = reportType
             Me.SortBy = sortBy
             Me.SiteNumber = siteNumber

@@ -43,7 +43,7 @@ Public Class frmCR1100
         End Sub
 
         Public Sub New(dist As String, wareHouse As String, fy As String, reptTitle As String,
-                       startDate As DateTime, endDate As DateTime, orderNoFrom As String, orderNoTo As String,
+                       startDate As DateTime, endDate As DateTime, issueNoFrom As String, issueNoTo As String,
                        reportType As String, sortBy As String, Optional siteNumber As String = "0000")
             Me.Dist = dist
             Me.WareHouse = wareHouse
@@ -52,8 +52,8 @@ Public Class frmCR1100
             Me.ReportTitle = reptTitle
             Me.StartDate = startDate
             Me.EndDate = endDate
-            Me.IssueNoFrom = orderNoFrom
-            Me.IssueNoTo = orderNoTo
+            Me.IssueNoFrom = issueNoFrom
+            Me.IssueNoTo = issueNoTo
             Me.ReportType = reportType
             Me.SortBy = sortBy
             Me.SiteNumber = siteNumber

@@ -75,27 +75,27 @@ Public Class frmCopyIssue
     End Sub
 
     Private Sub TsbSelectAll_Click(sender As Object, e As EventArgs) Handles tsbSelectAll.Click
-        Dim returntotxtbox As Boolean = False
+        Dim returnToGrid As Boolean = False
         ' Focus leaves the grid while the checkboxes are set. With EditOnEnter the current cell is
         ' in edit mode and would not show the change. Focus then goes back to the grid.
         If grdMain Is Me.ActiveControl Then
-            returntotxtbox = True
+            returnToGrid = True
             txtCopyIssueNum.Focus()
         End If
         For row As Integer = 0 To grdMain.RowCount - 1
             grdMain.Item(0, row).Value = True
         Next
 
-        If returntotxtbox Then
+        If returnToGrid Then
             grdMain.Focus()
         End If
 
     End Sub
 
     Private Sub TsbUnselectAll_Click(sender As Object, e As EventArgs) Handles tsbUnselectAll.Click
-        Dim returntotxtbox As Boolean = False
+        Dim returnToGrid As Boolean = False
         If grdMain Is Me.ActiveControl Then
-            returntotxtbox = True
+            returnToGrid = True
             txtCopyIssueNum.Focus()
         End If
 
@@ -104,7 +104,7 @@ Public Class frmCopyIssue
             grdMain.Item(0, row).Value = False
         Next
 
-        If returntotxtbox Then
+        If returnToGrid Then
             grdMain.Focus()
         End If
     End Sub
@@ -176,20 +176,20 @@ Public Class frmCopyIssue
             Close()
         End If
     End Sub
-    Private bb As Boolean    ' the boolean value "bb" will be true for the duration of the GetIssue Subroutine
+    Private _gettingIssue As Boolean    ' the boolean value "_gettingIssue" will be true for the duration of the GetIssue Subroutine
 
     Private Sub mnuProcess_Click(sender As Object, e As EventArgs) Handles mnuProcess.Click, tsbProcess.Click
 
         'Re-entrancy guard
         Me.Enabled = False
-        ' bb stays True while GetIssue runs, so a second Process request is ignored until the
-        ' first finishes.
-        If Not bb Then
-            bb = True
+        ' _gettingIssue stays True while GetIssue runs, so a second Process request is ignored until
+        ' the first finishes.
+        If Not _gettingIssue Then
+            _gettingIssue = True
             Try
                 GetIssue()
             Finally
-                bb = False
+                _gettingIssue = False
                 Me.Enabled = True
             End Try
         End If
@@ -669,7 +669,7 @@ Public Class frmCopyIssue
             If String.IsNullOrEmpty(acctClass.ClipText) Then
                 Exit Sub
             End If
-            AddAccountToAccountClassCombo(acctIAC, CStr(acctClass.Text), __GlobalDistrict.Value)
+            AddAccountToAccountClassCombo(acctIAC, acctClass.Text, __GlobalDistrict.Value)
         Catch ex As Exception
 
         End Try
@@ -692,20 +692,20 @@ Public Class frmCopyIssue
         TELTANORNetBase.GLLookupWrapper.UserSite = TELTANORNetBase.TELTANORClass.UserSite
         ' For example, district 3 and year 7 give "AccountEntryList0307".
         TELTANORNetBase.GLLookupWrapper.DATAName = "AccountEntryList" & String.Format("{0:00}", CInt(TELTANORNetBase.TELTANORClass.UserDiNo)) & String.Format("{0:00}", CInt(TELTANORNetBase.TELTANORClass.UserYear))
-        Dim intInitSuccessful As Integer
+        Dim retCode As Integer
         Try
-            intInitSuccessful = TELTANORNetBase.GLLookupWrapper.InitLookup()
+            retCode = TELTANORNetBase.GLLookupWrapper.InitLookup()
         Catch ex As Exception
             ' An exception from InitLookup is shown to the user and the lookup is not started.
             MsgBox("Account lookup could not be started: " & ex.Message)
             DisplayStatus(Nothing)
             Exit Sub
         End Try
-        If intInitSuccessful = 12321 Then
+        If retCode = 12321 Then
             DisplayStatus("Account Lookup cancelled")
             DisplayStatus(Nothing)
             Exit Sub
-        ElseIf intInitSuccessful <> 0 Then
+        ElseIf retCode <> 0 Then
             MsgBox("QSSGLAccountLookup is currently in use - Please close current QSSGLAccountLookup screen", , Nothing)
             DisplayStatus(Nothing)
             Exit Sub

@@ -226,8 +226,7 @@ Partial Public Class frmCreditsInfo
                         If Not enableDisable Then .ClearDate()
                         ' This last assignment decides the value: the picker ends on the software
                         ' date for the user's year, whatever the two lines above did.
-                        Dim softwareDate As Date = GlobalServerCalls.GetSoftwareDate(TELTANORSystem.TELTANORNetBase.TELTANORClass.UserYear).SoftwareDate
-                        .Value = softwareDate
+                        .Value = GlobalServerCalls.GetSoftwareDate(TELTANORSystem.TELTANORNetBase.TELTANORClass.UserYear).SoftwareDate
                         ' The date stays locked unless entry is enabled and security allows date
                         ' input.
                         .Editable = enableDisable AndAlso _
@@ -465,13 +464,13 @@ Partial Public Class frmCreditsInfo
         ' A Static local in an instance method lives per form instance, so the back-issue notice
         ' appears only on this form's first display.
         Static first As Boolean = True
-        Dim StatusEvent As String = String.Empty
+        Dim statusMsg As String = String.Empty
         If first Then
             If Mode = DATA_FORM_MODE.ADD_MODE AndAlso _
                 UserSecurityManager.USERSEC_CRUPDT.AutoPostBackIssues Then
-                StatusEvent = "Back Issue resolution active. Any pending back issues for a stock item will be resolved if quantities permit."
+                statusMsg = "Back Issue resolution active. Any pending back issues for a stock item will be resolved if quantities permit."
             End If
-            DisplayStatus(StatusEvent)
+            DisplayStatus(statusMsg)
             first = False
         End If
     End Sub

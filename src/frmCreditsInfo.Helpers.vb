@@ -692,9 +692,9 @@ Partial Public Class frmCreditsInfo
             End If
 
             '
-            If Not Me.CurrFYControlRecord.ValidateDateForTransaction(Date.Today, 4) Then
+            If Not Me.CurrFYControlRecord.ValidateDateForTransaction(Date.Today, MasterfileBroker.FY_CONTROLRecord.TransactionType.CREDITS) Then
                 If showErrorMessages Then
-                    Dim vdt As String = Me.CurrFYControlRecord.GetDateRangeStringForTransaction(4)
+                    Dim vdt As String = Me.CurrFYControlRecord.GetDateRangeStringForTransaction(MasterfileBroker.FY_CONTROLRecord.TransactionType.CREDITS)
                     Me.DisplayStatus("Credit records must be added within the transaction date range defined in the FY control record. (" & vdt & ")")
 
                 End If

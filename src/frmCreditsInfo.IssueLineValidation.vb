@@ -22,9 +22,9 @@ Partial Public Class frmCreditsInfo
     ''' the previous issue's lines on screen.
     ''' </summary>
     Public Sub HandleIssueNoValidation(sender As Object, e As EventArgs) Handles txtIssueNo.Validated
-        Dim myIssueNoBackColor As Color = Color.Black
+        Dim issueNoForeColor As Color = Color.Black
 
-        Dim currErrorBackColor As Color = Color.Maroon
+        Dim errorForeColor As Color = Color.Maroon
         '
         Dim siteLabelFont As Font = lblSiteNo.Font
         Dim whLabelFont As Font = lblWHName.Font
@@ -93,7 +93,7 @@ Partial Public Class frmCreditsInfo
             ' abort the stock number validation
             '
             With lblOrderDescription
-                .ForeColor = currErrorBackColor
+                .ForeColor = errorForeColor
                 .Font = New Font(.Font, FontStyle.Bold)
                 .Text = "<ISSUE NOT ON FILE>"
                 .Tag = Nothing
@@ -109,7 +109,7 @@ Partial Public Class frmCreditsInfo
             ' Can't validate order
             '
             With lblOrderDescription
-                .ForeColor = currErrorBackColor
+                .ForeColor = errorForeColor
                 .Font = New Font(.Font, FontStyle.Bold)
                 .Text = "<ISSUE NOT ON FILE>"
                 .Tag = Nothing
@@ -169,7 +169,7 @@ Partial Public Class frmCreditsInfo
                 ' Place the order header information in the appropriate information
                 '
                 With lblOrderDescription
-                    .ForeColor = myIssueNoBackColor
+                    .ForeColor = issueNoForeColor
                     .Font = New Font(.Font, FontStyle.Regular)
                     .Text = Trim(issueInfo.Desc)
                     .Tag = CurrIssueRecord
@@ -182,22 +182,22 @@ Partial Public Class frmCreditsInfo
                 '
                 ' Get the account control descrption
                 '
-                Dim pos As String = Nothing
+                Dim acctCtrl As String = Nothing
                 ' Only the first character of AcctControl is used, e.g. "A12" gives "A". An empty
-                ' or Nothing value throws; the error is swallowed and pos stays Nothing.
+                ' or Nothing value throws; the error is swallowed and acctCtrl stays Nothing.
                 Try
-                    pos = issueInfo.AcctControl.Substring(0, 1)
+                    acctCtrl = issueInfo.AcctControl.Substring(0, 1)
                 Catch ex As Exception
                 End Try
-                lblAcctCtrl.Text = lblAcctCtrl.Tag & GetAcctCtrlDescription(pos)
+                lblAcctCtrl.Text = lblAcctCtrl.Tag & GetAcctCtrlDescription(acctCtrl)
                 lblSiteNo.Text = lblSiteNo.Tag & issueInfo.SiteNo
                 lblSiteName.Text = lblSiteName.Tag & Trim(siteInfo.Name)
                 '
                 ' Format the order cost to the required number of decimal digits
                 '
                 Dim orderCostPrecision As Integer = CInt(IIf(__IsQDBI, 2, 0))
-                Dim totalOrderCost As Double = CurrIssueRecord.TotalAddtlCost
-                Dim totalAddtCost As Double = CurrIssueRecord.TotalOrderCost
+                Dim totalAddtCost As Double = CurrIssueRecord.TotalAddtlCost
+                Dim totalOrderCost As Double = CurrIssueRecord.TotalOrderCost
                 '
                 ' Now we can populate the grid using the column map, emptying
                 ' the grid entirely if its populated
@@ -205,7 +205,7 @@ Partial Public Class frmCreditsInfo
                 PopulateIssueItems(sender, e)
             Else
                 With lblOrderDescription
-                    .ForeColor = currErrorBackColor
+                    .ForeColor = errorForeColor
                     .Font = New Font(.Font, FontStyle.Bold)
                     .Text = "<ISSUE NOT ON FILE>"
                     .Tag = Nothing
@@ -219,7 +219,7 @@ Partial Public Class frmCreditsInfo
             End If
         Else
             With lblOrderDescription
-                .ForeColor = currErrorBackColor
+                .ForeColor = errorForeColor
                 .Font = New Font(.Font, FontStyle.Bold)
                 .Text = "<ISSUE NOT ON FILE>"
                 .Tag = Nothing

@@ -80,7 +80,6 @@ Partial Public Class frmCreditsInfo
                 Return retVal
 
             Else
-                ' CR000228 - 4/13/2010
                 ' Enable tracking of data change after the save finishes. This is to prevent
                 ' having to save the same record twice when adding an item (back issue and
                 ' again as a real issue).
@@ -124,10 +123,10 @@ Partial Public Class frmCreditsInfo
                         .RestockingFlag = Me.chkChargeRestocking.Checked
                         Try
                             aVal = 0
-                            Dim aDelimFlg As Integer _
+                            Dim aDelimPos As Integer _
                               = Me.lblTotalFee.Text.IndexOf(":")
                             Double.TryParse( _
-                                Me.lblTotalFee.Text.Substring(aDelimFlg + 1), _
+                                Me.lblTotalFee.Text.Substring(aDelimPos + 1), _
                                 aVal)
                             .RestockingFee = aVal
                         Catch ex As Exception

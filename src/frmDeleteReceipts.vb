@@ -146,8 +146,7 @@ Public Class frmDeleteReceipts
             'Set the back order qty label
             Dim boOutstandingAsString As String = GetFormattedNumericValue(qtyOutstandingBO, __DecPrec, 12, True)
             Dim boReceivedAsString As String = GetFormattedNumericValue(qtyBOReceived, __DecPrec, 12, True)
-            Dim chkBOText As String = "BO Qty to Delete: " & boReceivedAsString & " Received / " & boOutstandingAsString & " Outstanding"
-            Me.chkDeleteBO.Text = chkBOText
+            Me.chkDeleteBO.Text = "BO Qty to Delete: " & boReceivedAsString & " Received / " & boOutstandingAsString & " Outstanding"
         End If
     End Sub
 
@@ -225,10 +224,9 @@ Public Class frmDeleteReceipts
                 ElseIf rcptRecord.IsBackOrderReceipt Then
                     rcptType = MasterfileBroker.DeleteReceiptsComputeAUPCUPParms.ReceiptQuantityType.B
                 End If
-                Dim rqty As New MasterfileBroker.DeleteReceiptsComputeAUPCUPParms.ReceiptQtyInfo(rcptRecord.QtyReceivedOrDamaged,
+                receiptqtys(index) = New MasterfileBroker.DeleteReceiptsComputeAUPCUPParms.ReceiptQtyInfo(rcptRecord.QtyReceivedOrDamaged,
                                                                                 rcptRecord.ReceiptsValue,
                                                                                 rcptType)
-                receiptqtys(index) = rqty
                 index += 1
             Next
 
@@ -552,12 +550,11 @@ Public Class frmDeleteReceipts
 
         If orderItem IsNot Nothing Then
             If orderItem.TheStockRecord Is Nothing Then
-                orderItem.TheStockRecord = CType(MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy,
+                orderItem.TheStockRecord = MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy,
                                                                                  New MasterfileBroker.MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo,
                                                                                                                                        orderItem.WhNo,
                                                                                                                                        orderItem.YrNo,
-                                                                                                                                       orderItem.SkNo)),
-                                                                                      MasterfileBroker.STOCKRecord)
+                                                                                                                                       orderItem.SkNo))
             End If
             If orderItem.TheStockRecord IsNot Nothing Then
                 Dim stockMaintenanceScreen As frmMasterfileMaintenanceFormBase =
@@ -587,12 +584,11 @@ Public Class frmDeleteReceipts
 
         If orderItem IsNot Nothing Then
             If orderItem.TheStockRecord Is Nothing Then
-                orderItem.TheStockRecord = CType(MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy,
+                orderItem.TheStockRecord = MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy,
                                                                                  New MasterfileBroker.MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo,
                                                                                                                                        orderItem.WhNo,
                                                                                                                                        orderItem.YrNo,
-                                                                                                                                       orderItem.SkNo)),
-                                                                                      MasterfileBroker.STOCKRecord)
+                                                                                                                                       orderItem.SkNo))
             End If
             ' Tracking is launched with whatever the lookup above returned.
             Call GlobalServerCalls.LaunchStockTracking(orderItem.TheStockRecord)

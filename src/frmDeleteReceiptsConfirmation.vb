@@ -75,7 +75,7 @@ Public Class frmDeleteReceiptsConfirmation
         ' String.Contains is true when the flag is "F", and also when it is empty. In that case
         ' only the "before" CUP entry is offered.
         If value IsNot Nothing AndAlso "F".Contains(value.WHSurchargeFlag) Then
-            ' #257 (case 10067): only injects option for using the old CUP no matter what.
+            ' Only injects option for using the old CUP no matter what.
             cmbCups.AddItem(Me.CupDropdownEntries(0, 0), Me.CupDropdownEntries(0, 1))
             cmbCups.SelectedIndex = 0
         Else
@@ -119,7 +119,7 @@ Public Class frmDeleteReceiptsConfirmation
             Double.TryParse((Me.txtAfterCUP.Text), dCup)
 
             ' This only warns. Validation is never cancelled, so the user can still confirm.
-            If CDbl(dAUP) > CDbl(dCup) Then
+            If dAUP > dCup Then
                 MsgBox("This action will cause the new CUP to be less than the new AUP", MsgBoxStyle.Exclamation, "AUP exceeds CUP")
             End If
         Catch ex As Exception
@@ -211,14 +211,12 @@ Public Class frmDeleteReceiptsConfirmation
             If Me.DeleteBackOrders Then
                 decTotalBackOrderedQty = Me.CurrOrderItemrecord.TotalBackOrdered
             End If
-            Dim toi As String = modGlobal.GetFormattedNumericValue(decTotalBackOrderedQty, Me.decPrec, 9, True)
+            Dim boOutstandingAsString As String = modGlobal.GetFormattedNumericValue(decTotalBackOrderedQty, Me.decPrec, 9, True)
 
 
             ' sBuff here still holds the received back-order quantity. The label's Tag is not
             ' used.
-            Dim sBo As String = "BO Qty to Delete: " & sBuff & " Received / " & toi & " Outstanding"
-
-            Me.lblTotalBOQtyToDelete.Text = sBo
+            Me.lblTotalBOQtyToDelete.Text = "BO Qty to Delete: " & sBuff & " Received / " & boOutstandingAsString & " Outstanding"
             sBuff = modGlobal.GetFormattedNumericValue(item.OriginalQtyOnHand, Me.decPrec, 9, True)
 
             Me.lblSkSoS.Text = sBuff

@@ -154,12 +154,12 @@ Public Class frmIA1100
 
                 ' Controls.Item returns Nothing for a name it does not hold, hence the IsNot
                 ' Nothing test below.
-                Dim _txtSk As TELTANORSystem.GUI.Controls.TELTANORTextBox = DirectCast(Me.grpSite.Controls.Item(prefixedName + ctr.ToString), TELTANORSystem.GUI.Controls.TELTANORTextBox)
-                _txtSk = DirectCast(Me.grpSite.Controls.Item(prefixedName + ctr.ToString), TELTANORSystem.GUI.Controls.TELTANORTextBox)
-                If _txtSk IsNot Nothing Then
+                Dim _txtSite As TELTANORSystem.GUI.Controls.TELTANORTextBox = DirectCast(Me.grpSite.Controls.Item(prefixedName + ctr.ToString), TELTANORSystem.GUI.Controls.TELTANORTextBox)
+                _txtSite = DirectCast(Me.grpSite.Controls.Item(prefixedName + ctr.ToString), TELTANORSystem.GUI.Controls.TELTANORTextBox)
+                If _txtSite IsNot Nothing Then
                     ' Tag keys drop the "txt" prefix, so txtSite_3 is stored as "Site_3".
                     ' SavePresets builds the same keys.
-                    _txtSk.Text = __globalPreset.BulkTagsValue(_txtSk.Name.Substring(3), "")
+                    _txtSite.Text = __globalPreset.BulkTagsValue(_txtSite.Name.Substring(3), "")
                 End If
             Next
 
@@ -186,9 +186,9 @@ Public Class frmIA1100
         For ctr As Integer = 1 To 10
             Dim prefixedName As String = "txtSite_"
 
-            Dim _txtSk As TELTANORSystem.GUI.Controls.TELTANORTextBox = DirectCast(Me.grpSite.Controls.Item(prefixedName + ctr.ToString), TELTANORSystem.GUI.Controls.TELTANORTextBox)
-            If _txtSk IsNot Nothing Then
-                __globalPreset.AddBulkTagValue(_txtSk.Name.Substring(3), _txtSk.Text, False)
+            Dim _txtSite As TELTANORSystem.GUI.Controls.TELTANORTextBox = DirectCast(Me.grpSite.Controls.Item(prefixedName + ctr.ToString), TELTANORSystem.GUI.Controls.TELTANORTextBox)
+            If _txtSite IsNot Nothing Then
+                __globalPreset.AddBulkTagValue(_txtSite.Name.Substring(3), _txtSite.Text, False)
             End If
         Next
 
@@ -921,15 +921,15 @@ Public Class frmIA1100
                 Dim _txtSk As TELTANORSystem.GUI.Controls.TELTANORTextBox = DirectCast(sender, TELTANORSystem.GUI.Controls.TELTANORTextBox)
                 If _txtSk.Editable = False Then Exit Sub
 
-                Dim ctr As String = Trim(_txtSk.Text)
+                Dim userInput As String = Trim(_txtSk.Text)
 
                 ' Blank or non-numeric input is cleared. Numbers are reformatted with zero
                 ' decimals to the box's MaxLength: 2 for warehouse and FY, 6 for issue numbers, 4
                 ' for sites.
-                If String.IsNullOrEmpty(ctr) OrElse IsNumeric(ctr) = False Then
+                If String.IsNullOrEmpty(userInput) OrElse IsNumeric(userInput) = False Then
                     _txtSk.Clear()
                 Else
-                    _txtSk.Text = GetFormattedNumericValue(ctr, 0, _txtSk.MaxLength, False)
+                    _txtSk.Text = GetFormattedNumericValue(userInput, 0, _txtSk.MaxLength, False)
                 End If
 
                 ' shuffle array codes

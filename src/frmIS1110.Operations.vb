@@ -382,7 +382,7 @@ Partial Public Class frmIS1110
             txtWarehouse.Text = __GlobalWarehouse.Key
             txtFY.Text = TELTANORClass.UserYear
             txtReportTitle.Clear()
-            ClearDatesOnForm(CType(Me, Form))
+            ClearDatesOnForm(Me)
             ' Index 2 is the one the selection-changed handler treats as not specified. It passes
             ' isSpecified False for the site and route panels.
             cmbSiteSelection.SelectedIndex = 2
@@ -464,16 +464,13 @@ Partial Public Class frmIS1110
                 ' Controls are found by name, "txtPickList_1" to "txtPickList_28". The 1-based
                 ' suffix maps to array index i - 1. Renaming a box makes the lookup return Nothing
                 ' and the Text read fail.
-                Dim thisObj As TELTANORSystem.GUI.Controls.TELTANORTextBox = CType(grpPickList.Controls("txtPickList_" & i.ToString), TELTANORSystem.GUI.Controls.TELTANORTextBox)
-                .PickLists(i - 1) = thisObj.Text
+                .PickLists(i - 1) = CType(grpPickList.Controls("txtPickList_" & i.ToString), TELTANORSystem.GUI.Controls.TELTANORTextBox).Text
             Next
             .SiteSelection = GetSelectedListItemTag(cmbSiteSelection)
             .RouteSelection = GetSelectedListItemTag(cmbRouteSelection)
             For i As Integer = 1 To 10
-                Dim thisSiteObj As TELTANORSystem.GUI.Controls.TELTANORTextBox = CType(grpSite.Controls("txtSite_" & i.ToString), TELTANORSystem.GUI.Controls.TELTANORTextBox)
-                .Sites(i - 1) = thisSiteObj.Text
-                Dim thisRouteObj As TELTANORSystem.GUI.Controls.TELTANORTextBox = CType(grpRoute.Controls("txtRoute_" & i.ToString), TELTANORSystem.GUI.Controls.TELTANORTextBox)
-                .Routes(i - 1) = thisRouteObj.Text
+                .Sites(i - 1) = CType(grpSite.Controls("txtSite_" & i.ToString), TELTANORSystem.GUI.Controls.TELTANORTextBox).Text
+                .Routes(i - 1) = CType(grpRoute.Controls("txtRoute_" & i.ToString), TELTANORSystem.GUI.Controls.TELTANORTextBox).Text
             Next
             .PrintDeliverySlips = chkPrintDS.Checked
             .SortByDS = GetSelectedListItemTag(cmbSortByDS)
@@ -610,10 +607,10 @@ Partial Public Class frmIS1110
         ' "txtSite" nor "txtRoute" is treated as a pick list, so new boxes must follow this
         ' naming.
         VirtualReportForm.ValidateNumericValues(sender, e)  ' Initial check
-        Dim objctl As String = CType(sender, TELTANORSystem.GUI.Controls.TELTANORTextBox).Name
-        If objctl.Contains("txtSite") Then
+        Dim ctlName As String = CType(sender, TELTANORSystem.GUI.Controls.TELTANORTextBox).Name
+        If ctlName.Contains("txtSite") Then
             VirtualReportForm.ShuffleCodes(grpSite, txtSite_1, 10)
-        ElseIf objctl.Contains("txtRoute") Then
+        ElseIf ctlName.Contains("txtRoute") Then
             VirtualReportForm.ShuffleCodes(grpRoute, txtRoute_1, 10)
         Else
             VirtualReportForm.ShuffleCodes(grpPickList, txtPickList_1, 28)
@@ -627,7 +624,7 @@ Partial Public Class frmIS1110
     Private Sub chkPrintDS_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPrintDS.CheckedChanged, chkPrintRR.CheckedChanged
         Dim controlChecked As TELTANORSystem.GUI.Controls.TELTANORCheckBox = CType(sender, TELTANORSystem.GUI.Controls.TELTANORCheckBox)
         If controlChecked.Checked = True Then
-            If CType(controlChecked, TELTANORSystem.GUI.Controls.TELTANORCheckBox) Is chkPrintDS Then
+            If controlChecked Is chkPrintDS Then
                 cmbSortByDS.TabStop = True
                 chkPrintAWHLDS.TabStop = True
                 chkPrintAODS.TabStop = True
@@ -640,7 +637,7 @@ Partial Public Class frmIS1110
                 chkPrintAWHLRR.TabStop = True
             End If
         Else
-            If CType(controlChecked, TELTANORSystem.GUI.Controls.TELTANORCheckBox) Is chkPrintDS Then
+            If controlChecked Is chkPrintDS Then
                 cmbSortByDS.TabStop = False
                 chkPrintAWHLDS.TabStop = False
                 chkPrintAODS.TabStop = False
@@ -726,7 +723,7 @@ Partial Public Class frmIS1110
                 ElseIf itemName.Contains("RetrieveReportPreset") Then
                     LoadPresets()
                 ElseIf itemName.Contains("Print") Then
-                    TELTANORFormPrinter.PrintForm(CType(Me, Form), True, True)
+                    TELTANORFormPrinter.PrintForm(Me, True, True)
                 ElseIf itemName.Contains("Undo") Then
                     ' Undo and Reset run the same ClearForm, so both return the screen to its
                     ' defaults.

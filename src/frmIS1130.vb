@@ -451,8 +451,7 @@ Public Class frmIS1130
                 Dim sPrefix As String = "txtSite_"
                 ' The CType yields Nothing if a site box is missing. The resulting exception is
                 ' suppressed below, which also skips the focus call.
-                Dim ctrl As TELTANORTextBox = CType(grpSites.Controls(sPrefix & i.ToString), TELTANORTextBox)
-                ctrl.Clear()
+                CType(grpSites.Controls(sPrefix & i.ToString), TELTANORTextBox).Clear()
             Next
             txtReportTitle.Focus()
         Catch ex As Exception

@@ -347,9 +347,8 @@ Public Class frmIS1140
         CurrReportReqParms = New IS1140RequestParms(TELTANORClass.UserDiNo, CurrFY, CurrReportTitle, "0000")
         With CurrReportReqParms
             For i = 1 To 10
-                Dim myobj As TELTANORTextBox = DirectCast(grpWH.Controls("txtWH_" & i.ToString), TELTANORSystem.GUI.Controls.TELTANORTextBox)
                 ' Box txtWH_n fills slot n-1 of Wh.
-                .Wh(i - 1) = myobj.Text
+                .Wh(i - 1) = DirectCast(grpWH.Controls("txtWH_" & i.ToString), TELTANORSystem.GUI.Controls.TELTANORTextBox).Text
 
             Next
         End With
