@@ -462,7 +462,7 @@ Public Class frmIssueApprovalInfo
 
                     lblAcctCtrl.Text = CStr(lblAcctCtrl.Tag) & GetAcctCtrlDescription(.AcctControl)
                     lblGLMode.Text = CStr(lblGLMode.Tag) & GetGLModeDescription(.GLMode)
-                    Dim AcctCtrl As String = Nothing
+                    Dim statusText As String = Nothing
                     Dim level As Integer
                     Dim chk As TELTANORCheckBox
                     Dim lbl As Label
@@ -474,26 +474,26 @@ Public Class frmIssueApprovalInfo
                         lbl = CType(grpApproval.Controls.Item("lblApprovalStatus_" & (level + 1).ToString), Label)
                         ' Only "N", "A" and "P" are handled. Any other code leaves that level's
                         ' check box and label as they were.
-                        AcctCtrl = .ApprovalStatus(level)
-                        If AcctCtrl = "N" Then
+                        statusText = .ApprovalStatus(level)
+                        If statusText = "N" Then
                             chk.Checked = False
                             chk.Visible = False
                             lbl.Text = "Not required"
 
-                        ElseIf AcctCtrl = "A" Then
+                        ElseIf statusText = "A" Then
                             chk.Checked = True
                             chk.Visible = False
-                            AcctCtrl = "Approved by " & .ApprOprId(level)
+                            statusText = "Approved by " & .ApprOprId(level)
                             ' A zero approval date means no timestamp was recorded, so only the
                             ' operator is shown.
                             If Not isZeroDate(.ApprovalDate(level)) Then
-                                AcctCtrl += " on " & GetDateInStandardTELTANORFomat(.ApprovalDate(level))
-                                AcctCtrl += " at " & MakeTime(.ApprovalTime(level))
+                                statusText += " on " & GetDateInStandardTELTANORFomat(.ApprovalDate(level))
+                                statusText += " at " & MakeTime(.ApprovalTime(level))
 
                             End If
-                            lbl.Text = AcctCtrl
+                            lbl.Text = statusText
 
-                        ElseIf AcctCtrl = "P" Then
+                        ElseIf statusText = "P" Then
                             ' The tick for a pending level comes from the main search grid row,
                             ' not from this record. The column is level + 4, so levels 0, 1 and 2
                             ' read search grid columns 4, 5 and 6. Moving between issues therefore
@@ -527,8 +527,8 @@ Public Class frmIssueApprovalInfo
             With CurrMFRecord
                 ' Item lines are loaded once per issue record and reused on later displays.
                 If .ItemRecords Is Nothing Then
-                    Dim theWHParms As New MasterfileBroker.MasterfileGetParms.IssueHeaderAndDetailGetParms(__GlobalDistrict.DistNo, .WhNo, .YrNo, .IssueNo)
-                    .ItemRecords = MasterfileBroker.GetIssueItemRecords(EntryPoint._MySocketProxy, theWHParms)
+                    Dim issueParms As New MasterfileBroker.MasterfileGetParms.IssueHeaderAndDetailGetParms(__GlobalDistrict.DistNo, .WhNo, .YrNo, .IssueNo)
+                    .ItemRecords = MasterfileBroker.GetIssueItemRecords(EntryPoint._MySocketProxy, issueParms)
                 End If
             End With
 
@@ -764,7 +764,7 @@ Public Class frmIssueApprovalInfo
             DisplayStatus("No changes detected")
             Return True
         End If
-        Dim frmPasswordLogin As New frmIA1200Login.PasswordValidation
+        Dim pwValidation As New frmIA1200Login.PasswordValidation
         Dim parms As New MasterfileBroker.IssueApprovalsUpdateParms
         Dim item As MasterfileBroker.IssueApprovalsUpdateDef = Nothing
         ' Commit any pending grid edit before the approval state is read.
@@ -778,7 +778,7 @@ Public Class frmIssueApprovalInfo
         ' accordingly.
 
         Dim approvedLevels() As Integer = Nothing
-        Dim validatedPasswordForAll_AvailableLevel As Integer = 0
+        Dim approvedLevelCount As Integer = 0
         item = Nothing
         ' Only a visible, checked box counts. DisplayData makes a box visible only for a "P"
         ' level, so this collects pending levels the user ticked.
@@ -799,20 +799,20 @@ Public Class frmIssueApprovalInfo
                     ' Record which level need to be checked if there is Issue level
                     ' requirement exist, which is not validatable by item level
                     ' With regard to lowwer level requirement.
-                    If validatedPasswordForAll_AvailableLevel = 0 Then
+                    If approvedLevelCount = 0 Then
                         ' The array grows by one slot per ticked level. For example, ticking
                         ' levels 1 and 3 gives approvedLevels = {1, 3} and a count of 2.
-                        ReDim Preserve approvedLevels(validatedPasswordForAll_AvailableLevel)
-                        approvedLevels(validatedPasswordForAll_AvailableLevel) = level
+                        ReDim Preserve approvedLevels(approvedLevelCount)
+                        approvedLevels(approvedLevelCount) = level
 
                         ' This is the first level thta user want to change approval flag.
-                        validatedPasswordForAll_AvailableLevel += 1
+                        approvedLevelCount += 1
                     Else
                         If Array.IndexOf(approvedLevels, level) < 0 Then
-                            ReDim Preserve approvedLevels(validatedPasswordForAll_AvailableLevel)
-                            approvedLevels(validatedPasswordForAll_AvailableLevel) = level
+                            ReDim Preserve approvedLevels(approvedLevelCount)
+                            approvedLevels(approvedLevelCount) = level
 
-                            validatedPasswordForAll_AvailableLevel += 1
+                            approvedLevelCount += 1
 
                         End If
 
@@ -855,7 +855,7 @@ Public Class frmIssueApprovalInfo
                 If Not GetCachedValidationResult(checkingLevel) Then
                     needValidatePassword = True
                     ' Only levels not already validated on this form go into the password request.
-                    frmPasswordLogin.AddLevelRequest(checkingLevel)
+                    pwValidation.AddLevelRequest(checkingLevel)
                 End If
             Next
 
@@ -873,17 +873,17 @@ Public Class frmIssueApprovalInfo
             ' procced to UI layer to ask user to enter password.
             If needValidatePassword Then
                 With frmIA1200Login
-                    .ValidatePasswords(Me, EventArgs.Empty, frmPasswordLogin, False)
+                    .ValidatePasswords(Me, EventArgs.Empty, pwValidation, False)
                     .ShowDialog()
                     ' If any requested password fails or the dialog is cancelled, no update is
                     ' sent. The False return also stops SaveAndNext from moving on.
-                    If Not frmPasswordLogin.IsAllOK Then
+                    If Not pwValidation.IsAllOK Then
                         DisplayStatus("Failed to validate approval password(s)")
                         Return False
                         ' Exit function if you cancel the validation process or you can not pass the validation
                     Else
                         ' Cache the password validation result for the subsequently step.
-                        UpdatePasswordValidationCache(frmPasswordLogin)
+                        UpdatePasswordValidationCache(pwValidation)
                     End If
                 End With
             End If

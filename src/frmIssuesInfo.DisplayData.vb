@@ -30,13 +30,13 @@ Partial Public Class frmIssuesInfo
         If CurrMasterfileRecord Is Nothing Then Return
 
         Dim theIssue As ISSUE
-        Dim sYear As Date
+        Dim auditDate As Date
         Dim sTime As String
-        Dim m, n, r, s As String
-        m = Nothing
-        n = Nothing
-        r = Nothing
-        s = Nothing
+        Dim addedOn, changedOn, addedBy, changedBy As String
+        addedOn = Nothing
+        changedOn = Nothing
+        addedBy = Nothing
+        changedBy = Nothing
 
         Try
             ' If the record value is not an ISSUE, the method returns before disabling the form,
@@ -115,8 +115,7 @@ Partial Public Class frmIssuesInfo
         Else
             ' Same two-step set as above, so that the software date always registers as a change.
             qdtIssueDt.Value = GetTomorrow()
-            Dim v = GlobalServerCalls.GetSoftwareDate(TELTANORSystem.TELTANORNetBase.TELTANORClass.UserYear)
-            qdtIssueDt.Value = v.SoftwareDate
+            qdtIssueDt.Value = GlobalServerCalls.GetSoftwareDate(TELTANORSystem.TELTANORNetBase.TELTANORClass.UserYear).SoftwareDate
         End If
 
         txtHeaderDesc.Text = Trim(theIssue.Desc)
@@ -171,37 +170,37 @@ Partial Public Class frmIssuesInfo
         End If
 
         If Mode <> DATA_FORM_MODE.ADD_MODE Then
-            r = Trim(theIssue.OprIdAdd)
-            s = Trim(theIssue.OprIdChg)
+            addedBy = Trim(theIssue.OprIdAdd)
+            changedBy = Trim(theIssue.OprIdChg)
             ' Blank operator ids are replaced by the null-id placeholder so the labels never show
             ' an empty name.
-            If r = "" Then r = STR_NULL_ID
-            If s = "" Then s = STR_NULL_ID
+            If addedBy = "" Then addedBy = STR_NULL_ID
+            If changedBy = "" Then changedBy = STR_NULL_ID
 
 
             'get the date and convert to standard mm/dd/yyyy format
-            sYear = theIssue.DateAdded
-            m = IIf(isZeroDate(sYear), STR_NULL_DATE, GetDateInStandardTELTANORFomat(sYear))
-            sYear = theIssue.DateChged
-            n = IIf(isZeroDate(sYear), STR_NULL_DATE, GetDateInStandardTELTANORFomat(sYear))
+            auditDate = theIssue.DateAdded
+            addedOn = IIf(isZeroDate(auditDate), STR_NULL_DATE, GetDateInStandardTELTANORFomat(auditDate))
+            auditDate = theIssue.DateChged
+            changedOn = IIf(isZeroDate(auditDate), STR_NULL_DATE, GetDateInStandardTELTANORFomat(auditDate))
 
             'get the time
             If theIssue.TimeStamp = 0 Then sTime = STR_NULL_TIME Else sTime = HPTimetoStrMulti(theIssue.TimeStamp, "HH:mm:ss")
 
         Else
-            r = Trim(theIssue.OprIdAdd)
-            s = Trim(theIssue.OprIdChg)
+            addedBy = Trim(theIssue.OprIdAdd)
+            changedBy = Trim(theIssue.OprIdChg)
             ' In ADD mode the current user is shown as both the adder and the changer until the
             ' record is saved.
-            If r = "" Then r = Trim(TELTANORSystem.TELTANORNetBase.TELTANORClass.UserName)
-            If s = "" Then s = Trim(TELTANORSystem.TELTANORNetBase.TELTANORClass.UserName)
+            If addedBy = "" Then addedBy = Trim(TELTANORSystem.TELTANORNetBase.TELTANORClass.UserName)
+            If changedBy = "" Then changedBy = Trim(TELTANORSystem.TELTANORNetBase.TELTANORClass.UserName)
 
 
             'get the date and convert to standard mm/dd/yyyy format
-            sYear = theIssue.DateAdded
-            m = IIf(isZeroDate(sYear), "??/??/????", GetDateInStandardTELTANORFomat(sYear))
+            auditDate = theIssue.DateAdded
+            addedOn = IIf(isZeroDate(auditDate), "??/??/????", GetDateInStandardTELTANORFomat(auditDate))
             ' A new record has no change date yet, so a fixed placeholder is shown.
-            n = "??/??/????"
+            changedOn = "??/??/????"
 
 
             'get the time
@@ -209,25 +208,25 @@ Partial Public Class frmIssuesInfo
         End If
 
         If Mode = DATA_FORM_MODE.ADD_MODE Then
-            lblAddedBy.Text = "Added by: " & r & " on: " & m & " at: " & sTime
-            lblLastChangedBy.Text = "Changed by: " & s & " on: " & n
+            lblAddedBy.Text = "Added by: " & addedBy & " on: " & addedOn & " at: " & sTime
+            lblLastChangedBy.Text = "Changed by: " & changedBy & " on: " & changedOn
 
         ElseIf Mode = DATA_FORM_MODE.EDIT_MODE Then
-            lblAddedBy.Text = "Added by: " & r & " on: " & m
-            lblLastChangedBy.Text = "Changed by: " & s & " on: " & n & " at: " & sTime
+            lblAddedBy.Text = "Added by: " & addedBy & " on: " & addedOn
+            lblLastChangedBy.Text = "Changed by: " & changedBy & " on: " & changedOn & " at: " & sTime
 
         ElseIf Mode = DATA_FORM_MODE.CANCEL_MODE Then
-            lblAddedBy.Text = "Added by: " & r & " on: " & m
-            lblLastChangedBy.Text = "Changed by: " & s & " on: " & n & " at: " & sTime
+            lblAddedBy.Text = "Added by: " & addedBy & " on: " & addedOn
+            lblLastChangedBy.Text = "Changed by: " & changedBy & " on: " & changedOn & " at: " & sTime
         Else
             ' In other modes the time goes on the "Added" line when the record was never changed,
             ' and on the "Changed" line otherwise.
             If isZeroDate(theIssue.DateChged) Then
-                lblAddedBy.Text = "Added by: " & r & " on: " & m & " at: " & sTime
-                lblLastChangedBy.Text = "Changed by: " & s & " on: " & n
+                lblAddedBy.Text = "Added by: " & addedBy & " on: " & addedOn & " at: " & sTime
+                lblLastChangedBy.Text = "Changed by: " & changedBy & " on: " & changedOn
             Else
-                lblAddedBy.Text = "Added by: " & r & " on: " & m
-                lblLastChangedBy.Text = "Changed by: " & s & " on: " & n & " at: " & sTime
+                lblAddedBy.Text = "Added by: " & addedBy & " on: " & addedOn
+                lblLastChangedBy.Text = "Changed by: " & changedBy & " on: " & changedOn & " at: " & sTime
             End If
         End If
 

@@ -210,9 +210,9 @@ Partial Public Class frmIssuesInfo
         ' the result stays True.
         If acctCtrl.Editable Then
             Try
-                Dim newitem As String = CType(acctCtrl, System.Windows.Forms.ComboBox).Text
+                Dim newitem As String = acctCtrl.Text
                 If acctCtrl.IndexOf(newitem, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORTextMatchSpec.MatchExactAndCase, -1) < 0 Then 'Add the item to the combobox if necessary
-                    CType(acctCtrl, TELTANORSystem.GUI.Controls.TELTANORComboBox).AddItem(newitem, acctClass)
+                    acctCtrl.AddItem(newitem, acctClass)
                 End If
             Catch ex As Exception
                 'do nothing
@@ -256,7 +256,7 @@ Partial Public Class frmIssuesInfo
         ' Parsed from lblNetCost; if the text is not numeric, TryParse sets it to 0.
         Dim encumberedAmount As Double = 0 'stays 0 if running-total item does not exist
         Dim acctClass As String = Nothing
-        Dim _Item4Poststatus As String = Nothing
+        Dim hardOrSoftErrorFlag As String = Nothing
         Try
             acctClass = acctCtrl.ClipText
             If String.IsNullOrEmpty(Trim(acctClass)) = False Then
@@ -268,18 +268,18 @@ Partial Public Class frmIssuesInfo
                 ' The flag sent to the server and added to the cache key is H for hard and S for
                 ' soft fund checking; with NoError it stays Nothing.
                 If UserSecurityManager.USERSEC_ISUPDT.AccountFundChecking = UserSecurityManager.ErrorProcessing.HardError Then
-                    _Item4Poststatus = "H"
+                    hardOrSoftErrorFlag = "H"
                 ElseIf UserSecurityManager.USERSEC_ISUPDT.AccountFundChecking = UserSecurityManager.ErrorProcessing.SoftError Then
-                    _Item4Poststatus = "S"
+                    hardOrSoftErrorFlag = "S"
                 End If
                 'make the dictionary key
-                Dim balanceKey As String = __GlobalDistrict.DistNo + Me.CurrFY.FY + acctClass + _Item4Poststatus
+                Dim balanceKey As String = __GlobalDistrict.DistNo + Me.CurrFY.FY + acctClass + hardOrSoftErrorFlag
                 Dim _AccountBalanceInfo As GlobalServerCalls.AccountBalanceInfo = Nothing
                 If AccountBalanceDictionary.ContainsKey(balanceKey) = True Then
                     _AccountBalanceInfo = AccountBalanceDictionary(balanceKey).BalanceInfo
                 Else
                     'get the account balance from the central-accounting server
-                    Dim balrqst As New GlobalServerCalls.BudgetCheckRequestBuffer(Me.CurrFY.FY.Substring(2), TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo, acctClass, reqAmt, "W", PROGRAM_NAME, _Item4Poststatus)
+                    Dim balrqst As New GlobalServerCalls.BudgetCheckRequestBuffer(Me.CurrFY.FY.Substring(2), TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo, acctClass, reqAmt, "W", PROGRAM_NAME, hardOrSoftErrorFlag)
                     _AccountBalanceInfo = GlobalServerCalls.GetAccountBalance(EntryPoint._MySocketProxy, balrqst)
                     Dim newElement As New AccountBalanceInformation(balanceKey, _AccountBalanceInfo)
                     ' A Nothing result is cached too, so later checks of the same key report
@@ -290,8 +290,8 @@ Partial Public Class frmIssuesInfo
                 If _AccountBalanceInfo Is Nothing Then 'central-accounting returned an error
                     If showErrorMessages Then DisplayStatus("Balance check failed!")
                     If moveFocusToErringField Then
-                        CType(acctCtrl, Control).Focus()
-                        Me._validationFailingControl = CType(acctCtrl, Control)
+                        acctCtrl.Focus()
+                        Me._validationFailingControl = acctCtrl
                     End If
                     Return False
                 Else 'account-class and balance obtained successfully
@@ -318,15 +318,15 @@ Partial Public Class frmIssuesInfo
                         'get the running total so far i.e. the amount approved so far (minus any Issue cost being edited); 
                         'then use it to do another budget-check---Don't use net-cost as it might "unused" items that are deleted before a final submit-status is reached.
                         CurrRunningTotal = Me.GetEncumberedIssueAmount(acctClass)
-                        Dim _BudgetCheckRequestBuffer As New GlobalServerCalls.BudgetCheckRequestBuffer(Me.CurrFY.FY.Substring(2), TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo, acctClass, Me.CurrRunningTotal, "W", PROGRAM_NAME, _Item4Poststatus)
+                        Dim _BudgetCheckRequestBuffer As New GlobalServerCalls.BudgetCheckRequestBuffer(Me.CurrFY.FY.Substring(2), TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo, acctClass, Me.CurrRunningTotal, "W", PROGRAM_NAME, hardOrSoftErrorFlag)
                         ' The final argument is passed as 0 on every call.
                         Dim _budgetCheckResultInfo As GlobalServerCalls.BudgetCheckResultInfo = GlobalServerCalls.PerformBudgetCheck(EntryPoint._MySocketProxy, _BudgetCheckRequestBuffer, 0)
                         If _budgetCheckResultInfo.AllOK = False Then
                             If _budgetCheckResultInfo.IsHardError Then
                                 If showErrorMessages Then DisplayStatus(_budgetCheckResultInfo.StatusMessage)
                                 If moveFocusToErringField Then
-                                    CType(acctCtrl, Control).Focus()
-                                    Me._validationFailingControl = CType(acctCtrl, Control)
+                                    acctCtrl.Focus()
+                                    Me._validationFailingControl = acctCtrl
                                 End If
                                 Return False
                             Else 'soft error
@@ -347,8 +347,8 @@ Partial Public Class frmIssuesInfo
                     'Account class is REQUIRED -- no fund check is necessary
                     If showErrorMessages Then DisplayStatus("Please enter the account class")
                     If moveFocusToErringField Then
-                        CType(acctCtrl, Control).Focus()
-                        Me._validationFailingControl = CType(acctCtrl, Control)
+                        acctCtrl.Focus()
+                        Me._validationFailingControl = acctCtrl
                     End If
                 Else
                     'Account class entry is OPTIONAL; fund check NOT required: account class is required.
@@ -356,8 +356,8 @@ Partial Public Class frmIssuesInfo
                         'account class is required.
                         If showErrorMessages Then DisplayStatus("Please enter the account class")
                         If moveFocusToErringField Then
-                            CType(acctCtrl, Control).Focus()
-                            Me._validationFailingControl = CType(acctCtrl, Control)
+                            acctCtrl.Focus()
+                            Me._validationFailingControl = acctCtrl
                         End If
                         Return False
                     Else
@@ -370,8 +370,8 @@ Partial Public Class frmIssuesInfo
         Catch ex As Exception
             If showErrorMessages Then DisplayStatus("Balance check failed")
             If moveFocusToErringField Then
-                CType(acctCtrl, Control).Focus()
-                Me._validationFailingControl = CType(acctCtrl, Control)
+                acctCtrl.Focus()
+                Me._validationFailingControl = acctCtrl
             End If
             Return False
         End Try

@@ -395,9 +395,9 @@ Partial Public Class frmIssuesInfo
                             ' one server lookup per such item. It uses the global district number,
                             ' not Item.DiNo. A failed lookup is swallowed by the Catch below and
                             ' leaves the locator cell blank.
-                            currItem = CType(MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, _
+                            currItem = MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, _
                                  New MasterfileBroker.MasterfileGetParms.STOCKGetParms(
-                                 __GlobalDistrict.DistNo, Item.WhNo, Item.YrNo, Item.SkNo)), MasterfileBroker.STOCKRecord)
+                                 __GlobalDistrict.DistNo, Item.WhNo, Item.YrNo, Item.SkNo))
 
                         End If
 

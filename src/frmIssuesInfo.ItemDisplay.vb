@@ -28,14 +28,14 @@ Partial Public Class frmIssuesInfo
 
         ' A static flag blocks re-entry while a copy is in progress. It is cleared after each
         ' copied row, after the loop, and in the outer Catch.
-        Static inCDII As Boolean = False
+        Static copyInProgress As Boolean = False
 
         Try
             Dim R As Integer = grdSearchResults.RowCount
 
-            If inCDII Then Return
+            If copyInProgress Then Return
 
-            inCDII = True
+            copyInProgress = True
             validatingInput = True
             _issueItemValidating = True
 
@@ -99,8 +99,7 @@ Partial Public Class frmIssuesInfo
                         .SetCellValue(4, r1, Trim(__CopyIssueRecord.Desc))
 
                         .SetCellValue(5, r1, GetSelectedSiteNumber)
-                        Dim sn As String = GetSelectedSiteName()
-                        .SetCellValue(6, r1, Trim(sn))
+                        .SetCellValue(6, r1, Trim(GetSelectedSiteName()))
 
                         .SetCellValue(7, r1, ns)
 
@@ -143,19 +142,19 @@ Partial Public Class frmIssuesInfo
                         ' alone.
                         _validationFailingControl = txtStockNo
 
-                        ' s is False in add mode and True in every other mode.
-                        Dim s As Boolean = Not (Mode = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.ADD_DATA_FORM_MODE)
+                        ' headerEditable is False in add mode and True in every other mode.
+                        Dim headerEditable As Boolean = Not (Mode = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.ADD_DATA_FORM_MODE)
 
-                        EnableDisableHeaderEntry(s, True)
+                        EnableDisableHeaderEntry(headerEditable, True)
                         ' The form is marked dirty only outside view mode and only when
                         ' TrackDataChange is on.
                         IsDirty = Mode <> TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.VIEW_DATA_FORM_MODE AndAlso TrackDataChange
 
-                        inCDII = False
+                        copyInProgress = False
                     End With
                 End If
             Next
-            inCDII = False
+            copyInProgress = False
             GroupBox2.Enabled = True
             _issueItemValidating = False
             validatingInput = False
@@ -190,7 +189,7 @@ Partial Public Class frmIssuesInfo
             End Try
 
         Catch ex As Exception
-            inCDII = False
+            copyInProgress = False
             GroupBox2.Enabled = True
         End Try
     End Sub
@@ -238,8 +237,7 @@ Partial Public Class frmIssuesInfo
                     .SetCellValue(5, i, ii.SiteNo)
                     ' Column 6 shows the site selected on the form, while column 5 shows the
                     ' line's own site number.
-                    Dim sn As String = GetSelectedSiteName()
-                    .SetCellValue(6, i, sn)
+                    .SetCellValue(6, i, GetSelectedSiteName())
                     .SetCellValue(7, i, ii.LineNo)
                     .SetCellValue(8, i, IIf(iirec.ItemOnFile, "On file", "Unsaved"))
                     ' The stock record is fetched only when missing, and it is cached on the line
@@ -471,8 +469,7 @@ Partial Public Class frmIssuesInfo
             Me.qdtIssueDt.ClearDate()
             Me.qdtIssueDt.Value = GetTomorrow()
             ' The issue date ends as the server's software date for the user's year.
-            Dim DT As Date = GlobalServerCalls.GetSoftwareDate(TELTANORClass.UserYear).SoftwareDate
-            Me.qdtIssueDt.Value = DT
+            Me.qdtIssueDt.Value = GlobalServerCalls.GetSoftwareDate(TELTANORClass.UserYear).SoftwareDate
 
             ' The header description is kept unless description carryover is off.
             If Not UserSecurityManager.USERSEC_ISUPDT.DescriptionCarryover Then

@@ -463,8 +463,7 @@ Inherits frmMasterfileMaintenanceFormBase
 				' Moving focus off txtStockNo raises its Validating and Validated events before
 				' the quantity is filled in. Keep this order of focus changes and assignments.
 				Me.txtQtyIssued.Focus()
-				Dim qtyTemp As String = GetFormattedNumericValue(currIssueItemRec.NetQtyIssued, DecimalPrecision, 9, True)
-				Me.txtQtyIssued.Text = qtyTemp
+				Me.txtQtyIssued.Text = GetFormattedNumericValue(currIssueItemRec.NetQtyIssued, DecimalPrecision, 9, True)
 				HandleQtyIssuedValidated(sender, e)
 
 				Me.txtStockNo.Focus()
@@ -473,8 +472,7 @@ Inherits frmMasterfileMaintenanceFormBase
 					acctIAC.ClipText = currIssueItemRec.UnformattedAcctClass
 				End If
 
-				qtyTemp = GetFormattedNumericValue(currIssueItemRec.QtyBackIssued, DecimalPrecision, 9, True)
-				Me.txtQtyBI.Text = qtyTemp
+				Me.txtQtyBI.Text = GetFormattedNumericValue(currIssueItemRec.QtyBackIssued, DecimalPrecision, 9, True)
 				' The back-issue flag is restored only when a back-issued quantity exists.
 				Me.chkBI.Checked = If(currIssueItemRec.QtyBackIssued > 0, currIssueItemRec.BIFlag, False)
 				Me.txtBIDesc.Text = currIssueItemRec.BIDescription

@@ -340,7 +340,7 @@ Partial Public Class frmIssuesInfo
                 ' The stock record is fetched on first use and kept on the item record, so
                 ' later calls on the same row skip the lookup.
                 If itemRec.TheStockRecord Is Nothing Then
-                    itemRec.TheStockRecord = DirectCast(MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(modGlobal.__GlobalDistrict.DistNo, itemRec.WhNo, itemRec.YrNo, itemRec.SkNo)), MasterfileBroker.STOCKRecord)
+                    itemRec.TheStockRecord = MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(modGlobal.__GlobalDistrict.DistNo, itemRec.WhNo, itemRec.YrNo, itemRec.SkNo))
                 End If
                 GlobalServerCalls.LaunchStockTracking(itemRec.TheStockRecord)
             End If
@@ -365,7 +365,7 @@ Partial Public Class frmIssuesInfo
                 ' The stock record is fetched on first use and kept on the item record. If the
                 ' lookup finds nothing, the message below is shown.
                 If itemRec.TheStockRecord Is Nothing Then
-                    itemRec.TheStockRecord = DirectCast(MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(modGlobal.__GlobalDistrict.DistNo, itemRec.WhNo, itemRec.YrNo, itemRec.SkNo)), MasterfileBroker.STOCKRecord)
+                    itemRec.TheStockRecord = MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(modGlobal.__GlobalDistrict.DistNo, itemRec.WhNo, itemRec.YrNo, itemRec.SkNo))
                 End If
 
                 Dim stockRec As MasterfileBroker.STOCKRecord = itemRec.TheStockRecord

@@ -76,7 +76,7 @@ Partial Public Class frmIssuesInfo
             If Me.Mode = DATA_FORM_MODE.ADD_MODE Then
                 ' The combo text has the form "NNNN - Name". Skipping the hyphen and the space
                 ' after it leaves the name, so "0012 - Central" gives "Central".
-                theSiteName = CType(cmbSite, Windows.Forms.ComboBox).Text
+                theSiteName = cmbSite.Text
                 If Not String.IsNullOrEmpty(theSiteName) Then
                     Dim tempPos As Integer = theSiteName.IndexOf("-")
                     If tempPos >= 0 Then theSiteName = Trim(theSiteName.Substring(tempPos + 2))
@@ -194,7 +194,7 @@ Partial Public Class frmIssuesInfo
         strPrintString = String.Empty
         Dim varPrintString As String
         Dim acctListing As String() = Nothing
-        Dim prevTotalCost As Decimal = 0
+        Dim runningTotal As Decimal = 0
         Dim tempCounter As Integer, arrayLength As Integer, pos As Integer
 
         For Each ITEM_ISSUERecord In StoresIssueData.ItemRecords
@@ -214,9 +214,9 @@ Partial Public Class frmIssuesInfo
                 colIdx += 1
                 If STKRecord Is Nothing Then
                     'calling to get STOCK record
-                    STKRecord = CType(GetStockRecord(EntryPoint._MySocketProxy, New MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, ITEM_ISSUERecord.WhNo, _
+                    STKRecord = GetStockRecord(EntryPoint._MySocketProxy, New MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, ITEM_ISSUERecord.WhNo, _
                                                                                                   ITEM_ISSUERecord.YrNo,
-                                                                                                  ITEM_ISSUERecord.SkNo)), MasterfileBroker.STOCKRecord)
+                                                                                                  ITEM_ISSUERecord.SkNo))
                 End If
 
                 If STKRecord IsNot Nothing Then
@@ -224,13 +224,11 @@ Partial Public Class frmIssuesInfo
                                            STKRecord.WHLocatorPrimary.PadRight(GrdColJustificationPaddingLength(2), " "c) & ItemSep, _
                                            Space(GrdColJustificationPaddingLength(2)) & ItemSep)
                     SubSummaryGrdColHeaderText(1) = Trim(STKRecord.ShortDesc)
-                    'CHG 07-14-2009 (Bug 651)
                     If String.IsNullOrEmpty(ITEM_ISSUERecord.UnitOfIssue) Then ITEM_ISSUERecord.UnitOfIssue = STKRecord.unitOfIssue
                 End If
             Catch ex As Exception
             End Try
             strPrintString &= varItemWhLocation
-            'CHG 07-14-2009 (Bug 651)
             'CHG 02-03-2010 changes to support stock number size change
             If Not String.IsNullOrEmpty(ITEM_ISSUERecord.UnitOfIssue) Then strPrintString = String.Concat(strPrintString, ITEM_ISSUERecord.UnitOfIssue.PadRight(GrdColJustificationPaddingLength(3), " "c), ItemSep) _
             Else strPrintString = String.Concat(strPrintString, Space(GrdColJustificationPaddingLength(3)), ItemSep)
@@ -241,7 +239,7 @@ Partial Public Class frmIssuesInfo
             varPrintString = FormatNumericString(ITEM_ISSUERecord.UnitPrice, "#0.0000")
             strPrintString = String.Concat(strPrintString, varPrintString.PadLeft(GrdColJustificationPaddingLength(5), " "c), ItemSep)
 
-            prevTotalCost += ITEM_ISSUERecord.TotalCost
+            runningTotal += ITEM_ISSUERecord.TotalCost
 
             varPrintString = FormatNumericString(ITEM_ISSUERecord.TotalCost, "#,##0.00")
             strPrintString = String.Concat(strPrintString, varPrintString.PadLeft(GrdColJustificationPaddingLength(6), " "c), ItemSep)
@@ -360,8 +358,8 @@ Partial Public Class frmIssuesInfo
         colIdx = 0
         strPrintString = String.Empty
 
-        ' prevTotalCost is the Decimal sum of TotalCost over every printed line, saved and new.
-        TotalsDetailValues(1) = String.Concat("$", FormatNumericString(prevTotalCost, "#,##0.00"))
+        ' runningTotal is the Decimal sum of TotalCost over every printed line, saved and new.
+        TotalsDetailValues(1) = String.Concat("$", FormatNumericString(runningTotal, "#,##0.00"))
 
         For Each varVal In TotalsDetailValues
             strPrintString &= varVal.PadLeft(TotalAmountTextPaddingLengths(colIdx), " "c)
@@ -559,7 +557,6 @@ Partial Public Class frmIssuesInfo
             ' state.
             If Me.Mode <> DATA_FORM_MODE.ADD_MODE Then Exit Sub
 
-            'CHG 07-03-2009 (Bug 647)
             'Only supporting the NoAuto and Blind.
             txtFY.Editable = enable
             txtFY.TabStop = enable
@@ -569,13 +566,10 @@ Partial Public Class frmIssuesInfo
             cmbSite.Editable = If(enable, True, allowEditsToNonKeyValues)
             cmbSite.TabStop = If(enable, True, allowEditsToNonKeyValues)
 
-            'CHG 3.5.2.1 TFS Item 12234
             qdtIssueDt.Editable = If(enable OrElse allowEditsToNonKeyValues, IsIssueDateChangeable, False)
             qdtIssueDt.maskedTB.TabStop = If(enable OrElse allowEditsToNonKeyValues, IsIssueDateChangeable, False)
 
             If AutoNumberingOn Then
-                'CHG 3.5.02 (WI 12233) / 3.5.03 (WI 12235) / 3.5.04(WI 12316)
-                'Issue :  12693 
                 If CurrOdometersProgoptions IsNot Nothing Then
                     ' An auto-numbered issue shows "*AUTO*" and is never editable here. TabStop is
                     ' left as it was in this branch.
@@ -595,7 +589,6 @@ Partial Public Class frmIssuesInfo
                 txtIssueNo.TabStop = If(enable, True, allowEditsToNonKeyValues)
             End If
 
-            'CHG 06-29-2009 (Bug 645)
             txtHeaderDesc.Editable = If(enable, True, allowEditsToNonKeyValues)
             txtHeaderDesc.TabStop = If(enable, True, allowEditsToNonKeyValues)
         Catch ex As Exception

@@ -104,9 +104,9 @@ Partial Public Class frmIssuesInfo
 
                     ' These tests read the record just stored above, so they need no Nothing check
                     ' inside this branch.
-                    Dim approvalLevel1 As Boolean = (Me.CurrWHParmRecord.RestrictedLevel = "1")
-                    Dim approvalLevel2 As Boolean = (Me.CurrWHParmRecord.RestrictedLevel = "2")
-                    Dim approvalLevel3 As Boolean = (Me.CurrWHParmRecord.RestrictedLevel = "3")
+                    Dim restrictedLevel1 As Boolean = (Me.CurrWHParmRecord.RestrictedLevel = "1")
+                    Dim restrictedLevel2 As Boolean = (Me.CurrWHParmRecord.RestrictedLevel = "2")
+                    Dim restrictedLevel3 As Boolean = (Me.CurrWHParmRecord.RestrictedLevel = "3")
 
                     ' errorMessage is always empty here, so the green label text equals the plain
                     ' text. The auto-approval note appears only as the error icon's tooltip.
@@ -165,7 +165,7 @@ Partial Public Class frmIssuesInfo
                         ' The raw code has already been stored in CurrLevel1Flag above. Here it is
                         ' replaced by its display string, so the "P" test below works on the
                         ' display form, not the stored one.
-                        level1Code = Me.GetApprovalFlagDisplayString(level1Code, approvalLevel1)
+                        level1Code = Me.GetApprovalFlagDisplayString(level1Code, restrictedLevel1)
 
                         ' The label turns green with an "Auto approval on Save" icon only when
                         ' three things hold: the displayed code is "P", the user has the right for
@@ -195,7 +195,7 @@ Partial Public Class frmIssuesInfo
                             End With
                         End If
 
-                        level2Code = Me.GetApprovalFlagDisplayString(level2Code, approvalLevel2)
+                        level2Code = Me.GetApprovalFlagDisplayString(level2Code, restrictedLevel2)
 
                         If (level2Code = "P") AndAlso (rightLevel2) Then
                             If (Me.Mode = DATA_FORM_MODE.EDIT_UPDATE_MODE) Then
@@ -221,7 +221,7 @@ Partial Public Class frmIssuesInfo
                             End With
                         End If
 
-                        level3Code = Me.GetApprovalFlagDisplayString(level3Code, approvalLevel3)
+                        level3Code = Me.GetApprovalFlagDisplayString(level3Code, restrictedLevel3)
 
                         If (level3Code = "P") AndAlso (rightLevel3) Then
                             If (Me.Mode = DATA_FORM_MODE.EDIT_UPDATE_MODE) Then
@@ -277,7 +277,7 @@ Partial Public Class frmIssuesInfo
 
                         Me.CurrLevel1Flag = level1Code
 
-                        level1Code = Me.GetApprovalFlagDisplayString(level1Code, approvalLevel1)
+                        level1Code = Me.GetApprovalFlagDisplayString(level1Code, restrictedLevel1)
 
                         If level1Code = "P" AndAlso rightLevel1 Then
                             If Me.Mode = DATA_FORM_MODE.EDIT_UPDATE_MODE Then
@@ -318,7 +318,7 @@ Partial Public Class frmIssuesInfo
 
                         Me.CurrLevel2Flag = level2Code
 
-                        level2Code = Me.GetApprovalFlagDisplayString(level2Code, approvalLevel2)
+                        level2Code = Me.GetApprovalFlagDisplayString(level2Code, restrictedLevel2)
 
                         If (level2Code = "P") AndAlso (rightLevel2) Then
                             If (Me.Mode = DATA_FORM_MODE.EDIT_UPDATE_MODE) Then
@@ -358,7 +358,7 @@ Partial Public Class frmIssuesInfo
 
                         Me.CurrLevel3Flag = level3Code
 
-                        level3Code = Me.GetApprovalFlagDisplayString(level3Code, approvalLevel3)
+                        level3Code = Me.GetApprovalFlagDisplayString(level3Code, restrictedLevel3)
 
                         If (level3Code = "P") AndAlso (rightLevel3) Then
                             If (Me.Mode = DATA_FORM_MODE.EDIT_UPDATE_MODE) Then
@@ -470,9 +470,9 @@ Partial Public Class frmIssuesInfo
                 ' The warehouse parameters may not be loaded yet when the site record arrives, so
                 ' each restricted-level test is guarded and is False without them. RestrictedLevel
                 ' is matched against a single digit, so at most one level is ever restricted.
-                Dim approvalLevel1 As Boolean = (Me.CurrWHParmRecord IsNot Nothing AndAlso Me.CurrWHParmRecord.RestrictedLevel = "1")
-                Dim approvalLevel2 As Boolean = (Me.CurrWHParmRecord IsNot Nothing AndAlso Me.CurrWHParmRecord.RestrictedLevel = "2")
-                Dim approvalLevel3 As Boolean = (Me.CurrWHParmRecord IsNot Nothing AndAlso Me.CurrWHParmRecord.RestrictedLevel = "3")
+                Dim restrictedLevel1 As Boolean = (Me.CurrWHParmRecord IsNot Nothing AndAlso Me.CurrWHParmRecord.RestrictedLevel = "1")
+                Dim restrictedLevel2 As Boolean = (Me.CurrWHParmRecord IsNot Nothing AndAlso Me.CurrWHParmRecord.RestrictedLevel = "2")
+                Dim restrictedLevel3 As Boolean = (Me.CurrWHParmRecord IsNot Nothing AndAlso Me.CurrWHParmRecord.RestrictedLevel = "3")
 
                 Dim errorMessage As String = ""
 
@@ -512,7 +512,7 @@ Partial Public Class frmIssuesInfo
                     GLModeCode = Me.GetGLModeDescription(GLModeCode)
                     Me.lblPostMode.Text = CStr(Me.lblPostMode.Tag) & GLModeCode
 
-                    level1Code = GetApprovalFlagDisplayString(level1Code, approvalLevel1)
+                    level1Code = GetApprovalFlagDisplayString(level1Code, restrictedLevel1)
 
                     If (level1Code = "P") AndAlso (rightLevel1) Then
                         If (Me.Mode = DATA_FORM_MODE.EDIT_UPDATE_MODE) Then
@@ -538,7 +538,7 @@ Partial Public Class frmIssuesInfo
                         End With
                     End If
 
-                    level2Code = Me.GetApprovalFlagDisplayString(level2Code, approvalLevel2)
+                    level2Code = Me.GetApprovalFlagDisplayString(level2Code, restrictedLevel2)
 
                     If (level2Code = "P") AndAlso (rightLevel2) Then
                         If (Me.Mode = DATA_FORM_MODE.EDIT_UPDATE_MODE) Then
@@ -564,7 +564,7 @@ Partial Public Class frmIssuesInfo
                         End With
                     End If
 
-                    level3Code = Me.GetApprovalFlagDisplayString(level3Code, approvalLevel3)
+                    level3Code = Me.GetApprovalFlagDisplayString(level3Code, restrictedLevel3)
 
                     ' These are the same three conditions as for levels 1 and 2, tested one at a
                     ' time.

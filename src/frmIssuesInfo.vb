@@ -153,14 +153,14 @@ Partial Public Class frmIssuesInfo
     'and saved back to that file. If the variable is false,
     'the issue number is set manually by the user. 
 
-    'SAR 57073 - Controls whether the budget/forecast fields should be displayed
+    'Controls whether the budget/forecast fields should be displayed
     Private _currAcctControl As String
     Private _currGLMode As String
     Private _currLevel1Flag As String
     Private _currLevel2Flag As String
     Private _currLevel3Flag As String
 
-    'SAR16061 Keeps a running total for the order.
+    'Keeps a running total for the order.
     'Needed for the suom3 fields 
 
     'Flags
@@ -170,7 +170,7 @@ Partial Public Class frmIssuesInfo
 
 #End Region
 
-#Region "SAR 55800 New procedural feature to track stock issue status"
+#Region "New procedural feature to track stock issue status"
 
 #Region "Member variables and dictionaries"
 
@@ -192,8 +192,8 @@ Partial Public Class frmIssuesInfo
 
 #Region "Properties"
 
-    'SAR11597 - When using the coding pad insert special character 
-    'SAR21263 - include MaskInputRejected, Enter or Space to open calendar for date fields
+    'When using the coding pad insert special character 
+    'include MaskInputRejected, Enter or Space to open calendar for date fields
 
 #End Region
 

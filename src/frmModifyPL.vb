@@ -22,7 +22,7 @@ Partial Public Class frmModifyPL
     End Sub
     Sub New(ByVal callingForm As System.Windows.Forms.Form, ByVal mfr As MasterfileRecordBase)
         ' Mode 0 is passed when the caller gives no mode.
-        Me.New(callingForm, mfr, 0)
+        Me.New(callingForm, mfr, TELTANOREnumerations.DATA_FORM_MODE.NA_MODE)
     End Sub
 
     Sub New(ByVal mfr As MasterfileRecordBase)

@@ -37,8 +37,8 @@ Partial Public Class frmOrdersInfo
         currStrsOrderRec = CType(orderHeader.Value, STORES_ORDER)
         currVendorRec = New VENDOR
         currValueString = Nothing
-        Dim yearOffset As Integer
-        yearOffset = CInt(IIf(__IsQDBI, 2, 0))
+        Dim decimalPlaces As Integer
+        decimalPlaces = CInt(IIf(__IsQDBI, 2, 0))
 
         If Not orderHeader.TheVendorRecord Is Nothing Then
             currVendorRec = CType(orderHeader.TheVendorRecord.Value, VENDOR)
@@ -61,7 +61,6 @@ Partial Public Class frmOrdersInfo
         End If
         lblOrderDescription.Text = lblOrderDescription.Tag & Trim(currStrsOrderRec.Desc)
         lblOrderDate.Text = lblOrderDate.Tag & GetDateInStandardQSSFomat(currStrsOrderRec.DateStamp)
-        'Issue 317/318
         currIntValue = 0
         ' TryParse leaves 0 on failure, so a blank, zero or non-numeric PO number shows only the
         ' caption.
@@ -71,7 +70,6 @@ Partial Public Class frmOrdersInfo
         Else
             lblPONo.Text = lblPONo.Tag
         End If
-        'END Of Issue 317/318
         currDoubleValue = 0
         ' A vendor number that is zero or doesn't parse shows captions only, for both number and
         ' name.
@@ -105,7 +103,7 @@ Partial Public Class frmOrdersInfo
         ' 
         Try
             ' Variables
-            Dim yearOffset As Integer
+            Dim decimalPlaces As Integer
             ' 
             ' Clear the search result grid
             grdSearchResults.ClearGrid()
@@ -113,7 +111,7 @@ Partial Public Class frmOrdersInfo
             If orderHeader.ItemRecords Is Nothing Then Exit Sub
             ' Sets the decimal places passed for the ordered-quantity column: 2 when __IsQDBI is
             ' set, otherwise 0.
-            yearOffset = CInt(IIf(__IsQDBI, 2, 0))
+            decimalPlaces = CInt(IIf(__IsQDBI, 2, 0))
             ' 
             Dim gridRowIndex As Int32 = 0
             ' gridRowIndex always points at the row just added, since ClearGrid empties the grid
@@ -147,7 +145,7 @@ Partial Public Class frmOrdersInfo
                         .SetCellValue(10, gridRowIndex, currItemRecord.TheStockRecord.Description)
                         .SetCellValue(11, gridRowIndex, currItemRecord.TheStockRecord.UnitOfOrder)
                     End If
-                    .SetCellValue(12, gridRowIndex, GetFormattedNumericValue(currItemRecord.TotalOrdered2, yearOffset, 9, True))
+                    .SetCellValue(12, gridRowIndex, GetFormattedNumericValue(currItemRecord.TotalOrdered2, decimalPlaces, 9, True))
                     .SetCellValue(13, gridRowIndex, GetFormattedNumericValue(currItemRecord.UnitPrice, 4, 9, True))
                     .SetCellValue(14, gridRowIndex, GetFormattedNumericValue(currItemRecord.OrderItemCost, 2, 9, True))
                     .SetCellValue(15, gridRowIndex, Trim(currItemRecord.AddedBy))
@@ -240,7 +238,6 @@ Partial Public Class frmOrdersInfo
 
     ''' <summary>
     ''' Removes the label boarders so that no error occurs when doing a form print image
-    ''' Fix for Defect #25
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub RemoveLabelBorders()
@@ -282,7 +279,7 @@ Partial Public Class frmOrdersInfo
     Private Sub DisplayCurrStockRecord(ByVal stockRec As MasterfileBroker.STOCKRecord)
         ' 
         ' Variables
-        Dim yearOffset As Integer = 2000
+        Dim decimalPlaces As Integer = 2000
         ' 
         lblUOO.Text = Nothing
         ' The placeholder text and blank unit of order stay shown if the record is Nothing or its
@@ -300,7 +297,7 @@ Partial Public Class frmOrdersInfo
                 .Clear()
                 .Editable = False
             End With
-            ClearComputedValues()    'This was added here after issue #60 fix.
+            ClearComputedValues()
             DisplayStatus("Invalid stock number")
             Exit Sub
         End If      ' stockRec Is Nothing
@@ -335,7 +332,7 @@ Partial Public Class frmOrdersInfo
         End Try
         ' 
         lblUOO.Text = stockData.UnitOrder
-        yearOffset = CInt(IIf(__IsQDBI, 2, 0))
+        decimalPlaces = CInt(IIf(__IsQDBI, 2, 0))
         lblStockDesc.Text = Trim(stockData.Desc)
     End Sub     ' DisplayCurrStockRecord(...)
 
@@ -355,8 +352,8 @@ Partial Public Class frmOrdersInfo
         If Not orderItemRec Is Nothing Then
             Dim currOrdItemRec As STORES_ORDR_ITEM = CType(orderItemRec.Value, STORES_ORDR_ITEM)
             ' 
-            Dim yearOffset As Integer
-            yearOffset = CInt(IIf(__IsQDBI, 2, 0))
+            Dim decimalPlaces As Integer
+            decimalPlaces = CInt(IIf(__IsQDBI, 2, 0))
             ' 
             ' Update the textbox fields
             If txtStockNo.Text <> orderItemRec.SkNo Then txtStockNo.Text = orderItemRec.SkNo
@@ -592,7 +589,7 @@ Partial Public Class frmOrdersInfo
             Dim stockNumber As String = Nothing
             ' 
             With txtStockNo ' 3.31.2006 skip if the text box is not editable.
-                '       'also for the -> BUG #137: "ctrl-space is 
+                '       'also for: "ctrl-space is 
                 '       'coded as a short-cut key to pick up the item from the stock lookup."
                 If Not .Editable Then Exit Sub
                 ' This handler never sets e.Cancel, so a duplicate is only a warning and focus
@@ -602,7 +599,7 @@ Partial Public Class frmOrdersInfo
                 If String.IsNullOrEmpty(stockNumber) Then Exit Sub
             End With
             ' 
-            '... 05.24.2009 For the -> BUG #393: 0s pads not removed.
+            '... 05.24.2009 For 0s pads not removed.
             stockNumber = GetFormattedNumericValue(stockNumber, 0, 6, False)
             ' 
             If CheckDuplicateStockNumber(stockNumber) Then DisplayStatus("An order item with this stock number has already been added.")
@@ -653,7 +650,7 @@ Partial Public Class frmOrdersInfo
         If Not String.IsNullOrEmpty(stockNumber) Then
             ' The lookup uses the warehouse and year of the current order record, not those typed
             ' elsewhere.
-            Dim stockRecord As MasterfileBroker.STOCKRecord = CType(MasterfileBroker.GetStockRecord(_MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, CurrOrderRecord.WhNo, CurrOrderRecord.YrNo, stockNumber)), MasterfileBroker.STOCKRecord)
+            Dim stockRecord As MasterfileBroker.STOCKRecord = MasterfileBroker.GetStockRecord(_MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, CurrOrderRecord.WhNo, CurrOrderRecord.YrNo, stockNumber))
             If stockRecord IsNot Nothing Then
                 If stockRecord.Deactivated Then
                     With lblStockDesc
@@ -722,8 +719,8 @@ Partial Public Class frmOrdersInfo
                 tsbInspectStock.Enabled = True
                 tsbTrackStock.Enabled = True
                 lblUOO.Text = CurrStockItem.UnitOfOrder
-                Dim yearOffset As Integer
-                yearOffset = CInt(IIf(__IsQDBI, 2, 0))
+                Dim decimalPlaces As Integer
+                decimalPlaces = CInt(IIf(__IsQDBI, 2, 0))
                 qtyOrdered = 0
                 Double.TryParse(txtQtyOrdered.Text, qtyOrdered)
                 ' A zero or unparseable quantity shows a zero cost with two decimals and stops

@@ -50,7 +50,7 @@ Partial Public Class frmOrdersInfo
                     'now save each of the line items
                     Dim itemRecs() As MasterfileBroker.STORES_ORDR_ITEMRecord = GetUnsavedOrderItemsFromGrid()
                     Dim itemsCount As Integer = 0
-                    Dim savedItemsCount As Integer = 0
+                    Dim failedItemsCount As Integer = 0
                     Dim unsavedItemsMessage() As String = Nothing
                     If itemRecs IsNot Nothing Then
                         For Each rec As MasterfileBroker.STORES_ORDR_ITEMRecord In itemRecs
@@ -63,17 +63,17 @@ Partial Public Class frmOrdersInfo
 
                             ADC_RESULT = MasterfileBroker.AddChangeOrderItemRecord(EntryPoint._MySocketProxy, rec, theCommitOperation)
                             If ADC_RESULT.IsSuccessful = False Then
-                                ' savedItemsCount grows only when a line fails, so it doubles as
+                                ' failedItemsCount grows only when a line fails, so it doubles as
                                 ' the next free index in the message array. A value of zero after
                                 ' the loop means every line was accepted.
-                                ReDim Preserve unsavedItemsMessage(savedItemsCount)
-                                unsavedItemsMessage(savedItemsCount) = rec.LineNo & " - " & Trim(ADC_RESULT.ServerMessage)
-                                savedItemsCount += 1
+                                ReDim Preserve unsavedItemsMessage(failedItemsCount)
+                                unsavedItemsMessage(failedItemsCount) = rec.LineNo & " - " & Trim(ADC_RESULT.ServerMessage)
+                                failedItemsCount += 1
                                 DisplayStatus("Failed to save Line #: " & rec.LineNo)
                             End If
                         Next
 
-                        If savedItemsCount = 0 Then
+                        If failedItemsCount = 0 Then
                             successMessage = "Order No " & updatedOrAddedOrderHdrRec.OrderNo & " and " & itemRecs.Length.ToString & " items(s) have been added successfully"
                             DisplayStatus(successMessage)
                             MsgBox(successMessage, MsgBoxStyle.Information, "Order saved")
@@ -82,7 +82,7 @@ Partial Public Class frmOrdersInfo
                             For Each msg As String In unsavedItemsMessage
                                 successMessage = successMessage & msg & vbCrLf
                             Next
-                            DisplayStatus("Failed to save " & savedItemsCount.ToString & " lines")
+                            DisplayStatus("Failed to save " & failedItemsCount.ToString & " lines")
                             MsgBox(successMessage, MsgBoxStyle.Exclamation, "Problems occurred")
 
                             'Product the form in edit mode so that it can be corrected
@@ -126,7 +126,7 @@ Partial Public Class frmOrdersInfo
                     'now save each of the line items
                     Dim itemRecs() As MasterfileBroker.STORES_ORDR_ITEMRecord = GetUnsavedOrderItemsFromGrid()
                     Dim itemsCount As Integer = 0
-                    Dim savedItemsCount As Integer = 0
+                    Dim failedItemsCount As Integer = 0
                     Dim unsavedItemsMessage() As String = Nothing
                     If itemRecs IsNot Nothing Then
                         For Each rec As MasterfileBroker.STORES_ORDR_ITEMRecord In itemRecs
@@ -165,9 +165,9 @@ Partial Public Class frmOrdersInfo
                                 currItemRecords(currItemRecords.Length - 1) = updatedRec
                                 CurrOrderRecord.ItemRecords = currItemRecords
                             Else
-                                ReDim Preserve unsavedItemsMessage(savedItemsCount)
-                                unsavedItemsMessage(savedItemsCount) = rec.LineNo & " - " & Trim(ADC_RESULT.ServerMessage)
-                                savedItemsCount += 1
+                                ReDim Preserve unsavedItemsMessage(failedItemsCount)
+                                unsavedItemsMessage(failedItemsCount) = rec.LineNo & " - " & Trim(ADC_RESULT.ServerMessage)
+                                failedItemsCount += 1
                                 DisplayStatus("Failed to save Line #: " & rec.LineNo)
 
                                 'Add the faulty line to the record so it can be corrected.
@@ -183,7 +183,7 @@ Partial Public Class frmOrdersInfo
                             End If
                         Next
 
-                        If savedItemsCount = 0 Then
+                        If failedItemsCount = 0 Then
                             successMessage = itemRecs.Length.ToString & " items(s) have been added successfully"
                             DisplayStatus(successMessage)
                             MsgBox(successMessage, MsgBoxStyle.Information, "Order extended")
@@ -195,7 +195,7 @@ Partial Public Class frmOrdersInfo
                             For Each msg As String In unsavedItemsMessage
                                 successMessage = successMessage & msg & vbCrLf
                             Next
-                            DisplayStatus("Failed to save " & savedItemsCount.ToString & " lines")
+                            DisplayStatus("Failed to save " & failedItemsCount.ToString & " lines")
                             MsgBox(successMessage, MsgBoxStyle.Exclamation, "Problems occurred")
 
                             'Product the form in edit mode so that it can be corrected

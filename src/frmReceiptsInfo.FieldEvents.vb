@@ -52,7 +52,7 @@ Partial Public Class frmReceiptsInfo
             If CurrStockItem IsNot Nothing AndAlso CurrStockItem.SkNo = skNo Then Exit Sub
 
             If InstaOrderMode Then
-                CurrStockItem = DirectCast(MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, CurrOrderRecord.WhNo, CurrOrderRecord.YrNo, skNo)), MasterfileBroker.STOCKRecord)
+                CurrStockItem = MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, CurrOrderRecord.WhNo, CurrOrderRecord.YrNo, skNo))
                 If CurrStockItem IsNot Nothing AndAlso CurrOrderItemRecord IsNot Nothing Then
                     CurrOrderItemRecord.SkNo = skNo
                     CurrOrderItemRecord.TheStockRecord = CurrStockItem

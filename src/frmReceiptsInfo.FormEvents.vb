@@ -11,16 +11,16 @@ Partial Public Class frmReceiptsInfo
     Private Sub frmReceiptsInfo_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Me.InstaOrderMode Then
 
-            Dim WeReHavingSecondThoughts As Boolean = False
+            Dim noReceiptsEntered As Boolean = False
             If Me.CurrOrderRecord IsNot Nothing Then
                 If Me.CurrOrderRecord.ItemRecords Is Nothing Then
-                    WeReHavingSecondThoughts = True
+                    noReceiptsEntered = True
                 ElseIf Me.CurrOrderRecord.ItemRecords.Length = 0 Then
-                    WeReHavingSecondThoughts = True
+                    noReceiptsEntered = True
                 End If
             End If
 
-            If WeReHavingSecondThoughts Then
+            If noReceiptsEntered Then
                 e.Cancel = Not (MsgBox("You have not entered any receipts for this insta-order. Are you sure you want to quit?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Abort Insta-order?") = MsgBoxResult.Yes)
                 ' This return also skips the ledger posting below, whether or not the close goes
                 ' ahead.

@@ -28,7 +28,7 @@ Partial Public Class frmReceiptsInfo
     ''' </summary>
     Private Sub DisplayCurrOrderHeaderRecord(orderHeader As MasterfileBroker.STORES_ORDERRecord)
         Dim ordRec As STORES_ORDER = orderHeader.Value
-        Dim secOrdRec As VENDOR = Nothing
+        Dim vendorRec As VENDOR = Nothing
         Dim noDec As Integer = 0
         Dim buff As String = Nothing
         Dim numVal As Integer = 0
@@ -41,7 +41,7 @@ Partial Public Class frmReceiptsInfo
         'A prefix or suffix of 'Frmtd' for instance would be displayed string in formated manner.
         noDec = CInt(IIf(__IsQDBI, 2, 0))
         If (orderHeader.TheVendorRecord IsNot Nothing) Then
-            secOrdRec = orderHeader.TheVendorRecord.Value
+            vendorRec = orderHeader.TheVendorRecord.Value
         End If
         ' A missing warehouse record leaves the name blank, so the label shows the number followed
         ' by "-".
@@ -68,15 +68,14 @@ Partial Public Class frmReceiptsInfo
         vendorNoValue = 0
         ' A vendor number of 0 or a non-numeric one blanks both the vendor number and the vendor
         ' name.
-        Double.TryParse(secOrdRec.No, vendorNoValue)
+        Double.TryParse(vendorRec.No, vendorNoValue)
         If vendorNoValue = 0 Then
             lblVendorNo.Text = CStr(lblVendorNo.Tag)
             lblVendorName.Text = CStr(lblVendorName.Tag)
         Else
-            lblVendorNo.Text = CStr(lblVendorNo.Tag) & secOrdRec.No
-            lblVendorName.Text = CStr(lblVendorName.Tag) & Trim(secOrdRec.Name)
+            lblVendorNo.Text = CStr(lblVendorNo.Tag) & vendorRec.No
+            lblVendorName.Text = CStr(lblVendorName.Tag) & Trim(vendorRec.Name)
         End If
-        'SWR 898969
         'Values in these fields were being changed by CastDataValues to format the numbers specifically for a JSON object.
         'This is incorrect, since this procedure displays the values in a form field, not a JSON data object.
         'The maximum valid number is 999999999.99 (validated in Masterfile Broker layer).
@@ -170,7 +169,6 @@ Partial Public Class frmReceiptsInfo
         End With
     End Sub
 
-    'SWR 855032
     Private Sub RemoveLabelBorders()
         Try
             ' Only direct children of TeltanorPanel1 are visited. The exact type check skips
@@ -254,13 +252,13 @@ Partial Public Class frmReceiptsInfo
                 CurrOrderRecord.OrderNo,
                 lineNo,
                 skNo,
-                CDbl(qtyBorderedVal),
-                CDbl(qtyRcvdVal),
-                CDbl(unitPriceVal),
-                CDbl(handlingVal),
-                CDbl(taxVal),
-                CDbl(ratioUooVal),
-                CDbl(ratioUoiVal),
+                qtyBorderedVal,
+                qtyRcvdVal,
+                unitPriceVal,
+                handlingVal,
+                taxVal,
+                ratioUooVal,
+                ratioUoiVal,
                 updateTax,
                 updateBOrder,
                 updateSummary,
@@ -276,7 +274,6 @@ Partial Public Class frmReceiptsInfo
         ' Quantities show 2 decimals when __IsQDBI is set and none otherwise. Money amounts below
         ' always use 2.
         ndp = CInt(IIf(__IsQDBI, 2, 0))
-        'SWR 893830
         'Max lengths were hard coded separately in different places for the same thing, depending on the amount of space given.
         lblExtPrice.Text = GetFormattedNumericValue(computedData.ExtendedPrice, 2, 9, True)
         lblNetValue.Text = GetFormattedNumericValue(computedData.NetValue, 2, 9, True)
@@ -286,7 +283,7 @@ Partial Public Class frmReceiptsInfo
         If (updateBOrder) Then
             txtQtyBOrdered.Text = GetFormattedNumericValue(computedData.QtyBackOrdered, ndp, 9, True)
         End If
-        'SWR 895877: Recompute taxes and offer hndCharges recomputation when either
+        'Recompute taxes and offer hndCharges recomputation when either
         'changes/recomputes. Use HandlingAndTaxRecalculateChoice static variables to track the
         'recalculation activity of the individual conditions (qty filled, tax amt, handling charge).
         Static lastOrderNo As String = CurrOrderRecord.OrderNo
@@ -375,7 +372,6 @@ Partial Public Class frmReceiptsInfo
                     HandlingAndTaxRecalculateChoice = True
                 End If
             End If
-            'SWR 897580
             'These lines ensure that the comparison between the current value and the new value
             'sent from the database (computedData.Handling/computedData.TaxAmount) update
             'accurately, even if user entry changes do not result in a new value from the database.
@@ -383,12 +379,10 @@ Partial Public Class frmReceiptsInfo
             Double.TryParse(txtTax.Text, enteredTax)
         End If
 
-        'SWR 885206
         UpdateAfterValueAUPAndCUP()
 
     End Sub
 
-    'SWR 885206
     Private Sub UpdateAfterValueAUPAndCUP()
         ' Recomputes the stock-on-shelf, value, AUP and, when the compute type is "2", the CUP
         ' after this receipt. Without a current shelf quantity or stock item, all computed values
@@ -410,11 +404,9 @@ Partial Public Class frmReceiptsInfo
         ' With nothing received, the after values simply copy the current stock values and no
         ' server call is made.
         If qtyRcvdVal = 0 Then
-            'SWR 887441
             lblAfterSoS.Text = lblSkSoS.Text
             lblAfterValue.Text = lblSkValue.Text
             lblAfterAUP.Text = lblSkAUP.Text
-            'End SWR 887441
             If computeType = "2" Then
                 txtAfterCUP.Text = lblSkCUP.Text
                 CheckIfCUPIsLessThanAUP(Me, EventArgs.Empty)
@@ -514,17 +506,14 @@ Partial Public Class frmReceiptsInfo
 
         ' Without a stock record the quantity and unit price cannot be entered.
         If (stockRec Is Nothing) Then
-            'SWR 886305
             With txtQtyRcvd
                 .Clear()
                 .Editable = False
             End With
-            'SWR 890316
             With txtUnitPrice
                 .Clear()
                 .Editable = False
             End With
-            'End SWR 890316
             ClearComputedValues()
             If (InstaOrderMode) Then
                 DisplayStatus("Invalid stock number")
@@ -539,13 +528,12 @@ Partial Public Class frmReceiptsInfo
                 DisplayStatus("***THIS STOCK ITEM IS DEACTIVATED. CAN'T POST RECEIPTS.***")
             End If
             txtQtyRcvd.Editable = True
-            'SWR 893380
             With txtUnitPrice
-                'SWR_893380 added condition to make Unit Price editable when INSTAR is active.
+                'added condition to make Unit Price editable when INSTAR is active.
                 .Editable = (UserSecurityManager.USERSEC_SRUPDT.AllowChangeToUnitPrices) Or (InstaOrderMode)
                 .TabStop = .Editable
             End With
-            'SWR 859803: Retrieve current stock quantity level info.
+            'Retrieve current stock quantity level info.
             Dim stockOnShelfParams As MasterfileBroker.StockQuantityGetParms =
                 New MasterfileBroker.StockQuantityGetParms(
                     __GlobalDistrict.DistNo,
@@ -596,20 +584,16 @@ Partial Public Class frmReceiptsInfo
             )
         Dim receiptQtyInfo As MasterfileBroker.ReceiptQtysInfo = MasterfileBroker.GetReceiptQtysInfo(EntryPoint._MySocketProxy, receiptQtysData)
         If (receiptQtyInfo IsNot Nothing) Then
-            'SWR 893830
             lblDamaged.Text = CoreRoutines.GetFixedLengthString(GetFormattedNumericValue(receiptQtyInfo.QtyDamaged, __DecPrec, 9, True), 9, " "c, False)
             lblCancelled.Text = CoreRoutines.GetFixedLengthString(GetFormattedNumericValue(receiptQtyInfo.QtyCancelled, __DecPrec, 9, True), 9, " "c, False)
             lblBalOnOrder.Text = CoreRoutines.GetFixedLengthString(GetFormattedNumericValue(receiptQtyInfo.QtyOnOrder, __DecPrec, 9, True), 9, " "c, False)
         End If
 
-        'SWR 855032
         lblSkAUP.Text = GetFormattedNumericValue(stockRet.AvgUnitPrice, 4, 12, False)
         lblSkCUP.Text = GetFormattedNumericValue(stockRet.ChgUnitPrice, 4, 12, False)
         lblSkSoS.Text = GetFormattedNumericValue(stockRec.StockQuantityInfo.StockOnShelf, __DecPrec, 9, True)
         lblSkValue.Text = FormatNumericString(stockRec.StockQuantityInfo.CurrentValue, "#0.00")
-        'End SWR 855032
 
-        'SWR 885206
         UpdateAfterValueAUPAndCUP()
     End Sub
 

@@ -169,8 +169,7 @@ Partial Public Class frmReceiptsInfo
 
             ' Only the codes "Y" and "C" check the ledger option; any other value leaves it
             ' unchecked.
-            Dim bCheckVal As Boolean = (UserSecurityManager.USERSEC_SRUPDT.AffectGL = "Y" OrElse UserSecurityManager.USERSEC_SRUPDT.AffectGL = "C")
-            chkAffectGL.Checked = bCheckVal
+            chkAffectGL.Checked = (UserSecurityManager.USERSEC_SRUPDT.AffectGL = "Y" OrElse UserSecurityManager.USERSEC_SRUPDT.AffectGL = "C")
         Catch ex As Exception
         End Try
     End Sub
@@ -198,7 +197,7 @@ Partial Public Class frmReceiptsInfo
         If CurrOrderItemRecord IsNot Nothing Then
             ' The stock record is fetched again by district, warehouse, year and stock number, so
             ' the item shows current stock data rather than what was loaded with the order.
-            CurrOrderItemRecord.TheStockRecord = DirectCast(MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, CurrOrderItemRecord.WhNo, CurrOrderItemRecord.YrNo, CurrOrderItemRecord.SkNo)), MasterfileBroker.STOCKRecord)
+            CurrOrderItemRecord.TheStockRecord = MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, CurrOrderItemRecord.WhNo, CurrOrderItemRecord.YrNo, CurrOrderItemRecord.SkNo))
             DisplayCurrOrderItemRecord(CurrOrderItemRecord)
             CurrStockItem = CurrOrderItemRecord.TheStockRecord
             UpdateLineNo()

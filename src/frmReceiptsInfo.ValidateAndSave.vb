@@ -258,12 +258,12 @@ Partial Public Class frmReceiptsInfo
             ' The zero-CUP question is asked only when CUP is entered by hand and the stock AUP
             ' label shows a positive amount. Any answer but Yes cancels the save.
             If txtAfterCUP.Editable Then
-                Dim dblUnitPrice As Double = 0
-                Double.TryParse(txtAfterCUP.Text, dblUnitPrice)
-                If dblUnitPrice <= 0 Then
-                    Dim dblCUP As Double = 0
-                    Double.TryParse(lblSkAUP.Text, dblCUP)
-                    If dblCUP > 0 Then
+                Dim dblAfterCUP As Double = 0
+                Double.TryParse(txtAfterCUP.Text, dblAfterCUP)
+                If dblAfterCUP <= 0 Then
+                    Dim dblSkAUP As Double = 0
+                    Double.TryParse(lblSkAUP.Text, dblSkAUP)
+                    If dblSkAUP > 0 Then
                         If MsgBox("WARNING! CUP calculation rule is set for manual entry of CUP and CUP is $0.00. Do you really intend to use a CUP equal to $0.00?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Confirm 0 CUP") <> MsgBoxResult.Yes Then
                             DisplayStatus(String.Empty)
                             ValidateData = False
