@@ -446,11 +446,11 @@ Public Class frmSK1300
                                           , tsbReset.EnabledChanged _
                                           , tsbSubmitJob.EnabledChanged
         If sender Is Nothing Then Exit Sub
-        Dim tsmi As ToolStripButton = DirectCast(sender, ToolStripButton)
+        Dim tsb As ToolStripButton = DirectCast(sender, ToolStripButton)
         ' Maps a toolbar button to its menu twin by swapping the three-letter prefix, so
         ' tsbSubmitJob becomes tsmSubmitJob. A button without a menu item of the matching name is
         ' left unmirrored.
-        Dim targetItemName As String = String.Format("tsm{0}", tsmi.Name.Substring(3))
+        Dim targetItemName As String = String.Format("tsm{0}", tsb.Name.Substring(3))
         Dim targetItem As ToolStripMenuItem = Nothing
 
         For i As Integer = 0 To MenuStrip1.Items.Count - 1
@@ -462,7 +462,7 @@ Public Class frmSK1300
                 Continue For
             End Try
             If targetItem IsNot Nothing Then
-                targetItem.Enabled = tsmi.Enabled
+                targetItem.Enabled = tsb.Enabled
             End If
         Next
     End Sub

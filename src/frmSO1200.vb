@@ -662,13 +662,13 @@ Partial Public Class frmSO1200
             Dim tsb As System.Windows.Forms.ToolStripButton = CType(sender, System.Windows.Forms.ToolStripButton)
             ' Menu mirroring relies on naming. tsbX maps to tsmX by swapping the three-character
             ' prefix, so a button without a menu item of the same suffix mirrors nothing.
-            Dim tsbName As String = "tsm" & tsb.Name.Substring(3)
+            Dim tsmName As String = "tsm" & tsb.Name.Substring(3)
             Dim tsbm As System.Windows.Forms.ToolStripMenuItem = Nothing
             For idx As Integer = 0 To Me.MenuStrip1.Items.Count - 1
                 ' A top-level item that is not a ToolStripMenuItem throws on the cast and is
                 ' skipped.
                 Try
-                    tsbm = CType(CType(Me.MenuStrip1.Items.Item(idx), System.Windows.Forms.ToolStripMenuItem).DropDownItems(tsbName), System.Windows.Forms.ToolStripMenuItem)
+                    tsbm = CType(CType(Me.MenuStrip1.Items.Item(idx), System.Windows.Forms.ToolStripMenuItem).DropDownItems(tsmName), System.Windows.Forms.ToolStripMenuItem)
                 Catch ex As Exception
                     Continue For
                 End Try

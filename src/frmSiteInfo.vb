@@ -191,35 +191,30 @@ Public Class frmSiteInfo
         ' The numeric check runs on txtNo before its text is read below.
         VirtualReportForm.ValidateNumericValues(txtNo, New System.EventArgs)
         'A site number must be entered
-        Dim dispStr As String
         Dim strTemp As String
         strTemp = Trim(txtNo.Text)
         If String.IsNullOrEmpty(strTemp) Then
-            dispStr = "Please enter the site number"
-            DisplayStatus(dispStr)
+            DisplayStatus("Please enter the site number")
             txtNo.Focus()
             Return False
         End If
         ' The access check runs on the trimmed number before the name and abbreviation checks.
         ' Only the first failing check shows a message and takes the focus.
         If Not GlobalServerCalls.IsSiteAccessible(strTemp) Then
-            dispStr = "You do not have access to Site: " + strTemp
-            DisplayStatus(dispStr)
+            DisplayStatus("You do not have access to Site: " + strTemp)
             txtNo.Focus()
             Return False
         End If
         strTemp = Trim(txtName.Text)
         If String.IsNullOrEmpty(strTemp) Then
-            dispStr = "Please enter the site name"
-            DisplayStatus(dispStr)
+            DisplayStatus("Please enter the site name")
             txtName.Focus()
             Return False
         End If
         'An abbreviation must be entered.
         strTemp = Trim(txtAbbrev.Text)
         If String.IsNullOrEmpty(strTemp) Then
-            dispStr = "Please enter the site abbreviation"
-            DisplayStatus(dispStr)
+            DisplayStatus("Please enter the site abbreviation")
             txtAbbrev.Focus()
             Return False
         End If

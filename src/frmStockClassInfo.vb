@@ -82,10 +82,10 @@ Public Class frmStockClassInfo
         ' "AccountEntryList0324".
         GLLookupWrapper.DATAName = "AccountEntryList" & String.Format("{0:00}", CInt(TELTANORClass.UserDiNo)) & String.Format("{0:00}", CInt(TELTANORClass.UserYear))
 
-        Dim numFigureSets As Integer
+        Dim retCode As Integer
 
         Try
-            numFigureSets = GLLookupWrapper.InitLookup()
+            retCode = GLLookupWrapper.InitLookup()
         Catch ex As Exception
             ' An exception from InitLookup is shown to the user and the lookup is not started.
             MsgBox("Account lookup could not be started: " & ex.Message)
@@ -93,17 +93,17 @@ Public Class frmStockClassInfo
             Exit Sub
         End Try
 
-        ' 12321 is treated as a cancelled lookup, and any other non-zero count means a lookup
+        ' 12321 is treated as a cancelled lookup, and any other non-zero code means a lookup
         ' screen is already open.
-        If numFigureSets = 12321 Then
+        If retCode = 12321 Then
             'GUI mode only
             'If the lookup returns with Cancel Return data.
             'DO NOTHING but exit the subroutine.
             DisplayStatus("Account Lookup cancelled")
             DisplayStatus(Nothing)
             Exit Sub
-        ElseIf numFigureSets <> 0 Then
-            'GL program must be active since NumFiguresets <> 0
+        ElseIf retCode <> 0 Then
+            'GL program must be active since retCode <> 0
             MsgBox("QSSGLAccountLookup is currently in use - Please close current QSSGLAccountLookup screen", MsgBoxStyle.OkOnly)
             DisplayStatus(Nothing)
             Exit Sub
@@ -558,13 +558,9 @@ Public Class frmStockClassInfo
             If Not value Is Nothing Then
                 Dim whParmAsMasterfileRecord As STORES_SYSTEM = CType(value.Value, STORES_SYSTEM)
 
-                Dim formatedAcctClassString As String = Nothing
-
                 Try
-                    formatedAcctClassString = Me.acctWHOverrideSC.FormatAcct(whParmAsMasterfileRecord.ScScAcctclass)
-                    Me.lblWHDefaultSCAcctClass.Text = formatedAcctClassString
-                    formatedAcctClassString = Me.acctWHOverrideRF.FormatAcct(whParmAsMasterfileRecord.ScRfAcctclass)
-                    Me.lblWHDefaultRFAcctClass.Text = formatedAcctClassString
+                    Me.lblWHDefaultSCAcctClass.Text = Me.acctWHOverrideSC.FormatAcct(whParmAsMasterfileRecord.ScScAcctclass)
+                    Me.lblWHDefaultRFAcctClass.Text = Me.acctWHOverrideRF.FormatAcct(whParmAsMasterfileRecord.ScRfAcctclass)
                 Catch ex As Exception
                     'Display some cute strings ...
                     Try

@@ -607,9 +607,9 @@ Partial Public Class frmStockItemInfo
                 useTempSCSCLoss = False
             End If
 
-            Dim whLocInfoParms As StockSurchargeGetParms = New StockSurchargeGetParms(Mode = DATA_FORM_MODE.ADD_MODE, __GlobalDistrict.DistNo, whNo, stockNo, fyNo, scNo, AUP, useTempWSCLoss,
+            Dim surchargeParms As StockSurchargeGetParms = New StockSurchargeGetParms(Mode = DATA_FORM_MODE.ADD_MODE, __GlobalDistrict.DistNo, whNo, stockNo, fyNo, scNo, AUP, useTempWSCLoss,
                                                                         useTempSCSCLoss, isSIChecked, surchargePct, begFieldFlag, begInvValue, begAUPValue, begInvAmtValue)
-            CurrStockSurchargeInfo = GetStockSurchargeInfo(EntryPoint._MySocketProxy, whLocInfoParms)
+            CurrStockSurchargeInfo = GetStockSurchargeInfo(EntryPoint._MySocketProxy, surchargeParms)
 
             If CurrStockSurchargeInfo IsNot Nothing Then
                 ' Only the first calculation choice lets the returned CUP overwrite txtCUP; any
@@ -622,7 +622,7 @@ Partial Public Class frmStockItemInfo
                 ' users can change the beg field if adding and want to recalc CUP, need to push the beg value back
                 ' to GUI otherwise when an additional WSC is checked via addtl WSC the current beg value is
                 ' set back to original beg value in if add mode logic in handlers in this form and screwing
-                ' up beg values.   See TFS 9500
+                ' up beg values.
                 If Not String.IsNullOrEmpty(begFieldFlag) Then
                     ' "I" pushes back the beginning inventory, "A" the beginning AUP, and any
                     ' other non-empty flag the beginning value.

@@ -174,7 +174,7 @@ Partial Public Class frmStockItemInfo
                     For prior_fy_cntr As Integer = 0 To 4
                         ' Prior-year entries holding this marker value are shown blank rather
                         ' than formatted. Index 0 to 4 fills txtPriorFY_1 to txtPriorFY_5.
-                        If CurrStockRecord.PriorFyNetIssues(prior_fy_cntr) <> 538976288.0 Then
+                        If CurrStockRecord.PriorFyNetIssues(prior_fy_cntr) <> BAD_PRIORFY_VALUE Then
                             Panel5.Controls("txtPriorFY_" & (prior_fy_cntr + 1).ToString).Text = GetFormattedNumericValue(CurrStockRecord.PriorFyNetIssues(prior_fy_cntr), no_of_decimals, 9, True)
                         Else
                             Panel5.Controls("txtPriorFY_" & (prior_fy_cntr + 1).ToString).Text = Nothing
@@ -305,9 +305,9 @@ Partial Public Class frmStockItemInfo
             ' exactly two parts with a numeric second part give a year, through GetFullYear.
             ' Any other shape leaves stock_fy_yr as "0000", and that is still passed to the
             ' quantity lookup.
-            Dim currstockaryr As String = lblOpenFY.Text.Substring(CStr(lblOpenFY.Tag).Length)
+            Dim open_fy_text As String = lblOpenFY.Text.Substring(CStr(lblOpenFY.Tag).Length)
             Dim ary_open_fy() As String = Nothing
-            ary_open_fy = Split(currstockaryr, ",")
+            ary_open_fy = Split(open_fy_text, ",")
             Dim stock_fy As String = CurrStockRecord.YrNo
             Dim stock_fy_yr As String = "0000"
             If ary_open_fy.Length = 2 Then

@@ -121,7 +121,7 @@ Partial Public Class frmStockItemInfo
                     Double.TryParse(Me.Panel5.Controls(("txtPriorFY_" + (i + 1).ToString())).Text, .PriorFyNetIssues(i))
                 Next
 
-                Dim unitUoI As Integer = 0
+                Dim locCount As Integer = 0
                 Dim unitLoc As String = Nothing
                 ' The 40 slots take txtAWL_1 to txtAWL_40 in order, with blank boxes skipped. The
                 ' non-blank values are packed from slot 0 with no gaps.
@@ -129,8 +129,8 @@ Partial Public Class frmStockItemInfo
                 For idx As Integer = 0 To 9
                     unitLoc = Me.tlpAWL.Controls("txtAWL" + "_" + (idx + 1).ToString).Text
                     If Not String.IsNullOrEmpty(Trim(unitLoc)) Then
-                        unitLocsStrArray(unitUoI) = unitLoc
-                        unitUoI += 1
+                        unitLocsStrArray(locCount) = unitLoc
+                        locCount += 1
                     End If
                 Next
                 ' In create mode this copy runs before the keys below are assigned. The copy after
@@ -145,8 +145,8 @@ Partial Public Class frmStockItemInfo
                 For idx As Integer = 0 To 29
                     unitLoc = Me.tlpAWL.Controls("txtAWL" + "_" + (idx + 11).ToString).Text
                     If Not String.IsNullOrEmpty(Trim(unitLoc)) Then
-                        unitLocsStrArray(unitUoI) = unitLoc
-                        unitUoI += 1
+                        unitLocsStrArray(locCount) = unitLoc
+                        locCount += 1
                     End If
                 Next
                 ' The record gets the first AddWlNo.Length packed entries, and the ext record gets

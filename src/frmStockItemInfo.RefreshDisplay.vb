@@ -217,7 +217,7 @@ Partial Public Class frmStockItemInfo
                     'all the controls are txtPriorFY_1, txtPriorFY_2, txtPriorFY_3, txtPriorFY_4, txtPriorFY_5
                     For x As Integer = 0 To 4
                         'get the value at the position specified by the loop constant ...
-                        If CurrStockRecord.PriorFyNetIssues(x) <> 538976288 Then
+                        If CurrStockRecord.PriorFyNetIssues(x) <> BAD_PRIORFY_VALUE Then
                             Panel5.Controls("txtPriorFY_" & (x + 1).ToString).Text = GetFormattedNumericValue(CurrStockRecord.PriorFyNetIssues(x), NoOfDecimalPlaces, 9, True)
                         Else
                             Panel5.Controls("txtPriorFY_" & (x + 1).ToString).Text = Nothing

@@ -184,7 +184,7 @@ Partial Public Class frmStockItemInfo
             Else
                 txtDescription.Focus()
             End If
-            Dim clrBlack As Color = Color.Blue
+            Dim clrBlue As Color = Color.Blue
             Dim clrRed As Color = Color.Maroon
             Try
                 ' Indexes 0 to 39 map to rows txtAWL_1 to txtAWL_40. A missing row makes the cast

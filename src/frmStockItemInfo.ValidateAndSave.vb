@@ -474,18 +474,18 @@ Partial Public Class frmStockItemInfo
         With CType(CurrClonedMasterfileRecord.Value, TELTANORSystem.Databases.STRSYS.STOCK)
         ' The GL flag starts from the user's AffectGL right and can only be narrowed by the
         ' prompt, never widened.
-        Dim blnAdd As Boolean = UserSecurityManager.USERSEC_SKUPDT.AffectGL 'flag to decide whether to ask user for GL affect or not
+        Dim blnAffectGL As Boolean = UserSecurityManager.USERSEC_SKUPDT.AffectGL 'flag to decide whether to ask user for GL affect or not
             ' The prompt appears only when adding or when AskAboutGL is set; in every other case
             ' the GL is not affected. AskAboutGL is cleared once asked, so the question is put
             ' once.
             If Mode = DATA_FORM_MODE.enuAddMode OrElse AskAboutGL = True Then 'ask user if we need to affect the GL according to history
-                If blnAdd Then
+                If blnAffectGL Then
                     AskAboutGL = False
                     'ask user if we want to affect GL with new stock item addition
-                    blnAdd = (MsgBox("Affect GL with this transaction?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, "Affect GL?") = MsgBoxResult.Yes)
+                    blnAffectGL = (MsgBox("Affect GL with this transaction?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, "Affect GL?") = MsgBoxResult.Yes)
                 End If
             Else 'set flag to false to let the user know to be careful about GL affect
-                blnAdd = False
+                blnAffectGL = False
             End If
             '******************************************************
             'communicate with the server to add or change a record 
@@ -494,7 +494,7 @@ Partial Public Class frmStockItemInfo
             Dim CommitOperation As MasterfileCommitOperation
             Dim objRes As MasterfileAddChangeDeleteResult
             CommitOperation = CType(IIf(Mode = DATA_FORM_MODE.enuAddMode, MasterfileBroker.MasterfileCommitOperation.Add, MasterfileBroker.MasterfileCommitOperation.Change), MasterfileBroker.MasterfileCommitOperation)
-            objRes = MasterfileBroker.AddChangeStockRecord(EntryPoint._MySocketProxy, New MasterfileAddChangeDeleteRequestParms(CurrClonedMasterfileRecord), blnAdd, New STOCKRecord, CommitOperation)
+            objRes = MasterfileBroker.AddChangeStockRecord(EntryPoint._MySocketProxy, New MasterfileAddChangeDeleteRequestParms(CurrClonedMasterfileRecord), blnAffectGL, New STOCKRecord, CommitOperation)
             Dim blnDoesMainFormNeedRefresh As Boolean = False
             Dim blnResult As Boolean
             If (objRes.IsSuccessful) Then 'add/change the stock description records if successful
@@ -517,8 +517,8 @@ Partial Public Class frmStockItemInfo
 
                 ' Description records are keyed by the global district, the trimmed warehouse and
                 ' the trimmed stock number.
-                Dim ascdarp As MasterfileBroker.StockDescAddChangeDeleteRequestParms = New MasterfileBroker.StockDescAddChangeDeleteRequestParms(modGlobal.__GlobalDistrict.DistNo, Trim(txtWH.Text), Trim(txtStockNo.Text), CurrClonedStockDescRecords)
-                objExtRes = AddChangeStockDescRecord(EntryPoint._MySocketProxy, ascdarp, New STOCK_DESCRecord, CommitOperation)
+                Dim descParms As MasterfileBroker.StockDescAddChangeDeleteRequestParms = New MasterfileBroker.StockDescAddChangeDeleteRequestParms(modGlobal.__GlobalDistrict.DistNo, Trim(txtWH.Text), Trim(txtStockNo.Text), CurrClonedStockDescRecords)
+                objExtRes = AddChangeStockDescRecord(EntryPoint._MySocketProxy, descParms, New STOCK_DESCRecord, CommitOperation)
 
                     If (Not (objExtRes.IsSuccessful)) Then
                         'throw an error to indicate that the add was not completed because the stock_desc record was not added

@@ -54,50 +54,50 @@ Public Class frmStockTracking
 
     Private Sub SetupMenuIcons()
 
-        tsmShowStatus.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoQSSSTUDENTINFO24").ToBitmap, Image)
+        tsmShowStatus.Image = TELTANORGlobal.GetTELTANORIcon("icoQSSSTUDENTINFO24").ToBitmap
 
-        tsmExit.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoEXITS24").ToBitmap, Image)
+        tsmExit.Image = TELTANORGlobal.GetTELTANORIcon("icoEXITS24").ToBitmap
 
-        tsmView.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoBINOCULR24").ToBitmap, Image)
+        tsmView.Image = TELTANORGlobal.GetTELTANORIcon("icoBINOCULR24").ToBitmap
 
-        tsmDelete.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoDELETE24").ToBitmap, Image)
+        tsmDelete.Image = TELTANORGlobal.GetTELTANORIcon("icoDELETE24").ToBitmap
 
-        tsmClearSelection.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoERASE24").ToBitmap, Image)
+        tsmClearSelection.Image = TELTANORGlobal.GetTELTANORIcon("icoERASE24").ToBitmap
 
-        tsmPrintScreen.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoPRINTSCREEN24").ToBitmap, Image)
+        tsmPrintScreen.Image = TELTANORGlobal.GetTELTANORIcon("icoPRINTSCREEN24").ToBitmap
 
-        tsmClearTransactionParms.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoCOMMON_PROPERTIES_DOC24UNCHECK").ToBitmap, Image)
+        tsmClearTransactionParms.Image = TELTANORGlobal.GetTELTANORIcon("icoCOMMON_PROPERTIES_DOC24UNCHECK").ToBitmap
 
-        tsmResetTrackingPanels.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoGET24").ToBitmap, Image)
+        tsmResetTrackingPanels.Image = TELTANORGlobal.GetTELTANORIcon("icoGET24").ToBitmap
     End Sub
 
     Private Sub SetupIcons()
 
         tsbDelete.ToolTipText = "Delete current transaction panel [Ctrl+F8]"
 
-        tsbDelete.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoDELETE24").ToBitmap, Image)
+        tsbDelete.Image = TELTANORGlobal.GetTELTANORIcon("icoDELETE24").ToBitmap
 
-        tsbClearSelection.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoERASE24").ToBitmap, Image)
+        tsbClearSelection.Image = TELTANORGlobal.GetTELTANORIcon("icoERASE24").ToBitmap
 
         tsbClearSelection.ToolTipText = "Clear Selection [Ctrl+F1]"
 
         tsbClearTransactionParms.ToolTipText = "Clear current transaction parms [Ctrl+Shift+F1]"
 
-        tsbClearTransactionParms.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoCOMMON_PROPERTIES_DOC24UNCHECK").ToBitmap, Image)
+        tsbClearTransactionParms.Image = TELTANORGlobal.GetTELTANORIcon("icoCOMMON_PROPERTIES_DOC24UNCHECK").ToBitmap
 
-        tsbResetTrackingPanels.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoGET24").ToBitmap, Image)
+        tsbResetTrackingPanels.Image = TELTANORGlobal.GetTELTANORIcon("icoGET24").ToBitmap
 
         tsbResetTrackingPanels.ToolTipText = "Reset transaction selection [Ctrl+Shift+R]"
 
         tsbView.ToolTipText = "Retrieve Data [F3]"
 
-        tsbView.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoBINOCULR24").ToBitmap, Image)
+        tsbView.Image = TELTANORGlobal.GetTELTANORIcon("icoBINOCULR24").ToBitmap
 
-        tsbPrintScreen.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoPRINTSCREEN24").ToBitmap, Image)
+        tsbPrintScreen.Image = TELTANORGlobal.GetTELTANORIcon("icoPRINTSCREEN24").ToBitmap
 
         tsbStopSearching.ToolTipText = "Stop Searching"
 
-        tsbStopSearching.Image = CType(TELTANORGlobal.GetTELTANORIcon("icoALARM24").ToBitmap, Image)
+        tsbStopSearching.Image = TELTANORGlobal.GetTELTANORIcon("icoALARM24").ToBitmap
     End Sub
 
 #End Region

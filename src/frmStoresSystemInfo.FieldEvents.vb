@@ -27,8 +27,7 @@ Partial Public Class frmStoresSystemInfo
                 'got one back
                 With lblWHName
                     .ForeColor = newForeColor
-                    Dim wh2 As WAREHOUSE = CType(rcd.Value, WAREHOUSE)
-                    .Text = Trim(wh2.Name)
+                    .Text = Trim(CType(rcd.Value, WAREHOUSE).Name)
                     ' The found record is kept in Tag. The FY check treats a non-Nothing Tag as
                     ' proof that the warehouse exists.
                     .Tag = rcd
@@ -237,32 +236,32 @@ Partial Public Class frmStoresSystemInfo
 
         ' The worker polls the lookup result every 100 ms and finishes only when the result is
         ' non-blank. A blank or all-space result keeps it waiting.
-        Dim [myClass] As String = ""
+        Dim clipText As String = ""
         'loop until you get something back
-        Do While [myClass].Trim.Length <= 0
-            [myClass] = GLLookupWrapper.AccountReturned
+        Do While clipText.Trim.Length <= 0
+            clipText = GLLookupWrapper.AccountReturned
             System.Threading.Thread.Sleep(100)
         Loop
 
         ' The sender tells which worker finished, and so which control gets the result. A new
         ' account class needs its worker in the Handles list above and a branch here.
-        Dim me2 As BackgroundWorker = CType(sender, BackgroundWorker)
-        If me2 Is bwAcctWHAS Then
-            UpdateAccountClass(acctWHAS, [myClass])
-        ElseIf me2 Is bwAcctWHSC Then
-            UpdateAccountClass(acctWHSC, [myClass])
-        ElseIf me2 Is bwAcctWHRF Then
-            UpdateAccountClass(acctWHRF, [myClass])
-        ElseIf me2 Is bwAcctWHRV Then
-            UpdateAccountClass(acctWHRV, [myClass])
-        ElseIf me2 Is bwAcctSCSC Then
-            UpdateAccountClass(acctSCSC, [myClass])
-        ElseIf me2 Is bwAcctSCRF Then
-            UpdateAccountClass(acctSCRF, [myClass])
-        ElseIf me2 Is bwAcctSISC Then
-            UpdateAccountClass(acctSISC, [myClass])
-        ElseIf me2 Is bwAcctSIRF Then
-            UpdateAccountClass(acctSIRF, [myClass])
+        Dim worker As BackgroundWorker = CType(sender, BackgroundWorker)
+        If worker Is bwAcctWHAS Then
+            UpdateAccountClass(acctWHAS, clipText)
+        ElseIf worker Is bwAcctWHSC Then
+            UpdateAccountClass(acctWHSC, clipText)
+        ElseIf worker Is bwAcctWHRF Then
+            UpdateAccountClass(acctWHRF, clipText)
+        ElseIf worker Is bwAcctWHRV Then
+            UpdateAccountClass(acctWHRV, clipText)
+        ElseIf worker Is bwAcctSCSC Then
+            UpdateAccountClass(acctSCSC, clipText)
+        ElseIf worker Is bwAcctSCRF Then
+            UpdateAccountClass(acctSCRF, clipText)
+        ElseIf worker Is bwAcctSISC Then
+            UpdateAccountClass(acctSISC, clipText)
+        ElseIf worker Is bwAcctSIRF Then
+            UpdateAccountClass(acctSIRF, clipText)
 
         End If
     End Sub

@@ -12,10 +12,7 @@ Partial Public Class frmStoresSystemInfo
     ''' such record exists.
     ''' </summary>
     Private Function DoesRecordExist(ByVal whNo As String, ByVal fy As String) As Boolean
-        Dim sMfr As MasterfileRecordBase
-
-        sMfr = GetMasterfileRecord(EntryPoint._MySocketProxy, New MasterfileGetParms.STORES_SYSTEMGetParms(__GlobalDistrict.DistNo, whNo, fy))
-        Return (Not sMfr Is Nothing)
+        Return (Not GetMasterfileRecord(EntryPoint._MySocketProxy, New MasterfileGetParms.STORES_SYSTEMGetParms(__GlobalDistrict.DistNo, whNo, fy)) Is Nothing)
 
     End Function
 

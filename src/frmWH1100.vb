@@ -403,7 +403,7 @@ Public Class frmWH1100
         ''' + 2 warehouse + 30 title = 69, plus 4 for the year text. The whole record is SIZE (4000)
         ''' characters only while those widths hold, so change this if any of them change.
         ''' </summary>
-        Dim _rfu As String = Space(4000 - 73)
+        Dim _rfu As String = Space(SIZE - 73)
     End Class
 
 

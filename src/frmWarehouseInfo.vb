@@ -86,9 +86,9 @@ Public Class frmWarehouseInfo
         If Not CurrMasterfileRecord Is Nothing Then
 
             'Cast to specific record type and snag it
-            Dim snay As Databases.STRSYS.WAREHOUSE
+            Dim whRec As Databases.STRSYS.WAREHOUSE
             Try
-                snay = CType(CurrMasterfileRecord.Value, Databases.STRSYS.WAREHOUSE)
+                whRec = CType(CurrMasterfileRecord.Value, Databases.STRSYS.WAREHOUSE)
             Catch ex As Exception
                 ' A failed cast leaves the controls unfilled without any message.
                 Exit Sub
@@ -96,7 +96,7 @@ Public Class frmWarehouseInfo
 
 
             ' Put the values into the form. 
-            With snay
+            With whRec
 
                 ' MaxLength only limits typing, so a stored number is shown in full even if it is
                 ' longer than the field allows.
@@ -361,8 +361,8 @@ Public Class frmWarehouseInfo
         If Not CurrClonedMasterfileRecord Is Nothing Then
 
             'Get a copy of the casted cloned record
-            Dim snay As Databases.STRSYS.WAREHOUSE = CType(CurrClonedMasterfileRecord.Value, Databases.STRSYS.WAREHOUSE)
-            With snay
+            Dim whRec As Databases.STRSYS.WAREHOUSE = CType(CurrClonedMasterfileRecord.Value, Databases.STRSYS.WAREHOUSE)
+            With whRec
 
                 ' Values are stored trimmed, matching the trimmed checks in ValidateData.
                 .No = Trim(txtNo.Text)
@@ -378,7 +378,7 @@ Public Class frmWarehouseInfo
             End With
 
             'Put the updated copy back into the cloned record
-            CurrClonedMasterfileRecord.Value = snay
+            CurrClonedMasterfileRecord.Value = whRec
 
         End If
 
