@@ -185,9 +185,9 @@ Public Class frmWarehouseLocatorInfo
         ' This call runs before the text is read, so the checks below see the box as that call
         ' leaves it.
         VirtualReportForm.ValidateNumericValues(txtWH, New System.EventArgs)
-        Dim signal As String = Trim(txtWH.Text)
+        Dim fieldText As String = Trim(txtWH.Text)
 
-        If (String.IsNullOrEmpty(signal)) Then
+        If (String.IsNullOrEmpty(fieldText)) Then
             DisplayStatus("Please enter the warehouse number")
             txtWH.Focus()
             Return False
@@ -201,29 +201,29 @@ Public Class frmWarehouseLocatorInfo
                 txtWH.Focus()
                 Return False
             End If
-            If (GlobalServerCalls.IsWarehouseAccessible(signal) = False) Then
-                DisplayStatus("You do not have access to WH: " & signal)
+            If (GlobalServerCalls.IsWarehouseAccessible(fieldText) = False) Then
+                DisplayStatus("You do not have access to WH: " & fieldText)
                 txtWH.Focus()
                 Return False
             End If
         End If
 
-        signal = Trim(txtNo.Text)
-        If (String.IsNullOrEmpty(signal)) Then
+        fieldText = Trim(txtNo.Text)
+        If (String.IsNullOrEmpty(fieldText)) Then
             DisplayStatus("Please enter the WH locator number")
             txtNo.Focus()
             Return False
         End If
 
-        signal = Trim(txtName.Text)
-        If (String.IsNullOrEmpty(signal)) Then
+        fieldText = Trim(txtName.Text)
+        If (String.IsNullOrEmpty(fieldText)) Then
             DisplayStatus("Please enter the WH locator name")
             txtName.Focus()
             Return False
         End If
 
-        signal = Trim(txtAbbrev.Text)
-        If (String.IsNullOrEmpty(signal)) Then
+        fieldText = Trim(txtAbbrev.Text)
+        If (String.IsNullOrEmpty(fieldText)) Then
             DisplayStatus("Please enter the WH locator abbreviation")
             txtAbbrev.Focus()
             Return False
@@ -297,16 +297,16 @@ Public Class frmWarehouseLocatorInfo
     End Sub
 
     Private Sub HandleWarehouseValidation(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtWH.Validating
-        Dim sig As String = Me.txtWH.Text
+        Dim whNo As String = Me.txtWH.Text
 
         Dim validColor As Color = Color.Blue
         Dim errColor As Color = Color.Maroon
 
         ' The lookup uses the untrimmed text, so a box holding only spaces is still looked up,
         ' while ValidateData trims it to empty.
-        If (Not String.IsNullOrEmpty(sig)) Then
+        If (Not String.IsNullOrEmpty(whNo)) Then
             Dim theWh As MasterfileBroker.WAREHOUSERecord = MasterfileBroker.GetMasterfileRecord(EntryPoint._MySocketProxy,
-                                                            New MasterfileBroker.MasterfileGetParms.WAREHOUSEGetParms(modGlobal.__GlobalDistrict.DistNo, sig))
+                                                            New MasterfileBroker.MasterfileGetParms.WAREHOUSEGetParms(modGlobal.__GlobalDistrict.DistNo, whNo))
             If (theWh IsNot Nothing) Then
                 With Me.lblWHName
                     .ForeColor = validColor

@@ -15,14 +15,13 @@ Imports TELTANORSystem.GUI.Controls.SharedClasses
 
 Module modGlobal
 
-    '[26/06/2010] - OS-732 - modification required to apply changes as per CR-168
     Friend ClearSettingsOnExit As Boolean
 
 
-    '[15/03/2011] - OS-1041 - added var to handle stopping of search for gridview searchers
+    'added var to handle stopping of search for gridview searchers
     Friend __StopSearching As Boolean = False
 
-    '[15/09/2011] - [OS-1195] - Add eh new setting to Stores to allow a user to choose which way the quantity is displayed
+    'Add the new setting to Stores to allow a user to choose which way the quantity is displayed
     Friend __IsQDBI As Boolean = False
     Friend __IsOBRILOR As Boolean = False
     ''' <summary>
@@ -32,7 +31,7 @@ Module modGlobal
     Public __mruAccounts As List(Of String) = New List(Of String)
 
 
-    '[26/06/2018] - [TRK-#2763] - Increase the size of the decimal field
+    'Increase the size of the decimal field
     Friend __DecPrec As Integer = 0
 
 
@@ -46,9 +45,9 @@ Module modGlobal
 
 #End Region ' Security Globals
 
-    '[2016/02/22] - OS-6887 - if user change this setting we will replace the reference on the focused cell
+    'if user change this setting we will replace the reference on the focused cell
     Friend __SettingsAdjustMentReplacementDropdownIdx As Integer
-    '[TRK-#2411] - [2016/02/25] - Sorting Settings
+    'Sorting Settings
     Friend __SettingsBatchReceiptsSortingDropdownIdx As Integer
 
 

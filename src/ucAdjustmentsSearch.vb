@@ -312,12 +312,12 @@ Public Class ucAdjustmentsSearch
                 MyClass.chkNoDesc.Checked = False
             End If
             'Manage the contents of the description field based upon the state of the Checked flag of the chkNoDesc control
-            Dim modifyDesc As Boolean = MyClass.chkNoDesc.Checked
+            Dim noDesc As Boolean = MyClass.chkNoDesc.Checked
             MyClass.chkNoDesc.Editable = state
             MyClass.chkNoDesc.TabStop = state
 
-            MyClass.txtDescription.Editable = state AndAlso (Not modifyDesc)
-            MyClass.txtDescription.TabStop = state AndAlso (Not modifyDesc)
+            MyClass.txtDescription.Editable = state AndAlso (Not noDesc)
+            MyClass.txtDescription.TabStop = state AndAlso (Not noDesc)
 
             If state = False Then
                 MyClass.txtDescription.Clear()
@@ -516,10 +516,10 @@ Public Class ucAdjustmentsSearch
                     ' Lets the status bar repaint for each row, but other UI events can also run
                     ' while the grid is still filling.
                     Application.DoEvents()
-                    Dim zi As ADJUSTMENT = ar.Value
-                    Dim wh As String = GetFormattedNumericValue(zi.WhNo, 0, 2, False)
-                    Dim fy As String = GetFormattedNumericValue(zi.YrNo, 0, 2, False)
-                    Dim sk As String = GetFormattedNumericValue(zi.SkNo, 0, 6, False)
+                    Dim adj As ADJUSTMENT = ar.Value
+                    Dim wh As String = GetFormattedNumericValue(adj.WhNo, 0, 2, False)
+                    Dim fy As String = GetFormattedNumericValue(adj.YrNo, 0, 2, False)
+                    Dim sk As String = GetFormattedNumericValue(adj.SkNo, 0, 6, False)
                     Dim sD As String = Trim(ar.StockDescription)
 
                     ' Stop if a clear or a new search ran meanwhile (DoEvents, server waits).
@@ -530,15 +530,15 @@ Public Class ucAdjustmentsSearch
                     ' 11 audit date, 12 time. Users may drag columns, but that changes only
                     ' DisplayIndex. Adding or removing a designer column shifts every index used
                     ' here.
-                    .SetCellValue(0, rowInOpn, GetFormattedNumericValue(zi.YrNo, 0, 2, False))
-                    .SetCellValue(6, rowInOpn, GetFormattedNumericValue(zi.WhNo, 0, 2, False))
+                    .SetCellValue(0, rowInOpn, GetFormattedNumericValue(adj.YrNo, 0, 2, False))
+                    .SetCellValue(6, rowInOpn, GetFormattedNumericValue(adj.WhNo, 0, 2, False))
                     .SetCellValue(2, rowInOpn, GetFormattedNumericValue(sk, 0, 6, False))
                     .SetCellValue(3, rowInOpn, sD)
-                    If Not isZeroDate(zi.DateStamp) Then
-                        .SetCellValue(5, rowInOpn, GetDateInStandardTELTANORFomat(zi.DateStamp))
+                    If Not isZeroDate(adj.DateStamp) Then
+                        .SetCellValue(5, rowInOpn, GetDateInStandardTELTANORFomat(adj.DateStamp))
                     End If
-                    .SetCellValue(4, rowInOpn, zi.AdjQty.ToString)
-                    .SetCellValue(8, rowInOpn, FormatNumericString(zi.AdjValue, "#,##0.00"))
+                    .SetCellValue(4, rowInOpn, adj.AdjQty.ToString)
+                    .SetCellValue(8, rowInOpn, FormatNumericString(adj.AdjValue, "#,##0.00"))
 
                     'Like the manual, cram all the possible 3 separate lines for a description into one cell
                     Dim raw_desc As String = Nothing
@@ -546,8 +546,8 @@ Public Class ucAdjustmentsSearch
                     ' third. Lines "A", "", "C" give "A" CrLf "C", while "A", "B", "" give "A"
                     ' CrLf "B" CrLf. If all three are blank the cell gets Nothing.
                     For i As Integer = 0 To 2
-                        If Not String.IsNullOrEmpty(Trim(zi.AdjDescription(i))) Then
-                            raw_desc += Trim(zi.AdjDescription(i))
+                        If Not String.IsNullOrEmpty(Trim(adj.AdjDescription(i))) Then
+                            raw_desc += Trim(adj.AdjDescription(i))
                             If i < 2 Then
                                 raw_desc += vbCrLf
                             End If
@@ -556,29 +556,28 @@ Public Class ucAdjustmentsSearch
                     .SetCellValue(9, rowInOpn, raw_desc)
 
                     'Retrieve the originating WH
-                    Dim transferWh As String = zi.OffsetWh
+                    Dim transferWh As String = adj.OffsetWh
                     ' Any source other than AD shows the offset warehouse; AD rows show "--".
-                    If (zi.Source <> "AD") Then
+                    If (adj.Source <> "AD") Then
                         .SetCellValue(7, rowInOpn, GetFormattedNumericValue(transferWh, 0, 2, False))
                     Else
                         .SetCellValue(7, rowInOpn, "--")
                     End If
 
-                    raw_desc = zi.Source
+                    raw_desc = adj.Source
                     ' "TF*" marks a transfer to a new stock item. CellMouseEnter and
                     ' CellToolTipTextNeeded match this exact text.
-                    If raw_desc = "TF" AndAlso zi.TfrToNew = "Y" Then
+                    If raw_desc = "TF" AndAlso adj.TfrToNew = "Y" Then
                         raw_desc = raw_desc & "*"
                     End If
 
                     .SetCellValue(1, rowInOpn, raw_desc)
 
-                    .SetCellValue(10, rowInOpn, zi.OprIdAdd)
-                    If Not isZeroDate(zi.DateAdded) Then
-                        .SetCellValue(11, rowInOpn, GetDateInStandardTELTANORFomat(zi.DateAdded))
+                    .SetCellValue(10, rowInOpn, adj.OprIdAdd)
+                    If Not isZeroDate(adj.DateAdded) Then
+                        .SetCellValue(11, rowInOpn, GetDateInStandardTELTANORFomat(adj.DateAdded))
                     End If
-                    raw_desc = MakeTime(zi.TimeStamp)
-                    .SetCellValue(12, rowInOpn, raw_desc)
+                    .SetCellValue(12, rowInOpn, MakeTime(adj.TimeStamp))
                     ' The record in the row Tag is what the context-menu handlers and
                     ' RemoveRecordFromGrid read back.
                     .Rows(rowInOpn).Tag = ar
@@ -829,11 +828,11 @@ Public Class ucAdjustmentsSearch
             If ar IsNot Nothing Then
                 ' The stock record is fetched again on every use, by district, warehouse, FY and
                 ' stock number, and cached on the adjustment record.
-                ar.TheStockRecord = CType(MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, _
-                                                                          ar.WhNo, ar.YrNo, ar.SkNo)), MasterfileBroker.STOCKRecord)
-                Dim zee As MasterfileBroker.STOCKRecord = ar.TheStockRecord
-                If zee IsNot Nothing Then
-                    Dim frm As frmMasterfileMaintenanceFormBase = frmMasterfileMaintenanceFormBase.GetMaintenanceScreenLoadedForMasterfile(zee, TELTANOREnumerations.DATA_FORM_MODE._Primary)
+                ar.TheStockRecord = MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, _
+                                                                          ar.WhNo, ar.YrNo, ar.SkNo))
+                Dim stockRec As MasterfileBroker.STOCKRecord = ar.TheStockRecord
+                If stockRec IsNot Nothing Then
+                    Dim frm As frmMasterfileMaintenanceFormBase = frmMasterfileMaintenanceFormBase.GetMaintenanceScreenLoadedForMasterfile(stockRec, TELTANOREnumerations.DATA_FORM_MODE._Primary)
                     If frm IsNot Nothing Then
                         If frm.WindowState = FormWindowState.Minimized Then
                             frm.WindowState = FormWindowState.Normal
@@ -841,11 +840,11 @@ Public Class ucAdjustmentsSearch
                         ' A reused open form is switched to lookup only before it shows this
                         ' stock.
                         frm.LookUpOnly = True
-                        frm.CurrMasterfileRecord = zee
+                        frm.CurrMasterfileRecord = stockRec
                         frm.DisplayData()
                         frm.Focus()
                     Else
-                        Dim sii As New frmStockItemInfo(Me.FindForm, zee, TELTANOREnumerations.DATA_FORM_MODE._Primary, True)
+                        Dim sii As New frmStockItemInfo(Me.FindForm, stockRec, TELTANOREnumerations.DATA_FORM_MODE._Primary, True)
                         sii.ShowForm(Me.FindForm)
                     End If
                 Else
@@ -876,8 +875,8 @@ Public Class ucAdjustmentsSearch
 
             End Try
             If ar IsNot Nothing Then
-                ar.TheStockRecord = CType(MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, _
-                                                                          ar.WhNo, ar.YrNo, ar.SkNo)), MasterfileBroker.STOCKRecord)
+                ar.TheStockRecord = MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, _
+                                                                          ar.WhNo, ar.YrNo, ar.SkNo))
                 GlobalServerCalls.LaunchStockTracking(ar.TheStockRecord)
             End If
         End If

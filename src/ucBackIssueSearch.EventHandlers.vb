@@ -12,9 +12,9 @@ Partial Public Class ucBackIssueSearch
 #Region "Private Routines"
 
     Public Sub ClearSearchPanel(ByVal resetCollapsedSearchArea As Boolean)
-        Dim Parent As Form = Me.FindForm
-        If Parent IsNot Nothing Then
-            Dim allControls As ArrayList = getAllControlsOnForm(Parent)
+        Dim hostForm As Form = Me.FindForm
+        If hostForm IsNot Nothing Then
+            Dim allControls As ArrayList = getAllControlsOnForm(hostForm)
             If allControls IsNot Nothing Then
                 For Each c As Object In allControls
                     ' This is an exact type match over the whole parent form, not just this panel,
@@ -42,7 +42,7 @@ Partial Public Class ucBackIssueSearch
                     Me.rbShowSelected.Checked = True
                 End If
 
-                ClearDatesOnForm(Parent)
+                ClearDatesOnForm(hostForm)
                 ' This focus choice must match StartUpControl.
                 If Me.txtWarehouse.Editable Then
                     Me.txtWarehouse.Focus()
@@ -175,7 +175,7 @@ Partial Public Class ucBackIssueSearch
                 Dim txt As String = Trim(tb.Text)
                 ' VB's IsNumeric also accepts signs, decimals and exponents, so such entries reach
                 ' the formatter instead of being cleared.
-                If String.IsNullOrEmpty(txt) OrElse Not IsNumeric(txt) Then    ' #7050 Guard non-numeric data
+                If String.IsNullOrEmpty(txt) OrElse Not IsNumeric(txt) Then    ' Guard non-numeric data
                     tb.Clear()
                 Else
                     tb.Text = GetFormattedNumericValue(txt, 0, tb.MaxLength, False)
@@ -193,7 +193,7 @@ Partial Public Class ucBackIssueSearch
                 tb = Me.txtWarehouse
                 If tb.Editable Then
                     txt = Trim(tb.Text)
-                    If String.IsNullOrEmpty(txt) OrElse Not IsNumeric(txt) Then    ' #7050 Guard non-numeric data
+                    If String.IsNullOrEmpty(txt) OrElse Not IsNumeric(txt) Then    ' Guard non-numeric data
                         tb.Clear()
                     Else
                         tb.Text = GetFormattedNumericValue(txt, 0, tb.MaxLength, False)
@@ -203,7 +203,7 @@ Partial Public Class ucBackIssueSearch
                 tb = Me.txtFY
                 If tb.Editable Then
                     txt = Trim(tb.Text)
-                    If String.IsNullOrEmpty(txt) OrElse Not IsNumeric(txt) Then    ' #7050 Guard non-numeric data
+                    If String.IsNullOrEmpty(txt) OrElse Not IsNumeric(txt) Then    ' Guard non-numeric data
                         tb.Clear()
                     Else
                         tb.Text = GetFormattedNumericValue(txt, 0, tb.MaxLength, False)
@@ -213,7 +213,7 @@ Partial Public Class ucBackIssueSearch
                 tb = Me.txtIssueLineNo
                 If tb.Editable Then
                     txt = Trim(tb.Text)
-                    If String.IsNullOrEmpty(txt) OrElse Not IsNumeric(txt) Then    ' #7050 Guard non-numeric data
+                    If String.IsNullOrEmpty(txt) OrElse Not IsNumeric(txt) Then    ' Guard non-numeric data
                         tb.Clear()
                     Else
                         tb.Text = GetFormattedNumericValue(txt, 0, tb.MaxLength, False)
@@ -223,7 +223,7 @@ Partial Public Class ucBackIssueSearch
                 tb = Me.txtIssueNoFrom
                 If tb.Editable Then
                     txt = Trim(tb.Text)
-                    If String.IsNullOrEmpty(txt) OrElse Not IsNumeric(txt) Then    ' #7050 Guard non-numeric data
+                    If String.IsNullOrEmpty(txt) OrElse Not IsNumeric(txt) Then    ' Guard non-numeric data
                         tb.Clear()
                     Else
                         tb.Text = GetFormattedNumericValue(txt, 0, tb.MaxLength, False)
@@ -233,7 +233,7 @@ Partial Public Class ucBackIssueSearch
                 tb = Me.txtIssueNoTo
                 If tb.Editable Then
                     txt = Trim(tb.Text)
-                    If String.IsNullOrEmpty(txt) OrElse Not IsNumeric(txt) Then    ' #7050 Guard non-numeric data
+                    If String.IsNullOrEmpty(txt) OrElse Not IsNumeric(txt) Then    ' Guard non-numeric data
                         tb.Clear()
                     Else
                         tb.Text = GetFormattedNumericValue(txt, 0, tb.MaxLength, False)
@@ -246,7 +246,7 @@ Partial Public Class ucBackIssueSearch
                     tb = CType(Me.grpStockNo.Controls("txtStockNo_" & n.ToString), TELTANORControls.TELTANORTextBox)
                     If tb.Editable Then
                         txt = Trim(tb.Text)
-                        If String.IsNullOrEmpty(txt) OrElse Not IsNumeric(txt) Then    ' #7050 Guard non-numeric data
+                        If String.IsNullOrEmpty(txt) OrElse Not IsNumeric(txt) Then    ' Guard non-numeric data
                             tb.Clear()
                         Else
                             tb.Text = GetFormattedNumericValue(txt, 0, tb.MaxLength, False)
@@ -256,7 +256,7 @@ Partial Public Class ucBackIssueSearch
                     tb = CType(Me.grpSite.Controls("txtSite_" & n.ToString), TELTANORControls.TELTANORTextBox)
                     If tb.Editable Then
                         txt = Trim(tb.Text)
-                        If String.IsNullOrEmpty(txt) OrElse Not IsNumeric(txt) Then    ' #7050 Guard non-numeric data
+                        If String.IsNullOrEmpty(txt) OrElse Not IsNumeric(txt) Then    ' Guard non-numeric data
                             tb.Clear()
                         Else
                             tb.Text = GetFormattedNumericValue(txt, 0, tb.MaxLength, False)
@@ -279,7 +279,7 @@ Partial Public Class ucBackIssueSearch
 
         ' Validated runs after Validating, so the lookup uses the text already trimmed and
         ' reformatted there.
-        Dim whID As String = CType(txtWarehouse, TELTANORControls.TELTANORTextBox).Text
+        Dim whID As String = txtWarehouse.Text
         Dim validColor As Color = Color.Blue
         Dim invalidColor As Color = Color.Maroon
 

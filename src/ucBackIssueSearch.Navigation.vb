@@ -61,8 +61,7 @@ Partial Public Class ucBackIssueSearch
                     backIssueRecord.TheStockRecord = GetStockRecord(_MySocketProxy, New MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, backIssueRecord.TheIssueItemRecord.WhNo, _
                                                                 backIssueRecord.TheIssueItemRecord.YrNo, backIssueRecord.TheIssueItemRecord.SkNo))
                 End If
-                Dim stockRecToLaunch As STOCKRecord = backIssueRecord.TheStockRecord
-                LaunchStockInspect(Me, stockRecToLaunch)
+                LaunchStockInspect(Me, backIssueRecord.TheStockRecord)
             End If
         End If
     End Sub
@@ -501,7 +500,7 @@ Partial Public Class ucBackIssueSearch
                         ' Each non-null result must carry both its issue header and issue item
                         ' records; a Nothing either way throws on the SetCellValue calls below.
                         Dim theIssueRecord As ISSUERecord = searchResult.TheIssueHeaderRecord
-                        Dim theBackIssueRecord As ISSUE_ITEMRecord = searchResult.TheIssueItemRecord
+                        Dim issueItemRec As ISSUE_ITEMRecord = searchResult.TheIssueItemRecord
 
                         Dim currWhNo As String = GetFormattedNumericValue(searchResult.TheIssueItemRecord.WhNo, 0, 2, False)
                         Dim currYrNo As String = GetFormattedNumericValue(searchResult.TheIssueItemRecord.YrNo, 0, 2, False)
@@ -514,38 +513,38 @@ Partial Public Class ucBackIssueSearch
                         .SetCellValue(1, indx, theIssueRecord.WhNo)
                         .SetCellValue(2, indx, theIssueRecord.YrNo)
                         .SetCellValue(3, indx, theIssueRecord.IssueNo)
-                        .SetCellValue(4, indx, theBackIssueRecord.LineNo)
+                        .SetCellValue(4, indx, issueItemRec.LineNo)
                         .SetCellValue(5, indx, theIssueRecord.Desc)
-                        .SetCellValue(6, indx, theBackIssueRecord.SkNo)
-                        .SetCellValue(7, indx, theBackIssueRecord.StockLongDescription)
-                        .SetCellValue(8, indx, theBackIssueRecord.PLNo)
-                        .SetCellValue(9, indx, GetFormattedNumericValue(theBackIssueRecord.QtyBackIssued, __DecPrec, 9, True))
-                        .SetCellValue(10, indx, GetFormattedNumericValue(theBackIssueRecord.QtyBIRecvd, __DecPrec, 9, True))
+                        .SetCellValue(6, indx, issueItemRec.SkNo)
+                        .SetCellValue(7, indx, issueItemRec.StockLongDescription)
+                        .SetCellValue(8, indx, issueItemRec.PLNo)
+                        .SetCellValue(9, indx, GetFormattedNumericValue(issueItemRec.QtyBackIssued, __DecPrec, 9, True))
+                        .SetCellValue(10, indx, GetFormattedNumericValue(issueItemRec.QtyBIRecvd, __DecPrec, 9, True))
                         ' Outstanding quantity is back-issued less received. For example, 10
                         ' back-issued with 4 received shows 6. Cancelled and credited amounts are
                         ' displayed separately and are not subtracted here.
-                        Dim qtyBackIssuedToResolve As Double = theBackIssueRecord.QtyBackIssued - theBackIssueRecord.QtyBIRecvd
+                        Dim qtyBackIssuedToResolve As Double = issueItemRec.QtyBackIssued - issueItemRec.QtyBIRecvd
                         .SetCellValue(11, indx, GetFormattedNumericValue(qtyBackIssuedToResolve, __DecPrec, 9, True))
-                        .SetCellValue(12, indx, GetFormattedNumericValue(theBackIssueRecord.CancelAmt, __DecPrec, 9, True))
-                        .SetCellValue(13, indx, GetFormattedNumericValue(theBackIssueRecord.CreditAmt, __DecPrec, 9, True))
-                        .SetCellValue(14, indx, GetFormattedNumericValue(theBackIssueRecord.NetQtyIssued, __DecPrec, 9, True))
+                        .SetCellValue(12, indx, GetFormattedNumericValue(issueItemRec.CancelAmt, __DecPrec, 9, True))
+                        .SetCellValue(13, indx, GetFormattedNumericValue(issueItemRec.CreditAmt, __DecPrec, 9, True))
+                        .SetCellValue(14, indx, GetFormattedNumericValue(issueItemRec.NetQtyIssued, __DecPrec, 9, True))
                         ' Surcharge is shown to 2 decimals and unit price to 4, while the
                         ' quantities above use the system decimal precision; all are padded to
                         ' width 9.
-                        .SetCellValue(15, indx, GetFormattedNumericValue(theBackIssueRecord.Surcharge, 2, 9, True))
-                        .SetCellValue(16, indx, GetFormattedNumericValue(theBackIssueRecord.UnitPrice, 4, 9, True))
-                        .SetCellValue(17, indx, Trim(theBackIssueRecord.BIDescription))
-                        .SetCellValue(18, indx, Trim(theBackIssueRecord.AddedBy))
-                        Dim dateToFormat As Date = theBackIssueRecord.DateAdded
+                        .SetCellValue(15, indx, GetFormattedNumericValue(issueItemRec.Surcharge, 2, 9, True))
+                        .SetCellValue(16, indx, GetFormattedNumericValue(issueItemRec.UnitPrice, 4, 9, True))
+                        .SetCellValue(17, indx, Trim(issueItemRec.BIDescription))
+                        .SetCellValue(18, indx, Trim(issueItemRec.AddedBy))
+                        Dim dateToFormat As Date = issueItemRec.DateAdded
                         ' A zero date leaves the cell blank rather than showing a placeholder
                         ' date.
                         If Not isZeroDate(dateToFormat) Then .SetCellValue(19, indx, GetDateInStandardQSSFomat(dateToFormat))
-                        .SetCellValue(20, indx, Trim(theBackIssueRecord.ChangedBy))
-                        dateToFormat = theBackIssueRecord.DateChanged
+                        .SetCellValue(20, indx, Trim(issueItemRec.ChangedBy))
+                        dateToFormat = issueItemRec.DateChanged
                         ' The change time is shown only when a change date exists.
                         If Not isZeroDate(dateToFormat) Then
                             .SetCellValue(21, indx, GetDateInStandardQSSFomat(dateToFormat))
-                            .SetCellValue(22, indx, MakeTime(theBackIssueRecord.TimeStamp))
+                            .SetCellValue(22, indx, MakeTime(issueItemRec.TimeStamp))
                         End If
                         ' Navigation and the launch screens read the record back from this Tag.
                         .Rows(indx).Tag = searchResult

@@ -142,8 +142,8 @@ Partial Public Class ucBackIssueSearch
         If EntryPoint._mainForm.tsbExpandCollapse.Image Is frmMain._upImage Then
             'Yes, the panel is expanded
             With EntryPoint._mainForm
-                .tsbExpandCollapse.Image = DirectCast(frmMain._downImage, Bitmap)
-                .tsmExpandCollapse.Image = DirectCast(frmMain._downImage, Bitmap)
+                .tsbExpandCollapse.Image = frmMain._downImage
+                .tsmExpandCollapse.Image = frmMain._downImage
             End With
             LastExpandCollapseImage = frmMain._downImage
 
@@ -167,10 +167,10 @@ Partial Public Class ucBackIssueSearch
         Else
             'No, the panel is collapsed
             With EntryPoint._mainForm
-                .tsbExpandCollapse.Image = DirectCast(frmMain._upImage, Bitmap)
-                .tsmExpandCollapse.Image = DirectCast(frmMain._upImage, Bitmap)
+                .tsbExpandCollapse.Image = frmMain._upImage
+                .tsmExpandCollapse.Image = frmMain._upImage
             End With
-            LastExpandCollapseImage = DirectCast(frmMain._upImage, Bitmap)
+            LastExpandCollapseImage = frmMain._upImage
 
             'Change this tsb menu tooltip and the tsm menu text
             EntryPoint._mainForm.tsmExpandCollapse.Text = "Collapse search panel"
@@ -278,8 +278,8 @@ Partial Public Class ucBackIssueSearch
         Int32.TryParse(issueNoTo, iIssueNoTo)
 
         'Check start date
-        Dim startingDate As Date = CDate(Me.qdtStartDate.DateOnScreen)
-        Dim endingDate As Date = CDate(Me.qdtEndDate.DateOnScreen)
+        Dim startingDate As Date = Me.qdtStartDate.DateOnScreen
+        Dim endingDate As Date = Me.qdtEndDate.DateOnScreen
 
         ' If both issue numbers are given, From must not exceed To. If From is empty and both
         ' dates are zero, the search has nothing to bound it and is refused. A From without a To

@@ -196,11 +196,11 @@ Partial Public Class ucCreditsSearch
 
         If Not String.IsNullOrEmpty(strIssueNo) Then
             Dim AllParms As New MasterfileBroker.MasterfileGetParms.IssueHeaderAndDetailGetParms(__GlobalDistrict.DistNo, strWH, strFY, strIssueNo)
-            Dim strArrRecords As MasterfileBroker.ISSUERecord() = MasterfileBroker.GetIssueHeaderRecords(_MySocketProxy, AllParms)
-            If Not strArrRecords Is Nothing Then
+            Dim issueRecords As MasterfileBroker.ISSUERecord() = MasterfileBroker.GetIssueHeaderRecords(_MySocketProxy, AllParms)
+            If Not issueRecords Is Nothing Then
                 ' Only the first returned header is used. A Nothing first element is reported as
                 ' not on file.
-                CurrIssueRecord = strArrRecords(0)
+                CurrIssueRecord = issueRecords(0)
                 If CurrIssueRecord Is Nothing Then
                     DisplayStatusInMainForm("Issue No not on file")
                     Return
@@ -270,8 +270,8 @@ Partial Public Class ucCreditsSearch
                 lblApprovalDate_3.Text = CStr(lblApprovalDate_3.Tag) & GetDateInStandardTELTANORFomat(CurrIssueRecord.ApprovalDate(2))
                 lblApprovalTime_3.Text = CStr(lblApprovalTime_3.Tag) & MakeTime(CurrIssueRecord.ApprovalTime(2))
 
-                Dim dblOrderCost As Double = CurrIssueRecord.TotalAddtlCost
-                Dim dblAddtlCost As Double = CurrIssueRecord.TotalOrderCost
+                Dim dblAddtlCost As Double = CurrIssueRecord.TotalAddtlCost
+                Dim dblOrderCost As Double = CurrIssueRecord.TotalOrderCost
 
                 Dim dtitmAdded As Date = Nothing
                 Dim dtitmChged As Date = Nothing

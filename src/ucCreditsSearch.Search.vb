@@ -333,8 +333,8 @@ Partial Public Class ucCreditsSearch
 
             existingMaintScreen.Focus()
         Else
-            Dim frmCreditsBatch As New frmCreditsInfo(Me.FindForm, newCreditRec, DATA_FORM_MODE.ADD_MODE)
-            frmCreditsBatch.ShowForm(Me, DATA_FORM_MODE.ADD_MODE)
+            Dim creditForm As New frmCreditsInfo(Me.FindForm, newCreditRec, DATA_FORM_MODE.ADD_MODE)
+            creditForm.ShowForm(Me, DATA_FORM_MODE.ADD_MODE)
         End If
     End Sub
 
@@ -614,7 +614,7 @@ Partial Public Class ucCreditsSearch
             ' cache empty, so the next call fetches again.
             If issueItemRec.TheStockRecord Is Nothing Then
                 ' The district comes from the global district, not from the issue item.
-                issueItemRec.TheStockRecord = CType(GetStockRecord(_MySocketProxy, New MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, issueItemRec.WhNo, issueItemRec.YrNo, issueItemRec.SkNo)), STOCKRecord)
+                issueItemRec.TheStockRecord = GetStockRecord(_MySocketProxy, New MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, issueItemRec.WhNo, issueItemRec.YrNo, issueItemRec.SkNo))
             End If
         End If
 
@@ -644,14 +644,12 @@ Partial Public Class ucCreditsSearch
             Exit Sub
         Else
             If issueItemRec.TheStockRecord Is Nothing Then
-                issueItemRec.TheStockRecord = CType(GetStockRecord(_MySocketProxy, New MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, issueItemRec.WhNo, issueItemRec.YrNo, issueItemRec.SkNo)), STOCKRecord)
+                issueItemRec.TheStockRecord = GetStockRecord(_MySocketProxy, New MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, issueItemRec.WhNo, issueItemRec.YrNo, issueItemRec.SkNo))
             End If
         End If
 
         ' This can still be Nothing if the fetch found no record.
-        Dim theStockRecord As STOCKRecord = issueItemRec.TheStockRecord
-
-        LaunchStockInspect(Me, theStockRecord)
+        LaunchStockInspect(Me, issueItemRec.TheStockRecord)
     End Sub
 #End Region
 

@@ -136,17 +136,17 @@ Public Class ucIssueApprovalSearch
 
     Public Sub DeleteCurrentIssueRecord(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        Dim agrid As DataGridViewRow = Nothing
+        Dim currRow As DataGridViewRow = Nothing
         Try
-            agrid = grdSearchResults.CurrentRow
+            currRow = grdSearchResults.CurrentRow
         Catch ex As Exception
 
         End Try
 
-        If Not agrid Is Nothing Then
+        If Not currRow Is Nothing Then
             Dim issueRecord As MasterfileBroker.ISSUERecord = Nothing
             Try
-                issueRecord = TryCast(agrid.Tag, MasterfileBroker.ISSUERecord)
+                issueRecord = TryCast(currRow.Tag, MasterfileBroker.ISSUERecord)
             Catch ex As Exception
             End Try
 
@@ -711,7 +711,7 @@ Public Class ucIssueApprovalSearch
         Dim srch As MasterfileBroker.ISSUERecord()
         Dim ctr As Integer
         Dim srchTB As TELTANORTextBox
-        Dim srchRB As TELTANORCheckBox
+        Dim srchChk As TELTANORCheckBox
 
         DisplayStatusInMainForm(Nothing)
 
@@ -729,14 +729,14 @@ Public Class ucIssueApprovalSearch
             .ToIssue = txtIssueNoTo.Text
             .SiteFlag = CStr(GetSelectedListItemTag(cmbSiteSelection))
             For ctr = 1 To 3
-                srchRB = Nothing
+                srchChk = Nothing
                 ' Checkboxes are found by name, so renaming chkPending_n or chkApproved_n breaks
                 ' this lookup. Array index 0 to 2 stands for levels 1 to 3.
-                srchRB = CType(grpIssueSelection.Controls("chkPending_" & ctr.ToString), TELTANORCheckBox)
-                .PendingStatusSelection(ctr - 1) = srchRB.Checked
-                srchRB = Nothing
-                srchRB = CType(grpIssueSelection.Controls("chkApproved_" & ctr.ToString), TELTANORCheckBox)
-                .ApprovedStatusSelection(ctr - 1) = srchRB.Checked
+                srchChk = CType(grpIssueSelection.Controls("chkPending_" & ctr.ToString), TELTANORCheckBox)
+                .PendingStatusSelection(ctr - 1) = srchChk.Checked
+                srchChk = Nothing
+                srchChk = CType(grpIssueSelection.Controls("chkApproved_" & ctr.ToString), TELTANORCheckBox)
+                .ApprovedStatusSelection(ctr - 1) = srchChk.Checked
             Next
             srchTB = Nothing
             For ctr = 1 To 10
@@ -823,11 +823,11 @@ Public Class ucIssueApprovalSearch
 
             'Cache any SITE details in a site's hash table. We never have to retrieve a SITE more than once per invocation.
             Dim sites As New Generic.Dictionary(Of String, MasterfileBroker.SITERecord)
-            Dim iArray As MasterfileBroker.ISSUERecord
-            For Each iArray In searchResults
-                If Not iArray Is Nothing Then
+            Dim issueRec As MasterfileBroker.ISSUERecord
+            For Each issueRec In searchResults
+                If Not issueRec Is Nothing Then
                     'Ensure that the current user has access to this site
-                    If Not UserSecurityManager.USERSEC_STRSIAPP.IsSiteAllowed(iArray.SiteNo) Then
+                    If Not UserSecurityManager.USERSEC_STRSIAPP.IsSiteAllowed(issueRec.SiteNo) Then
                         ' Skipped rows do not advance CurrentRowNo, so grid rows stay contiguous.
                         Continue For
                     End If
@@ -838,14 +838,14 @@ Public Class ucIssueApprovalSearch
                     ' Stop if a clear or a new search ran meanwhile (DoEvents, server waits).
                     If gen <> _loadGeneration OrElse .RowCount <> CurrentRowNo Then Exit Sub
                     .AddRow()
-                    If Not iArray.SiteNo Is Nothing Then
-                        If sites.ContainsKey(iArray.SiteNo) Then
+                    If Not issueRec.SiteNo Is Nothing Then
+                        If sites.ContainsKey(issueRec.SiteNo) Then
                             'Get it from the cache
-                            iArray.TheSiteRecord = sites(iArray.SiteNo)
+                            issueRec.TheSiteRecord = sites(issueRec.SiteNo)
                         Else
-                            iArray.TheSiteRecord = CType(MasterfileBroker.GetMasterfileRecord(EntryPoint._MySocketProxy, _
-                                New MasterfileBroker.MasterfileGetParms.SITEGetParms(iArray.DiNo, iArray.SiteNo)), MasterfileBroker.SITERecord)
-                            sites.Add(iArray.SiteNo, iArray.TheSiteRecord)
+                            issueRec.TheSiteRecord = CType(MasterfileBroker.GetMasterfileRecord(EntryPoint._MySocketProxy, _
+                                New MasterfileBroker.MasterfileGetParms.SITEGetParms(issueRec.DiNo, issueRec.SiteNo)), MasterfileBroker.SITERecord)
+                            sites.Add(issueRec.SiteNo, issueRec.TheSiteRecord)
                         End If
                     End If
                     ' The site lookup waits on the server and runs messages too; check again.
@@ -854,21 +854,21 @@ Public Class ucIssueApprovalSearch
                     Dim approveString As String = Nothing
 
                     'Abstract information
-                    .SetCellValue(0, CurrentRowNo, iArray.DiNo)
-                    .SetCellValue(1, CurrentRowNo, iArray.WhNo)
-                    .SetCellValue(2, CurrentRowNo, iArray.YrNo)
-                    .SetCellValue(3, CurrentRowNo, iArray.IssueNo)
-                    .SetCellValue(7, CurrentRowNo, iArray.Desc)
-                    If Not iArray.TheSiteRecord Is Nothing Then
-                        .SetCellValue(8, CurrentRowNo, iArray.TheSiteRecord.No)
-                        .SetCellValue(9, CurrentRowNo, iArray.TheSiteRecord.Name)
+                    .SetCellValue(0, CurrentRowNo, issueRec.DiNo)
+                    .SetCellValue(1, CurrentRowNo, issueRec.WhNo)
+                    .SetCellValue(2, CurrentRowNo, issueRec.YrNo)
+                    .SetCellValue(3, CurrentRowNo, issueRec.IssueNo)
+                    .SetCellValue(7, CurrentRowNo, issueRec.Desc)
+                    If Not issueRec.TheSiteRecord Is Nothing Then
+                        .SetCellValue(8, CurrentRowNo, issueRec.TheSiteRecord.No)
+                        .SetCellValue(9, CurrentRowNo, issueRec.TheSiteRecord.Name)
                     Else
-                        .SetCellValue(8, CurrentRowNo, iArray.SiteNo)
+                        .SetCellValue(8, CurrentRowNo, issueRec.SiteNo)
                     End If
 
                     'Add check boxes or change to constant strings for the Approval status fields
                     For Ctr As Integer = 0 To 2
-                        approveString = iArray.ApprovalStatus(Ctr)
+                        approveString = issueRec.ApprovalStatus(Ctr)
                         ' Status codes are matched in either case. Anything other than P or A is
                         ' shown as NR.
                         Dim appPendings As Boolean = (approveString = "P" OrElse approveString = "p")
@@ -879,10 +879,10 @@ Public Class ucIssueApprovalSearch
                         .Rows(CurrentRowNo).Cells(Ctr + 4).ReadOnly = Not appPendings
                         If appPendings = False Then
                             If apApproved = True Then
-                                approveString = Trim(iArray.ApprOprId(Ctr))
-                                If Not isZeroDate(iArray.ApprovalDate(Ctr)) Then
-                                    approveString &= " on " & GetDateInStandardTELTANORFomat(iArray.ApprovalDate(Ctr))
-                                    approveString &= " at " & MakeTime(iArray.ApprovalTime(Ctr))
+                                approveString = Trim(issueRec.ApprOprId(Ctr))
+                                If Not isZeroDate(issueRec.ApprovalDate(Ctr)) Then
+                                    approveString &= " on " & GetDateInStandardTELTANORFomat(issueRec.ApprovalDate(Ctr))
+                                    approveString &= " at " & MakeTime(issueRec.ApprovalTime(Ctr))
                                 End If
                                 If Not String.IsNullOrEmpty(Trim(approveString)) Then
                                     ' The approver text goes to column 10, 11 or 12 for levels 1
@@ -907,20 +907,20 @@ Public Class ucIssueApprovalSearch
                         End If
                     Next Ctr
 
-                    .SetCellValue(13, CurrentRowNo, GetGLModeDescription(iArray.GLMode))
-                    .SetCellValue(14, CurrentRowNo, GetAcctCtrlDescription(iArray.AcctControl))
+                    .SetCellValue(13, CurrentRowNo, GetGLModeDescription(issueRec.GLMode))
+                    .SetCellValue(14, CurrentRowNo, GetAcctCtrlDescription(issueRec.AcctControl))
 
-                    Dim dtTemp As Date = iArray.DateAdded
+                    Dim dtTemp As Date = issueRec.DateAdded
                     If Not isZeroDate(dtTemp) Then .SetCellValue(15, CurrentRowNo, GetDateInStandardTELTANORFomat(dtTemp))
-                    dtTemp = iArray.DateChged
+                    dtTemp = issueRec.DateChged
                     If Not isZeroDate(dtTemp) Then
                         .SetCellValue(16, CurrentRowNo, GetDateInStandardTELTANORFomat(dtTemp))
-                        .SetCellValue(17, CurrentRowNo, MakeTime(iArray.TimeStamp))
+                        .SetCellValue(17, CurrentRowNo, MakeTime(issueRec.TimeStamp))
                     End If
 
                     ' The Tag holds the ISSUERecord read by SaveData, Delete, the context menu and
                     ' the detail view.
-                    .Rows(CurrentRowNo).Tag = iArray
+                    .Rows(CurrentRowNo).Tag = issueRec
 
                     CurrentRowNo += 1
                 End If
@@ -1050,8 +1050,8 @@ Public Class ucIssueApprovalSearch
 
     Private Sub grdSearchResults_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grdSearchResults.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            Dim test As DataGridView.HitTestInfo = CType(sender, DataGridView).HitTest(e.X, e.Y)
-            If test.Type = DataGridViewHitTestType.Cell AndAlso test.RowIndex >= 0 Then
+            Dim hti As DataGridView.HitTestInfo = CType(sender, DataGridView).HitTest(e.X, e.Y)
+            If hti.Type = DataGridViewHitTestType.Cell AndAlso hti.RowIndex >= 0 Then
                 Dim validateDelete As Boolean = False
                 On Error Resume Next
                 'enable it only if valid
@@ -1073,12 +1073,12 @@ Public Class ucIssueApprovalSearch
 
     Private Sub grdSearchResults_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grdSearchResults.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            Dim test As DataGridView.HitTestInfo = CType(sender, DataGridView).HitTest(e.X, e.Y)
+            Dim hti As DataGridView.HitTestInfo = CType(sender, DataGridView).HitTest(e.X, e.Y)
             ' ChangeCellOnRightClick is off, so this moves the current row to the clicked one.
             ' MouseUp then reads the right row.
-            If test.Type = DataGridViewHitTestType.Cell AndAlso test.RowIndex >= 0 Then
+            If hti.Type = DataGridViewHitTestType.Cell AndAlso hti.RowIndex >= 0 Then
                 Try
-                    grdSearchResults.GoToRow(test.RowIndex) 'Set the current row to the one the user just right clicked on
+                    grdSearchResults.GoToRow(hti.RowIndex) 'Set the current row to the one the user just right clicked on
                 Catch ex As Exception
 
                 End Try
@@ -1186,7 +1186,7 @@ Public Class ucIssueApprovalSearch
         Dim _WHFieldColor As System.Drawing.Color = Color.Blue
         Dim _WHNAMEBadFieldColor As System.Drawing.Color = Color.Maroon
         If Not String.IsNullOrEmpty(WH) Then
-            Dim vp_WH As MasterfileBroker.WAREHOUSERecord = Nothing
+            Dim whRec As MasterfileBroker.WAREHOUSERecord = Nothing
 
             If Not Me.CurrWH Is Nothing Then
                 ' This skips the server call when the entered number matches the warehouse already
@@ -1194,31 +1194,31 @@ Public Class ucIssueApprovalSearch
                 If Me.CurrWH.WhNo = WH Then Return
             End If
 
-            vp_WH = CType(MasterfileBroker.GetMasterfileRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.WAREHOUSEGetParms(__GlobalDistrict.DistNo, WH)), MasterfileBroker.WAREHOUSERecord)
-            If Not vp_WH Is Nothing Then
+            whRec = CType(MasterfileBroker.GetMasterfileRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.WAREHOUSEGetParms(__GlobalDistrict.DistNo, WH)), MasterfileBroker.WAREHOUSERecord)
+            If Not whRec Is Nothing Then
 
-                If GlobalServerCalls.IsWarehouseAccessible(vp_WH.WhNo) Then
+                If GlobalServerCalls.IsWarehouseAccessible(whRec.WhNo) Then
                     ' IsAccessible is set only on this path. ValidateSearchParms rejects a
                     ' warehouse that did not get it.
-                    vp_WH.IsAccessible = True
+                    whRec.IsAccessible = True
 
-                    Me.CurrWH = vp_WH
+                    Me.CurrWH = whRec
 
 
                     With lblWHName
                         .ForeColor = _WHFieldColor
-                        .Text = Trim(CType(vp_WH.Value, STRSYS.WAREHOUSE).NameAbbr)
-                        .Tag = vp_WH
+                        .Text = Trim(CType(whRec.Value, STRSYS.WAREHOUSE).NameAbbr)
+                        .Tag = whRec
                     End With
 
                 Else
                     'Not accessible
-                    Me.CurrWH = vp_WH
+                    Me.CurrWH = whRec
 
                     With lblWHName
                         .ForeColor = _WHNAMEBadFieldColor
                         .Text = "<INACCESSIBLE>"
-                        .Tag = vp_WH
+                        .Tag = whRec
                     End With
                 End If
             Else
@@ -1247,12 +1247,12 @@ Public Class ucIssueApprovalSearch
             If cmb Is Nothing Then Return
             ' Only All (index 2) locks the site boxes. Locked boxes are also cleared and taken out
             ' of the tab order.
-            Dim changed As Boolean = (cmb.SelectedIndex <> 2)
+            Dim isEnabled As Boolean = (cmb.SelectedIndex <> 2)
             Dim gb As GroupBox = Me.grpSite
             For Each ctlx As Control In gb.Controls
                 If ctlx.GetType Is GetType(TELTANORTextBox) Then
                     Dim txt As TELTANORTextBox = CType(ctlx, TELTANORTextBox)
-                    txt.Editable = changed
+                    txt.Editable = isEnabled
                     txt.TabStop = txt.Editable
                     If Not txt.Editable Then txt.Clear()
                     txt = Nothing
@@ -1282,7 +1282,7 @@ Public Class ucIssueApprovalSearch
 
     Private Sub grdSearchResults_ColumnWidthChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles grdSearchResults.ColumnWidthChanged
         On Error Resume Next
-        ' Column widths can change once 2021 turns on resizing. This rebuilds the header
+        ' Column widths can change once DisplaySearchResults turns on resizing. This rebuilds the header
         ' checkboxes at the new header positions.
         LoadCheckBoxesOnApprovalColumnHeaders(True)
     End Sub

@@ -629,9 +629,9 @@ ExitHandler:
     Public Sub FormatNumericFields()
         ' This calls the Validating handler directly with a fresh CancelEventArgs. Any Cancel it
         ' sets is ignored. For txtWH it also repeats the server warehouse lookup.
-        HandleNumericFieldsValidating(CType(txtFY, Object), New System.ComponentModel.CancelEventArgs())
-        HandleNumericFieldsValidating(CType(txtWH, Object), New System.ComponentModel.CancelEventArgs())
-        HandleNumericFieldsValidating(CType(txtIssueNo, Object), New System.ComponentModel.CancelEventArgs())
+        HandleNumericFieldsValidating(txtFY, New System.ComponentModel.CancelEventArgs())
+        HandleNumericFieldsValidating(txtWH, New System.ComponentModel.CancelEventArgs())
+        HandleNumericFieldsValidating(txtIssueNo, New System.ComponentModel.CancelEventArgs())
     End Sub
 
 #Region "Dataview Support Subs"
@@ -818,7 +818,7 @@ ExitHandler:
         ' The extend path re-runs the search on the same terms as delete. An empty number does not
         ' stop here and is caught by the check that follows.
         If CurrIssueRecord Is Nothing Then
-            If Not String.IsNullOrEmpty(CType(txtIssueNo, TELTANORSystem.GUI.Controls.TELTANORTextBox).Text) Then
+            If Not String.IsNullOrEmpty(txtIssueNo.Text) Then
                 PerformSearch()
             End If
         ElseIf CurrIssueRecord.IssueNo <> txtIssueNo.Text Then
@@ -1036,10 +1036,10 @@ ExitHandler:
                 Try
 
                     'Get sw date
-                    Dim swParms As Date = GlobalServerCalls.GetSoftwareDate(CurrRecord.YrNo).SoftwareDate
+                    Dim swDate As Date = GlobalServerCalls.GetSoftwareDate(CurrRecord.YrNo).SoftwareDate
                     ' The cancel is dated with the software date for the item's FY, not the PC
                     ' clock. The district comes from the global district.
-                    Dim delReq As MasterfileBroker.CancelIssueItemRequestParms = New MasterfileBroker.CancelIssueItemRequestParms(__GlobalDistrict.DistNo, CurrRecord.WhNo, CurrRecord.YrNo, CurrRecord.TheIssueRecord.IssueNo, CurrRecord.LineNo, swParms, CancelledQty)
+                    Dim delReq As MasterfileBroker.CancelIssueItemRequestParms = New MasterfileBroker.CancelIssueItemRequestParms(__GlobalDistrict.DistNo, CurrRecord.WhNo, CurrRecord.YrNo, CurrRecord.TheIssueRecord.IssueNo, CurrRecord.LineNo, swDate, CancelledQty)
                     Dim reqResult As MasterfileBroker.MasterfileAddChangeDeleteResult = MasterfileBroker.CancelIssueItemRecord(EntryPoint._MySocketProxy, delReq)
                     ' A Nothing result posts no message. A successful one reloads the issue so the
                     ' grid shows the new quantities.
@@ -1231,7 +1231,7 @@ ExitHandler:
                 ' inspect or track calls on the same row reuse it until the next search rebuilds
                 ' the rows.
                 If srec.TheStockRecord Is Nothing Then
-                    srec.TheStockRecord = CType(MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, srec.WhNo, srec.YrNo, srec.SkNo)), MasterfileBroker.STOCKRecord)
+                    srec.TheStockRecord = MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, srec.WhNo, srec.YrNo, srec.SkNo))
                 End If
 
                 GlobalServerCalls.LaunchStockTracking(srec.TheStockRecord)
@@ -1255,12 +1255,11 @@ ExitHandler:
 
             If srec IsNot Nothing Then
                 If srec.TheStockRecord Is Nothing Then
-                    srec.TheStockRecord = CType(MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, srec.WhNo, srec.YrNo, srec.SkNo)), MasterfileBroker.STOCKRecord)
+                    srec.TheStockRecord = MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, srec.WhNo, srec.YrNo, srec.SkNo))
                 End If
 
 
-                Dim stockRec As MasterfileBroker.STOCKRecord = srec.TheStockRecord
-                GlobalServerCalls.LaunchStockInspect(CType(Me, Object), stockRec)
+                GlobalServerCalls.LaunchStockInspect(Me, srec.TheStockRecord)
             End If
         End If
 
@@ -1378,7 +1377,7 @@ ExitHandler:
         If sender Is txtWH Then
             Dim goodColor As Color = Color.Blue
             Dim badColor As Color = Color.Maroon
-            Dim WH As String = (CType(txtWH, Controls.TELTANORTextBox)).Text
+            Dim WH As String = txtWH.Text
             If Not String.IsNullOrEmpty(WH) Then
 
                 Dim whRecord As MasterfileBroker.WAREHOUSERecord = CType(MasterfileBroker.GetMasterfileRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.WAREHOUSEGetParms(__GlobalDistrict.DistNo, WH)), MasterfileBroker.WAREHOUSERecord)
@@ -1545,7 +1544,7 @@ ExitHandler:
             Dim recs() As MasterfileBroker.ISSUERecord = MasterfileBroker.GetIssueHeaderRecords(EntryPoint._MySocketProxy, parms)
             If recs IsNot Nothing Then
                 ' Only the first returned header is used.
-                CurrIssueRecord = CType(recs(0), MasterfileBroker.ISSUERecord)
+                CurrIssueRecord = recs(0)
                 If CurrIssueRecord Is Nothing Then
                     DisplayStatusInMainForm("Issue No not on file")
                     Return
@@ -1559,8 +1558,8 @@ ExitHandler:
 
                 'Assign control values
                 Dim issue As TELTANORSystem.Databases.STRSYS.ISSUE = CType(CurrIssueRecord.Value, TELTANORSystem.Databases.STRSYS.ISSUE)
-                Dim dteSite As TELTANORSystem.Databases.STRSYS.SITE = Nothing
-                If CurrIssueRecord.TheSiteRecord IsNot Nothing Then dteSite = CType(CurrIssueRecord.TheSiteRecord.Value, TELTANORSystem.Databases.STRSYS.SITE)
+                Dim theSite As TELTANORSystem.Databases.STRSYS.SITE = Nothing
+                If CurrIssueRecord.TheSiteRecord IsNot Nothing Then theSite = CType(CurrIssueRecord.TheSiteRecord.Value, TELTANORSystem.Databases.STRSYS.SITE)
 
                 With lblOrderDescription
                     .ForeColor = goodColor
@@ -1581,7 +1580,7 @@ ExitHandler:
                 End Try
                 lblAcctCtrl.Text = CStr(lblAcctCtrl.Tag) & GetAcctCtrlDescription(acctCtrl)
                 lblSiteNo.Text = CStr(lblSiteNo.Tag) & issue.SiteNo
-                lblSiteName.Text = CStr(lblSiteName.Tag) & Trim(dteSite.Name)
+                lblSiteName.Text = CStr(lblSiteName.Tag) & Trim(theSite.Name)
 
                 Dim ApprovalStatus As String
                 ApprovalStatus = Trim(CurrIssueRecord.ApprovalStatus(0))
@@ -1625,8 +1624,8 @@ ExitHandler:
                 ' Grid quantities use 2 decimals when __IsQDBI is set and 0 otherwise.
                 Dim issuePrec As Integer = CInt(IIf(__IsQDBI, 2, 0))
 
-                Dim totalOrderQty As Decimal
-                totalOrderQty = CurrIssueRecord.TotalAddtlCost
+                Dim totalAddtlCost As Decimal
+                totalAddtlCost = CurrIssueRecord.TotalAddtlCost
                 Dim totalOrderCost As Decimal
                 totalOrderCost = CurrIssueRecord.TotalOrderCost
 
@@ -1682,8 +1681,8 @@ ExitHandler:
 
                             .SetCellValue(4, i, Trim(issue.Desc))
 
-                            .SetCellValue(5, i, dteSite.No)
-                            .SetCellValue(6, i, Trim(dteSite.Name))
+                            .SetCellValue(5, i, theSite.No)
+                            .SetCellValue(6, i, Trim(theSite.Name))
 
                             .SetCellValue(7, i, itemRec.LineNo)
                             .SetCellValue(8, i, itemRec.SkNo)
@@ -1701,9 +1700,9 @@ ExitHandler:
                             ' The picklist cell is filled only when PLNo parses to a positive
                             ' integer.
                             Dim picListNo As String = Trim(itemRec.PLNo)
-                            Dim val2 As Integer = 0
-                            Integer.TryParse(picListNo, val2)
-                            If val2 > 0 Then .SetCellValue(15, i, itemRec.PLNo)
+                            Dim plNo As Integer = 0
+                            Integer.TryParse(picListNo, plNo)
+                            If plNo > 0 Then .SetCellValue(15, i, itemRec.PLNo)
 
                             Dim acctClass As String = acctDummy.FormatAcct(itemRec.AcctClass)
                             .SetCellValue(16, i, acctClass)
@@ -1780,7 +1779,7 @@ ExitHandler:
         Try
 
             ' Return and Enter both start a search straight from the issue number field.
-            If e.KeyCode = CType(Keys.Return, System.Windows.Forms.Keys) OrElse e.KeyCode = CType(Keys.Enter, System.Windows.Forms.Keys) Then
+            If e.KeyCode = Keys.Return OrElse e.KeyCode = Keys.Enter Then
                 Me.PerformSearch()
             End If
         Catch

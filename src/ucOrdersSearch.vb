@@ -54,7 +54,7 @@ Public Class ucOrdersSearch
 
     Private _browserForm As New frmBrowser
 
-    Private TabPressedOnIssueNo As Boolean
+    Private TabPressedOnOrderNo As Boolean
 
     Sub New()
 
@@ -974,8 +974,7 @@ Public Class ucOrdersSearch
                 If item.TheStockRecord Is Nothing Then
                     item.TheStockRecord = GetStockRecord(EntryPoint._MySocketProxy, New MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, item.WhNo, item.YrNo, item.SkNo))
                 End If
-                Dim stockRec As STOCKRecord = item.TheStockRecord
-                GlobalServerCalls.LaunchStockInspect(Me, stockRec)
+                GlobalServerCalls.LaunchStockInspect(Me, item.TheStockRecord)
             End If
 
         End If
@@ -1215,10 +1214,10 @@ Public Class ucOrdersSearch
             '-- check if tab was actually pressed before invoking validation
             '-- since most times doing a SearchDialog() the tabkey gets invoked by the underlying .dll. We don't want this.
             '-- only invoke when Tab is pressed
-            If sender Is txtOrderNo AndAlso Not TabPressedOnIssueNo Then
+            If sender Is txtOrderNo AndAlso Not TabPressedOnOrderNo Then
                 Exit Sub
             Else
-                TabPressedOnIssueNo = False
+                TabPressedOnOrderNo = False
             End If
 
         Catch ex As Exception
@@ -1619,7 +1618,7 @@ Public Class ucOrdersSearch
     Private Sub txtOrderNo_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles txtOrderNo.PreviewKeyDown
         If e.KeyData = Keys.Tab Then
             ' Read and cleared in HandleOrderNoValidation.
-            TabPressedOnIssueNo = True
+            TabPressedOnOrderNo = True
         End If
     End Sub
 

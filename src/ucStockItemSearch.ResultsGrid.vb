@@ -109,17 +109,14 @@ Partial Public Class ucStockItemSearch
                         lastVendorNm = lastVendorName.Item(lastVendorNo)
                     End If
 proceedWithPopulatingGrid:
-                    Dim tmpStr As String = Nothing
                     ' This argument is 2 when __IsQDBI is set and 0 otherwise. The same flag
                     ' switches prior-year issues between two decimals and whole numbers.
                     rowsToProcess = CInt(IIf(__IsQDBI, 2, 0))
                     'UPDATE 
                     .SetCellValue(0, i, s.Status)
-                    tmpStr = s.No
-                    .SetCellValue(1, i, getFormattedNumericValue(tmpStr, 0, 6, False))
+                    .SetCellValue(1, i, getFormattedNumericValue(s.No, 0, 6, False))
                     .SetCellValue(2, i, s.Desc)
-                    tmpStr = s.ScNo
-                    .SetCellValue(3, i, getFormattedNumericValue(tmpStr, 0, 2, False))
+                    .SetCellValue(3, i, getFormattedNumericValue(s.ScNo, 0, 2, False))
                     .SetCellValue(4, i, scNm)
                     ' Columns 12 and 13, the shelf and on-hand quantities, are not written here,
                     ' so they keep the values from the last full display.
@@ -172,7 +169,7 @@ proceedWithPopulatingGrid:
                         ' Without __IsQDBI, CLng rounds to even, so 12.5 shows as "12" and 12.6 as
                         ' "13".
                         Dim issues As Double = s.PriorFyNetIssues(cnt - 42)
-                        If issues <> 538976288 Then
+                        If issues <> BAD_PRIORFY_VALUE Then
                             If __IsQDBI Then
                                 .SetCellValue(cnt, i, Format(issues, "#0.00"))
                             Else
@@ -320,16 +317,13 @@ proceedWithPopulatingGrid:
                 ' cleared at the start and numRecs only grows when a row is added.
                 .AddRow()
                 'assign data from database 
-                Dim tmpStr As String = Nothing
                 ' 2 when __IsQDBI is set, 0 otherwise. It is passed as the second argument to
                 ' every quantity format below.
                 Dim rowsToProcess As Integer = CInt(IIf(__IsQDBI, 2, 0))
                 .SetCellValue(0, numRecs, s.Status)
-                tmpStr = s.No
-                .SetCellValue(1, numRecs, getFormattedNumericValue(tmpStr, 0, 6, False))
+                .SetCellValue(1, numRecs, getFormattedNumericValue(s.No, 0, 6, False))
                 .SetCellValue(2, numRecs, s.Desc)
-                tmpStr = s.ScNo
-                .SetCellValue(3, numRecs, getFormattedNumericValue(tmpStr, 0, 2, False))
+                .SetCellValue(3, numRecs, getFormattedNumericValue(s.ScNo, 0, 2, False))
                 .SetCellValue(4, numRecs, scNm)
                 .SetCellValue(5, numRecs, s.WlNo)
                 .SetCellValue(6, numRecs, formatNumericString(s.AvgUnitPrice, "#0.0000"))
@@ -379,7 +373,7 @@ proceedWithPopulatingGrid:
                     ' shown as an empty cell. With __IsQDBI off, CLng rounds to even, so 12.5
                     ' becomes "12".
                     Dim issues As Double = s.PriorFyNetIssues(cnt - 42)
-                    If issues <> 538976288 Then
+                    If issues <> BAD_PRIORFY_VALUE Then
                         If __IsQDBI Then
                             .SetCellValue(cnt, numRecs, Format(issues, "#0.00"))
                         Else

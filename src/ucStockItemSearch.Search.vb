@@ -6,7 +6,7 @@ Imports TELTANORSystem.TELTANORNetBase
 Partial Public Class ucStockItemSearch
     Inherits System.Windows.Forms.UserControl
 
-    '3.13  Method: SavePresets
+    'Method: SavePresets
     '   a.  Purpose:        This method saves the user's current selection criteria for future use
     '                       when the use wishes to perform a stock search using the same selection
     '                       criteria.
@@ -81,7 +81,7 @@ Partial Public Class ucStockItemSearch
         End With
     End Sub
 
-    '3.24  Method: OutputGrid
+    'Method: OutputGrid
     '   a.  Purpose: This method retrieves all rows and columns that are visible within the
     '                data grid and then outputs them.
     '---------------------------------------------------------------------------------
@@ -89,7 +89,7 @@ Partial Public Class ucStockItemSearch
         grdSearchResults.OutputGrid()
     End Sub
 
-    '3.25  Method: ShowFirst
+    'Method: ShowFirst
     '   a.  Purpose:            To display the first record in the search result set
     '---------------------------------------------------------------------------------
     Public Sub ShowFirst(ByVal mode As DATA_FORM_MODE)
@@ -105,7 +105,7 @@ Partial Public Class ucStockItemSearch
         End With
     End Sub
 
-    '3.26  Method: ShowPrevious
+    'Method: ShowPrevious
     '   a.  Purpose:            To display the previous record in the search result set
     '---------------------------------------------------------------------------------
     Public Sub ShowPrevious(ByVal mode As DATA_FORM_MODE)
@@ -121,7 +121,7 @@ Partial Public Class ucStockItemSearch
         End With
     End Sub
 
-    '3.27  Method: ShowNext
+    'Method: ShowNext
     '   a.  Purpose:            To display the next record in the search result set
     '---------------------------------------------------------------------------------
     Public Sub ShowNext(ByVal mode As DATA_FORM_MODE)
@@ -138,7 +138,7 @@ Partial Public Class ucStockItemSearch
         End With
     End Sub
 
-    '3.28  Method: ShowLast
+    'Method: ShowLast
     '   a.  Purpose:            To display the last record in the searh result set
     '---------------------------------------------------------------------------------
     Public Sub ShowLast(ByVal mode As DATA_FORM_MODE)
@@ -150,7 +150,7 @@ Partial Public Class ucStockItemSearch
         End With
     End Sub
 
-    '3.29  Method: LaunchAddScreen
+    'Method: LaunchAddScreen
     '   a.  Purpose:            To display the form to add a stock item
     '---------------------------------------------------------------------------------
     Public Sub LaunchAddScreen()
@@ -173,7 +173,7 @@ Partial Public Class ucStockItemSearch
         End If
     End Sub
 
-    '3.31  Method: ShowSelectedRecord
+    'Method: ShowSelectedRecord
     '   a.  Purpose:            Displays information about a selected stock item record from
     '                           the search results grid
     '---------------------------------------------------------------------------------
@@ -225,7 +225,7 @@ Partial Public Class ucStockItemSearch
         End Set
     End Property
 
-    '3.33  Method: PerformSearch
+    'Method: PerformSearch
     '   a.  Purpose:            To perform an inventory stock item search
     '---------------------------------------------------------------------------------
     Public Sub PerformSearch()

@@ -163,9 +163,9 @@ Public Class ucStockSiteSearch
 
                 For Each searchRecord As MasterfileRecordBase In searchResults
                     '0- cast to actual
-                    Dim SiteSrchResults As MasterfileBroker.STOCK_SITERecord = New MasterfileBroker.STOCK_SITERecord(searchRecord.Value)
+                    Dim stockSiteRec As MasterfileBroker.STOCK_SITERecord = New MasterfileBroker.STOCK_SITERecord(searchRecord.Value)
 
-                    If SiteSrchResults IsNot Nothing Then
+                    If stockSiteRec IsNot Nothing Then
 
 
                         'Update status
@@ -176,7 +176,7 @@ Public Class ucStockSiteSearch
                         ' A newer search or clear replaced the grid contents; stop filling it.
                         If myVersion <> _displayVersion Then Exit Sub
 
-                        Dim stockSiteInfo As QSSDBStrsys.STOCK_SITE = CType(SiteSrchResults.Value, QSSDBStrsys.STOCK_SITE)
+                        Dim stockSiteInfo As QSSDBStrsys.STOCK_SITE = CType(stockSiteRec.Value, QSSDBStrsys.STOCK_SITE)
 
                         currWhNo = modGlobal.GetFormattedNumericValue(stockSiteInfo.WhNo, 0, 2)
                         currFYNo = modGlobal.GetFormattedNumericValue(stockSiteInfo.YrNo, 0, 2)
@@ -195,8 +195,8 @@ Public Class ucStockSiteSearch
                         _ImageToBeLoaded(newRow) = IIf(currAccess, _ImageAccess, _ImageNoAccess)
                         ' The access result is kept on the record so ShowSelectedRecord can refuse
                         ' to open it.
-                        SiteSrchResults.Access = New MasterfileRecordBase.MasterfileRecordAccess(currAccess)
-                        SiteSrchResults.CellImage = _ImageToBeLoaded(newRow)
+                        stockSiteRec.Access = New MasterfileRecordBase.MasterfileRecordAccess(currAccess)
+                        stockSiteRec.CellImage = _ImageToBeLoaded(newRow)
 
 
                         'Get the current site
@@ -218,7 +218,7 @@ Public Class ucStockSiteSearch
 
                         'Get the current stock
                         If (stockDict.ContainsKey(currStockNo) = False) Then
-                            Dim currStockRec As MasterfileBroker.STOCKRecord = TryCast(MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, currWhNo, currFYNo, currStockNo)), MasterfileBroker.STOCKRecord)
+                            Dim currStockRec As MasterfileBroker.STOCKRecord = MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New MasterfileBroker.MasterfileGetParms.STOCKGetParms(__GlobalDistrict.DistNo, currWhNo, currFYNo, currStockNo))
                             If currStockRec IsNot Nothing Then
                                 currStockDesc = Trim$(currStockRec.Description)
                                 Else
@@ -252,7 +252,7 @@ Public Class ucStockSiteSearch
 
                         ' Row Tag carries the record. Opening, updating, removing and icon
                         ' formatting all read it.
-                        .Rows(newRow).Tag = (SiteSrchResults)
+                        .Rows(newRow).Tag = (stockSiteRec)
                         newRow = newRow + 1
                     End If
 

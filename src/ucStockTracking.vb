@@ -13,7 +13,7 @@ Public Class ucStockTracking
     Private _ImageToBeLoaded() As Image = Nothing
     Private _browserForm As New TalveVo.frmBrowser
     Private _IsOnStandAloneLookup As Boolean
-    Private TabPressedOnIssueNo As Boolean
+    Private TabPressedOnStockNo As Boolean
 #End Region
 #Region "Initialization"
     Public Sub New()
@@ -566,16 +566,16 @@ Public Class ucStockTracking
             Dim errorColor As Color = Color.Maroon
             Dim whKey As String = txtWH.Text
             If Not String.IsNullOrEmpty(whKey) Then
-                Dim whNo As MasterfileBroker.WAREHOUSERecord = CType(TalveVo.MasterfileBroker.GetMasterfileRecord(EntryPoint._MySocketProxy, _
+                Dim whRec As MasterfileBroker.WAREHOUSERecord = CType(TalveVo.MasterfileBroker.GetMasterfileRecord(EntryPoint._MySocketProxy, _
                         New TalveVo.MasterfileBroker.MasterfileGetParms.WAREHOUSEGetParms(__GlobalDistrict.DistNo, whKey)), MasterfileBroker.WAREHOUSERecord)
 
-                If whNo IsNot Nothing Then
+                If whRec IsNot Nothing Then
                     With lblWHName
                         .ForeColor = normalColor
-                        .Text = Trim(CType(whNo.Value, TELTANORSystem.Databases.STRSYS.WAREHOUSE).NameAbbr)
+                        .Text = Trim(CType(whRec.Value, TELTANORSystem.Databases.STRSYS.WAREHOUSE).NameAbbr)
                         ' The Tag carries the warehouse record; it is the only sign elsewhere that
                         ' the warehouse is defined.
-                        .Tag = whNo
+                        .Tag = whRec
                     End With
                 Else
                     With lblWHName
@@ -697,14 +697,14 @@ Public Class ucStockTracking
     Public Sub HandleStockValidation(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtStockNo.Validated
         Try
             ' Tab in the stock number box is seen only by PreviewKeyDown, which sets
-            ' TabPressedOnIssueNo. So when txtStockNo raises Validated, the server lookup runs
+            ' TabPressedOnStockNo. So when txtStockNo raises Validated, the server lookup runs
             ' only if the user tabbed out; leaving by mouse or shortcut skips it. Any other sender
             ' (Me, txtFY, txtWH) always gets the lookup.
-            If sender Is txtStockNo AndAlso Not TabPressedOnIssueNo Then
+            If sender Is txtStockNo AndAlso Not TabPressedOnStockNo Then
                 Exit Sub
             End If
             ' The flag is reset on every pass, so each Tab-triggered lookup needs a fresh Tab.
-            TabPressedOnIssueNo = False
+            TabPressedOnStockNo = False
             '
         Catch ex As Exception
 
@@ -744,10 +744,10 @@ Public Class ucStockTracking
         End If
         '
         If Not String.IsNullOrEmpty(stockNo) Then
-            Dim myStock As MasterfileBroker.STOCKRecord = CType(TalveVo.MasterfileBroker.GetStockRecord _
+            Dim myStock As MasterfileBroker.STOCKRecord = TalveVo.MasterfileBroker.GetStockRecord _
                 (EntryPoint._MySocketProxy, _
                  New TalveVo.MasterfileBroker.MasterfileGetParms.STOCKGetParms _
-                    (__GlobalDistrict.DistNo, whNo, fy, stockNo)), MasterfileBroker.STOCKRecord)
+                    (__GlobalDistrict.DistNo, whNo, fy, stockNo))
             '
             If myStock IsNot Nothing Then
                 '
@@ -892,7 +892,7 @@ Public Class ucStockTracking
         Try
             ' Tab is a navigation key and does not raise KeyDown, so it is caught here for
             ' HandleStockValidation.
-            If e.KeyData = Keys.Tab Then TabPressedOnIssueNo = True
+            If e.KeyData = Keys.Tab Then TabPressedOnStockNo = True
         Catch ex As Exception
 
         End Try

@@ -733,23 +733,23 @@ Public Class ucTrackingTrans
             Return CStr(lblTrans.Tag)
         End Get
         Set(ByVal value As String)
-            ' wasNull actually holds Not IsNull, which is whether a transaction was set before
+            ' wasActive holds Not IsNull, which is whether a transaction was set before
             ' this call. It must be read before lblTrans.Tag changes below. IsNull is computed
             ' from the Tag through TransactionInfo, so reading it later would compare the new
             ' state with itself and no panel event would fire.
-            Dim wasNull As Boolean = Not IsNull
-            Dim test As String = GetTransactionNameFromCode(value)
+            Dim wasActive As Boolean = Not IsNull
+            Dim transName As String = GetTransactionNameFromCode(value)
             ' An unknown code such as "ZZ" shows "[None]" on the label, yet the Tag keeps "ZZ" and
             ' the panel becomes active and editable. Editable and IsNull only look at whether the
             ' value is blank.
-            Dim labelText As String = If(test = STR_None, test, test & " :")
+            Dim labelText As String = If(transName = STR_None, transName, transName & " :")
             lblTrans.Text = labelText
             lblTrans.Tag = value
             Editable = Not String.IsNullOrEmpty(Trim(value))
             ' Necessary STATE change check
             Dim nowActive As Boolean = Not IsNull
             ' Raise the required Panel events
-            If wasNull <> nowActive Then
+            If wasActive <> nowActive Then
                 If nowActive Then    ' Raise a PanelActivated
                     RaiseEvent PanelActivated(Me, TransactionInfo)
                 Else ' Clear! THEN raise a PanelDeactivated
@@ -965,9 +965,9 @@ Public Class ucTrackingTrans
         If sender IsNot Nothing AndAlso OwningContainer IsNot Nothing Then
             ' Tags from the designer: "--" top, "-" up, "+" down, "++" bottom. Any other tag
             ' leaves indexToSet at the current PositionIndex.
-            Dim ParamList As String = CStr(CType(sender, ToolStripMenuItem).Tag)
+            Dim moveTag As String = CStr(CType(sender, ToolStripMenuItem).Tag)
             Dim indexToSet As Integer = PositionIndex
-            Select Case ParamList
+            Select Case moveTag
                 Case "--"
                     ' Top is position 1. No bounds are checked here: moving up from position 1
                     ' requests 0, and moving down requests PositionIndex + 1 whatever the number
@@ -978,7 +978,7 @@ Public Class ucTrackingTrans
                 Case "+"
                     indexToSet = indexToSet + 1
                 Case "++"
-                    indexToSet = 20
+                    indexToSet = ucTrackingTransContainer.PANELCOUNT
             End Select
             OwningContainer.RequestPositionChange(Me, indexToSet)
         End If

@@ -556,8 +556,7 @@ Public Class ucTransfersSearch
                         .SetCellValue(0, cRow, GetFormattedNumericValue(rec.YrNo, 0, 2, False))
                         .SetCellValue(6, cRow, GetFormattedNumericValue(rec.WhNo, 0, 2, False))
 
-                        tempVal = fullSkNo
-                        .SetCellValue(2, cRow, GetFormattedNumericValue(tempVal, 0, 6, False))
+                        .SetCellValue(2, cRow, GetFormattedNumericValue(fullSkNo, 0, 6, False))
                         .SetCellValue(3, cRow, stockDesc)
                         If (Not isZeroDate(rec.DateStamp)) Then .SetCellValue(5, cRow, GetDateInStandardTELTANORFomat(rec.DateStamp))
                         .SetCellValue(4, cRow, rec.AdjQty.ToString)
@@ -597,8 +596,7 @@ Public Class ucTransfersSearch
                         .SetCellValue(10, cRow, rec.OprIdAdd)
 
                         If (Not isZeroDate(rec.DateAdded)) Then .SetCellValue(11, cRow, GetDateInStandardTELTANORFomat(rec.DateAdded))
-                        tempVal = MakeTime(rec.TimeStamp)
-                        .SetCellValue(12, cRow, tempVal)
+                        .SetCellValue(12, cRow, MakeTime(rec.TimeStamp))
 
                         ' The record kept in the row Tag is what removal, the context-menu actions
                         ' and the cell image lookup read back.
@@ -881,7 +879,7 @@ Public Class ucTransfersSearch
 
             If (_curr IsNot Nothing) Then
                 'get the stock item for this adjustment
-                _curr.TheStockRecord = CType(MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New STOCKGetParms(__GlobalDistrict.DistNo, _curr.WhNo, _curr.YrNo, _curr.SkNo)), MasterfileBroker.STOCKRecord)
+                _curr.TheStockRecord = MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New STOCKGetParms(__GlobalDistrict.DistNo, _curr.WhNo, _curr.YrNo, _curr.SkNo))
                 Dim _stock As MasterfileBroker.STOCKRecord = _curr.TheStockRecord
                 If (_stock IsNot Nothing) Then
                     Dim msf As frmMasterfileMaintenanceFormBase = frmMasterfileMaintenanceFormBase.GetMaintenanceScreenLoadedForMasterfile(_stock, ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.displayState)
@@ -920,7 +918,7 @@ Public Class ucTransfersSearch
             End Try
 
             If (_curr IsNot Nothing) Then
-                _curr.TheStockRecord = CType(MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New STOCKGetParms(__GlobalDistrict.DistNo, _curr.WhNo, _curr.YrNo, _curr.SkNo)), MasterfileBroker.STOCKRecord)
+                _curr.TheStockRecord = MasterfileBroker.GetStockRecord(EntryPoint._MySocketProxy, New STOCKGetParms(__GlobalDistrict.DistNo, _curr.WhNo, _curr.YrNo, _curr.SkNo))
                 GlobalServerCalls.LaunchStockTracking(_curr.TheStockRecord)
 
             End If

@@ -265,12 +265,10 @@ Public Class ucWHouseLocatorSearch
         ' Passing Nothing clears any earlier message.
         DisplayStatusInMainForm(Nothing)
 
-        Dim bOK As Boolean = ValidateSearchParms()
-
-        If bOK Then
-            Dim rec As New MasterfileBroker.GenericMasterfileSearchParms
+        If ValidateSearchParms() Then
+            Dim parms As New MasterfileBroker.GenericMasterfileSearchParms
             Dim recs() As MasterfileRecordBase
-            With rec
+            With parms
                 ' District and year come from the signed-in user; CurrDist and CurrFY are not
                 ' consulted here.
                 .Dist = TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo
@@ -294,8 +292,8 @@ Public Class ucWHouseLocatorSearch
 
             ' The search is sent with this rebuilt instance, built from the values gathered above
             ' with Nothing as the last argument.
-            rec = New MasterfileBroker.GenericMasterfileSearchParms(rec.Dist, rec.WH, rec.FY, rec.FromVal, rec.ToVal, rec.NameOrDesc, rec.AuditID, Nothing)
-            recs = GetRecords(rec)
+            parms = New MasterfileBroker.GenericMasterfileSearchParms(parms.Dist, parms.WH, parms.FY, parms.FromVal, parms.ToVal, parms.NameOrDesc, parms.AuditID, Nothing)
+            recs = GetRecords(parms)
 
             ' Old results are cleared even when the search returns nothing.
             _displayVersion += 1

@@ -386,10 +386,10 @@ Public Class ucWHouseSiteSearch
                         ' cached as "SITE NOT DEFINED", so it is not queried again.
                         If (siteNames.ContainsKey(siteNo) = False) Then
                             ' Site name not in dictionary: add
-                            Dim siteClass As SITERecord = _
+                            Dim siteRec As SITERecord = _
                                 CType(GetMasterfileRecord(_MySocketProxy, New MasterfileGetParms.SITEGetParms(__GlobalDistrict.DistNo, siteNo)), SITERecord)
-                            If (siteClass IsNot Nothing) Then
-                                siteData = CType(siteClass.Value, SITE)
+                            If (siteRec IsNot Nothing) Then
+                                siteData = CType(siteRec.Value, SITE)
                                 siteName = Trim(siteData.Name)
                             Else
                                 siteName = "SITE NOT DEFINED"
@@ -542,17 +542,17 @@ Public Class ucWHouseSiteSearch
         If (_ImageToBeLoaded IsNot Nothing) AndAlso (e.ColumnIndex = 0) Then
             Try
                 Dim gridRow As DataGridViewRow = Nothing
-                Dim consologRecordBase As MasterfileRecordBase = Nothing
+                Dim rowRec As MasterfileRecordBase = Nothing
 
                 Try
                     gridRow = grdSearchResults.Rows(e.RowIndex)
                 Catch ex As Exception : End Try
 
                 If (gridRow IsNot Nothing) AndAlso (gridRow.Tag IsNot Nothing) Then
-                    consologRecordBase = TryCast(gridRow.Tag, MasterfileRecordBase)
+                    rowRec = TryCast(gridRow.Tag, MasterfileRecordBase)
 
-                    If (consologRecordBase IsNot Nothing) AndAlso (consologRecordBase.CellImage IsNot Nothing) Then
-                        e.Value = consologRecordBase.CellImage
+                    If (rowRec IsNot Nothing) AndAlso (rowRec.CellImage IsNot Nothing) Then
+                        e.Value = rowRec.CellImage
                         Exit Sub
                     End If
                 End If
