@@ -250,19 +250,19 @@ Module EntryPoint
 
 #Region "GLSock Callback"
 
-    Private Sub _MFSCB_NotifyErrorInfo(ByVal sender As Object, ByRef lngErrorNum As Integer, ByVal strErrorInformation As String) Handles _GLSCB.NotifyErrorInfo
+    Private Sub _GLSCB_NotifyErrorInfo(ByVal sender As Object, ByRef lngErrorNum As Integer, ByVal strErrorInformation As String) Handles _GLSCB.NotifyErrorInfo
 
     End Sub
 
-    Private Sub _MFSCB_NotifyProcessCommand(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus) Handles _GLSCB.NotifyProcessCommand
+    Private Sub _GLSCB_NotifyProcessCommand(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus) Handles _GLSCB.NotifyProcessCommand
 
     End Sub
 
-    Private Sub _MFSCB_NotifyReceiveComplete(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus) Handles _GLSCB.NotifyReceiveComplete
+    Private Sub _GLSCB_NotifyReceiveComplete(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus) Handles _GLSCB.NotifyReceiveComplete
 
     End Sub
 
-    Private Sub _MFSCB_NotifyServerTimeout(ByVal sender As Object) Handles _GLSCB.NotifyServerTimeout
+    Private Sub _GLSCB_NotifyServerTimeout(ByVal sender As Object) Handles _GLSCB.NotifyServerTimeout
 
     End Sub
 

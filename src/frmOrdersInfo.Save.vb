@@ -438,47 +438,47 @@ Partial Public Class frmOrdersInfo
                 Dim lastLineNo As String = GetFormattedNumericValue(.RowCount, 0, 4)
 
                 'Add the actual order item to the collection
-                Dim currReceiptItem As MasterfileBroker.STORES_ORDR_ITEMRecord = frmReceiptsInfo.GenerateNewOrderItem(CurrOrderRecord, CurrStockItem.SkNo)
-                currReceiptItem.LineNo = lastLineNo
-                currReceiptItem.OrderAmount = currItemQty
-                currReceiptItem.UnitPrice = currUnitPrice
-                currReceiptItem.OrderItemCost = currItemCost
-                currReceiptItem.TheStockRecord = CurrStockItem
-                currReceiptItem.TheVendorRecord = currReceiptItem.TheOrderRecord.TheVendorRecord
+                Dim currOrderItem As MasterfileBroker.STORES_ORDR_ITEMRecord = frmReceiptsInfo.GenerateNewOrderItem(CurrOrderRecord, CurrStockItem.SkNo)
+                currOrderItem.LineNo = lastLineNo
+                currOrderItem.OrderAmount = currItemQty
+                currOrderItem.UnitPrice = currUnitPrice
+                currOrderItem.OrderItemCost = currItemCost
+                currOrderItem.TheStockRecord = CurrStockItem
+                currOrderItem.TheVendorRecord = currOrderItem.TheOrderRecord.TheVendorRecord
 
                 ' Columns 0 to 6 hold order-level values repeated on every line. They are shown
                 ' only while the grid is output.
-                .SetCellValue(0, lastRowIndex, currReceiptItem.WhNo)
-                .SetCellValue(1, lastRowIndex, currReceiptItem.YrNo)
+                .SetCellValue(0, lastRowIndex, currOrderItem.WhNo)
+                .SetCellValue(1, lastRowIndex, currOrderItem.YrNo)
 
-                .SetCellValue(2, lastRowIndex, currReceiptItem.TheOrderRecord.OrderNo)
+                .SetCellValue(2, lastRowIndex, currOrderItem.TheOrderRecord.OrderNo)
 
-                Dim orderDate As Date = currReceiptItem.TheOrderRecord.OrderDate
+                Dim orderDate As Date = currOrderItem.TheOrderRecord.OrderDate
                 ' A zero order date leaves the date cell empty.
                 If isZeroDate(orderDate) = False Then
                     .SetCellValue(3, lastRowIndex, GetDateInStandardTELTANORFomat(orderDate))
                 End If
 
-                .SetCellValue(4, lastRowIndex, Trim(currReceiptItem.TheOrderRecord.Desc))
+                .SetCellValue(4, lastRowIndex, Trim(currOrderItem.TheOrderRecord.Desc))
 
-                If currReceiptItem.TheVendorRecord Is Nothing = False Then
-                    .SetCellValue(5, lastRowIndex, currReceiptItem.TheVendorRecord.No)
-                    .SetCellValue(6, lastRowIndex, Trim(currReceiptItem.TheVendorRecord.Name))
+                If currOrderItem.TheVendorRecord Is Nothing = False Then
+                    .SetCellValue(5, lastRowIndex, currOrderItem.TheVendorRecord.No)
+                    .SetCellValue(6, lastRowIndex, Trim(currOrderItem.TheVendorRecord.Name))
                 End If
 
                 ' Column 7 holds the line number, which ReassignLineNumbers rewrites, and column 8
                 ' holds the saved state.
                 .SetCellValue(7, lastRowIndex, lastLineNo)
-                .SetCellValue(8, lastRowIndex, IIf(currReceiptItem.ItemOnFile = True, "On file", "Unsaved"))
-                .SetCellValue(9, lastRowIndex, currReceiptItem.TheStockRecord.SkNo)
-                .SetCellValue(10, lastRowIndex, currReceiptItem.TheStockRecord.Description)
-                .SetCellValue(11, lastRowIndex, currReceiptItem.TheStockRecord.UnitOfOrder)
-                .SetCellValue(12, lastRowIndex, GetFormattedNumericValue(currReceiptItem.OrderAmount, currDecPts, 9, True))
-                .SetCellValue(13, lastRowIndex, GetFormattedNumericValue(currReceiptItem.UnitPrice, 4, 9, True))
-                .SetCellValue(14, lastRowIndex, GetFormattedNumericValue(currReceiptItem.OrderItemCost, 2, 9, True))
+                .SetCellValue(8, lastRowIndex, IIf(currOrderItem.ItemOnFile = True, "On file", "Unsaved"))
+                .SetCellValue(9, lastRowIndex, currOrderItem.TheStockRecord.SkNo)
+                .SetCellValue(10, lastRowIndex, currOrderItem.TheStockRecord.Description)
+                .SetCellValue(11, lastRowIndex, currOrderItem.TheStockRecord.UnitOfOrder)
+                .SetCellValue(12, lastRowIndex, GetFormattedNumericValue(currOrderItem.OrderAmount, currDecPts, 9, True))
+                .SetCellValue(13, lastRowIndex, GetFormattedNumericValue(currOrderItem.UnitPrice, 4, 9, True))
+                .SetCellValue(14, lastRowIndex, GetFormattedNumericValue(currOrderItem.OrderItemCost, 2, 9, True))
 
                 'The Tag property in the row is used to hold the order item object
-                .Rows(lastRowIndex).Tag = currReceiptItem
+                .Rows(lastRowIndex).Tag = currOrderItem
 
                 Try
                     ' A failure to scroll is ignored, so the row already added stays in place.

@@ -387,7 +387,7 @@ Public Class ucIssuesSearch
                 ' With no item records, only the four heading lines built above are returned.
                 GoTo ExitHandler
             Else
-                Dim firstPart As String = Space(3)
+                Dim separator As String = Space(3)
                 Dim underLine As String = New String("-"c, startAcctPos)
                 Dim headers() As String = {"Ln#", "Stock#", "Wh Loc", "Unit/Iss", "Qty", "Price", "Cost", "Ac#"}
                 Dim fieldLens() As Integer = {4, 6, 8, 8, 10, 10, 10, 3}
@@ -423,7 +423,7 @@ Public Class ucIssuesSearch
                     Else
                         line &= headers(i).PadLeft(fieldLens(i), " "c)
                     End If
-                    If i < headers.Length - 1 Then line &= firstPart
+                    If i < headers.Length - 1 Then line &= separator
                     i += 1
                 Next
                 ReDim Preserve retArray(arrayIndex)
@@ -443,17 +443,17 @@ Public Class ucIssuesSearch
                 Dim issueTotal As Decimal = 0.0
                 For Each itemRec As MasterfileBroker.ISSUE_ITEMRecord In CurrIssueRecord.ItemRecords
                     'set line from, lineno, stock no, and stock description
-                    line = itemRec.LineNo.PadRight(fieldLens(0), " "c) & firstPart
-                    line &= itemRec.SkNo.PadLeft(fieldLens(1), " "c) & firstPart
+                    line = itemRec.LineNo.PadRight(fieldLens(0), " "c) & separator
+                    line &= itemRec.SkNo.PadLeft(fieldLens(1), " "c) & separator
 
-                    Dim wHLocator As String = Space(fieldLens(2)) & firstPart
+                    Dim wHLocator As String = Space(fieldLens(2)) & separator
                     Dim formattedNumber As String
 
                     Try
                         If Not String.IsNullOrEmpty(itemRec.StockPrimaryWHLocator) Then
-                            wHLocator = itemRec.StockPrimaryWHLocator.PadRight(fieldLens(2), " "c) & firstPart
+                            wHLocator = itemRec.StockPrimaryWHLocator.PadRight(fieldLens(2), " "c) & separator
                         Else
-                            wHLocator = Space(fieldLens(2)) & firstPart
+                            wHLocator = Space(fieldLens(2)) & separator
                         End If
                         ' detailLines is reused across items. Slots 3 and 5 are rewritten for
                         ' every item, and slot 1 only when this Try completes.
@@ -465,21 +465,21 @@ Public Class ucIssuesSearch
 
                     'set unit of issue
                     If Not String.IsNullOrEmpty(itemRec.UnitOfIssue) Then
-                        line &= itemRec.UnitOfIssue.PadRight(fieldLens(3), " "c) & firstPart
+                        line &= itemRec.UnitOfIssue.PadRight(fieldLens(3), " "c) & separator
                     Else
-                        line &= Space(fieldLens(3)) & firstPart
+                        line &= Space(fieldLens(3)) & separator
                     End If
 
                     'Set qty, price, and cost
                     formattedNumber = GetFormattedNumericValue(itemRec.OrderAmt, __DecPrec, 9, True)
-                    line &= formattedNumber.PadLeft(fieldLens(4), " "c) & firstPart
+                    line &= formattedNumber.PadLeft(fieldLens(4), " "c) & separator
                     ' Quantities here use __DecPrec, while the grid uses issuePrec. Prices use 4
                     ' decimals and costs 2, as in the grid.
                     formattedNumber = FormatNumericString(itemRec.UnitPrice, "#0.0000")
-                    line &= formattedNumber.PadLeft(fieldLens(5), " "c) & firstPart
+                    line &= formattedNumber.PadLeft(fieldLens(5), " "c) & separator
                     issueTotal += itemRec.TotalCost
                     formattedNumber = FormatNumericString(itemRec.TotalCost, "#,##0.00")
-                    line &= formattedNumber.PadLeft(fieldLens(6), " "c) & firstPart
+                    line &= formattedNumber.PadLeft(fieldLens(6), " "c) & separator
 
                     'Find account index associated with acctclass
                     Dim acctIdx As Integer = 0
@@ -497,7 +497,7 @@ Public Class ucIssuesSearch
                     Else
                         acctPos = Array.IndexOf(acct, acctClass) + 1
                     End If
-                    line &= CStr(acctPos).PadLeft(fieldLens(7), " "c) & firstPart
+                    line &= CStr(acctPos).PadLeft(fieldLens(7), " "c) & separator
                     ' Each array entry for an item holds two text lines. The second is the detail
                     ' line built below: blank 7, short description 34, "Surchg:" 7, surcharge 13,
                     ' "BI:" 4, back-issued qty 9 (74 characters).

@@ -267,19 +267,19 @@ Public Class ucWarehouseSearch
                         _ImageToBeLoaded(row) = CType(IIf(hasAccess, _ImageAccess, _ImageNoAccess), Image)
                         res.Access = New MasterfileRecordBase.MasterfileRecordAccess(hasAccess)
                         res.CellImage = _ImageToBeLoaded(row)
-                        Dim organization As WAREHOUSE = _
+                        Dim wh As WAREHOUSE = _
                             CType(res.Value, WAREHOUSE)
                         .AddRow()
                         ' Column 0 gets a yes/no value here, but CellFormatting replaces what is
                         ' shown with the access icon.
                         .SetCellValue(0, row, BooleanToHPYesNo(hasAccess, False))
-                        .SetCellValue(1, row, organization.No)
-                        .SetCellValue(2, row, organization.Name)
-                        .SetCellValue(3, row, organization.OprIdAdd)
-                        .SetCellValue(4, row, GetDateInStandardTELTANORFomat(organization.DateAdded))
-                        .SetCellValue(5, row, organization.OprIdChg)
-                        .SetCellValue(6, row, GetDateInStandardTELTANORFomat(organization.DateChged))
-                        .SetCellValue(7, row, MakeTime(organization.TimeStamp))
+                        .SetCellValue(1, row, wh.No)
+                        .SetCellValue(2, row, wh.Name)
+                        .SetCellValue(3, row, wh.OprIdAdd)
+                        .SetCellValue(4, row, GetDateInStandardTELTANORFomat(wh.DateAdded))
+                        .SetCellValue(5, row, wh.OprIdChg)
+                        .SetCellValue(6, row, GetDateInStandardTELTANORFomat(wh.DateChged))
+                        .SetCellValue(7, row, MakeTime(wh.TimeStamp))
                         ' The record stored in Tag is what ShowSelectedRecord, UpdateRecordOnGrid,
                         ' RemoveRecordFromGrid and CellFormatting read back.
                         .Rows(row).Tag = res
@@ -307,17 +307,17 @@ Public Class ucWarehouseSearch
                             _ImageToBeLoaded(i) = CType(IIf(hasAccess, _ImageAccess, _ImageNoAccess), Image)
                             res.Access = New MasterfileRecordBase.MasterfileRecordAccess(hasAccess)
                             res.CellImage = _ImageToBeLoaded(i)
-                            Dim organization As WAREHOUSE = _
+                            Dim wh As WAREHOUSE = _
                                 CType(res.Value, WAREHOUSE)
                             With grdSearchResults
                                 .SetCellValue(0, i, BooleanToHPYesNo(hasAccess, False))
-                                .SetCellValue(1, i, organization.No)
-                                .SetCellValue(2, i, organization.Name)
-                                .SetCellValue(3, i, organization.OprIdAdd)
-                                .SetCellValue(4, i, GetDateInStandardTELTANORFomat(organization.DateAdded))
-                                .SetCellValue(5, i, organization.OprIdChg)
-                                .SetCellValue(6, i, GetDateInStandardTELTANORFomat(organization.DateChged))
-                                .SetCellValue(7, i, MakeTime(organization.TimeStamp))
+                                .SetCellValue(1, i, wh.No)
+                                .SetCellValue(2, i, wh.Name)
+                                .SetCellValue(3, i, wh.OprIdAdd)
+                                .SetCellValue(4, i, GetDateInStandardTELTANORFomat(wh.DateAdded))
+                                .SetCellValue(5, i, wh.OprIdChg)
+                                .SetCellValue(6, i, GetDateInStandardTELTANORFomat(wh.DateChged))
+                                .SetCellValue(7, i, MakeTime(wh.TimeStamp))
                                 .Rows(i).Tag = res
                                 .InvalidateRow(i)
                             End With
