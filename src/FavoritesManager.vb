@@ -11,7 +11,22 @@ Public Class FavoritesManager
     Private _favoritesLinkList As New LinkedList(Of LinkNode)
     <NonSerialized()> Dim _mySLO As SerializedObjectSaver
 
-    Shared _BFormatter As New BinaryFormatter
+    Shared _BFormatter As New BinaryFormatter With {.Binder = New FavoritesBinder}
+
+    ''' <summary>
+    ''' The favorites file comes back from the server: it may name only the types that a favorites
+    ''' list is made of (the list, its nodes, a disabled node's grey text colour), so no other
+    ''' object can be built from it.
+    ''' </summary>
+    Private Class FavoritesBinder
+        Inherits System.Runtime.Serialization.SerializationBinder
+        Private Shared ReadOnly _allowedTypes() As Type = {GetType(FavoritesManager), GetType(LinkedList(Of LinkNode)), GetType(LinkNode), GetType(OwnerDrawPropertyBag), GetType(Color)}
+        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+            Dim t As Type = Type.GetType(typeName & ", " & assemblyName)
+            If Array.IndexOf(_allowedTypes, t) < 0 Then Throw New System.Runtime.Serialization.SerializationException("Type not allowed in a favorites file: " & typeName)
+            Return t
+        End Function
+    End Class
 
     Shared ReadOnly _SaveName As String = "FavoritesManager"
 
