@@ -28,14 +28,21 @@ Partial Public Class ucStockItemSearch
     ''' </summary>
     Public Shared Function CreateCursor(ByVal bmp As Bitmap, ByVal xHotSpot As Integer, ByVal yHotSpot As Integer) As Cursor
         Dim tmp = New IconInfo
-        GetIconInfo(bmp.GetHicon(), tmp)
+        Dim hIcon As IntPtr = bmp.GetHicon()
+        GetIconInfo(hIcon, tmp)
         tmp.xHotspot = xHotSpot
         tmp.yHotspot = yHotSpot
         ' With fIcon set to False, Windows treats the handle as a cursor, so the hot spot set
         ' above is used. An icon would ignore it.
         tmp.fIcon = False
-        Return New Cursor(CreateIconIndirect(tmp))
+        Dim hCursor As IntPtr = CreateIconIndirect(tmp)
+        DestroyIconHandle(hIcon)
+        DeleteGdiObject(tmp.hbmMask)
+        DeleteGdiObject(tmp.hbmColor)
+        Return New Cursor(hCursor)
     End Function
+    Private Declare Function DestroyIconHandle Lib "user32.dll" Alias "DestroyIcon" (ByVal hIcon As IntPtr) As Boolean
+    Private Declare Function DeleteGdiObject Lib "gdi32.dll" Alias "DeleteObject" (ByVal hObject As IntPtr) As Boolean
 
     Public Sub New()
         'This call is required by the Windows Form Designer.
@@ -234,6 +241,7 @@ Partial Public Class ucStockItemSearch
         End Try
         Return b
     End Function
+    Private _dragCursorHandle As IntPtr = IntPtr.Zero
     ''' <summary>
     ''' The drag cursor shows the short description as text. "Stock item" is used when there is no
     ''' current row or the row's Tag is not a STOCKRecord.
@@ -256,7 +264,11 @@ Partial Public Class ucStockItemSearch
         ' gives an 84-pixel bitmap.
         Dim a As New Bitmap(CInt(Math.Ceiling(sz.Width)), CInt(Math.Ceiling(sz.Height)))
         Drawing.Graphics.FromImage(a).DrawString(s, f, Drawing.Brushes.Black, 0, 0)
-        Cursor.Current = CreateCursor(a, 0, 0)
+        Dim newCursor As Cursor = CreateCursor(a, 0, 0)
+        Cursor.Current = newCursor
+        ' The cursor made on the previous call is no longer current, so its handle is destroyed.
+        If _dragCursorHandle <> IntPtr.Zero Then DestroyIconHandle(_dragCursorHandle)
+        _dragCursorHandle = newCursor.Handle
         ' The cursor holds an icon handle made from the bitmap, so the bitmap itself can be
         ' disposed here.
         a.Dispose()
