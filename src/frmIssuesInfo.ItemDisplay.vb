@@ -191,6 +191,8 @@ Partial Public Class frmIssuesInfo
         Catch ex As Exception
             copyInProgress = False
             GroupBox2.Enabled = True
+            _issueItemValidating = False
+            validatingInput = False
         End Try
     End Sub
 
