@@ -41,6 +41,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        ' A request started by a UI event while another waited puts that one's result back
+        ' before it returns.
+        Dim waitingResult As CREDITRecord() = _GetCreditRecords
 
         Dim Parms As String = searchParms.ToString
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -65,7 +68,9 @@ Partial Public Class MasterfileBroker
         While _IsProcessing
             Application.DoEvents()
         End While
-        Return _GetCreditRecords
+        Dim result As CREDITRecord() = _GetCreditRecords
+        _GetCreditRecords = waitingResult
+        Return result
     End Function
 
     Public Shared Function GetCreditRecordsForIssueItem(ByRef SearchSocket As TELTANORSocketProxy, ByVal searchParms As MasterfileGetParms.CreditsGetParms) As CREDITRecord()
@@ -73,6 +78,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As CREDITRecord() = _GetCreditRecords
 
         Dim Parms As String = searchParms.ToString
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -94,7 +100,9 @@ Partial Public Class MasterfileBroker
         While _IsProcessing
             Application.DoEvents()
         End While
-        Return _GetCreditRecords
+        Dim result As CREDITRecord() = _GetCreditRecords
+        _GetCreditRecords = waitingResult
+        Return result
     End Function
     Private Shared _GetCreditRecords() As CREDITRecord
     Private Shared _GetCreditRestockingFeeInfo As CreditRestockingFeeInfo
@@ -159,6 +167,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As AddCreditResult = _addCreditRecordResult
 
         Dim Message As String = Parms.ToAddRequestString
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -198,7 +207,9 @@ Partial Public Class MasterfileBroker
         While _IsProcessing
             Application.DoEvents()
         End While
-        Return _addCreditRecordResult
+        Dim result As AddCreditResult = _addCreditRecordResult
+        _addCreditRecordResult = waitingResult
+        Return result
     End Function
 
     Public Shared Function AddChangeCreditBatchRecord(ByRef SearchSocket As TELTANORSocketProxy, ByVal Parms() As CREDITRecord, ByVal sampleObjectInstance As MasterfileRecordBase,
@@ -207,6 +218,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As AddCreditResult = _addCreditRecordResult
         Dim Message As String = ""
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
         _SCB.ResetRecords()
@@ -270,7 +282,9 @@ Partial Public Class MasterfileBroker
         End While
         ' Returns only the inner save result. The back-issue counts in the wrapper are not passed
         ' back to the caller.
-        Return _addCreditRecordResult.SaveResult
+        Dim result As MasterfileAddChangeDeleteResult = _addCreditRecordResult.SaveResult
+        _addCreditRecordResult = waitingResult
+        Return result
     End Function
 
     Private Shared _addCreditRecordResult As AddCreditResult
@@ -334,6 +348,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
         Dim Message As String = Parms.ToChangeDescriptionRequestString
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
         _SCB.ResetRecords()
@@ -356,7 +371,9 @@ Partial Public Class MasterfileBroker
         While _IsProcessing
             Application.DoEvents()
         End While
-        Return _addChangeDeleteMasterfileRecord
+        Dim result As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+        _addChangeDeleteMasterfileRecord = waitingResult
+        Return result
     End Function
 
     Public Shared Function GetCreditRestockingFeeInfo(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As CreditRestockingFeeGetParms) As CreditRestockingFeeInfo
@@ -364,6 +381,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As CreditRestockingFeeInfo = _GetCreditRestockingFeeInfo
 
         Dim ParmString As String = parms.ToString
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -385,7 +403,9 @@ Partial Public Class MasterfileBroker
         While _IsProcessing
             Application.DoEvents()
         End While
-        Return _GetCreditRestockingFeeInfo
+        Dim result As CreditRestockingFeeInfo = _GetCreditRestockingFeeInfo
+        _GetCreditRestockingFeeInfo = waitingResult
+        Return result
     End Function
     Private Shared Sub ProcessGetCreditRestockingFeeInfo(ByVal sender As Object, ByRef MH As MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As Global.TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
         Try
@@ -414,6 +434,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As PL_ITEMRecord() = _GetPLItemRecords
 
         Dim Parms As String = searchParms.ToString
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -437,7 +458,9 @@ Partial Public Class MasterfileBroker
         While _IsProcessing
             Application.DoEvents()
         End While
-        Return _GetPLItemRecords
+        Dim result As PL_ITEMRecord() = _GetPLItemRecords
+        _GetPLItemRecords = waitingResult
+        Return result
     End Function
 
     Private Shared _GetPLItemRecords() As PL_ITEMRecord
@@ -497,6 +520,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
         Dim Message As String = Parms.ToString
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -518,7 +542,9 @@ Partial Public Class MasterfileBroker
         While _IsProcessing
             Application.DoEvents()
         End While
-        Return _addChangeDeleteMasterfileRecord
+        Dim result As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+        _addChangeDeleteMasterfileRecord = waitingResult
+        Return result
     End Function
     Private Shared Sub ProcessDeletePicklistItem(ByVal sender As Object, ByRef MH As MessageHeaderNET, ByVal strInfo As String,
                                                  ByVal ServerReqStatus As Global.TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)

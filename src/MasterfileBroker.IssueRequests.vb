@@ -28,6 +28,9 @@ Partial Public Class MasterfileBroker
         Loop
 
         _IsProcessing = True
+        ' A request started by a UI event while another waited puts that one's result back
+        ' before it returns.
+        Dim waitingResult As MasterfileBroker.BACK_ISSUERecord() = _GetBackIssueItemRecords
 
         Dim SearchOptsStr As String = searchParms.ToString()
 
@@ -79,7 +82,9 @@ Partial Public Class MasterfileBroker
 
         End Try
 
-        Return _GetBackIssueItemRecords
+        Dim result As MasterfileBroker.BACK_ISSUERecord() = _GetBackIssueItemRecords
+        _GetBackIssueItemRecords = waitingResult
+        Return result
 
     End Function
 
@@ -165,6 +170,7 @@ Partial Public Class MasterfileBroker
         Loop
 
         _IsProcessing = True
+        Dim waitingResult As MasterfileBroker.MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
         Dim RequestBuffer As String = Parms.ToString()
 
@@ -199,7 +205,9 @@ Partial Public Class MasterfileBroker
             System.Windows.Forms.Application.DoEvents()
         Loop
 
-        Return _addChangeDeleteMasterfileRecord
+        Dim result As MasterfileBroker.MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+        _addChangeDeleteMasterfileRecord = waitingResult
+        Return result
 
     End Function
 
@@ -243,6 +251,7 @@ Partial Public Class MasterfileBroker
         Loop
 
         _IsProcessing = True
+        Dim waitingResult As MasterfileBroker.MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
         Dim RequestBuffer As String = Parms.ToString()
 
@@ -273,7 +282,9 @@ Partial Public Class MasterfileBroker
             System.Windows.Forms.Application.DoEvents()
         Loop
 
-        Return _addChangeDeleteMasterfileRecord
+        Dim result As MasterfileBroker.MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+        _addChangeDeleteMasterfileRecord = waitingResult
+        Return result
 
     End Function
 
@@ -318,6 +329,7 @@ Partial Public Class MasterfileBroker
         Loop
 
         _IsProcessing = True
+        Dim waitingResult As MasterfileBroker.ISSUE_ITEMRecord = _GetIssueItemLine
 
         Dim SearchOptsStr As String = parms.ToString()
 
@@ -346,7 +358,9 @@ Partial Public Class MasterfileBroker
         Do While _IsProcessing
             System.Windows.Forms.Application.DoEvents()
         Loop
-        Return _GetIssueItemLine
+        Dim result As MasterfileBroker.ISSUE_ITEMRecord = _GetIssueItemLine
+        _GetIssueItemLine = waitingResult
+        Return result
     End Function
 
     ''' <summary>
@@ -408,6 +422,7 @@ Partial Public Class MasterfileBroker
         Loop
 
         _IsProcessing = True
+        Dim waitingResult As MasterfileBroker.MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
         Dim RequestBuffer As String = Parms.ToString()
 
@@ -499,7 +514,9 @@ Partial Public Class MasterfileBroker
             End If
         End If
 
-        Return _addChangeDeleteMasterfileRecord
+        Dim result As MasterfileBroker.MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+        _addChangeDeleteMasterfileRecord = waitingResult
+        Return result
 
     End Function
 
@@ -544,6 +561,7 @@ Partial Public Class MasterfileBroker
         Loop
 
         _IsProcessing = True
+        Dim waitingResult As MasterfileBroker.MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
         Dim RequestBuffer As String = Parms.ToString()
 
@@ -573,7 +591,9 @@ Partial Public Class MasterfileBroker
             System.Windows.Forms.Application.DoEvents()
         Loop
 
-        Return _addChangeDeleteMasterfileRecord
+        Dim result As MasterfileBroker.MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+        _addChangeDeleteMasterfileRecord = waitingResult
+        Return result
 
     End Function
 
@@ -615,6 +635,7 @@ Partial Public Class MasterfileBroker
         Loop
 
         _IsProcessing = True
+        Dim waitingResult As MasterfileBroker.IssueBackIssueCountsInfo = _GetIssueBackIssueCountsInfo
 
         Dim RequestBuffer As String = Parms.ToString()
 
@@ -644,7 +665,9 @@ Partial Public Class MasterfileBroker
             System.Windows.Forms.Application.DoEvents()
         Loop
 
-        Return _GetIssueBackIssueCountsInfo
+        Dim result As MasterfileBroker.IssueBackIssueCountsInfo = _GetIssueBackIssueCountsInfo
+        _GetIssueBackIssueCountsInfo = waitingResult
+        Return result
 
     End Function
 
@@ -697,6 +720,7 @@ Partial Public Class MasterfileBroker
         Loop
 
         _IsProcessing = True
+        Dim waitingResult As MasterfileBroker.MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
         Dim RequestBuffer As String = Parms.ToString()
 
@@ -730,7 +754,9 @@ Partial Public Class MasterfileBroker
             System.Windows.Forms.Application.DoEvents()
         Loop
 
-        Return _addChangeDeleteMasterfileRecord
+        Dim result As MasterfileBroker.MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+        _addChangeDeleteMasterfileRecord = waitingResult
+        Return result
 
     End Function
 

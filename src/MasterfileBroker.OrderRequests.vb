@@ -20,6 +20,9 @@ Partial Public Class MasterfileBroker
         ' This is set before any shared callback state is touched, so a second caller stays in its
         ' wait loop until this request is done.
         _IsProcessing = True
+        ' A request started by a UI event while another waited puts that one's result back
+        ' before it returns.
+        Dim waitingResult As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
         Dim AddOrderRequest As String = Parms.ToString
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -89,7 +92,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         Loop
 
-        Return _addChangeDeleteMasterfileRecord
+        Dim result As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+        _addChangeDeleteMasterfileRecord = waitingResult
+        Return result
     End Function
 
     Private Shared Sub ProcessAddOrderHeaderRecord(ByVal sender As Object,
@@ -133,6 +138,7 @@ Partial Public Class MasterfileBroker
         Loop
 
         _IsProcessing = True
+        Dim waitingResult As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
         ' IIf evaluates both arguments, so both ToAddRequestString and ToString run whatever
         ' commitOp is. Only the add path uses the add-specific request text.
@@ -195,7 +201,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         Loop
 
-        Return _addChangeDeleteMasterfileRecord
+        Dim result As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+        _addChangeDeleteMasterfileRecord = waitingResult
+        Return result
     End Function
 
     Private Shared Sub ProcessAddChangeOrderItemRecord(ByVal sender As Object,
@@ -231,6 +239,7 @@ Partial Public Class MasterfileBroker
         Loop
 
         _IsProcessing = True
+        Dim waitingResult As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
         Dim CancelOrderItemRequest As String = Parms.ToString
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -281,7 +290,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         Loop
 
-        Return _addChangeDeleteMasterfileRecord
+        Dim result As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+        _addChangeDeleteMasterfileRecord = waitingResult
+        Return result
     End Function
 
     Private Shared Sub ProcessCancelOrderItemRecord(ByVal sender As Object,
@@ -320,6 +331,7 @@ Partial Public Class MasterfileBroker
         Loop
 
         _IsProcessing = True
+        Dim waitingResult As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
         Dim AdjustOrderItemBackOrderRequest As String = Parms.ToString
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -354,7 +366,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         Loop
 
-        Return _addChangeDeleteMasterfileRecord
+        Dim result As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+        _addChangeDeleteMasterfileRecord = waitingResult
+        Return result
     End Function
 
     Private Shared Sub ProcessAdjustOrderItemBackOrderRecord(ByVal sender As Object,
@@ -390,6 +404,7 @@ Partial Public Class MasterfileBroker
         Loop
 
         _IsProcessing = True
+        Dim waitingResult As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
         Dim DeleteOrderRequest As String = Parms.ToString
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -420,7 +435,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         Loop
 
-        Return _addChangeDeleteMasterfileRecord
+        Dim result As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+        _addChangeDeleteMasterfileRecord = waitingResult
+        Return result
     End Function
 
     Private Shared Sub ProcessDeleteOrderRecord(ByVal sender As Object,
@@ -465,6 +482,7 @@ Partial Public Class MasterfileBroker
         Loop
 
         _IsProcessing = True
+        Dim waitingResult As ISSUERecord() = _GetIssueHeaderRecords
 
         Dim s As String = searchParms.ToString
         ' The handler reads the records from the callback cache, not from the reply text.
@@ -507,7 +525,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         Loop
 
-        Return _GetIssueHeaderRecords
+        Dim result As ISSUERecord() = _GetIssueHeaderRecords
+        _GetIssueHeaderRecords = waitingResult
+        Return result
 
     End Function
 
@@ -576,6 +596,7 @@ Partial Public Class MasterfileBroker
         Loop
 
         _IsProcessing = True
+        Dim waitingResult As ISSUE_ITEMRecord() = _GetIssueItemRecords
 
         Dim s As String = searchParms.ToString
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -616,7 +637,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         Loop
 
-        Return _GetIssueItemRecords
+        Dim result As ISSUE_ITEMRecord() = _GetIssueItemRecords
+        _GetIssueItemRecords = waitingResult
+        Return result
 
     End Function
 

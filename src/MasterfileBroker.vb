@@ -52,6 +52,9 @@ Partial Public Class MasterfileBroker
 		' Set right after the wait loop, so a caller arriving during this request waits in its own
 		' loop.
 		MasterfileBroker._IsProcessing = True
+		' A request started by a UI event while another waited puts that one's result back
+		' before it returns.
+		Dim waitingResult As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
 		'--- set searchKey
 		Dim searchKey As String = Parms.ToString()
@@ -113,7 +116,9 @@ Partial Public Class MasterfileBroker
 		End While
 
 		'--- return result
-		Return _addChangeDeleteMasterfileRecord
+		Dim result As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+		_addChangeDeleteMasterfileRecord = waitingResult
+		Return result
 
 	End Function
 
@@ -169,6 +174,7 @@ Partial Public Class MasterfileBroker
 			Application.DoEvents()
 		End While
 		MasterfileBroker._IsProcessing = True
+		Dim waitingResult As MasterfileRecordBase = _GetMasterfileRecordResult
 
 		'--- set searchKey
 		Dim searchKey As String = searchParms.ToString()
@@ -200,7 +206,9 @@ Partial Public Class MasterfileBroker
 		End While
 
 		'--- return result
-		Return _GetMasterfileRecordResult
+		Dim result As MasterfileRecordBase = _GetMasterfileRecordResult
+		_GetMasterfileRecordResult = waitingResult
+		Return result
 
 	End Function
 
@@ -270,6 +278,7 @@ Partial Public Class MasterfileBroker
 			Application.DoEvents()
 		End While
 		MasterfileBroker._IsProcessing = True
+		Dim waitingResult As STOCK_DESCRecords = _GetStockDescRecords
 
 		'--- set searchKey
 		Dim searchKey As String = searchParms.ToString()
@@ -304,7 +313,9 @@ Partial Public Class MasterfileBroker
 		End While
 
 		'--- return result
-		Return _GetStockDescRecords
+		Dim result As STOCK_DESCRecords = _GetStockDescRecords
+		_GetStockDescRecords = waitingResult
+		Return result
 
 	End Function
 
@@ -389,6 +400,7 @@ Partial Public Class MasterfileBroker
 			Application.DoEvents()
 		End While
 		MasterfileBroker._IsProcessing = True
+		Dim waitingResult As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
 		'--- set searchKey
 		Dim searchKey As String = Parms.ToString()
@@ -455,7 +467,9 @@ Partial Public Class MasterfileBroker
 		End While
 
 		'--- return result
-		Return _addChangeDeleteMasterfileRecord
+		Dim result As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+		_addChangeDeleteMasterfileRecord = waitingResult
+		Return result
 
 	End Function
 
@@ -509,6 +523,7 @@ Partial Public Class MasterfileBroker
 			Application.DoEvents()
 		End While
 		MasterfileBroker._IsProcessing = True
+		Dim waitingResult As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
 		'--- set searchKey
 		Dim searchKey As String = Parms.ToString
@@ -560,7 +575,9 @@ Partial Public Class MasterfileBroker
 		End While
 
 		'--- return result
-		Return _addChangeDeleteMasterfileRecord
+		Dim result As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+		_addChangeDeleteMasterfileRecord = waitingResult
+		Return result
 
 	End Function
 
@@ -617,6 +634,7 @@ Partial Public Class MasterfileBroker
 			Application.DoEvents()
 		End While
 		MasterfileBroker._IsProcessing = True
+		Dim waitingResult As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
 		'--- set searchKey
 		Dim searchKey As String = Parms.ToDeleteRequestString
@@ -652,7 +670,9 @@ Partial Public Class MasterfileBroker
 		End While
 
 		'--- return result
-		Return _addChangeDeleteMasterfileRecord
+		Dim result As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+		_addChangeDeleteMasterfileRecord = waitingResult
+		Return result
 
 	End Function
 
@@ -706,6 +726,7 @@ Partial Public Class MasterfileBroker
 			Application.DoEvents()
 		End While
 		MasterfileBroker._IsProcessing = True
+		Dim waitingResult As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
 		'--- set searchKey
 		Dim searchKey As String = Parms.ToString()
@@ -737,7 +758,9 @@ Partial Public Class MasterfileBroker
 			Application.DoEvents()
 		End While
 
-		Return _addChangeDeleteMasterfileRecord
+		Dim result As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+		_addChangeDeleteMasterfileRecord = waitingResult
+		Return result
 
 	End Function
 

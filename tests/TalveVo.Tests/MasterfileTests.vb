@@ -385,4 +385,43 @@ Public Class MasterfileTests
         Assert.Equal("Percent value can't be greater than 100 [] open: Please specify the surcharge percentage | open: Failed to add WAREHOUSE record. Record already on file | open: The status change was cancelled C", s)
     End Sub
 
+    ''' <summary>
+    ''' A second request started by a UI event while a request waits for its answer: the waiting request
+    ''' still returns its own answer (a credit search, an order change, a stock change).
+    ''' </summary>
+    <Fact>
+    Public Sub ARequestStartedWhileAnotherWaitsKeepsTheAnswersApart()
+        Dim s As String = App.Run(Function()
+                                      Dim nested As String = Nothing
+                                      Dim whileWaiting As Func(Of Func(Of String), Func(Of String), String) =
+                                          Function(first, second)
+                                              App.Main.BeginInvoke(New MethodInvoker(Sub() nested = second()))
+                                              Return first() & " (" & nested & ")"
+                                          End Function
+                                      Dim credits As Func(Of String, String) =
+                                          Function(issueNo)
+                                              Dim r() As TalveVo.MasterfileBroker.CREDITRecord = TalveVo.MasterfileBroker.GetCreditRecordsForIssue(App.SocketProxy, New TalveVo.MasterfileBroker.MasterfileGetParms.CreditsGetParms("001", "01", "27", issueNo, Nothing, Nothing, Nothing))
+                                              Return If(r Is Nothing, "none", r.Length & " credit")
+                                          End Function
+                                      Dim deleteOrder As Func(Of String) = Function() TalveVo.MasterfileBroker.DeleteOrderRecord(App.SocketProxy, New TalveVo.MasterfileBroker.DeleteOrderRequestParms("001", "01", "27", "999997")).ServerMessage
+                                      ' An issue of its own with a credit on its line.
+                                      Dim iss As New TELTANORSystem.Databases.STRSYS.ISSUE(App.SocketProxy.ServerDataType)
+                                      iss.DiNo = "001" : iss.WhNo = "01" : iss.YrNo = "27" : iss.No = "" : iss.SiteNo = "0201" : iss.SiDist = "001"
+                                      iss.Desc = "NESTED REQUESTS" : iss.DateStamp = Date.Today : iss.GlMode = "X" : iss.AcctControl = "3"
+                                      Dim it As New TELTANORSystem.Databases.STRSYS.ISSUE_ITEM(App.SocketProxy.ServerDataType)
+                                      it.DiNo = "001" : it.WhNo = "01" : it.YrNo = "27" : it.LineNo = "0001" : it.SkNo = "000101" : it.SiteNo = "0201"
+                                      it.OrderAmt = 2 : it.UnitPrice = 1.25 : it.Status = "X" : it.Acctclass = "100120410000"
+                                      Dim rec As New TalveVo.MasterfileBroker.ISSUERecord(iss)
+                                      rec.ItemRecords = {New TalveVo.MasterfileBroker.ISSUE_ITEMRecord(it)}
+                                      Dim no As String = CType(TalveVo.MasterfileBroker.AddChangeIssueRecord(App.SocketProxy, rec, New TalveVo.MasterfileBroker.ISSUERecord(), TalveVo.MasterfileBroker.MasterfileCommitOperation.Add).UpdatedOrAddedOrDeletedRecord, TalveVo.MasterfileBroker.ISSUERecord).IssueNo
+                                      Dim cr As New TalveVo.MasterfileBroker.CREDITRecord() With {.Dist = "001", .WH = "01", .FY = "27", .IssueNo = no, .LineNo = "0001", .SkNo = "000101", .SiteNo = "0201", .QtyOrdered = 1, .CreditDate = Date.Today}
+                                      Dim added As String = TalveVo.MasterfileBroker.AddChangeCreditRecord(App.SocketProxy, cr, New TalveVo.MasterfileBroker.CREDITRecord(), TalveVo.MasterfileBroker.MasterfileCommitOperation.Add).SaveResult.IsSuccessful & " | "
+                                      Dim order As New TalveVo.MasterfileBroker.STORES_ORDERRecord() With {.OrderNo = "999998"}
+                                      Return added & whileWaiting(Function() credits(no), Function() credits("999999")) & " | " &
+                                             whileWaiting(Function() TalveVo.MasterfileBroker.AddChangeOrderHeaderRecord(App.SocketProxy, New TalveVo.MasterfileBroker.MasterfileAddChangeDeleteRequestParms(order), New TalveVo.MasterfileBroker.STORES_ORDERRecord(), TalveVo.MasterfileBroker.MasterfileCommitOperation.Change).ServerMessage, deleteOrder) & " | " &
+                                             whileWaiting(Function() TalveVo.MasterfileBroker.AddChangeStockRecord(App.SocketProxy, New TalveVo.MasterfileBroker.MasterfileAddChangeDeleteRequestParms(New TalveVo.MasterfileBroker.STOCKRecord()), False, New TalveVo.MasterfileBroker.STOCKRecord(), TalveVo.MasterfileBroker.MasterfileCommitOperation.Change).ServerMessage, deleteOrder)
+                                  End Function)
+        Assert.Equal("True | 1 credit (none) | Order 999998 not on file (Order 999997 not on file) | Stock number missing (Order 999997 not on file)", s)
+    End Sub
+
 End Class
