@@ -40,6 +40,8 @@ Partial Public Class MasterfileBroker
             System.Windows.Forms.Application.DoEvents()
         Loop
         _IsProcessing = True
+        ' A request started by a UI event while another waited puts that one's result back before it returns.
+        Dim waitingResult As Boolean = _addGLReceiptRecordResult
 
         Dim strParms As String = Parms.ToString
 
@@ -72,7 +74,9 @@ Leave:
         Do While _IsProcessing
             System.Windows.Forms.Application.DoEvents()
         Loop
-        Return _addGLReceiptRecordResult
+        Dim result As Boolean = _addGLReceiptRecordResult
+        _addGLReceiptRecordResult = waitingResult
+        Return result
     End Function
 
     Private Shared Sub ProcessAddGLReceiptRecord(ByVal sender As Object, ByRef MH As MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As ServerRequestStatus)
@@ -119,6 +123,7 @@ Leave:
             System.Windows.Forms.Application.DoEvents()
         Loop
         _IsProcessing = True
+        Dim waitingResult As AddReceiptToPurchasingResult = _addReceiptRecordForPurchasingResult
         _IsValidating = True
         _addReceiptRecordForPurchasingResult = New AddReceiptToPurchasingResult
 
@@ -160,7 +165,9 @@ Leave:
         ' On a failed validation the commit is never sent, and the caller gets the trimmed server
         ' text in ErrorMsg.
         If (_addReceiptRecordForPurchasingResult.Succeeded = False) Then
-            Return _addReceiptRecordForPurchasingResult
+            Dim result As AddReceiptToPurchasingResult = _addReceiptRecordForPurchasingResult
+            _addReceiptRecordForPurchasingResult = waitingResult
+            Return result
         Else
             ' Second pass: the same parameters are sent with ValidateOnly False to commit. This
             ' pass runs only after validation has succeeded.
@@ -185,7 +192,9 @@ Leave:
             Do While _IsProcessing
                 System.Windows.Forms.Application.DoEvents()
             Loop
-            Return _addReceiptRecordForPurchasingResult
+            Dim result As AddReceiptToPurchasingResult = _addReceiptRecordForPurchasingResult
+            _addReceiptRecordForPurchasingResult = waitingResult
+            Return result
         End If
     End Function
 
@@ -246,6 +255,7 @@ Leave:
             System.Windows.Forms.Application.DoEvents()
         Loop
         _IsProcessing = True
+        Dim waitingResult As ReceiptDetailsInfo() = _GetReceiptDetailsInfo
 
         Dim strSearchInfo As String = searchParms.ToString
 
@@ -271,7 +281,9 @@ Leave:
         Do While _IsProcessing
             System.Windows.Forms.Application.DoEvents()
         Loop
-        Return _GetReceiptDetailsInfo
+        Dim result As ReceiptDetailsInfo() = _GetReceiptDetailsInfo
+        _GetReceiptDetailsInfo = waitingResult
+        Return result
     End Function
 
     Private Shared Sub ProcessGetReceiptDetails(ByVal sender As Object, ByRef MH As MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As ServerRequestStatus)
@@ -309,9 +321,11 @@ Leave:
                     '''SEND NO RECORDS FOUND
                     _GetReceiptRecords = Nothing
                     _IsProcessing = False
+                Case Else
+                    _IsProcessing = False
             End Select
         Catch eX As Exception
-
+            _IsProcessing = False
         End Try
     End Sub
 
@@ -328,6 +342,7 @@ Leave:
             System.Windows.Forms.Application.DoEvents()
         Loop
         _IsProcessing = True
+        Dim waitingResult As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
         Dim strParms As String = Parms.ToString
 
@@ -373,7 +388,9 @@ Leave:
         Do While _IsProcessing
             System.Windows.Forms.Application.DoEvents()
         Loop
-        Return _addChangeDeleteMasterfileRecord
+        Dim result As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+        _addChangeDeleteMasterfileRecord = waitingResult
+        Return result
 
     End Function
 
@@ -421,7 +438,7 @@ Leave:
             End Select
 
         Catch eX As Exception
-
+            _IsProcessing = False
         End Try
     End Sub
 
@@ -431,6 +448,7 @@ Leave:
             System.Windows.Forms.Application.DoEvents()
         Loop
         _IsProcessing = True
+        Dim waitingResult As DeleteReceiptsComputeAUPCUPInfo = _GetDeleteReceiptsAUPCUPInfo
 
         Dim strParms As String = Parms.ToString
 
@@ -470,7 +488,9 @@ Leave:
         Do While _IsProcessing
             System.Windows.Forms.Application.DoEvents()
         Loop
-        Return _GetDeleteReceiptsAUPCUPInfo
+        Dim result As DeleteReceiptsComputeAUPCUPInfo = _GetDeleteReceiptsAUPCUPInfo
+        _GetDeleteReceiptsAUPCUPInfo = waitingResult
+        Return result
     End Function
 
     Private Shared Sub ProcessGetDeleteReceiptsAUPCUPInfo(ByVal sender As Object, ByRef MH As MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As ServerRequestStatus)
@@ -495,7 +515,7 @@ Leave:
                     _IsProcessing = False
             End Select
         Catch eX As Exception
-
+            _IsProcessing = False
         End Try
     End Sub
 
@@ -512,6 +532,7 @@ Leave:
             System.Windows.Forms.Application.DoEvents()
         Loop
         _IsProcessing = True
+        Dim waitingResult As MasterfileRecordBase() = _SearchMasterfileRecordResult
 
         Dim strParms As String = searchParms.ToString
 
@@ -559,7 +580,9 @@ Leave:
 
         ' Clears the status text set when the search was sent.
         EntryPoint._mainForm.DisplayStatus(Nothing)
-        Return _SearchMasterfileRecordResult
+        Dim result As MasterfileRecordBase() = _SearchMasterfileRecordResult
+        _SearchMasterfileRecordResult = waitingResult
+        Return result
     End Function
 
 

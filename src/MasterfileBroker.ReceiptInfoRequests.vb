@@ -19,6 +19,8 @@ Partial Public Class MasterfileBroker
       Application.DoEvents()
     End While
     _IsProcessing = True
+    ' A request started by a UI event while another waited puts that one's result back before it returns.
+    Dim waitingResult As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
     Dim s As String = Parms.ToString()
     ' Caching records and resetting the cache before sending keeps leftovers from an earlier
     ' request out of this reply.
@@ -48,7 +50,9 @@ Partial Public Class MasterfileBroker
     While _IsProcessing
       Application.DoEvents()
     End While
-    Return _addChangeDeleteMasterfileRecord
+    Dim result As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+    _addChangeDeleteMasterfileRecord = waitingResult
+    Return result
   End Function
 
   Private Shared Sub ProcessAddChangeProgOptionRecord(ByVal sender As Object,
@@ -85,6 +89,7 @@ Partial Public Class MasterfileBroker
       Application.DoEvents()
     End While
     _IsProcessing = True
+    Dim waitingResult As StockQuantityInfo = _GetStockQuantityInfoResult
     Dim s As String = searchParms.ToString()
     _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
     _SCB.ResetRecords()
@@ -101,7 +106,9 @@ Partial Public Class MasterfileBroker
     While _IsProcessing
       Application.DoEvents()
     End While
-    Return _GetStockQuantityInfoResult
+    Dim result As StockQuantityInfo = _GetStockQuantityInfoResult
+    _GetStockQuantityInfoResult = waitingResult
+    Return result
   End Function
 
   Public Shared Function GetUpdatedStockQuantityInfo(ByRef SearchSocket As TELTANORSocketProxy, searchParms As UpdatedStockQuantityGetParms) As StockQuantityInfo
@@ -109,6 +116,7 @@ Partial Public Class MasterfileBroker
       Application.DoEvents()
     End While
     _IsProcessing = True
+    Dim waitingResult As StockQuantityInfo = _GetStockQuantityInfoResult
     Dim s As String = searchParms.ToString()
     _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
     _SCB.ResetRecords()
@@ -125,7 +133,9 @@ Partial Public Class MasterfileBroker
     While _IsProcessing
       Application.DoEvents()
     End While
-    Return _GetStockQuantityInfoResult
+    Dim result As StockQuantityInfo = _GetStockQuantityInfoResult
+    _GetStockQuantityInfoResult = waitingResult
+    Return result
   End Function
 
   Private Shared Sub ProcessGetStockQuantityInfo(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
@@ -157,6 +167,7 @@ Partial Public Class MasterfileBroker
       Application.DoEvents()
     End While
     _IsProcessing = True
+    Dim waitingResult As StockSurchargeInfo = _GetStockSurchargeInfoResult
     Dim s As String = searchParms.ToString()
     _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
     _SCB.ResetRecords()
@@ -171,7 +182,9 @@ Partial Public Class MasterfileBroker
     While _IsProcessing
       Application.DoEvents()
     End While
-    Return _GetStockSurchargeInfoResult
+    Dim result As StockSurchargeInfo = _GetStockSurchargeInfoResult
+    _GetStockSurchargeInfoResult = waitingResult
+    Return result
   End Function
 
   Private Shared Sub ProcessGetStockSurchargeInfo(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
@@ -203,6 +216,7 @@ Partial Public Class MasterfileBroker
       Application.DoEvents()
     End While
     _IsProcessing = True
+    Dim waitingResult As STORES_RECEIPTRecord() = _GetReceiptRecords
     Dim s As String = searchParms.ToString()
     _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
     _SCB.ResetRecords()
@@ -223,7 +237,9 @@ Partial Public Class MasterfileBroker
     While _IsProcessing
       Application.DoEvents()
     End While
-    Return _GetReceiptRecords
+    Dim result As STORES_RECEIPTRecord() = _GetReceiptRecords
+    _GetReceiptRecords = waitingResult
+    Return result
   End Function
 
   Private Shared Sub ProcessGetReceiptRecords(ByVal sender As Object,
@@ -302,6 +318,7 @@ Partial Public Class MasterfileBroker
       Application.DoEvents()
     End While
     _IsProcessing = True
+    Dim waitingResult As ReceiptAmountsInfo = _GetReceiptAmountsInfoResult
     Dim s As String = searchParms.ToString()
     _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
     _SCB.ResetRecords()
@@ -318,7 +335,9 @@ Partial Public Class MasterfileBroker
     While _IsProcessing
       Application.DoEvents()
     End While
-    Return _GetReceiptAmountsInfoResult
+    Dim result As ReceiptAmountsInfo = _GetReceiptAmountsInfoResult
+    _GetReceiptAmountsInfoResult = waitingResult
+    Return result
   End Function
   Private Shared Sub ProcessGetReceiptAmountsInfo(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
     Try
@@ -347,6 +366,7 @@ Partial Public Class MasterfileBroker
       Application.DoEvents()
     End While
     _IsProcessing = True
+    Dim waitingResult As ReceiptQtysInfo = _GetReceiptQtysInfoResult
     Dim s As String = searchParms.ToString()
     _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
     _SCB.ResetRecords()
@@ -361,7 +381,9 @@ Partial Public Class MasterfileBroker
     While _IsProcessing
       Application.DoEvents()
     End While
-    Return _GetReceiptQtysInfoResult
+    Dim result As ReceiptQtysInfo = _GetReceiptQtysInfoResult
+    _GetReceiptQtysInfoResult = waitingResult
+    Return result
   End Function
   Private Shared Sub ProcessGetReceiptQtysInfo(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
     Try
@@ -390,6 +412,7 @@ Partial Public Class MasterfileBroker
       Application.DoEvents()
     End While
     _IsProcessing = True
+    Dim waitingResult As ReceiptNewValueAUPCUPInfo = _GetReceiptNewValueAUPCUPInfoResult
     Dim s As String = searchParms.ToString()
     _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
     _SCB.ResetRecords()
@@ -404,7 +427,9 @@ Partial Public Class MasterfileBroker
     While _IsProcessing
       Application.DoEvents()
     End While
-    Return _GetReceiptNewValueAUPCUPInfoResult
+    Dim result As ReceiptNewValueAUPCUPInfo = _GetReceiptNewValueAUPCUPInfoResult
+    _GetReceiptNewValueAUPCUPInfoResult = waitingResult
+    Return result
   End Function
   Private Shared Sub ProcessGetReceiptNewValueAUPCUPInfo(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
     Try
@@ -436,6 +461,7 @@ Partial Public Class MasterfileBroker
       Application.DoEvents()
     End While
     _IsProcessing = True
+    Dim waitingResult As AddReceiptResult = _addReceiptRecordResult
     Dim s As String = Parms.ToString()
     _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
     _SCB.ResetRecords()
@@ -458,7 +484,9 @@ Partial Public Class MasterfileBroker
     While _IsProcessing
       Application.DoEvents()
     End While
-    Return _addReceiptRecordResult
+    Dim result As AddReceiptResult = _addReceiptRecordResult
+    _addReceiptRecordResult = waitingResult
+    Return result
   End Function
   Private Shared Sub ProcessAddReceiptRecord(ByVal sender As Object,
                                                   ByRef MH As TELTANORSocketProxy.MessageHeaderNET,

@@ -45,6 +45,8 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        ' A request started by a UI event while another waited puts that one's result back before it returns.
+        Dim waitingResult As MasterfileRecordBase = _GetMasterfileRecordResult
 
         Dim searchKey As String = searchParms.ToString()
 
@@ -70,7 +72,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
 
-        Return _GetMasterfileRecordResult
+        Dim result As MasterfileRecordBase = _GetMasterfileRecordResult
+        _GetMasterfileRecordResult = waitingResult
+        Return result
     End Function
 
     ''' <summary>
@@ -109,6 +113,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As MasterfileRecordBase() = _SearchMasterfileRecordResult
 
         Dim strParms As String = searchParms.ToString
 
@@ -134,7 +139,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
 
-        Return _SearchMasterfileRecordResult
+        Dim result As MasterfileRecordBase() = _SearchMasterfileRecordResult
+        _SearchMasterfileRecordResult = waitingResult
+        Return result
     End Function
 
     Private Shared Sub ProcessSearchMasterfileRecord(ByVal sender As Object, ByRef MH As MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As ServerRequestStatus)
@@ -173,6 +180,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
         Dim message As String = Parms.ToString()
 
@@ -211,7 +219,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
 
-        Return _addChangeDeleteMasterfileRecord
+        Dim result As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+        _addChangeDeleteMasterfileRecord = waitingResult
+        Return result
     End Function
 
     Private Shared _addChangeDeleteOperation As MasterfileCommitOperation
@@ -262,6 +272,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As ODOMETERS_PROG_OPTIONSRecords = _odometersProgOptionsResult
 
         With EntryPoint._SCB
             .Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -283,7 +294,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
 
-        Return _odometersProgOptionsResult
+        Dim result As ODOMETERS_PROG_OPTIONSRecords = _odometersProgOptionsResult
+        _odometersProgOptionsResult = waitingResult
+        Return result
     End Function
 
     ''' <summary>
@@ -351,6 +364,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As MasterfileRecordBase = _GetMasterfileRecordResult
 
         Dim searchKey As String = searchParms.ToString()
 
@@ -375,7 +389,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
 
-        Return TryCast(_GetMasterfileRecordResult, STOCKRecord)
+        Dim result As MasterfileRecordBase = _GetMasterfileRecordResult
+        _GetMasterfileRecordResult = waitingResult
+        Return TryCast(result, STOCKRecord)
     End Function
 
     ''' <summary>
@@ -387,6 +403,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As MasterfileRecordBase() = _searchStockItemResult
 
         Dim strParms As String = searchParms.ToString
 
@@ -414,7 +431,9 @@ Partial Public Class MasterfileBroker
         End While
 
         EntryPoint._mainForm.DisplayStatus(Nothing)
-        Return _searchStockItemResult
+        Dim result As MasterfileRecordBase() = _searchStockItemResult
+        _searchStockItemResult = waitingResult
+        Return result
     End Function
 
     Private Shared Sub ProcessSearchStockItemRecord(ByVal sender As Object, ByRef MH As MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As ServerRequestStatus)
@@ -508,6 +527,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As String = _stockTrackingReply
 
         With EntryPoint._SCB
             .Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -528,7 +548,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
 
-        Return _stockTrackingReply
+        Dim result As String = _stockTrackingReply
+        _stockTrackingReply = waitingResult
+        Return result
     End Function
 
     ''' <summary>
@@ -568,6 +590,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As STORES_ORDERRecord() = _getOrderHeaderRecordsResult
 
         With EntryPoint._SCB
             .Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -591,7 +614,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
 
-        Return _getOrderHeaderRecordsResult
+        Dim result As STORES_ORDERRecord() = _getOrderHeaderRecordsResult
+        _getOrderHeaderRecordsResult = waitingResult
+        Return result
     End Function
 
     Private Shared Sub ProcessGetOrderHeaderRecords(ByVal sender As Object, ByRef MH As MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As ServerRequestStatus)
@@ -625,6 +650,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As STORES_ORDR_ITEMRecord() = _getOrderItemRecordsResult
 
         With EntryPoint._SCB
             .Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -648,7 +674,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
 
-        Return _getOrderItemRecordsResult
+        Dim result As STORES_ORDR_ITEMRecord() = _getOrderItemRecordsResult
+        _getOrderItemRecordsResult = waitingResult
+        Return result
     End Function
 
     Private Shared Sub ProcessGetOrderItemRecords(ByVal sender As Object, ByRef MH As MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As ServerRequestStatus)
@@ -685,6 +713,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
         Dim message As String = Parms.ToString()
 
@@ -712,7 +741,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
 
-        Return _addChangeDeleteMasterfileRecord
+        Dim result As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+        _addChangeDeleteMasterfileRecord = waitingResult
+        Return result
     End Function
 
     ''' <summary>
@@ -724,6 +755,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
         Dim message As String = Parms.ToString()
 
@@ -748,7 +780,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
 
-        Return _addChangeDeleteMasterfileRecord
+        Dim result As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+        _addChangeDeleteMasterfileRecord = waitingResult
+        Return result
     End Function
 
     ''' <summary>
@@ -839,6 +873,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As String = _adjustedInfoReply
 
         With EntryPoint._SCB
             .Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -859,7 +894,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
 
-        Return _adjustedInfoReply
+        Dim result As String = _adjustedInfoReply
+        _adjustedInfoReply = waitingResult
+        Return result
     End Function
 
     Private Shared Sub ProcessRequestAdjustedInfo(ByVal sender As Object, ByRef MH As MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As ServerRequestStatus)

@@ -482,6 +482,8 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        ' A request started by a UI event while another waited puts that one's result back before it returns.
+        Dim waitingResult As ReceiptsBatchCalculationsInfo = _getReceiptsBatchCalculationInfoResult
         Dim strInfo As String = Parms.ToString
         ' Records from the reply are cached on _SCB and read back through _SCB.Records in the
         ' callback. They are reset first, so records left by an earlier request are not returned.
@@ -539,7 +541,9 @@ Partial Public Class MasterfileBroker
             System.Windows.Forms.Application.DoEvents()
         End While
 
-        Return (_getReceiptsBatchCalculationInfoResult)
+        Dim result As ReceiptsBatchCalculationsInfo = _getReceiptsBatchCalculationInfoResult
+        _getReceiptsBatchCalculationInfoResult = waitingResult
+        Return (result)
     End Function
 
     Private Shared Sub ProcessGetReceiptsBatchCalculationInfo(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
@@ -571,6 +575,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As ReceiptsAddBatchResults = _addReceiptsBatchResult
 
         Dim strInfo As String = String.Empty
 
@@ -622,7 +627,9 @@ Partial Public Class MasterfileBroker
             System.Windows.Forms.Application.DoEvents()
         End While
 
-        Return (_addReceiptsBatchResult)
+        Dim result As ReceiptsAddBatchResults = _addReceiptsBatchResult
+        _addReceiptsBatchResult = waitingResult
+        Return (result)
     End Function
 
     Private Shared Sub ProcessAddReceiptsBatch(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
@@ -661,6 +668,7 @@ Partial Public Class MasterfileBroker
             End Select
 
         Catch ex As Exception
+            _IsProcessing = False
         End Try
     End Sub
 

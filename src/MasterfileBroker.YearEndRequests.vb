@@ -19,6 +19,8 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        ' A request started by a UI event while another waited puts that one's result back before it returns.
+        Dim waitingResult As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
         Dim strInfo As String = Parms.ToModifyRequestString
 
@@ -44,7 +46,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
 
-        Return _addChangeDeleteMasterfileRecord
+        Dim result As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+        _addChangeDeleteMasterfileRecord = waitingResult
+        Return result
     End Function
 
     Private Shared Sub ProcessModifyPicklistItem(ByVal sender As Object, ByRef MH As MessageHeaderNET,
@@ -84,6 +88,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As ReportLauncher.ReportRequestResponse = _generatePickListResult
 
         ' Created fresh for each run so the job number, error and script lines of an earlier run
         ' are not returned.
@@ -109,7 +114,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
 
-        Return _generatePickListResult
+        Dim result As ReportLauncher.ReportRequestResponse = _generatePickListResult
+        _generatePickListResult = waitingResult
+        Return result
 
     End Function
 
@@ -183,6 +190,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As ReportLauncher.ReportRequestResponse = _launchFYEndJobFY1200Result
         ' Same message sequence as AutofillPickList, but this launches the fiscal-year-end journal
         ' job.
         _launchFYEndJobFY1200Result = New ReportLauncher.ReportRequestResponse
@@ -204,7 +212,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
 
-        Return _launchFYEndJobFY1200Result
+        Dim result As ReportLauncher.ReportRequestResponse = _launchFYEndJobFY1200Result
+        _launchFYEndJobFY1200Result = waitingResult
+        Return result
     End Function
 
     Private Shared _launchFYEndJobFY1200Result As ReportLauncher.ReportRequestResponse
@@ -277,6 +287,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As ValidateWHParmsResult = _ValidateWHParmsInfoResult
         Dim strInfo As String = parms.ToString
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
         _SCB.ResetRecords()
@@ -296,7 +307,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
 
-        Return _ValidateWHParmsInfoResult
+        Dim result As ValidateWHParmsResult = _ValidateWHParmsInfoResult
+        _ValidateWHParmsInfoResult = waitingResult
+        Return result
     End Function
 
     Private Shared _ValidateWHParmsInfoResult As ValidateWHParmsResult
@@ -320,7 +333,7 @@ Partial Public Class MasterfileBroker
 
             End Select
         Catch ex As Exception
-
+            _IsProcessing = False
         End Try
 
     End Sub
@@ -331,6 +344,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As OpenFYInfo = _GetOpenFYInfoResult
         Dim strInfo As String = searchParms.ToString
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
         _SCB.ResetRecords()
@@ -350,7 +364,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
 
-        Return _GetOpenFYInfoResult
+        Dim result As OpenFYInfo = _GetOpenFYInfoResult
+        _GetOpenFYInfoResult = waitingResult
+        Return result
     End Function
 
     Private Shared _GetOpenFYInfoResult As OpenFYInfo
@@ -372,7 +388,7 @@ Partial Public Class MasterfileBroker
                     _IsProcessing = False
             End Select
         Catch ex As Exception
-
+            _IsProcessing = False
         End Try
 
     End Sub
@@ -384,6 +400,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As YearEndRecCountInfo = _GetYearEndRecCountInfoResult
         Dim strInfo As String = searchParms.ToString
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
         _SCB.ResetRecords()
@@ -402,7 +419,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
 
-        Return _GetYearEndRecCountInfoResult
+        Dim result As YearEndRecCountInfo = _GetYearEndRecCountInfoResult
+        _GetYearEndRecCountInfoResult = waitingResult
+        Return result
     End Function
 
     Private Shared _GetYearEndRecCountInfoResult As YearEndRecCountInfo
@@ -424,7 +443,7 @@ Partial Public Class MasterfileBroker
                     _IsProcessing = False
             End Select
         Catch ex As Exception
-
+            _IsProcessing = False
         End Try
 
     End Sub
@@ -443,6 +462,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As ISSUERecord() = _GetIssueHeaderRecords
         Dim strInfo As String = searchParms.ToString
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
         _SCB.ResetRecords()
@@ -466,7 +486,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
 
-        Return _GetIssueHeaderRecords
+        Dim result As ISSUERecord() = _GetIssueHeaderRecords
+        _GetIssueHeaderRecords = waitingResult
+        Return result
     End Function
 
     Private Shared Sub ProcessGetIssueHeaderRecordsForApproval(ByVal sender As Object, ByRef MH As MessageHeaderNET,
@@ -542,6 +564,7 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
         _IsProcessing = True
+        Dim waitingResult As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
 
         Dim strInfo As String = Nothing
 
@@ -585,7 +608,9 @@ Partial Public Class MasterfileBroker
             Application.DoEvents()
         End While
 
-        Return _addChangeDeleteMasterfileRecord
+        Dim result As MasterfileAddChangeDeleteResult = _addChangeDeleteMasterfileRecord
+        _addChangeDeleteMasterfileRecord = waitingResult
+        Return result
     End Function
 
 #End Region
