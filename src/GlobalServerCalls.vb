@@ -88,6 +88,7 @@ Public NotInheritable Class GlobalServerCalls
 
     While _IsProcessing : System.Windows.Forms.Application.DoEvents() : End While
     _IsProcessing = True
+    Dim waitingResult As SoftwareDateInfo = _getSoftwareDateResult
 
     _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
     _SCB.ResetRecords()
@@ -106,7 +107,11 @@ Public NotInheritable Class GlobalServerCalls
       System.Windows.Forms.Application.DoEvents()
     Loop
 
-    Return _getSoftwareDateResult
+    ' A request started by a UI event while another waited puts that one's result back before it
+    ' returns. Here an empty one is not put back, so the cache keeps this reply.
+    Dim result As SoftwareDateInfo = _getSoftwareDateResult
+    If waitingResult IsNot Nothing Then _getSoftwareDateResult = waitingResult
+    Return result
   End Function
   Private Shared Sub ProcessGetSoftwareDate(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
     If MH.strCmd = "03" And MH.strOption = "05" Then
@@ -284,6 +289,7 @@ Public NotInheritable Class GlobalServerCalls
   Public Shared Function ValidateAccountClassNumber(ByVal dist As String, ByVal year As String, unformattedAcctClassNumber As String) As AcctClassValidationInfo
     While _IsProcessing : System.Windows.Forms.Application.DoEvents() : End While
     _IsProcessing = True
+    Dim waitingResult As AcctClassValidationInfo = _ValidateAccountClassNumberResult
     ' This starting value is what the caller gets when no reply parses. dist, year and the
     ' account are joined without padding, so callers must pass them already at their fixed
     ' widths.
@@ -305,7 +311,9 @@ Public NotInheritable Class GlobalServerCalls
       System.Windows.Forms.Application.DoEvents()
     Loop
 
-    Return _ValidateAccountClassNumberResult
+    Dim result As AcctClassValidationInfo = _ValidateAccountClassNumberResult
+    _ValidateAccountClassNumberResult = waitingResult
+    Return result
   End Function
   Private Shared Sub ProcessValidateAccountClassNumber(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
     ' Data from Base is sent in
@@ -338,6 +346,7 @@ Public NotInheritable Class GlobalServerCalls
   Public Shared Function ValidateAccountClassPseudoCode(ByVal dist As String, ByVal year As String, unformattedAcctClassNumber As String) As AcctClassValidationInfo
     While _IsProcessing : System.Windows.Forms.Application.DoEvents() : End While
     _IsProcessing = True
+    Dim waitingResult As AcctClassValidationInfo = _ValidateAccountClassNumberResult
 
     ' Shares _ValidateAccountClassNumberResult with ValidateAccountClassNumber; the busy flag
     ' keeps the two calls from overlapping. The default AccountPseudoCodeNotDefined is returned
@@ -359,7 +368,9 @@ Public NotInheritable Class GlobalServerCalls
       System.Windows.Forms.Application.DoEvents()
     Loop
 
-    Return _ValidateAccountClassNumberResult
+    Dim result As AcctClassValidationInfo = _ValidateAccountClassNumberResult
+    _ValidateAccountClassNumberResult = waitingResult
+    Return result
   End Function
   Private Shared Sub ProcessValidateAccountClassPseudoCode(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
     ' Data from Base is sent in
@@ -414,6 +425,7 @@ Public NotInheritable Class GlobalServerCalls
     ' and ErrorMessage.
     While _IsProcessing : System.Windows.Forms.Application.DoEvents() : End While
     _IsProcessing = True
+    Dim waitingResult As AdditionalAcctClassValidationInfo = _GetAdditionalAcctClassValidationInfoResult
 
     Dim strMsg$ = Spec.ToString()
 
@@ -434,7 +446,9 @@ Public NotInheritable Class GlobalServerCalls
       System.Windows.Forms.Application.DoEvents()
     Loop
 
-    Return _GetAdditionalAcctClassValidationInfoResult
+    Dim result As AdditionalAcctClassValidationInfo = _GetAdditionalAcctClassValidationInfoResult
+    _GetAdditionalAcctClassValidationInfoResult = waitingResult
+    Return result
 
   End Function
 
@@ -489,6 +503,7 @@ Public NotInheritable Class GlobalServerCalls
     End If
 
     _IsProcessing = True
+    Dim waitingResult As BudgetCheckResultInfoConsolidated = _PerformBudgetCheckConsolidatedResult
     _PerformBudgetCheckConsolidatedResult = New BudgetCheckResultInfoConsolidated(Spec.HardOrSoftErrorFlag)
     _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
     _SCB.ResetRecords()
@@ -541,7 +556,9 @@ Public NotInheritable Class GlobalServerCalls
     Do While _IsProcessing
       System.Windows.Forms.Application.DoEvents()
     Loop
-    Return _PerformBudgetCheckConsolidatedResult
+    Dim result As BudgetCheckResultInfoConsolidated = _PerformBudgetCheckConsolidatedResult
+    _PerformBudgetCheckConsolidatedResult = waitingResult
+    Return result
   End Function
 
 
@@ -576,6 +593,7 @@ Public NotInheritable Class GlobalServerCalls
   Public Shared Function PerformBudgetCheck(ByRef SearchSocket As TELTANORSocketProxy, ByVal Spec As BudgetCheckRequestBuffer, Optional ByVal lineNumber As Integer = 0) As BudgetCheckResultInfo
     While _IsProcessing : System.Windows.Forms.Application.DoEvents() : End While
     _IsProcessing = True
+    Dim waitingResult As BudgetCheckResultInfo = _PerformBudgetCheckResult
     _PerformBudgetCheckResult = New BudgetCheckResultInfo(Spec.HardOrSoftErrorFlag)
     Dim strMsg$ = Spec.ToString()
     _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -595,7 +613,9 @@ Public NotInheritable Class GlobalServerCalls
       System.Windows.Forms.Application.DoEvents()
     Loop
 
-    Return _PerformBudgetCheckResult
+    Dim result As BudgetCheckResultInfo = _PerformBudgetCheckResult
+    _PerformBudgetCheckResult = waitingResult
+    Return result
 
   End Function
   Private Shared Sub ProcessPerformBudgetCheck(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
@@ -620,6 +640,7 @@ Public NotInheritable Class GlobalServerCalls
   Public Shared Function GetAccountBalance(ByRef SearchSocket As TELTANORSocketProxy, ByVal Spec As BudgetCheckRequestBuffer) As AccountBalanceInfo
     While _IsProcessing : System.Windows.Forms.Application.DoEvents() : End While
     _IsProcessing = True
+    Dim waitingResult As AccountBalanceInfo = _GetAccountBalanceResult
 
     _GetAccountBalanceResult = New AccountBalanceInfo
 
@@ -638,7 +659,9 @@ Public NotInheritable Class GlobalServerCalls
     Do While _IsProcessing
       System.Windows.Forms.Application.DoEvents()
     Loop
-    Return _GetAccountBalanceResult
+    Dim result As AccountBalanceInfo = _GetAccountBalanceResult
+    _GetAccountBalanceResult = waitingResult
+    Return result
 
   End Function
   Private Shared Sub ProcessGetAccountBalance(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
@@ -662,6 +685,7 @@ Public NotInheritable Class GlobalServerCalls
   Public Shared Function GetBalanceCheckResult(ByRef SearchSocket As TELTANORSocketProxy, ByVal Spec As BalanceCheckRequestBuffer) As BalanceCheckResultInfo
     While _IsProcessing : System.Windows.Forms.Application.DoEvents() : End While
     _IsProcessing = True
+    Dim waitingResult As BalanceCheckResultInfo = _GetBalanceCheckResult
 
     _GetBalanceCheckResult = New BalanceCheckResultInfo
 
@@ -680,7 +704,9 @@ Public NotInheritable Class GlobalServerCalls
     Do While _IsProcessing
       System.Windows.Forms.Application.DoEvents()
     Loop
-    Return _GetBalanceCheckResult
+    Dim result As BalanceCheckResultInfo = _GetBalanceCheckResult
+    _GetBalanceCheckResult = waitingResult
+    Return result
 
   End Function
   Private Shared Sub ProcessGetBalanceCheckResult(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
@@ -772,6 +798,7 @@ Public NotInheritable Class GlobalServerCalls
   Public Shared Function ValidateGLOffsetObject(ByRef SearchSocket As TELTANORSocketProxy, ByVal Spec As ValidateGLOffsetRequestBuffer) As GLOffsetObjectValidationInfo
     While _IsProcessing : System.Windows.Forms.Application.DoEvents() : End While
     _IsProcessing = True
+    Dim waitingResult As GLOffsetObjectValidationInfo = _ValidateGLOffsetObjectResult
     _ValidateGLOffsetObjectResult = New GLOffsetObjectValidationInfo(False, Nothing)
     Dim strMsg$ = Spec.ToString()
 
@@ -788,7 +815,9 @@ Public NotInheritable Class GlobalServerCalls
       System.Windows.Forms.Application.DoEvents()
     Loop
 
-    Return _ValidateGLOffsetObjectResult
+    Dim result As GLOffsetObjectValidationInfo = _ValidateGLOffsetObjectResult
+    _ValidateGLOffsetObjectResult = waitingResult
+    Return result
   End Function
   Private Shared Sub ProcessValidateGLOffsetObject(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
     If MH.strCmd = "02" And MH.strOption = "01" Then
@@ -813,6 +842,7 @@ Public NotInheritable Class GlobalServerCalls
   Public Shared Function ValidateStockSecurity(ByRef SearchSocket As TELTANORSocketProxy, ByVal Spec As ValidateStockSecurityRequestBuffer) As StockSecurityValidationInfo
     While _IsProcessing : System.Windows.Forms.Application.DoEvents() : End While
     _IsProcessing = True
+    Dim waitingResult As StockSecurityValidationInfo = _ValidateStockSecurityResult
     _ValidateStockSecurityResult = New StockSecurityValidationInfo(False, Nothing)
     Dim strMsg$ = Spec.ToString()
 
@@ -829,7 +859,9 @@ Public NotInheritable Class GlobalServerCalls
       System.Windows.Forms.Application.DoEvents()
     Loop
 
-    Return _ValidateStockSecurityResult
+    Dim result As StockSecurityValidationInfo = _ValidateStockSecurityResult
+    _ValidateStockSecurityResult = waitingResult
+    Return result
   End Function
   Private Shared Sub ProcessValidateStockSecurity(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
     If MH.strCmd = "04" And MH.strOption = "12" Then
@@ -853,6 +885,7 @@ Public NotInheritable Class GlobalServerCalls
   Public Shared Function GetGLDSYSDistrictsDictionary(ByRef SearchSocket As TELTANORSocketProxy) As Dictionary(Of String, GLDSYSDistrict)
     While _IsProcessing : System.Windows.Forms.Application.DoEvents() : End While
     _IsProcessing = True
+    Dim waitingResult As Dictionary(Of String, GLDSYSDistrict) = _GetGLDSYSDistrictsDictionaryResult
 
     Dim strMsg$ = ""
     _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -872,7 +905,9 @@ Public NotInheritable Class GlobalServerCalls
       System.Windows.Forms.Application.DoEvents()
     Loop
 
-    Return _GetGLDSYSDistrictsDictionaryResult
+    Dim result As Dictionary(Of String, GLDSYSDistrict) = _GetGLDSYSDistrictsDictionaryResult
+    _GetGLDSYSDistrictsDictionaryResult = waitingResult
+    Return result
 
   End Function
   Private Shared Sub ProcessGetGLDSYSDistrictsDictionary(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
@@ -926,6 +961,7 @@ Public NotInheritable Class GlobalServerCalls
   Public Shared Function GetGLDSYSDistrict(ByRef SearchSocket As TELTANORSocketProxy, distNo As String, fy As String) As GLDSYSDistrict
     While _IsProcessing : System.Windows.Forms.Application.DoEvents() : End While
     _IsProcessing = True
+    Dim waitingResult As GLDSYSDistrict = _GetGLDSYSDistrictResult
 
     Dim strMsg$ = distNo & fy
     _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -949,7 +985,9 @@ Public NotInheritable Class GlobalServerCalls
       System.Windows.Forms.Application.DoEvents()
     Loop
 
-    Return _GetGLDSYSDistrictResult
+    Dim result As GLDSYSDistrict = _GetGLDSYSDistrictResult
+    _GetGLDSYSDistrictResult = waitingResult
+    Return result
 
   End Function
   Private Shared Sub ProcessGetGLDSYSDistrict(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
@@ -1186,6 +1224,7 @@ Public NotInheritable Class GlobalServerCalls
   Public Shared Function GetAccessibleWarehouses(ByRef SearchSocket As TELTANORSocketProxy, ByVal searchParms As IDataRequestParms, ByVal sampleObjectInstance As IMasterfileRetriever) As MasterfileRecordBase()
     While _IsProcessing : System.Windows.Forms.Application.DoEvents() : End While
     _IsProcessing = True
+    Dim waitingResult As MasterfileRecordBase() = _GetAccessibleWarehousesResult
 
     ' Construct the input argument.
     Dim strMsg$ = searchParms.ToString()
@@ -1209,7 +1248,9 @@ Public NotInheritable Class GlobalServerCalls
       System.Windows.Forms.Application.DoEvents()
     Loop
 
-    Return _GetAccessibleWarehousesResult
+    Dim result As MasterfileRecordBase() = _GetAccessibleWarehousesResult
+    _GetAccessibleWarehousesResult = waitingResult
+    Return result
 
   End Function
   Private Shared Sub ProcessGetAccessibleWarehouses(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
@@ -1257,6 +1298,7 @@ Public NotInheritable Class GlobalServerCalls
   Public Shared Function GetAccessibleFY(ByRef SearchSocket As TELTANORSocketProxy) As FiscalYear()
     While _IsProcessing : System.Windows.Forms.Application.DoEvents() : End While
     _IsProcessing = True
+    Dim waitingResult As MasterFileBroker.FiscalYear() = _GetAccessibleFYResult
 
     Dim strMsg$ = GetFullYear(UserYear)
     _SCB.Caching = MySocketCallBack.CACHING_MODE.NO_CACHING
@@ -1276,13 +1318,15 @@ Public NotInheritable Class GlobalServerCalls
       System.Windows.Forms.Application.DoEvents()
     Loop
 
-    Return _GetAccessibleFYResult
+    Dim result As MasterFileBroker.FiscalYear() = _GetAccessibleFYResult
+    _GetAccessibleFYResult = waitingResult
+    Return result
 
   End Function
   ''' <summary>
   ''' Status 01 carries the default FY and starts a one-element array. Status 02 carries the rest
   ''' as back-to-back 4-character years. Status 03 ends the list, and 04 ends it with Nothing. The
-  ''' handlers stay attached through 01 and 02 and are removed only on 03 or 04.
+  ''' handlers stay attached through 01 and 02 and are removed on any other status.
   ''' </summary>
   Private Shared Sub ProcessGetGetAccessibleFY(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
     If MH.strCmd = STR_03 And MH.strOption = STR_02 Then
@@ -1329,6 +1373,10 @@ Public NotInheritable Class GlobalServerCalls
             RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
             _GetAccessibleFYResult = Nothing
             _IsProcessing = False
+          Case Else
+            RemoveHandler _SCB.NotifyProcessCommand, AddressOf ProcessGetGetAccessibleFY
+            RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
+            _IsProcessing = False
         End Select
       Catch ex As Exception
         ' Suppress error
@@ -1343,6 +1391,7 @@ Public NotInheritable Class GlobalServerCalls
   Public Shared Function GetAccessibleSites(ByRef SearchSocket As TELTANORSocketProxy, ByVal searchParms As IDataRequestParms, ByVal sampleObjectInstance As IMasterfileRetriever) As MasterfileRecordBase()
     While _IsProcessing : System.Windows.Forms.Application.DoEvents() : End While
     _IsProcessing = True
+    Dim waitingResult As MasterfileRecordBase() = _GetAccessibleSitesResult
     ' Construct the input argument.
     Dim strMsg$ = searchParms.ToString()
 
@@ -1364,14 +1413,17 @@ Public NotInheritable Class GlobalServerCalls
       System.Windows.Forms.Application.DoEvents()
     Loop
 
-    Return _GetAccessibleSitesResult
+    Dim result As MasterfileRecordBase() = _GetAccessibleSitesResult
+    _GetAccessibleSitesResult = waitingResult
+    Return result
 
   End Function
   ''' <summary>
   ''' Attached to NotifyProcessCommand with caching off, so it runs for every packet as it arrives
-  ''' until status 03 or 04 detaches it. It tests only the status. Status 01 replaces element 0
-  ''' with the parsed default site. Status 02 parses the packet body and stores its records from
-  ''' index 1 on, after the default. Status 03 ends the list, and 04 ends it with Nothing.
+  ''' until a status other than 01 or 02 detaches it. It tests only the status. Status 01 replaces
+  ''' element 0 with the parsed default site. Status 02 parses the packet body and stores its
+  ''' records from index 1 on, after the default. Status 03 ends the list, and 04 ends it with
+  ''' Nothing.
   ''' </summary>
   Private Shared Sub ProcessGetAccessibleSites(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
     Try
@@ -1446,6 +1498,10 @@ Public NotInheritable Class GlobalServerCalls
             ' suppress error
           End Try
           _GetAccessibleSitesResult = Nothing
+          _IsProcessing = False
+        Case Else
+          RemoveHandler _SCB.NotifyProcessCommand, AddressOf ProcessGetAccessibleSites
+          RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
           _IsProcessing = False
       End Select
 
@@ -1692,6 +1748,7 @@ Public NotInheritable Class GlobalServerCalls
   Public Shared Function GetUsersecValidationInfo(parms As UsersecValidationRequestParms) As UsersecValidationInfo
     While _IsProcessing : System.Windows.Forms.Application.DoEvents() : End While
     _IsProcessing = True
+    Dim waitingResult As UsersecValidationInfo = _getUsersecValidationInfoResult
     Dim strMsg As String = parms.ToString()
 
     _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -1709,7 +1766,9 @@ Public NotInheritable Class GlobalServerCalls
       System.Windows.Forms.Application.DoEvents()
     Loop
 
-    Return _getUsersecValidationInfoResult
+    Dim result As UsersecValidationInfo = _getUsersecValidationInfoResult
+    _getUsersecValidationInfoResult = waitingResult
+    Return result
 
   End Function
   Private Shared Sub ProcessGetUsersecValidationInfo(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)

@@ -267,6 +267,7 @@ Public Class LinkNode
             Application.DoEvents()
         End While
         _IsSearching = True
+        Dim waitingResult As LinkNode() = _SearchResults
 
         Dim buffer As String = " "
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -287,7 +288,11 @@ Public Class LinkNode
         While _IsProcessing
             Application.DoEvents()
         End While
-        Return _SearchResults
+        ' A request started by a UI event while another waited puts that one's result back before
+        ' it returns.
+        Dim result As LinkNode() = _SearchResults
+        _SearchResults = waitingResult
+        Return result
 
     End Function
 

@@ -88,6 +88,7 @@ Public Class ReportLauncher
     End While
 
     _IsProcessing = True
+    Dim waitingResult As ReportRequestResponse = _requestReportResult
     ' A fresh result object is needed so data lines and the job number from the previous request
     ' are not returned again.
     _requestReportResult = New ReportRequestResponse()
@@ -111,7 +112,11 @@ Public Class ReportLauncher
       Application.DoEvents()
     End While
     RemoveHandler EntryPoint._SCB.NotifyServerTimeout, AddressOf HandleTimeout
-    Return _requestReportResult
+    ' A request started by a UI event while another waited puts that one's result back before
+    ' it returns.
+    Dim result As ReportRequestResponse = _requestReportResult
+    _requestReportResult = waitingResult
+    Return result
   End Function
 
   Private Shared Sub ProcessRequestReport(sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, strInfo As String, ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
@@ -173,6 +178,7 @@ Public Class ReportLauncher
     End While
 
     _IsProcessing = True
+    Dim waitingResult As ReportRequestResponse = _requestReportResult
     _requestReportResult = New ReportRequestResponse()
 
     Dim sline As String = Spec.ToString
@@ -192,7 +198,9 @@ Public Class ReportLauncher
       Application.DoEvents()
     End While
     RemoveHandler EntryPoint._SCB.NotifyServerTimeout, AddressOf HandleTimeout
-    Return _requestReportResult
+    Dim result As ReportRequestResponse = _requestReportResult
+    _requestReportResult = waitingResult
+    Return result
   End Function
 
   Private Shared Sub ProcessGeneratePickList(sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, strInfo As String, ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
@@ -262,6 +270,7 @@ Public Class ReportLauncher
     End While
 
     _IsProcessing = True
+    Dim waitingResult As ReportRequestResponse = _requestReportResult
     _requestReportResult = New ReportRequestResponse()
 
     Dim sline As String = Spec.ToString
@@ -281,7 +290,9 @@ Public Class ReportLauncher
       Application.DoEvents()
     End While
     RemoveHandler EntryPoint._SCB.NotifyServerTimeout, AddressOf HandleTimeout
-    Return _requestReportResult
+    Dim result As ReportRequestResponse = _requestReportResult
+    _requestReportResult = waitingResult
+    Return result
   End Function
 
   Private Shared Sub ProcessAutoPostBI(sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, strInfo As String, ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
@@ -348,6 +359,7 @@ Public Class ReportLauncher
     End While
 
     _IsProcessing = True
+    Dim waitingResult As ReportRequestResponse = _requestReportResult
     _requestReportResult = New ReportRequestResponse()
 
     Dim sline As String = Spec.ToString
@@ -370,7 +382,9 @@ Public Class ReportLauncher
       Application.DoEvents()
     End While
     RemoveHandler EntryPoint._SCB.NotifyServerTimeout, AddressOf HandleTimeout
-    Return _requestReportResult
+    Dim result As ReportRequestResponse = _requestReportResult
+    _requestReportResult = waitingResult
+    Return result
   End Function
 
   Private Shared Sub ProcessGlobalDeleteIssue(sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, strInfo As String, ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
@@ -485,6 +499,7 @@ Public Class ReportLauncher
     End While
 
     _IsProcessing = True
+    Dim waitingResult As DuplicatePickListCheckInfo = _getDuplicatePickListCheckInfo
     ' Unlike the request routines, this check caches records and waits on NotifyReceiveComplete
     ' instead of NotifyProcessCommand.
     EntryPoint._SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -508,7 +523,9 @@ Public Class ReportLauncher
     End While
     RemoveHandler EntryPoint._SCB.NotifyServerTimeout, AddressOf HandleTimeout
 
-    Return _getDuplicatePickListCheckInfo
+    Dim result As DuplicatePickListCheckInfo = _getDuplicatePickListCheckInfo
+    _getDuplicatePickListCheckInfo = waitingResult
+    Return result
   End Function
 
   Private Shared Sub ProcessGetDuplicatePickListCheckInfo(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
