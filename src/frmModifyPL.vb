@@ -821,10 +821,10 @@ Partial Public Class frmModifyPL
             ' boxes share MaxLength 10.
             txtQtyFilled.Text = GetFormattedNumericValue(qtyFilled, __DecPrec, t.MaxLength, True)
             txtQtyCancelled.Text = GetFormattedNumericValue(qtyCanceled, __DecPrec, t.MaxLength, True)
-            ' When back-issues are locked, the clamped back-issue value is not written back and no
-            ' message is shown.
+            ' The clamped back-issue value is written back even when back-issues are locked, so
+            ' it is what gets saved. The message is shown only when back-issues can be edited.
+            txtQtyToBI.Text = GetFormattedNumericValue(qtyBackIssued, __DecPrec, t.MaxLength, True)
             If txtQtyToBI.Editable Then
-                txtQtyToBI.Text = GetFormattedNumericValue(qtyBackIssued, __DecPrec, t.MaxLength, True)
                 If showMsg Then
                     DisplayStatus(msg)
                 End If

@@ -246,6 +246,35 @@ Public Class CreditTests
         Assert.Matches("^Delete stock item 000101 of issue \d{6} line 0001 from pick list \d{6}\?\|0$", result)
     End Sub
 
+    <Fact>
+    Public Sub LoweringTheCancelledQtyCutsALockedBackIssueToIt()
+        Dim result As String = App.Run(Function()
+                                           Dim no As String = AddIssue("0201", "000101", 3, 0, "", glMode:="E")
+                                           MakePickList(no)
+                                           SearchPickList(no)
+                                           App.Click(App.Main, "tsbChange")
+                                           Dim frm As frmModifyPL = App.OpenForm(Of frmModifyPL)()
+                                           App.Type(App.Find(Of Control)(frm, "txtQtyCancelled"), "3")
+                                           App.Type(App.Find(Of Control)(frm, "txtQtyToBI"), "2")
+                                           App.Click(frm, "tsbSaveAndStay")
+                                           Dim shown As String = Status(frm)
+                                           frm.Close()
+                                           ' Back-issue 2 of cancel 3 is stored (nothing filled, so the item stays open); a user
+                                           ' without back-issue rights has the box locked.
+                                           SearchPickList(no)
+                                           App.Click(App.Main, "tsbChange")
+                                           frm = App.OpenForm(Of frmModifyPL)()
+                                           Dim bi As TELTANORTextBox = App.Find(Of TELTANORTextBox)(frm, "txtQtyToBI")
+                                           bi.Editable = False
+                                           App.Type(App.Find(Of Control)(frm, "txtQtyCancelled"), "1")
+                                           shown &= "|" & Trim(bi.Text)
+                                           frm.IsDirty = False
+                                           frm.Close()
+                                           Return shown
+                                       End Function)
+        Assert.Equal("The picklist item has been modified successfully|1.00", result)
+    End Sub
+
 #End Region
 
 #Region "Helpers"
@@ -265,14 +294,14 @@ Public Class CreditTests
 
     ''' <summary>
     ''' A new issue of warehouse 01 for the site: a line of the stock item (and of the second one),
-    ''' qty issued and biQty back-issued, approval flags as given (e.g. "P  "), added through the program's broker as the
-    ''' issue screen adds it. Returns its number.
+    ''' qty issued and biQty back-issued, approval flags as given (e.g. "P  "), GL mode glMode, added through the program's
+    ''' broker as the issue screen adds it. Returns its number.
     ''' </summary>
     Private Shared Function AddIssue(ByVal site As String, ByVal stockNo As String, ByVal qty As Double, ByVal biQty As Double, ByVal approvals As String,
-                                     Optional ByVal secondStockNo As String = Nothing) As String
+                                     Optional ByVal secondStockNo As String = Nothing, Optional ByVal glMode As String = "X") As String
         Dim iss As New STRSYS.ISSUE(App.SocketProxy.ServerDataType)
         iss.DiNo = "001" : iss.WhNo = "01" : iss.YrNo = "27" : iss.No = "" : iss.SiteNo = site : iss.SiDist = "001"
-        iss.Desc = "CREDIT TESTS" : iss.DateStamp = Date.Today : iss.GlMode = "X" : iss.AcctControl = "3"
+        iss.Desc = "CREDIT TESTS" : iss.DateStamp = Date.Today : iss.GlMode = glMode : iss.AcctControl = "3"
         For i As Integer = 0 To 2
             iss.ApprFlag(i) = If(approvals.Length > i, approvals.Substring(i, 1), " ")
         Next
