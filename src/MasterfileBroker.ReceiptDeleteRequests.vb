@@ -315,11 +315,10 @@ Leave:
                         _IsProcessing = False
                     End If
 
-                ' Status 04 means no records found. The details result stays Nothing from the
-                ' clear before sending.
+                ' Status 04 means no records found. The details result is Nothing.
                 Case STR_04
                     '''SEND NO RECORDS FOUND
-                    _GetReceiptRecords = Nothing
+                    _GetReceiptDetailsInfo = Nothing
                     _IsProcessing = False
                 Case Else
                     _IsProcessing = False

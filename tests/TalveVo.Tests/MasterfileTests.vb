@@ -387,7 +387,7 @@ Public Class MasterfileTests
 
     ''' <summary>
     ''' A second request started by a UI event while a request waits for its answer: the waiting request
-    ''' still returns its own answer (a credit search, an order change, a stock change).
+    ''' still returns its own answer (a credit search, an order change, a stock change, a receipt search).
     ''' </summary>
     <Fact>
     Public Sub ARequestStartedWhileAnotherWaitsKeepsTheAnswersApart()
@@ -417,11 +417,13 @@ Public Class MasterfileTests
                                       Dim cr As New TalveVo.MasterfileBroker.CREDITRecord() With {.Dist = "001", .WH = "01", .FY = "27", .IssueNo = no, .LineNo = "0001", .SkNo = "000101", .SiteNo = "0201", .QtyOrdered = 1, .CreditDate = Date.Today}
                                       Dim added As String = TalveVo.MasterfileBroker.AddChangeCreditRecord(App.SocketProxy, cr, New TalveVo.MasterfileBroker.CREDITRecord(), TalveVo.MasterfileBroker.MasterfileCommitOperation.Add).SaveResult.IsSuccessful & " | "
                                       Dim order As New TalveVo.MasterfileBroker.STORES_ORDERRecord() With {.OrderNo = "999998"}
+                                      Dim receipts As Func(Of String) = Function() TalveVo.MasterfileBroker.GetReceiptRecords(App.SocketProxy, New TalveVo.MasterfileBroker.MasterfileGetParms.ReceiptDetailsGetParms("001", "01", "27", "000001", "0001")).Length & " receipt"
                                       Return added & whileWaiting(Function() credits(no), Function() credits("999999")) & " | " &
                                              whileWaiting(Function() TalveVo.MasterfileBroker.AddChangeOrderHeaderRecord(App.SocketProxy, New TalveVo.MasterfileBroker.MasterfileAddChangeDeleteRequestParms(order), New TalveVo.MasterfileBroker.STORES_ORDERRecord(), TalveVo.MasterfileBroker.MasterfileCommitOperation.Change).ServerMessage, deleteOrder) & " | " &
-                                             whileWaiting(Function() TalveVo.MasterfileBroker.AddChangeStockRecord(App.SocketProxy, New TalveVo.MasterfileBroker.MasterfileAddChangeDeleteRequestParms(New TalveVo.MasterfileBroker.STOCKRecord()), False, New TalveVo.MasterfileBroker.STOCKRecord(), TalveVo.MasterfileBroker.MasterfileCommitOperation.Change).ServerMessage, deleteOrder)
+                                             whileWaiting(Function() TalveVo.MasterfileBroker.AddChangeStockRecord(App.SocketProxy, New TalveVo.MasterfileBroker.MasterfileAddChangeDeleteRequestParms(New TalveVo.MasterfileBroker.STOCKRecord()), False, New TalveVo.MasterfileBroker.STOCKRecord(), TalveVo.MasterfileBroker.MasterfileCommitOperation.Change).ServerMessage, deleteOrder) & " | " &
+                                             whileWaiting(receipts, Function() If(TalveVo.MasterfileBroker.GetReceiptDetails(App.SocketProxy, New TalveVo.MasterfileBroker.ReceiptDetailsGetParms("001", "01", "27", "999999", "0001")) Is Nothing, "none", "found"))
                                   End Function)
-        Assert.Equal("True | 1 credit (none) | Order 999998 not on file (Order 999997 not on file) | Stock number missing (Order 999997 not on file)", s)
+        Assert.Equal("True | 1 credit (none) | Order 999998 not on file (Order 999997 not on file) | Stock number missing (Order 999997 not on file) | 1 receipt (none)", s)
     End Sub
 
 End Class
