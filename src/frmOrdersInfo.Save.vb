@@ -70,6 +70,9 @@ Partial Public Class frmOrdersInfo
                                 unsavedItemsMessage(failedItemsCount) = rec.LineNo & " - " & Trim(ADC_RESULT.ServerMessage)
                                 failedItemsCount += 1
                                 DisplayStatus("Failed to save Line #: " & rec.LineNo)
+                            Else
+                                ' A line on file is not added again by a save in edit mode.
+                                rec.ItemOnFile = True
                             End If
                         Next
 
@@ -85,13 +88,15 @@ Partial Public Class frmOrdersInfo
                             DisplayStatus("Failed to save " & failedItemsCount.ToString & " lines")
                             MsgBox(successMessage, MsgBoxStyle.Exclamation, "Problems occurred")
 
-                            'Product the form in edit mode so that it can be corrected
+                            'Keep the form open in edit mode on the order just added, so that the failed lines can be corrected
+                            CurrOrderRecord.OrderNo = updatedOrAddedOrderHdrRec.OrderNo
+                            ChangeFormModeOrMerge(TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.DATA_EDIT_MODE)
                             success = False
                         End If
 
                         'Reset the dirty flag
                         Me.IsDirty = False
-                        Me.Close()
+                        If success = True Then Me.Close()
 
                     Else
                         DisplayStatus("Order No " & updatedOrAddedOrderHdrRec.OrderNo & " has been added successfully")

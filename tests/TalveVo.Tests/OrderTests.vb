@@ -447,4 +447,35 @@ Public Class OrderTests
         Assert.Equal(no & " 0001 000104 5.00 0.00 0.00 5.00 2.00", SearchOrder(no))
     End Sub
 
+    ''' <summary>A line the server refuses (a quantity too long for its field reaches it as 0) leaves the new order open in change mode: the line is taken out and entered again, and the second save adds it to the same order.</summary>
+    <Fact>
+    Public Sub AddOrderWithARefusedLineStaysOpenToCorrectIt()
+        OpenTask("SOUPDT")
+        Dim no As String = App.Run(Function()
+                                       App.ClearMessages()
+                                       App.Click(App.Main, "tsbAdd")
+                                       Dim h As frmAddOrderHeader = App.OpenForm(Of frmAddOrderHeader)()
+                                       Key(h)
+                                       App.Type(App.Find(Of TextBox)(h, "txtVendorNo"), "101")
+                                       App.Type(App.Find(Of TextBox)(h, "txtName"), "ORDER REFUSED LINE TEST")
+                                       App.Click(h, "tsbSaveAndStay")
+                                       Dim f As frmOrdersInfo = App.OpenForm(Of frmOrdersInfo)()
+                                       AddLine(f, "103", "2", "1.00")
+                                       AddLine(f, "104", "1000000000", "1.00")
+                                       App.Click(f, "tsbSaveAndStay")
+                                       Assert.Contains("The following lines could not be saved:" & vbCrLf & "0002 - ", App.AllMessages())
+                                       Assert.False(f.IsDisposed, App.AllMessages())
+                                       Dim g As DataGridView = App.Find(Of DataGridView)(f, "grdSearchResults")
+                                       g.CurrentCell = g.Rows(1).Cells(9)
+                                       App.Click(f, "tsbRemoveIssueOrOrderItemLine")
+                                       AddLine(f, "104", "1", "1.00")
+                                       App.ClearMessages()
+                                       App.Click(f, "tsbSaveAndStay")
+                                       Assert.Contains("1 items(s) have been added successfully", App.AllMessages())
+                                       f.Close()
+                                       Return f.CurrOrderRecord.OrderNo
+                                   End Function)
+        Assert.Equal(no & " 0001 000103 2.00 0.00 0.00 2.00 0.00 / " & no & " 0002 000104 1.00 0.00 0.00 1.00 0.00", SearchOrder(no))
+    End Sub
+
 End Class
